@@ -2,6 +2,7 @@
 ''' Logo picker dialog. Callers may preset LogoImage and LogoPath and read both back after OK.
 ''' LangManager must be set before showing, because Load uses it without a check.
 ''' </summary>
+Namespace STSPrint
 Public Class frmLogo
     Private m_LogoPath As String
     Private m_LogoImage As System.Drawing.Image
@@ -181,3 +182,4 @@ ExitProc:
 #End Region
 
 End Class
+End Namespace

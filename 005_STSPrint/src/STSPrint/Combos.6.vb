@@ -7,6 +7,7 @@ Imports STSPRO.Resources
 
 Imports STSPRO.STSnet
 Imports STSPRO.CommonEnums
+Namespace STSPrint
 Partial Public Module Combos
 
 
@@ -522,3 +523,4 @@ Partial Public Module Combos
 #End Region
 
 End Module
+End Namespace

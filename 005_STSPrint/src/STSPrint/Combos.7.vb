@@ -1,5 +1,6 @@
 Option Compare Text
 Imports STSPRO.MD_STSPRO
+Namespace STSPrint
 Partial Public Module Combos
 
 #Region "Step and touch test"
@@ -655,3 +656,4 @@ Partial Public Module Combos
 #End Region
 
 End Module
+End Namespace

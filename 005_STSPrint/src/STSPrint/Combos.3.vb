@@ -1,6 +1,7 @@
 Imports PADS.DPFormLibrary
 Imports STSPrint
 
+Namespace STSPrint
 Partial Public Module Combos
 
 #Region "CT Combos"
@@ -933,3 +934,4 @@ Partial Public Module Combos
 #End Region
 
 End Module
+End Namespace

@@ -9,6 +9,7 @@ Imports System.Resources
 ''' Maps resource keys to display texts and applies them to a control tree. Keys look like
 ''' prefix.name.Text, where prefix is the name of the nearest enclosing form or user control.
 ''' </summary>
+Namespace STSPrint
 Public Class LanguagesManager
 
 #Region "Class variables"
@@ -421,3 +422,4 @@ Public Class LanguagesManager
 #End Region
 
 End Class
+End Namespace

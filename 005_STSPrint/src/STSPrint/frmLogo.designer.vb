@@ -1,3 +1,4 @@
+Namespace STSPrint
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmLogo
     Inherits System.Windows.Forms.Form
@@ -111,3 +112,4 @@ Partial Class frmLogo
 
     End Sub
 End Class
+End Namespace

@@ -6,6 +6,7 @@ Imports System.Runtime.InteropServices
 ''' Public fields of type UInt16, UInt32 and UInt64 are not CLS-compliant, and this attribute
 ''' declares that for the whole module.
 ''' </summary>
+Namespace STSPrint
 <System.CLSCompliant(False)> _
 Public Module DSPStructures
 
@@ -842,3 +843,4 @@ Public Module DSPStructures
 
     End Structure
 End Module
+End Namespace

@@ -1,5 +1,6 @@
 Option Compare Text
 
+Namespace STSPrint
 Partial Public Module Combos
 
     ''' <summary>
@@ -543,3 +544,4 @@ Partial Public Module Combos
         Return bFound
     End Function
 End Module
+End Namespace

@@ -5,6 +5,7 @@ Imports STSPRO.CommonEnums
 Imports STSPRO.ConstantsModule
 Imports Resources
 
+Namespace STSPrint
 Partial Public Module Combos
     ''' <summary>
     ''' Seleziona l'item corretto in base al tipo dell'uscita
@@ -558,3 +559,4 @@ Partial Public Module Combos
     End Function
 
 End Module
+End Namespace

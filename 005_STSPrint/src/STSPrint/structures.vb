@@ -7,6 +7,7 @@ Option Explicit On
 ''' so renaming a field or an enum member changes the stored XML. Reordering enum members changes
 ''' their integer values instead.
 ''' </summary>
+Namespace STSPrint
 Public Module structures
 #Region "Common Structures"
     'vb6 -> structextinst
@@ -4982,3 +4983,4 @@ Public Module structures
     End Function
 
 End Module
+End Namespace

@@ -7,6 +7,7 @@ Option Compare Text
 ''' lines in a way that shifts existing indices. New text goes past the last assigned index, after
 ''' raising the matching bound.
 ''' </summary>
+Namespace STSPrint
 Public Module MDMessages
 
 #Region "Members"
@@ -2084,3 +2085,4 @@ Public Module MDMessages
         _reportMessages(928) = "STCS"
     End Sub
 End Module
+End Namespace

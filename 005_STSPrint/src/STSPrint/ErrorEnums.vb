@@ -4,6 +4,7 @@ Option Compare Text
 ''' Enum members without an explicit value take the previous value plus one. Inserting or reordering
 ''' a member renumbers every later code, so add new codes just above HOWMANY_.
 ''' </summary>
+Namespace STSPrint
 Public Module ErrorEnums
 #Region "Global Error Variables"
 
@@ -530,3 +531,4 @@ Public Module ErrorEnums
 
     End Enum
 End Module
+End Namespace

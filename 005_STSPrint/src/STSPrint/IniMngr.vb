@@ -2,6 +2,7 @@ Imports STSPrint
 Imports System.Drawing
 Imports System.IO
 
+Namespace STSPrint
 Public Module IniMngr
     ''' <summary>
     ''' The settings file is looked up in the program's startup folder, so it travels with the
@@ -102,3 +103,4 @@ Public Module IniMngr
         End Try
     End Function
 End Module
+End Namespace

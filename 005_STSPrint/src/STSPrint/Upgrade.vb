@@ -6,6 +6,7 @@ Imports PELRORIX.MDConnection
 Imports PELRORIX.MDDebug
 Imports PELRORIX.MDMain
 
+Namespace STSPrint
 Public Module Upgrade
 
   Public Const SWPBLK As Integer = 16 ' Dati BINARI contenuti in ogni blocco
@@ -128,3 +129,4 @@ Public Module Upgrade
 
 
 End Module
+End Namespace

@@ -8,6 +8,7 @@ Imports PELRORIX.MDMain
 Imports Ext_Controls
 Imports System.Windows.Forms
 
+Namespace STSPrint
 Public Module Utilities
 
   Public Enum MULTIPLIER_
@@ -704,3 +705,4 @@ End_:
   End Function
 
 End Module
+End Namespace

@@ -1,6 +1,7 @@
 Option Compare Text
 Option Explicit On
 
+Namespace STSPrint
 Module ranges
     Public def_inputs As struct_Inputs
     Public Structure struct_INPUTDETAILS
@@ -1322,3 +1323,4 @@ Module ranges
 #End Region
 
 End Module
+End Namespace

@@ -2,6 +2,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports STSPrint.structures
 
+Namespace STSPrint
 Partial Public Module Combos
 
 #Region "Time Dependent"
@@ -165,3 +166,4 @@ Partial Public Module Combos
 #End Region
 
 End Module
+End Namespace

@@ -7,6 +7,7 @@ Imports System.IO
 ''' place and other kept lines survive a save. Option Compare Text makes every string comparison in
 ''' this file ignore case.
 ''' </summary>
+Namespace STSPrint
 Public Class IniInterface
 
     ''' <summary>
@@ -340,3 +341,4 @@ Public Class IniInterface
     End Function
 
 End Class
+End Namespace

@@ -6,6 +6,7 @@ Imports STSPrint
 Imports STSPrint.structures.PT_TYPES
 Imports STSPrint.structures.PT_RATIO_TYPES
 
+Namespace STSPrint
 Partial Public Module Combos
 
     ''' <summary>
@@ -420,3 +421,4 @@ Partial Public Module Combos
     End Sub
 
 End Module
+End Namespace

@@ -4,6 +4,7 @@ Imports STSPrint
 Imports STSPrint.CommonEnums
 Imports STSPrint.MDDatabase
 Imports STSPrint.structures
+Namespace STSPrint
 Partial Public Module Combos
 #Region "Load Combos"
 
@@ -465,3 +466,4 @@ Partial Public Module Combos
 #End Region
 
 End Module
+End Namespace

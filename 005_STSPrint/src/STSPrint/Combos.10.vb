@@ -1,5 +1,6 @@
 Option Compare Text
 
+Namespace STSPrint
 Partial Public Module Combos
 
 #Region "TD PT"
@@ -627,3 +628,4 @@ Partial Public Module Combos
 #End Region
 
 End Module
+End Namespace

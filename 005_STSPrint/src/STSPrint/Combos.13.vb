@@ -7,6 +7,7 @@ Imports STSPrint.CurveEditor
 Imports STSPrint.structures
 Imports STSPrint
 
+Namespace STSPrint
 Partial Public Module Combos
 
     ''' <summary>
@@ -349,3 +350,4 @@ Partial Public Module Combos
     End Function
 
 End Module
+End Namespace

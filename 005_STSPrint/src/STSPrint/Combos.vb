@@ -3,6 +3,7 @@ Option Compare Text
 Imports STSPRO.structures
 Imports STSPRO.CommonEnums
 
+Namespace STSPrint
 Partial Public Module Combos
     Private htComboPTShortZType As New Hashtable
 
@@ -521,3 +522,4 @@ Partial Public Module Combos
     End Function
 
 End Module
+End Namespace

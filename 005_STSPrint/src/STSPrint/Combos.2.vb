@@ -4,6 +4,7 @@ Imports STSPRO.structures
 Imports STSPRO.MDMessages
 Imports STSPRO.CommonEnums
 
+Namespace STSPrint
 Partial Public Module Combos
     ''' <summary>
     ''' Maps a list position to a calculation for the ordered pair val1, val2. Positions 0 and 1
@@ -499,3 +500,4 @@ Partial Public Module Combos
         End Select
     End Function
 End Module
+End Namespace

@@ -3,6 +3,7 @@ Option Compare Text
 ''' Members number from 0 in declaration order unless set, so inserting or reordering a member
 ''' shifts the value of every later member.
 ''' </summary>
+Namespace STSPrint
 Public Module CommonEnums
 #Region "SW info menu"
     Enum SWINFO_TEMPERATURE
@@ -556,3 +557,4 @@ Public Module CommonEnums
 #Region "Procedures"
 #End Region
 End Module
+End Namespace

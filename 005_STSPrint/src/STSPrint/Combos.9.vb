@@ -10,6 +10,7 @@ Imports STSPrint.Enumeraciones
 Imports DPFormLibrary.DPFormClass
 Imports STSPrint
 
+Namespace STSPrint
 Partial Public Module Combos
 
 #Region "PT"
@@ -241,3 +242,4 @@ Partial Public Module Combos
 #End Region
 
 End Module
+End Namespace
