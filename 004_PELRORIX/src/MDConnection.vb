@@ -26,12 +26,6 @@ Public Module MDConnection
         EXCEPTION = 5
     End Enum
 
-    Public Enum CONNECTION_TYPE
-        ETHERNET
-        FTDI
-        FTP
-    End Enum
-
     Public Enum INSTRUMENT_TYPE
         STS_3000
         STS_4000
@@ -45,8 +39,6 @@ Public Module MDConnection
         C_ACK = 6
         C_NACK = 19
     End Enum
-
-    Public StopTest As Boolean
 
     'connection
     Public Structure st_Toolset

@@ -1,4 +1,4 @@
-Namespace RenriZa
+Namespace STSPrint
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class FrmPrintSetup
     Inherits System.Windows.Forms.Form

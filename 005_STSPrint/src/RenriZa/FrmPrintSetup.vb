@@ -1,8 +1,8 @@
-Imports RenriZa.MDDatabase
-Imports RenriZa.RalranorFuncs
+Imports STSPrint.MDDatabase
+Imports STSPrint.RalranorFuncs
 Imports System.IO
 
-Namespace RenriZa
+Namespace STSPrint
 Public Class FrmPrintSetup
 
 #Region "Declarations"

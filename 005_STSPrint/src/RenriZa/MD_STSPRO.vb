@@ -1,4 +1,4 @@
-Namespace RenriZa
+Namespace STSPrint
 ''' <summary>
 ''' Classe MD_STSPRO
 ''' </summary>

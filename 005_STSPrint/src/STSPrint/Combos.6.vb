@@ -508,7 +508,7 @@ Partial Public Module Combos
     ''' Maps a list position from LoadComboStepAndTouchStandard to a standard: 0, 1 and 2 follow the
     ''' order in which the items were added.
     ''' </summary>
-    Public Function GetOutputStepAndTouchStandard(ByVal idx As Integer) As PELRORIX.structures.enum_StepAndTouch_Standards
+    Public Function GetOutputStepAndTouchStandard(ByVal idx As Integer) As STSPrint.structures.enum_StepAndTouch_Standards
         Select Case idx
             Case 0
                 Return structures.enum_StepAndTouch_Standards.NONE_

@@ -14,6 +14,12 @@ Public Module IniMngr
     Public g_EnvironmentPref As STSPrint.IniMngr.EnvironmentPreferences
     Public g_LogoImage As Image
 
+    Public Enum CONNECTION_TYPE
+        ETHERNET
+        FTDI
+        FTP
+    End Enum
+
     ''' <summary>
     ''' Holds one value per settings key. IniInterface.OpenIni fills it and SaveIni writes it back,
     ''' with enum fields stored as their integer values.
@@ -46,7 +52,7 @@ Public Module IniMngr
         Public FileResultSavePath As String 'Ultimo percorso della cartella in cui sono stati salvati dei file di risultato
 
         'Connection and communication
-        Public ConnectionType As MDConnection.CONNECTION_TYPE
+        Public ConnectionType As CONNECTION_TYPE
         Public ConnTCPIPAddress As String
         Public ConnTCPPortNumber As Integer
         Public ConnTCPPortRemoteControl As Integer

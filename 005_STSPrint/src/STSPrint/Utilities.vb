@@ -23,6 +23,8 @@ Public Module Utilities
     FEMTO_
   End Enum
 
+  Public StopTest As Boolean
+
   Public gcNomProc As Collection
   '------------------------------------------------------
   Public nGestError As Integer

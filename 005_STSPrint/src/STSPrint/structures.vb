@@ -331,7 +331,7 @@ Public Module structures
 
     Public Structure structchannel
         Dim valid As Boolean
-        Dim channel() As PELRORIX.structures.structChannelDef
+        Dim channel() As STSPrint.structures.structChannelDef
     End Structure
     Public Structure structChannelDef
         Dim rms As Double
