@@ -20,7 +20,7 @@ Public Module MDCTExcitation
 
         myexcchart.Borders.color = Color.DarkGray
         myexcchart.Borders.size = 2
-        myexcchart.Borders.style = CustomChart.CustomChart.BordStyle.Fix
+        myexcchart.Borders.style = CustomChart.CustomChart.BordStyle.SOLID_
         myexcchart.Borders.visible = True
 
         myexcchart.SelectionMargins.bottom = 4
@@ -32,7 +32,7 @@ Public Module MDCTExcitation
 
         myexcchart.ChartArea.Borders.color = Color.Gray
         myexcchart.ChartArea.Borders.size = 1
-        myexcchart.ChartArea.Borders.style = CustomChart.CustomChart.BordStyle.Fix
+        myexcchart.ChartArea.Borders.style = CustomChart.CustomChart.BordStyle.SOLID_
         myexcchart.ChartArea.Borders.visible = True
 
         myexcchart.ChartArea.BottomCursor.visible = False
@@ -56,7 +56,7 @@ Public Module MDCTExcitation
         myexcchart.ChartArea.Markers.color = Color.LightSkyBlue
         myexcchart.ChartArea.Markers.bordercolor = Color.Blue
         myexcchart.ChartArea.Markers.bordersize = 1
-        myexcchart.ChartArea.Markers.shape = CustomChart.CustomChart.enum_markershape.Circle
+        myexcchart.ChartArea.Markers.shape = CustomChart.CustomChart.enum_markershape.CIRCLE_
         myexcchart.ChartArea.Markers.size = 3
         myexcchart.ChartArea.Markers.visible = True
         myexcchart.ChartArea.Markers.useseriecolor = True
@@ -172,11 +172,11 @@ Public Module MDCTExcitation
 
         myexcchart.Legend.border.color = Color.Black
         myexcchart.Legend.border.size = 2
-        myexcchart.Legend.border.style = CustomChart.CustomChart.BordStyle.Fix
+        myexcchart.Legend.border.style = CustomChart.CustomChart.BordStyle.SOLID_
 
         myexcchart.Legend.font = New Font("Tahoma", 10, FontStyle.Regular)
 
-        myexcchart.Legend.position = CustomChart.CustomChart.enum_legendposition.Right
+        myexcchart.Legend.position = CustomChart.CustomChart.enum_legendposition.RIGHT_
         myexcchart.Legend.size = 60
 
         myexcchart.GraphTitle.backcolor = myexcchart.BackColor
@@ -335,7 +335,7 @@ fine:
                                         myserie.kneepoint.valid = False
                                     End If
                                     myserie.kneepoint.color = Color.BlueViolet
-                                    myserie.kneepoint.shape = CustomChart.CustomChart.enum_kneepointstyle.Circle
+                                    myserie.kneepoint.shape = CustomChart.CustomChart.enum_kneepointstyle.CIRCLE_
                                     myserie.kneepoint.useseriecolor = True
                                     myserie.kneepoint.size = 15
                                     myserie.kneepoint.bordersize = 3
@@ -399,7 +399,7 @@ fine:
                                     myserie.kneepoint.valid = False
                                 End If
                                 myserie.kneepoint.color = Color.BlueViolet
-                                myserie.kneepoint.shape = CustomChart.CustomChart.enum_kneepointstyle.Circle
+                                myserie.kneepoint.shape = CustomChart.CustomChart.enum_kneepointstyle.CIRCLE_
                                 myserie.kneepoint.useseriecolor = True
                                 myserie.kneepoint.size = 15
                                 myserie.kneepoint.bordersize = 3

@@ -34,7 +34,7 @@ Public Module MDPTNoLoadI
         chartSettings.BackColor = Color.White
         chartSettings.Borders.color = Color.DarkGray
         chartSettings.Borders.size = 2
-        chartSettings.Borders.style = CustomChart.CustomChart.BordStyle.Single
+        chartSettings.Borders.style = CustomChart.CustomChart.BordStyle.SOLID_
         chartSettings.Borders.visible = True
 
         chartSettings.SelectionMargins.bottom = 4
@@ -45,7 +45,7 @@ Public Module MDPTNoLoadI
         chartSettings.ChartArea.BackColor = Color.AntiqueWhite
         chartSettings.ChartArea.Borders.color = Color.AntiqueWhite
         chartSettings.ChartArea.Borders.size = 1
-        chartSettings.ChartArea.Borders.style = CustomChart.CustomChart.BordStyle.Single
+        chartSettings.ChartArea.Borders.style = CustomChart.CustomChart.BordStyle.SOLID_
         chartSettings.ChartArea.Borders.visible = True
         chartSettings.ChartArea.BottomCursor.visible = False
         chartSettings.ChartArea.HorizontalGrid.color = Color.LightGray
@@ -67,7 +67,7 @@ Public Module MDPTNoLoadI
         chartSettings.ChartArea.Markers.color = Color.LightSkyBlue
         chartSettings.ChartArea.Markers.bordercolor = Color.Blue
         chartSettings.ChartArea.Markers.bordersize = 1
-        chartSettings.ChartArea.Markers.shape = CustomChart.CustomChart.enum_markershape.Circle
+        chartSettings.ChartArea.Markers.shape = CustomChart.CustomChart.enum_markershape.CIRCLE_
         chartSettings.ChartArea.Markers.size = 5
         chartSettings.ChartArea.Markers.visible = True
         chartSettings.ChartArea.Markers.useseriecolor = True
@@ -157,9 +157,9 @@ Public Module MDPTNoLoadI
         chartSettings.Legend.border.visible = True
         chartSettings.Legend.border.color = Color.Black
         chartSettings.Legend.border.size = 1
-        chartSettings.Legend.border.style = CustomChart.CustomChart.BordStyle.Single
+        chartSettings.Legend.border.style = CustomChart.CustomChart.BordStyle.SOLID_
         chartSettings.Legend.font = New Font("Tahoma", 10, FontStyle.Regular)
-        chartSettings.Legend.position = CustomChart.CustomChart.enum_legendposition.Bottom
+        chartSettings.Legend.position = CustomChart.CustomChart.enum_legendposition.RIGHT_
         chartSettings.Legend.size = 40
 
         chartSettings.SelectionMode = False

@@ -23,7 +23,7 @@ Public Module MDPTWindingAuto
 
             .Borders.color = Color.DarkGray
             .Borders.size = 2
-            .Borders.style = CustomChart.CustomChart.BordStyle.NORMALE
+            .Borders.style = CustomChart.CustomChart.BordStyle.SOLID_
             .Borders.visible = True
 
             .SelectionMargins.bottom = 4
@@ -34,7 +34,7 @@ Public Module MDPTWindingAuto
             .ChartArea.BackColor = Color.AntiqueWhite
             .ChartArea.Borders.color = Color.AntiqueWhite
             .ChartArea.Borders.size = 1
-            .ChartArea.Borders.style = CustomChart.CustomChart.BordStyle.NORMALE
+            .ChartArea.Borders.style = CustomChart.CustomChart.BordStyle.SOLID_
             .ChartArea.Borders.visible = True
 
             .ChartArea.BottomCursor.visible = False
@@ -56,7 +56,7 @@ Public Module MDPTWindingAuto
             .ChartArea.Markers.color = Color.LightSkyBlue
             .ChartArea.Markers.bordercolor = Color.Blue
             .ChartArea.Markers.bordersize = 1
-            .ChartArea.Markers.shape = enum_markershape.Circle
+            .ChartArea.Markers.shape = enum_markershape.CIRCLE_
             .ChartArea.Markers.size = 5
             .ChartArea.Markers.visible = True
             .ChartArea.Markers.useseriecolor = True
@@ -146,9 +146,9 @@ Public Module MDPTWindingAuto
             .Legend.border.visible = True
             .Legend.border.color = Color.Black
             .Legend.border.size = 1
-            .Legend.border.style = CustomChart.CustomChart.BordStyle.NORMALE
+            .Legend.border.style = CustomChart.CustomChart.BordStyle.SOLID_
             .Legend.font = New Font("Tahoma", 10, FontStyle.Regular)
-            .Legend.position = enum_legendposition.top
+            .Legend.position = enum_legendposition.TOP_
             .Legend.size = 40
 
             .SelectionMode = False
@@ -345,11 +345,11 @@ GestErr:
                                         ' cases keeps the shape of the cloned marker settings.
                                         Select Case PTWindingAuto(i).Measures(CurrentMeasuIndex).TestDir
                                             Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.Circle
+                                                markersA(markersA.Length - 1).shape = enum_markershape.CIRCLE_
                                             Case PTWINDING_DIRECTION_.DOWN_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.DownArrow
+                                                markersA(markersA.Length - 1).shape = enum_markershape.ARROWDOWN_
                                             Case PTWINDING_DIRECTION_.UP_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.UpArrow
+                                                markersA(markersA.Length - 1).shape = enum_markershape.ARROWUP_
                                         End Select
 
                                     End If
@@ -382,11 +382,11 @@ GestErr:
 
                                         Select Case PTWindingAuto(i).Measures(CurrentMeasuIndex).TestDir
                                             Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.Circle
+                                                markersA(markersA.Length - 1).shape = enum_markershape.CIRCLE_
                                             Case PTWINDING_DIRECTION_.DOWN_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.DownArrow
+                                                markersA(markersA.Length - 1).shape = enum_markershape.ARROWDOWN_
                                             Case PTWINDING_DIRECTION_.UP_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.UpArrow
+                                                markersA(markersA.Length - 1).shape = enum_markershape.ARROWUP_
                                         End Select
 
                                     End If
@@ -519,11 +519,11 @@ GestErr:
 
                                         Select Case PTWindingAuto(i).Measures(CurrentMeasuIndex).TestDir
                                             Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.Circle
+                                                markersA(markersA.Length - 1).shape = enum_markershape.CIRCLE_
                                             Case PTWINDING_DIRECTION_.DOWN_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.DownArrow
+                                                markersA(markersA.Length - 1).shape = enum_markershape.ARROWDOWN_
                                             Case PTWINDING_DIRECTION_.UP_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.UpArrow
+                                                markersA(markersA.Length - 1).shape = enum_markershape.ARROWUP_
                                         End Select
 
                                     End If
@@ -556,11 +556,11 @@ GestErr:
 
                                         Select Case PTWindingAuto(i).Measures(CurrentMeasuIndex).TestDir
                                             Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.Circle
+                                                markersA(markersA.Length - 1).shape = enum_markershape.CIRCLE_
                                             Case PTWINDING_DIRECTION_.DOWN_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.DownArrow
+                                                markersA(markersA.Length - 1).shape = enum_markershape.ARROWDOWN_
                                             Case PTWINDING_DIRECTION_.UP_
-                                                markersA(markersA.Length - 1).shape = enum_markershape.UpArrow
+                                                markersA(markersA.Length - 1).shape = enum_markershape.ARROWUP_
                                         End Select
 
                                     End If
@@ -596,11 +596,11 @@ GestErr:
 
                                         Select Case PTWindingAuto(i).Measures(CurrentMeasuIndex).TestDir
                                             Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                                markersB(markersB.Length - 1).shape = enum_markershape.Circle
+                                                markersB(markersB.Length - 1).shape = enum_markershape.CIRCLE_
                                             Case PTWINDING_DIRECTION_.DOWN_
-                                                markersB(markersB.Length - 1).shape = enum_markershape.DownArrow
+                                                markersB(markersB.Length - 1).shape = enum_markershape.ARROWDOWN_
                                             Case PTWINDING_DIRECTION_.UP_
-                                                markersB(markersB.Length - 1).shape = enum_markershape.UpArrow
+                                                markersB(markersB.Length - 1).shape = enum_markershape.ARROWUP_
                                         End Select
 
                                     End If
@@ -633,11 +633,11 @@ GestErr:
 
                                         Select Case PTWindingAuto(i).Measures(CurrentMeasuIndex).TestDir
                                             Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                                markersB(markersB.Length - 1).shape = enum_markershape.Circle
+                                                markersB(markersB.Length - 1).shape = enum_markershape.CIRCLE_
                                             Case PTWINDING_DIRECTION_.DOWN_
-                                                markersB(markersB.Length - 1).shape = enum_markershape.DownArrow
+                                                markersB(markersB.Length - 1).shape = enum_markershape.ARROWDOWN_
                                             Case PTWINDING_DIRECTION_.UP_
-                                                markersB(markersB.Length - 1).shape = enum_markershape.UpArrow
+                                                markersB(markersB.Length - 1).shape = enum_markershape.ARROWUP_
                                         End Select
 
                                     End If
@@ -673,11 +673,11 @@ GestErr:
 
                                         Select Case PTWindingAuto(i).Measures(CurrentMeasuIndex).TestDir
                                             Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                                markersC(markersC.Length - 1).shape = enum_markershape.Circle
+                                                markersC(markersC.Length - 1).shape = enum_markershape.CIRCLE_
                                             Case PTWINDING_DIRECTION_.DOWN_
-                                                markersC(markersC.Length - 1).shape = enum_markershape.DownArrow
+                                                markersC(markersC.Length - 1).shape = enum_markershape.ARROWDOWN_
                                             Case PTWINDING_DIRECTION_.UP_
-                                                markersC(markersC.Length - 1).shape = enum_markershape.UpArrow
+                                                markersC(markersC.Length - 1).shape = enum_markershape.ARROWUP_
                                         End Select
 
                                     End If
@@ -710,11 +710,11 @@ GestErr:
 
                                         Select Case PTWindingAuto(i).Measures(CurrentMeasuIndex).TestDir
                                             Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                                markersC(markersC.Length - 1).shape = enum_markershape.Circle
+                                                markersC(markersC.Length - 1).shape = enum_markershape.CIRCLE_
                                             Case PTWINDING_DIRECTION_.DOWN_
-                                                markersC(markersC.Length - 1).shape = enum_markershape.DownArrow
+                                                markersC(markersC.Length - 1).shape = enum_markershape.ARROWDOWN_
                                             Case PTWINDING_DIRECTION_.UP_
-                                                markersC(markersC.Length - 1).shape = enum_markershape.UpArrow
+                                                markersC(markersC.Length - 1).shape = enum_markershape.ARROWUP_
                                         End Select
 
                                     End If
@@ -749,11 +749,11 @@ GestErr:
 
                                     Select Case CurrentPTWindingAuto.Measures(GetCurrentMeasureIndex(PTWindingAuto(i).ptConfiguration.PTPhase, PT_PHASE_.PHASE_A, PTWINDING_DIRECTION_.NONE_)).TestDir
                                         Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                            markersA(markersA.Length - 1).shape = enum_markershape.Circle
+                                            markersA(markersA.Length - 1).shape = enum_markershape.CIRCLE_
                                         Case PTWINDING_DIRECTION_.DOWN_
-                                            markersA(markersA.Length - 1).shape = enum_markershape.DownArrow
+                                            markersA(markersA.Length - 1).shape = enum_markershape.ARROWDOWN_
                                         Case PTWINDING_DIRECTION_.UP_
-                                            markersA(markersA.Length - 1).shape = enum_markershape.UpArrow
+                                            markersA(markersA.Length - 1).shape = enum_markershape.ARROWUP_
                                     End Select
 
                                 End If
@@ -781,11 +781,11 @@ GestErr:
 
                                     Select Case CurrentPTWindingAuto.Measures(GetCurrentMeasureIndex(PTWindingAuto(i).ptConfiguration.PTPhase, PT_PHASE_.PHASE_A, PTWINDING_DIRECTION_.DOWN_)).TestDir
                                         Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                            markersA(markersA.Length - 1).shape = enum_markershape.Circle
+                                            markersA(markersA.Length - 1).shape = enum_markershape.CIRCLE_
                                         Case PTWINDING_DIRECTION_.DOWN_
-                                            markersA(markersA.Length - 1).shape = enum_markershape.DownArrow
+                                            markersA(markersA.Length - 1).shape = enum_markershape.ARROWDOWN_
                                         Case PTWINDING_DIRECTION_.UP_
-                                            markersA(markersA.Length - 1).shape = enum_markershape.UpArrow
+                                            markersA(markersA.Length - 1).shape = enum_markershape.ARROWUP_
                                     End Select
 
                                 End If
@@ -816,11 +816,11 @@ GestErr:
 
                                     Select Case CurrentPTWindingAuto.Measures(GetCurrentMeasureIndex(PTWindingAuto(i).ptConfiguration.PTPhase, PT_PHASE_.PHASE_B, PTWINDING_DIRECTION_.NONE_)).TestDir
                                         Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                            markersB(markersB.Length - 1).shape = enum_markershape.Circle
+                                            markersB(markersB.Length - 1).shape = enum_markershape.CIRCLE_
                                         Case PTWINDING_DIRECTION_.DOWN_
-                                            markersB(markersB.Length - 1).shape = enum_markershape.DownArrow
+                                            markersB(markersB.Length - 1).shape = enum_markershape.ARROWDOWN_
                                         Case PTWINDING_DIRECTION_.UP_
-                                            markersB(markersB.Length - 1).shape = enum_markershape.UpArrow
+                                            markersB(markersB.Length - 1).shape = enum_markershape.ARROWUP_
                                     End Select
 
                                 End If
@@ -848,11 +848,11 @@ GestErr:
 
                                     Select Case CurrentPTWindingAuto.Measures(GetCurrentMeasureIndex(PTWindingAuto(i).ptConfiguration.PTPhase, PT_PHASE_.PHASE_B, PTWINDING_DIRECTION_.DOWN_)).TestDir
                                         Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                            markersB(markersB.Length - 1).shape = enum_markershape.Circle
+                                            markersB(markersB.Length - 1).shape = enum_markershape.CIRCLE_
                                         Case PTWINDING_DIRECTION_.DOWN_
-                                            markersB(markersB.Length - 1).shape = enum_markershape.DownArrow
+                                            markersB(markersB.Length - 1).shape = enum_markershape.ARROWDOWN_
                                         Case PTWINDING_DIRECTION_.UP_
-                                            markersB(markersB.Length - 1).shape = enum_markershape.UpArrow
+                                            markersB(markersB.Length - 1).shape = enum_markershape.ARROWUP_
                                     End Select
 
                                 End If
@@ -883,11 +883,11 @@ GestErr:
 
                                     Select Case CurrentPTWindingAuto.Measures(GetCurrentMeasureIndex(PTWindingAuto(i).ptConfiguration.PTPhase, PT_PHASE_.PHASE_C, PTWINDING_DIRECTION_.NONE_)).TestDir
                                         Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                            markersC(markersC.Length - 1).shape = enum_markershape.Circle
+                                            markersC(markersC.Length - 1).shape = enum_markershape.CIRCLE_
                                         Case PTWINDING_DIRECTION_.DOWN_
-                                            markersC(markersC.Length - 1).shape = enum_markershape.DownArrow
+                                            markersC(markersC.Length - 1).shape = enum_markershape.ARROWDOWN_
                                         Case PTWINDING_DIRECTION_.UP_
-                                            markersC(markersC.Length - 1).shape = enum_markershape.UpArrow
+                                            markersC(markersC.Length - 1).shape = enum_markershape.ARROWUP_
                                     End Select
 
                                 End If
@@ -915,11 +915,11 @@ GestErr:
 
                                     Select Case CurrentPTWindingAuto.Measures(GetCurrentMeasureIndex(PTWindingAuto(i).ptConfiguration.PTPhase, PT_PHASE_.PHASE_C, PTWINDING_DIRECTION_.DOWN_)).TestDir
                                         Case PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_
-                                            markersC(markersC.Length - 1).shape = enum_markershape.Circle
+                                            markersC(markersC.Length - 1).shape = enum_markershape.CIRCLE_
                                         Case PTWINDING_DIRECTION_.DOWN_
-                                            markersC(markersC.Length - 1).shape = enum_markershape.DownArrow
+                                            markersC(markersC.Length - 1).shape = enum_markershape.ARROWDOWN_
                                         Case PTWINDING_DIRECTION_.UP_
-                                            markersC(markersC.Length - 1).shape = enum_markershape.UpArrow
+                                            markersC(markersC.Length - 1).shape = enum_markershape.ARROWUP_
                                     End Select
 
                                 End If

@@ -37,7 +37,7 @@ Public Module MDTanDelta
         chartdef.BackColor = Color.White
         chartdef.Borders.color = Color.DarkGray
         chartdef.Borders.size = 2
-        chartdef.Borders.style = CustomChart.CustomChart.BordStyle.Simple
+        chartdef.Borders.style = CustomChart.CustomChart.BordStyle.SOLID_
         chartdef.Borders.visible = True
         chartdef.SelectionMargins.bottom = 4
         chartdef.SelectionMargins.left = 4
@@ -47,7 +47,7 @@ Public Module MDTanDelta
         chartdef.ChartArea.BackColor = Color.AntiqueWhite
         chartdef.ChartArea.Borders.color = Color.AntiqueWhite
         chartdef.ChartArea.Borders.size = 1
-        chartdef.ChartArea.Borders.style = CustomChart.CustomChart.BordStyle.Simple
+        chartdef.ChartArea.Borders.style = CustomChart.CustomChart.BordStyle.SOLID_
         chartdef.ChartArea.Borders.visible = True
         chartdef.ChartArea.BottomCursor.visible = False
 
@@ -68,7 +68,7 @@ Public Module MDTanDelta
         chartdef.ChartArea.Markers.color = Color.LightSkyBlue
         chartdef.ChartArea.Markers.bordercolor = Color.Blue
         chartdef.ChartArea.Markers.bordersize = 1
-        chartdef.ChartArea.Markers.shape = CustomChart.CustomChart.enum_markershape.RECTANGLE
+        chartdef.ChartArea.Markers.shape = CustomChart.CustomChart.enum_markershape.SQUARE_
         chartdef.ChartArea.Markers.size = 5
         chartdef.ChartArea.Markers.visible = True
         chartdef.ChartArea.Markers.useseriecolor = True
@@ -150,9 +150,9 @@ Public Module MDTanDelta
         chartdef.Legend.backcolor = Color.White
         chartdef.Legend.border.color = Color.Black
         chartdef.Legend.border.size = 2
-        chartdef.Legend.border.style = CustomChart.CustomChart.BordStyle.Simple
+        chartdef.Legend.border.style = CustomChart.CustomChart.BordStyle.SOLID_
         chartdef.Legend.font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
-        chartdef.Legend.position = CustomChart.CustomChart.enum_legendposition.right
+        chartdef.Legend.position = CustomChart.CustomChart.enum_legendposition.RIGHT_
         chartdef.Legend.size = 60
         chartdef.SelectionMode = False
 

@@ -49,70 +49,70 @@ Partial Public Module MD_STSPRO
     Public Function GetRangeOutputDesc(ByVal MyRangeOutput As RANGE_OUTPUTS, Optional ByVal moduleId As MODULE_ID = MODULE_ID.PT_MANUAL_MEASURE, Optional ByVal model As Integer = 1) As String
         Select Case MyRangeOutput
             Case RANGE_OUTPUTS.OFF_
-                Return (Combos(34))
+                Return (MDMessages.Combos(34))
             Case RANGE_OUTPUTS.AC_800A_
-                Return (Combos(46))
+                Return (MDMessages.Combos(46))
             Case RANGE_OUTPUTS.AC_600A_
-                Return (Combos(215))
+                Return (MDMessages.Combos(215))
             Case RANGE_OUTPUTS.AC_400A_
-                Return (Combos(156))
+                Return (MDMessages.Combos(156))
             Case RANGE_OUTPUTS.AC_300A_
-                Return (Combos(157))
+                Return (MDMessages.Combos(157))
             Case RANGE_OUTPUTS.AC_200A_
-                Return (Combos(158))
+                Return (MDMessages.Combos(158))
             Case RANGE_OUTPUTS.DC_400A_
-                Return (Combos(47))
+                Return (MDMessages.Combos(47))
             Case RANGE_OUTPUTS.DC_300A_
-                Return (Combos(159))
+                Return (MDMessages.Combos(159))
             Case RANGE_OUTPUTS.DC_200A_
-                Return (Combos(160))
+                Return (MDMessages.Combos(160))
             Case RANGE_OUTPUTS.DC_100A_
-                Return (Combos(161))
+                Return (MDMessages.Combos(161))
             Case RANGE_OUTPUTS.DC_6A_
-                Return (Combos(54))
+                Return (MDMessages.Combos(54))
             Case RANGE_OUTPUTS.AC_6A_
-                Return (Combos(55))
+                Return (MDMessages.Combos(55))
             Case RANGE_OUTPUTS.AC_3A_
-                Return (Combos(56))
+                Return (MDMessages.Combos(56))
             Case RANGE_OUTPUTS.AC_2kV_
-                Return (Combos(48))
+                Return (MDMessages.Combos(48))
             Case RANGE_OUTPUTS.AC_1kV_
-                Return (Combos(49))
+                Return (MDMessages.Combos(49))
             Case RANGE_OUTPUTS.AC_500V_
-                Return (Combos(50))
+                Return (MDMessages.Combos(50))
             Case RANGE_OUTPUTS.AC_140V_
-                Return (Combos(51))
+                Return (MDMessages.Combos(51))
             Case RANGE_OUTPUTS.AC_70V_
-                Return (Combos(52))
+                Return (MDMessages.Combos(52))
             Case RANGE_OUTPUTS.DC_2WIRE
-                Return (Combos(21))
+                Return (MDMessages.Combos(21))
             Case RANGE_OUTPUTS.EXT_3000A_
                 ' The same output range is labelled differently for winding-resistance-auto and
                 ' step-and-touch. Every other module falls back to Combos(53).
                 If moduleId = MODULE_ID.PT_WINDING_RESISTANCE_AUTO Then
-                    Return (Combos(219))
+                    Return (MDMessages.Combos(219))
                 ElseIf moduleId = MODULE_ID.STEP_AND_TOUCH Then
-                    Return (Combos(221))
+                    Return (MDMessages.Combos(221))
                 End If
-                Return (Combos(53))
+                Return (MDMessages.Combos(53))
             Case RANGE_OUTPUTS.EXT_2000A_
-                Return (Combos(132))
+                Return (MDMessages.Combos(132))
             Case RANGE_OUTPUTS.EXT_5000A_
-                Return (Combos(234))
+                Return (MDMessages.Combos(234))
             Case RANGE_OUTPUTS.EXT_5000A_2
-                Return (Combos(246))
+                Return (MDMessages.Combos(246))
             Case RANGE_OUTPUTS.EXT_5000A_4
-                Return (Combos(247))
+                Return (MDMessages.Combos(247))
             Case RANGE_OUTPUTS.EXT_7000A_
-                Return (Combos(235))
+                Return (MDMessages.Combos(235))
             Case RANGE_OUTPUTS.TD_12KV_
                 ' The 12 kV text depends on two things: one of the manual-measure modules must be
                 ' given, and model must be exactly 5. The defaults (PT_MANUAL_MEASURE, model 1)
                 ' give Combos(162).
                 If (moduleId = MODULE_ID.MANUAL_MEASURE Or moduleId = MODULE_ID.CB_MANUAL_MEASURE Or moduleId = MODULE_ID.CT_MANUAL_MEASURE Or moduleId = MODULE_ID.GG_MANUAL_MEASURE Or moduleId = MODULE_ID.PT_MANUAL_MEASURE Or moduleId = MODULE_ID.VT_MANUAL_MEASURE) And model = 5 Then
-                    Return (Combos(248))
+                    Return (MDMessages.Combos(248))
                 End If
-                Return (Combos(162))
+                Return (MDMessages.Combos(162))
         End Select
         ' Any range without a case gets an empty string, not an error.
         Return ""
@@ -132,11 +132,11 @@ Partial Public Module MD_STSPRO
     Public Function GetComboStepAndTouchStandard(ByVal range As enum_StepAndTouch_Standards) As String
         Select Case range
             Case enum_StepAndTouch_Standards.NONE_
-                Return Combos(222)
+                Return MDMessages.Combos(222)
             Case enum_StepAndTouch_Standards.EN50522_
-                Return Combos(223)
+                Return MDMessages.Combos(223)
             Case enum_StepAndTouch_Standards.IEEE80_
-                Return Combos(224)
+                Return MDMessages.Combos(224)
         End Select
         Return String.Empty
     End Function
@@ -144,39 +144,39 @@ Partial Public Module MD_STSPRO
     Public Function GetManMeasureDesc(ByVal ManMeasure As MANMEASURE_MEASURE) As String
         Select Case ManMeasure
             Case MANMEASURE_MEASURE.INVAC300V_
-                Return (Combos(22))
+                Return (MDMessages.Combos(22))
             Case MANMEASURE_MEASURE.INVAC300V_DC_
-                Return (Combos(23))
+                Return (MDMessages.Combos(23))
             Case MANMEASURE_MEASURE.INVAC3V_
-                Return (Combos(24))
+                Return (MDMessages.Combos(24))
             Case MANMEASURE_MEASURE.INVAC3V_DC_
-                Return (Combos(237))
+                Return (MDMessages.Combos(237))
             Case MANMEASURE_MEASURE.OUTVAC_
-                Return (Combos(29))
+                Return (MDMessages.Combos(29))
             Case MANMEASURE_MEASURE.INIAC_
-                Return (Combos(25))
+                Return (MDMessages.Combos(25))
             Case MANMEASURE_MEASURE.INIDC_
-                Return (Combos(26))
+                Return (MDMessages.Combos(26))
             Case MANMEASURE_MEASURE.INVAC_
-                Return (Combos(27))
+                Return (MDMessages.Combos(27))
             Case MANMEASURE_MEASURE.INVDC_
-                Return (Combos(28))
+                Return (MDMessages.Combos(28))
             Case MANMEASURE_MEASURE.OUTIAC_
-                Return (Combos(30))
+                Return (MDMessages.Combos(30))
             Case MANMEASURE_MEASURE.OUTIAC_2KV_
-                Return (Combos(31))
+                Return (MDMessages.Combos(31))
             Case MANMEASURE_MEASURE.OUTIDC_
-                Return (Combos(33))
+                Return (MDMessages.Combos(33))
             Case MANMEASURE_MEASURE.FIN_VAC300V_
-                Return (Combos(211))
+                Return (MDMessages.Combos(211))
             Case MANMEASURE_MEASURE.FIN_VAC3V_
-                Return (Combos(212))
+                Return (MDMessages.Combos(212))
             Case MANMEASURE_MEASURE.FIN_IAC_
-                Return (Combos(213))
+                Return (MDMessages.Combos(213))
             Case MANMEASURE_MEASURE.FOUT_
-                Return (Combos(214))
+                Return (MDMessages.Combos(214))
             Case MANMEASURE_MEASURE.OUTIAC_3KA_
-                Return (Combos(236))
+                Return (MDMessages.Combos(236))
         End Select
         Return ""
     End Function
@@ -184,35 +184,35 @@ Partial Public Module MD_STSPRO
     Public Function GetManCalcDesc(ByVal ManCalc As MANMEASURE_CALC) As String
         Select Case ManCalc
             Case MANMEASURE_CALC.OFF_
-                Return (Combos(34))
+                Return (MDMessages.Combos(34))
             Case MANMEASURE_CALC.TRIGGER_
-                Return (Combos(35))
+                Return (MDMessages.Combos(35))
             ' AC_P_ and DC_P_ share one text, and DIFF_, RsLs_ and RpCp_ share another. Two
             ' different modes can therefore show the same label.
             Case MANMEASURE_CALC.AC_P_
-                Return (Combos(45))
+                Return (MDMessages.Combos(45))
             Case MANMEASURE_CALC.RATIO1_
-                Return (Combos(42))
+                Return (MDMessages.Combos(42))
             Case MANMEASURE_CALC.RATIO5_
-                Return (Combos(43))
+                Return (MDMessages.Combos(43))
             Case MANMEASURE_CALC.DIFF_
-                Return (Combos(36))
+                Return (MDMessages.Combos(36))
             Case MANMEASURE_CALC.AC_Z_
-                Return (Combos(37))
+                Return (MDMessages.Combos(37))
             Case MANMEASURE_CALC.AC_RX_
-                Return (Combos(38))
+                Return (MDMessages.Combos(38))
             Case MANMEASURE_CALC.DC_R_
-                Return (Combos(44))
+                Return (MDMessages.Combos(44))
             Case MANMEASURE_CALC.AC_Q_
-                Return (Combos(40))
+                Return (MDMessages.Combos(40))
             Case MANMEASURE_CALC.AC_S_
-                Return (Combos(41))
+                Return (MDMessages.Combos(41))
             Case MANMEASURE_CALC.DC_P_
-                Return (Combos(45))
+                Return (MDMessages.Combos(45))
             Case MANMEASURE_CALC.RsLs_
-                Return (Combos(36))
+                Return (MDMessages.Combos(36))
             Case MANMEASURE_CALC.RpCp_
-                Return (Combos(36))
+                Return (MDMessages.Combos(36))
         End Select
         Return ""
     End Function
