@@ -43,14 +43,14 @@ Partial Public Module Combos
                     If PTHeader.OLTCpresent = True Then
                         Select Case PTHeader.OLTCside
                             ' Tap Changer W1
-                            Case PT_WINDING_SIDE.S1
+                            Case PT_WINDING_SIDE.HV_
                                 .Add(MDMessages.Combos(197)) 'OLTC W2
                                 ' OLTC W2
                                 SelectedIndx += 1
                                 key = SelectedIndx
                                 Call htTapChAutoTap.Add(key, PT_TAPTYPE.OLTC_)
                                 ' Tap Changer W2
-                            Case PT_WINDING_SIDE.S2
+                            Case PT_WINDING_SIDE.LV_
                                 .Add(MDMessages.Combos(197)) 'OLTC W2
                                 ' OLTC W2
                                 SelectedIndx += 1
@@ -62,7 +62,7 @@ Partial Public Module Combos
                     If PTHeader.DETCpresent = True Then
                         Select Case PTHeader.DETCside
                             ' Tap Changer W1
-                            Case PT_WINDING_SIDE.S1, PT_WINDING_SIDE.S2
+                            Case PT_WINDING_SIDE.HV_, PT_WINDING_SIDE.LV_
                                 .Add(MDMessages.Combos(198)) 'DETC W2
                                 ' DETC W2
                                 SelectedIndx += 1
@@ -76,7 +76,7 @@ Partial Public Module Combos
                     If PTHeader.OLTCpresent = True Then
                         Select Case PTHeader.OLTCside
                             ' Tap Changer W1
-                            Case PT_WINDING_SIDE.S1
+                            Case PT_WINDING_SIDE.HV_
                                 .Add(MDMessages.Combos(197)) 'OLTC W2
                                 ' OLTC W2
                                 SelectedIndx += 1
@@ -88,7 +88,7 @@ Partial Public Module Combos
                     If PTHeader.DETCpresent = True Then
                         Select Case PTHeader.DETCside
                             ' Tap Changer W1
-                            Case PT_WINDING_SIDE.S1
+                            Case PT_WINDING_SIDE.HV_
                                 .Add(MDMessages.Combos(198)) 'DETC W2
                                 ' DETC W2
                                 SelectedIndx += 1
@@ -157,7 +157,7 @@ Partial Public Module Combos
 
             ' The 3PHASE choice is offered only for _3x1ph_, so other configurations list only
             ' None.
-            If PTConfiguration.PTPhase = PT_PHASES._3x1ph_ Then
+            If PTConfiguration.PTPhase = PT_PHASES.THREE_ Then
                 .Add(MDMessages.Combos(92)) '3PHASE
 
                 ' 3 PHASE

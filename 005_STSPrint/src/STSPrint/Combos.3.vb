@@ -640,7 +640,7 @@ Partial Public Module Combos
                 '   25                3A_
                 ComboOutputsHIGHIACGetMask = (2 ^ 0 + 2 ^ 1 + 2 ^ 6 + 2 ^ 13 + 2 ^ 14 + 2 ^ 15 + 2 ^ 16 + 2 ^ 17)
                 '	19 custom
-                If g_EnvironmentPref.HW_ExtBUXType = CommonEnums.RANGE_OUTPUTS.EXT_1A_ Then
+                If g_EnvironmentPref.HW_ExtBUXType = CommonEnums.RANGE_OUTPUTS.DC_100A_ Then
                     ComboOutputsHIGHIACGetMask = CInt(ComboOutputsHIGHIACGetMask + (2 ^ 19))
                 End If
                 '	20 custom
@@ -648,7 +648,7 @@ Partial Public Module Combos
                     ComboOutputsHIGHIACGetMask = CInt(ComboOutputsHIGHIACGetMask + (2 ^ 20))
                 End If
                 '	21  ac 70V   
-                If MyData.HwInfo.HW_Model = CommonEnums.STS_MODEL_CONFIGURATION.STS_SIX Then   'STS_SIX    'BUG #468 UNA ANOMALIA CHE è STS SIX è STATO RISOLTO
+                If MyData.HwInfo.HW_Model = CommonEnums.STSMODEL.TDX_ Then   'STS_SIX    'BUG #468 UNA ANOMALIA CHE è STS SIX è STATO RISOLTO
 
                     ' Unlike the other optional bits, this one follows the hardware model in
                     ' MyData, not the booster setting. It can therefore be set together with one
@@ -686,7 +686,7 @@ Partial Public Module Combos
                 '   25                3A_
                 ComboOutputsHIGHIACGetMask = 2 ^ 1
                 '	19 custom
-                If g_EnvironmentPref.HW_ExtBUXType = CommonEnums.RANGE_OUTPUTS.EXT_1A_ Then
+                If g_EnvironmentPref.HW_ExtBUXType = CommonEnums.RANGE_OUTPUTS.DC_100A_ Then
                     ComboOutputsHIGHIACGetMask = CInt(ComboOutputsHIGHIACGetMask + (2 ^ 19))
                 End If
                 '	20 custom
@@ -749,7 +749,7 @@ Partial Public Module Combos
             Case structures.MODULE_ID.CT_ROGOWSKY_RATIO
                 ComboOutputsHIGHIACGetMask = (2 ^ 1)
                 '	19 custom
-                If g_EnvironmentPref.HW_ExtBUXType = CommonEnums.RANGE_OUTPUTS.EXT_1A_ Then
+                If g_EnvironmentPref.HW_ExtBUXType = CommonEnums.RANGE_OUTPUTS.DC_100A_ Then
                     ComboOutputsHIGHIACGetMask = CInt(ComboOutputsHIGHIACGetMask + (2 ^ 19))
                 End If
                 '	20 custom

@@ -24,7 +24,7 @@ Partial Public Module Combos
                     ' Number must lie within 1..Items.Count or the assignment throws.
                     MyCombo.Items(myTap.Number - 1) = myTap.Name
                 Next
-            ElseIf header(0).OLTCPresent AndAlso type = PT_TAPTYPE.OLTC Then 'OLTC
+            ElseIf header(0).OLTCPresent AndAlso type = PT_TAPTYPE.OLTC_ Then 'OLTC
                 For Each myTap As struct_PTTAP In header(0).OLTCTaps
                     MyCombo.Items(myTap.Number - 1) = myTap.Name
                 Next
@@ -107,7 +107,7 @@ Partial Public Module Combos
 
         ' The fourth entry exists only for the HV side, so SetComboPTNoLoadOutputAC may select
         ' index 3 only on HV.
-        If data.WindingSide = PT_WINDING_SIDE.HV Then
+        If data.WindingSide = PT_WINDING_SIDE.HV_ Then
             items.Add(MDMessages.Combos(162)) 'AC 100V
         End If
         items = Nothing
@@ -119,9 +119,9 @@ Partial Public Module Combos
         Dim myRes As Boolean = False
 
         ' Off the HV side, any OutputRange maps to index 0 and the function returns True.
-        If data.WindingSide = PT_WINDING_SIDE.HV Then
+        If data.WindingSide = PT_WINDING_SIDE.HV_ Then
             Select Case data.OutputRange
-                Case RANGE_OUTPUTS.AC_10kV_
+                Case RANGE_OUTPUTS.AC_2kV_
                     index = 0
                 Case RANGE_OUTPUTS.AC_1kV_
                     index = 1
@@ -227,16 +227,16 @@ Partial Public Module Combos
             End If
         End If
         'DC 12kV ext bux
-        If (MyList And 4194304) = 4194304 And g_EnvironmentPref.HW_ExtBUXType = RANGE_OUTPUTS.DC_12kV_ Then
+        If (MyList And 4194304) = 4194304 And g_EnvironmentPref.HW_ExtBUXType = RANGE_OUTPUTS.EXT_5000A_ Then
             items.Add(MDMessages.Combos(234)) 'DC 12kV ext bux (un)
         End If
-        If (MyList And 16777216) = 16777216 And g_EnvironmentPref.HW_ExtBUXType = RANGE_OUTPUTS.DC_1kV_VOLTAGE Then 'EXTBUX 1200V
+        If (MyList And 16777216) = 16777216 And g_EnvironmentPref.HW_ExtBUXType = RANGE_OUTPUTS.EXT_5000A_2 Then 'EXTBUX 1200V
             items.Add(MDMessages.Combos(246)) 'DC 1200V ext bux (un)
         End If
-        If (MyList And 33554432) = 33554432 And g_EnvironmentPref.HW_ExtBUXType = CommonEnums.RANGE_OUTPUTS.DC_3kV_VOLTAGE Then 'EXTBUX
+        If (MyList And 33554432) = 33554432 And g_EnvironmentPref.HW_ExtBUXType = CommonEnums.RANGE_OUTPUTS.EXT_5000A_4 Then 'EXTBUX
             items.Add(MDMessages.Combos(247))
         End If
-        If (MyList And 8388608) = 8388608 And g_EnvironmentPref.HW_ExtBUXType = RANGE_OUTPUTS.DC_20kV_ Then 'EXTBUX
+        If (MyList And 8388608) = 8388608 And g_EnvironmentPref.HW_ExtBUXType = RANGE_OUTPUTS.EXT_7000A_ Then 'EXTBUX
             items.Add(MDMessages.Combos(235)) 'DC 20kV ext bux
         End If
         items = Nothing

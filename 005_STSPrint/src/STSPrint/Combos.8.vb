@@ -21,7 +21,7 @@ Partial Public Module Combos
             ' PT types or test types not listed here add no winding entries. The list may then
             ' hold only the bushing or oil entries, or only Custom.
             Select Case PTConf.PTType
-                Case PT_TYPES.PT_1PH_2W_GP
+                Case PT_TYPES.TWOWINDING_
                     Select Case PTTDTestTpye
                         Case TDTESTTYPE.PT_HV_WINDING_
                             .Add(GetTDCapacitanceDesc(TDCAPACITANCE.PT_WINDING_CH_)) : cnt += 1 : htTDCapacitance.Add(cnt, TDCAPACITANCE.PT_WINDING_CH_)
@@ -32,7 +32,7 @@ Partial Public Module Combos
                             .Add(GetTDCapacitanceDesc(TDCAPACITANCE.PT_WINDING_CHL_)) : cnt += 1 : htTDCapacitance.Add(cnt, TDCAPACITANCE.PT_WINDING_CHL_)
                             .Add(GetTDCapacitanceDesc(TDCAPACITANCE.PT_WINDING_CL_CHL_)) : cnt += 1 : htTDCapacitance.Add(cnt, TDCAPACITANCE.PT_WINDING_CL_CHL_)
                     End Select
-                Case PT_TYPES.PT_1PH_3W_GP
+                Case PT_TYPES.THREEWINDING_
                     Select Case PTTDTestTpye
                         Case TDTESTTYPE.PT_HV_WINDING_
                             .Add(GetTDCapacitanceDesc(TDCAPACITANCE.PT_WINDING_CH_)) : cnt += 1 : htTDCapacitance.Add(cnt, TDCAPACITANCE.PT_WINDING_CH_)
@@ -59,12 +59,12 @@ Partial Public Module Combos
                             .Add(GetTDCapacitanceDesc(TDCAPACITANCE.PT_WINDING_CHT_CLT_)) : cnt += 1 : htTDCapacitance.Add(cnt, TDCAPACITANCE.PT_WINDING_CHT_CLT_)
                             .Add(GetTDCapacitanceDesc(TDCAPACITANCE.PT_WINDING_CT_CHT_CLT_)) : cnt += 1 : htTDCapacitance.Add(cnt, TDCAPACITANCE.PT_WINDING_CT_CHT_CLT_)
                     End Select
-                Case PT_TYPES.PT_1PH_1W_SCC
+                Case PT_TYPES.AUTOTRASFO2WIND_
                     Select Case PTTDTestTpye
                         Case TDTESTTYPE.PT_HV_WINDING_
                             .Add(GetTDCapacitanceDesc(TDCAPACITANCE.PT_WINDING_CH_)) : cnt += 1 : htTDCapacitance.Add(cnt, TDCAPACITANCE.PT_WINDING_CH_)
                     End Select
-                Case PT_TYPES.PT_1PH_2W_SCC
+                Case PT_TYPES.AUTOTRASFO3WIND_
                     Select Case PTTDTestTpye
                         Case TDTESTTYPE.PT_HV_WINDING_
                             .Add(GetTDCapacitanceDesc(TDCAPACITANCE.PT_WINDING_CH_)) : cnt += 1 : htTDCapacitance.Add(cnt, TDCAPACITANCE.PT_WINDING_CH_)

@@ -44,180 +44,180 @@ Partial Public Module Combos
             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_WINDING_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_WINDING_)
 
             Select Case PTConf.PTType
-                Case PT_TYPES.W2_W : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_WINDING_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_WINDING_)
+                Case PT_TYPES.TWOWINDING_ : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_WINDING_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_WINDING_)
                 ' Capacitive types add no winding test beyond the HV winding, so their bushings
                 ' follow it directly at index 1.
-                Case PT_TYPES.CAPACITIVE
-                Case PT_TYPES.W3 : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_WINDING_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_WINDING_)
+                Case PT_TYPES.AUTOTRASFO2WIND_
+                Case PT_TYPES.THREEWINDING_ : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_WINDING_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_WINDING_)
                     .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_WINDING_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_WINDING_)
-                Case PT_TYPES.AUTO_TRANSFORMER : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_WINDING_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_WINDING_)
+                Case PT_TYPES.AUTOTRASFO3WIND_ : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_WINDING_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_WINDING_)
             End Select
 
             Select Case PTConf.PTType
-                Case PT_TYPES.W2_W
+                Case PT_TYPES.TWOWINDING_
                     Select Case PTConf.PTPhase
-                        Case PT_PHASES.ONEPHASE
+                        Case PT_PHASES.ONE_
                             ' Only the bushing for the selected phase is listed. If PTOnePhase
                             ' matches none of R, S or T, no phase bushing is added, but the
                             ' neutral can still be.
                             Select Case PTConf.PTOnePhase
-                                Case PT_PHASE_.R : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
-                                Case PT_PHASE_.S : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
-                                Case PT_PHASE_.T : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
+                                Case PT_PHASE_.PHASE_A : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
+                                Case PT_PHASE_.PHASE_B : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
+                                Case PT_PHASE_.PHASE_C : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
                             End Select
                             ' For W2_W and W3, every neutral entry, whether HV, LV or tertiary,
                             ' depends only on the primary group being YN_Y.
-                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_Y Then
+                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_ Then
                                 .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_N_)
                             End If
-                        Case PT_PHASES.THREEPHASE
+                        Case PT_PHASES.THREE_
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
-                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_Y Then
+                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_ Then
                                 .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_N_)
                             End If
                     End Select
                     Select Case PTConf.PTPhase
-                        Case PT_PHASES.ONEPHASE
+                        Case PT_PHASES.ONE_
                             Select Case PTConf.PTOnePhase
-                                Case PT_PHASE_.R : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_R_)
-                                Case PT_PHASE_.S : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_S_)
-                                Case PT_PHASE_.T : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_T_)
+                                Case PT_PHASE_.PHASE_A : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_R_)
+                                Case PT_PHASE_.PHASE_B : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_S_)
+                                Case PT_PHASE_.PHASE_C : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_T_)
                             End Select
-                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_Y Then
+                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_ Then
                                 .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_N_)
                             End If
-                        Case PT_PHASES.THREEPHASE
+                        Case PT_PHASES.THREE_
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_R_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_S_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_T_)
-                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_Y Then
+                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_ Then
                                 .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_N_)
                             End If
                     End Select
 
-                Case PT_TYPES.W3
+                Case PT_TYPES.THREEWINDING_
                     Select Case PTConf.PTPhase
-                        Case PT_PHASES.ONEPHASE
+                        Case PT_PHASES.ONE_
                             Select Case PTConf.PTOnePhase
-                                Case PT_PHASE_.R : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
-                                Case PT_PHASE_.S : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
-                                Case PT_PHASE_.T : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
+                                Case PT_PHASE_.PHASE_A : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
+                                Case PT_PHASE_.PHASE_B : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
+                                Case PT_PHASE_.PHASE_C : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
                             End Select
-                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_Y Then
+                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_ Then
                                 .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_N_)
                             End If
-                        Case PT_PHASES.THREEPHASE
+                        Case PT_PHASES.THREE_
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
-                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_Y Then
+                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_ Then
                                 .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_N_)
                             End If
                     End Select
                     Select Case PTConf.PTPhase
-                        Case PT_PHASES.ONEPHASE
+                        Case PT_PHASES.ONE_
                             Select Case PTConf.PTOnePhase
-                                Case PT_PHASE_.R : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_R_)
-                                Case PT_PHASE_.S : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_S_)
-                                Case PT_PHASE_.T : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_T_)
+                                Case PT_PHASE_.PHASE_A : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_R_)
+                                Case PT_PHASE_.PHASE_B : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_S_)
+                                Case PT_PHASE_.PHASE_C : .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_T_)
                             End Select
-                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_Y Then
+                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_ Then
                                 .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_N_)
                             End If
-                        Case PT_PHASES.THREEPHASE
+                        Case PT_PHASES.THREE_
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_R_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_S_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_T_)
-                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_Y Then
+                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_ Then
                                 .Add(GetTDTypeDesc(TDTESTTYPE.PT_LV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_N_)
                             End If
                     End Select
                     Select Case PTConf.PTPhase
-                        Case PT_PHASES.ONEPHASE
+                        Case PT_PHASES.ONE_
                             Select Case PTConf.PTOnePhase
-                                Case PT_PHASE_.R : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_R_)
-                                Case PT_PHASE_.S : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_S_)
-                                Case PT_PHASE_.T : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_T_)
+                                Case PT_PHASE_.PHASE_A : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_R_)
+                                Case PT_PHASE_.PHASE_B : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_S_)
+                                Case PT_PHASE_.PHASE_C : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_T_)
                             End Select
-                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_Y Then
+                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_ Then
                                 .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_N_)
                             End If
-                        Case PT_PHASES.THREEPHASE
+                        Case PT_PHASES.THREE_
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_R_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_S_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_T_)
-                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_Y Then
+                            If PTConf.VectorGroup.Primary = GROUP_PRIMARY_.YN_ Then
                                 .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_N_)
                             End If
                     End Select
 
-                Case PT_TYPES.CAPACITIVE
+                Case PT_TYPES.AUTOTRASFO2WIND_
                     Select Case PTConf.PTPhase
-                        Case PT_PHASES.ONEPHASE
+                        Case PT_PHASES.ONE_
                             Select Case PTConf.PTOnePhase
-                                Case PT_PHASE_.R : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
-                                Case PT_PHASE_.S : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
-                                Case PT_PHASE_.T : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
+                                Case PT_PHASE_.PHASE_A : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
+                                Case PT_PHASE_.PHASE_B : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
+                                Case PT_PHASE_.PHASE_C : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
                             End Select
                             ' Capacitive and auto-transformer types always get the HV neutral
                             ' bushing, whatever the vector group. Single-phase capacitive on phase
                             ' R gives 0 HV winding, 1 HV R, 2 HV N, 3 LV r1, 4 Oil, 5 Custom.
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_N_)
-                        Case PT_PHASES.THREEPHASE
+                        Case PT_PHASES.THREE_
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_N_)
                     End Select
                     Select Case PTConf.PTPhase
-                        Case PT_PHASES.ONEPHASE
+                        Case PT_PHASES.ONE_
                             Select Case PTConf.PTOnePhase
                                 ' Capacitive LV entries are labelled from MDMessages.Combos(91)
                                 ' plus the phase notation and "1" rather than GetTDTypeDesc, yet
                                 ' they still map to the LV bushing test types. No LV neutral entry
                                 ' is ever added for this type.
-                                Case PT_PHASE_.R : .Add(MDMessages.Combos(91) & " " & LCase(Resources.PhaseNotation(0)) & "1") : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_R_)
-                                Case PT_PHASE_.S : .Add(MDMessages.Combos(91) & " " & LCase(Resources.PhaseNotation(1)) & "1") : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_S_)
-                                Case PT_PHASE_.T : .Add(MDMessages.Combos(91) & " " & LCase(Resources.PhaseNotation(2)) & "1") : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_T_)
+                                Case PT_PHASE_.PHASE_A : .Add(MDMessages.Combos(91) & " " & LCase(Resources.PhaseNotation(0)) & "1") : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_R_)
+                                Case PT_PHASE_.PHASE_B : .Add(MDMessages.Combos(91) & " " & LCase(Resources.PhaseNotation(1)) & "1") : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_S_)
+                                Case PT_PHASE_.PHASE_C : .Add(MDMessages.Combos(91) & " " & LCase(Resources.PhaseNotation(2)) & "1") : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_T_)
                             End Select
-                        Case PT_PHASES.THREEPHASE
+                        Case PT_PHASES.THREE_
                             .Add(MDMessages.Combos(91) & " " & LCase(Resources.PhaseNotation(0)) & "1") : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_R_)
                             .Add(MDMessages.Combos(91) & " " & LCase(Resources.PhaseNotation(1)) & "1") : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_S_)
                             .Add(MDMessages.Combos(91) & " " & LCase(Resources.PhaseNotation(2)) & "1") : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_LV_BUSHING_T_)
                     End Select
 
-                Case PT_TYPES.AUTO_TRANSFORMER
+                Case PT_TYPES.AUTOTRASFO3WIND_
                     Select Case PTConf.PTPhase
-                        Case PT_PHASES.ONEPHASE
+                        Case PT_PHASES.ONE_
                             Select Case PTConf.PTOnePhase
-                                Case PT_PHASE_.R : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
-                                Case PT_PHASE_.S : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
-                                Case PT_PHASE_.T : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
+                                Case PT_PHASE_.PHASE_A : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
+                                Case PT_PHASE_.PHASE_B : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
+                                Case PT_PHASE_.PHASE_C : .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
                             End Select
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_N_)
-                        Case PT_PHASES.THREEPHASE
+                        Case PT_PHASES.THREE_
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_R_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_S_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_T_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_HV_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_HV_BUSHING_N_)
                     End Select
                     Select Case PTConf.PTPhase
-                        Case PT_PHASES.ONEPHASE
+                        Case PT_PHASES.ONE_
                             Select Case PTConf.PTOnePhase
-                                Case PT_PHASE_.R : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_R_)
-                                Case PT_PHASE_.S : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_S_)
-                                Case PT_PHASE_.T : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_T_)
+                                Case PT_PHASE_.PHASE_A : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_R_)
+                                Case PT_PHASE_.PHASE_B : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_S_)
+                                Case PT_PHASE_.PHASE_C : .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_T_)
                             End Select
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_N_)
-                        Case PT_PHASES.THREEPHASE
+                        Case PT_PHASES.THREE_
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_R_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_R_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_S_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_S_)
                             .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_T_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_T_)
                             ' Three-phase auto-transformers add the tertiary neutral only for a YN
                             ' tertiary group, while single-phase ones always add it.
-                            If PTConf.VectorGroup.Tertiary = GROUP_TERTIARY_.YN Then
+                            If PTConf.VectorGroup.Tertiary = GROUP_TERTIARY_.yn_ Then
                                 .Add(GetTDTypeDesc(TDTESTTYPE.PT_T_BUSHING_N_)) : ih += 1 : htTDTestTypesPT.Add(ih, TDTESTTYPE.PT_T_BUSHING_N_)
                             End If
                     End Select
