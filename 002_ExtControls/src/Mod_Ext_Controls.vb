@@ -1,4 +1,4 @@
-Public Module Mod_Ext_Controls
+Friend Module Mod_Ext_Controls
     Public gcNomProc As Collection
     Public nGestError As Integer
     Public Const ERR_ABORT As Integer = 0

@@ -26,6 +26,11 @@ Public Class LanguagesManager
 
   Public Property Filename As String = String.Empty
 
+  ''' <summary>
+  ''' Raised with every error the manager catches. The program hooks its internal-error handler here.
+  ''' </summary>
+  Public Shared Event InternalError(ByVal ex As Exception)
+
 #End Region
 
 #Region "Class functions and subroutines"
@@ -47,7 +52,7 @@ Public Class LanguagesManager
       Call ReadResourcesFile()
 
     Catch ex As Exception
-      Call g_fMain.ManageInternalError(ex)
+      RaiseEvent InternalError(ex)
     End Try
 
   End Sub
@@ -78,7 +83,7 @@ Public Class LanguagesManager
 
       Return toReturn
     Catch ex As Exception
-      Call g_fMain.ManageInternalError(ex)
+      RaiseEvent InternalError(ex)
 
       toReturn = False
       Return toReturn
@@ -104,7 +109,7 @@ Public Class LanguagesManager
       End If
 
     Catch ex As Exception
-      Call g_fMain.ManageInternalError(ex)
+      RaiseEvent InternalError(ex)
     End Try
 
     Return toReturn
@@ -247,7 +252,7 @@ Public Class LanguagesManager
         Call TranslateControls(controlName, c)
       Next
     Catch ex As Exception
-      Call g_fMain.ManageInternalError(ex)
+      RaiseEvent InternalError(ex)
     End Try
 
   End Sub
@@ -279,7 +284,7 @@ Public Class LanguagesManager
 
       Next
     Catch ex As Exception
-      Call g_fMain.ManageInternalError(ex)
+      RaiseEvent InternalError(ex)
     End Try
 
   End Sub
@@ -387,7 +392,7 @@ Public Class LanguagesManager
         Call GetControlsText(controlName, c, texts)
       Next
     Catch ex As Exception
-      Call g_fMain.ManageInternalError(ex)
+      RaiseEvent InternalError(ex)
     End Try
 
   End Sub
@@ -414,7 +419,7 @@ Public Class LanguagesManager
 
       Next
     Catch ex As Exception
-      Call g_fMain.ManageInternalError(ex)
+      RaiseEvent InternalError(ex)
     End Try
 
   End Sub

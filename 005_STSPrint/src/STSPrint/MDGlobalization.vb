@@ -1,0 +1,26 @@
+Namespace STSPrint
+''' <summary>
+''' Number and date patterns of the current culture, read at each use so a culture change applies.
+''' </summary>
+Public Module MDGlobalization
+
+    Public ReadOnly Property ShortDatePattern As String
+        Get
+            Return Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern
+        End Get
+    End Property
+
+    Public ReadOnly Property ShortTimePattern As String
+        Get
+            Return Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortTimePattern
+        End Get
+    End Property
+
+    Public ReadOnly Property NumberDecimalSeparator As String
+        Get
+            Return Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+        End Get
+    End Property
+
+End Module
+End Namespace
