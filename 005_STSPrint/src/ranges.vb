@@ -2,7 +2,7 @@ Option Compare Text
 Option Explicit On
 
 Namespace STSPrint
-Module ranges
+Public Module ranges
     Public def_inputs As struct_Inputs
     Public Structure struct_INPUTDETAILS
         Implements ICloneable

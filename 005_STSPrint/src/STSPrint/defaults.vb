@@ -3,7 +3,7 @@ Namespace STSPrint
 ''' Module-level defaults for every test type and header. The InitDefault* routines fill the def_*
 ''' variables in place, and each test screen can start from these values.
 ''' </summary>
-Module defaults
+Public Module defaults
     Public def_STEPS As structures.struct_stepinfo
     Public def_CTHEADER As structures.struct_CT_HEADER
     Public def_CTRATIOI As structures.struct_CT_RATIOI
@@ -26,6 +26,7 @@ Module defaults
     Public def_PTHEADER As structures.struct_PT_HEADER
     Public def_PTRATIO As structures.struct_PT_RATIO
     Public def_PTVECTORGROUP As structures.struct_PT_VECTORGROUP
+    Public def_PTMAGNETICUNBALANCE As structures.struct_PT_MAGNETICUNBALANCE
     Public def_PTWINDINGAUTO As structures.struct_PT_WINDINGAUTO
     Public def_PTSHORTZ As structures.struct_PT_SHORTZ
     Public def_PTNOLOADI As structures.struct_PT_NOLOADI
@@ -111,6 +112,8 @@ Module defaults
         ' InitFactoryDefaultPTHeader.
         InitDefaultPTNoLoadI()
         InitDefaultPTVectorGroup() '7.00
+        InitDefaultPTMagneticUnbalance()
+        InitDefaultPTDemagnetizer()
 
         InitDefaultCBHeader()
         InitDefaultMicroOhm()
@@ -1327,6 +1330,70 @@ Module defaults
             .Measures(idx).TimingShiftingMarkerDown = {-1, -1, -1, -1}
             .Measures(idx).TimingShiftingMarkerUp = {-1, -1, -1, -1}
         End With
+    End Sub
+
+    ''' <summary>
+    ''' Number is 1-based for display, so index 0 becomes measure 1. Test voltage and frequency are
+    ''' copied from the structure and must be set before calling.
+    ''' </summary>
+    Public Sub ResetMagneticUnbalanceMeasure(ByRef struct As STSPrint.structures.struct_PT_MAGNETICUNBALANCE, ByVal idx As Integer)
+
+        struct.Measures(idx).number = idx + 1
+        struct.Measures(idx).testvoltage = struct.TestV
+        struct.Measures(idx).testfrequency = struct.TestFrequency
+        struct.Measures(idx).measv1 = 0
+        struct.Measures(idx).measv2 = 0
+        struct.Measures(idx).measvtest1 = 0
+        struct.Measures(idx).measvtest2 = 0
+        struct.Measures(idx).measv1unbalance = 0
+        struct.Measures(idx).measv2unbalance = 0
+        struct.Measures(idx).unbalance = 0
+        struct.Measures(idx).unbalance100 = 0
+
+        struct.Measures(idx).evaluation.evaluated = structures.EVALUATED_.UNDETERMINED_
+        struct.Measures(idx).evaluation.execution = structures.EXECUTION_.UNDETERMINED_
+        struct.Measures(idx).evaluation.data = Nothing
+        struct.Measures(idx).evaluation.automaticnote = ""
+        struct.Measures(idx).evaluation.usernote = ""
+
+        ' Only the execution field of execution1 and execution2 is reset; their other fields keep
+        ' whatever they held.
+        struct.Measures(idx).execution1.execution = structures.EXECUTION_.UNDETERMINED_
+        struct.Measures(idx).execution2.execution = structures.EXECUTION_.UNDETERMINED_
+
+    End Sub
+
+    'INIZIALIZZAZIONE STRUTTURE DI DEFAULT SMAGNETIZZATORE
+    Private Sub InitDefaultPTDemagnetizer()
+        def_PTDEMAGNETIZER.TestI = 5
+        ' Nine entries, indexes 0 to 8, in each array; the two arrays have the same length.
+        ReDim def_PTDEMAGNETIZER.ResTestExecuted(8)
+        ReDim def_PTDEMAGNETIZER.DemagnetizeSamples(8)
+    End Sub
+
+    'INIZIALIZZAZIONE STRUTTURE DI DEFAULT SBILANCIAMENTO MAGNETICO
+    Private Sub InitDefaultPTMagneticUnbalance()
+
+        ' The configuration is read from def_PTHEADER at this point, so the PT header factory
+        ' defaults must already be in place.
+        def_PTMAGNETICUNBALANCE.ptConfiguration = def_PTHEADER.PtConfiguration
+        def_PTMAGNETICUNBALANCE.WindingSide = STSPrint.structures.PTMAGNETICBALANCE_WINDING.HV_
+        def_PTMAGNETICUNBALANCE.NomUnbalance = 1
+        def_PTMAGNETICUNBALANCE.SetUnbalance = True
+        def_PTMAGNETICUNBALANCE.STCSPresent = False
+
+        'IMPOSTAZIONE DEL TEST
+        def_PTMAGNETICUNBALANCE.TestFrequency = Combos.GetOutputLineFrequencyValue(g_EnvironmentPref.SW_LineFrequency)   'Hz
+        def_PTMAGNETICUNBALANCE.TestV = 200
+        def_PTMAGNETICUNBALANCE.TestRange = CommonEnums.RANGE_OUTPUTS.AC_500V_
+
+        ' Three measures, indexes 0 to 2, numbered 1 to 3 by the reset.
+        ReDim def_PTMAGNETICUNBALANCE.Measures(2)
+
+        ResetMagneticUnbalanceMeasure(def_PTMAGNETICUNBALANCE, 0)
+        ResetMagneticUnbalanceMeasure(def_PTMAGNETICUNBALANCE, 1)
+        ResetMagneticUnbalanceMeasure(def_PTMAGNETICUNBALANCE, 2)
+
     End Sub
 
     ''' <summary>
