@@ -4,23 +4,23 @@ Option Explicit On
 
 Imports System.ComponentModel
 Imports Ext_Controls
-Imports RenriZa.MDDatabase.structDatabase
-Imports RenriZa.MDCommon
-Imports RenriZa.MDCTExcitation
-Imports RenriZa.structures
-Imports RenriZa.CommonEnums
-Imports RenriZa.Consts
+Imports STSPrint.MDDatabase.structDatabase
+Imports STSPrint.MDCommon
+Imports STSPrint.MDCTExcitation
+Imports STSPrint.structures
+Imports STSPrint.CommonEnums
+Imports STSPrint.Consts
 
 Partial Public Class ucCTExcitation
     Inherits System.Windows.Forms.UserControl
 
 #Region "Module"
 
-    Friend Property PT_MyData() As RenriZa.MDDatabase.structDatabase
+    Friend Property PT_MyData() As STSPrint.MDDatabase.structDatabase
         Get
             PT_MyData = m_MyData
         End Get
-        Set(Value As  RenriZa.MDDatabase.structDatabase)
+        Set(Value As  STSPrint.MDDatabase.structDatabase)
             m_MyData = Value
         End Set
     End Property
@@ -92,7 +92,7 @@ EXIT_LABEL:
     End Sub
 
     ''' <summary>Carico la tabella con i valori</summary>
-    Private Sub LoadGridModeTable(ByVal MyCTExcConf As RenriZa.structures.struct_CT_EXCITATION)
+    Private Sub LoadGridModeTable(ByVal MyCTExcConf As STSPrint.structures.struct_CT_EXCITATION)
 
         gcNomProc.Add("ucCTExcitation:LoadGridModeTable")
         On Error GoTo GestError
@@ -207,7 +207,7 @@ EXIT_LABEL:
     End Sub
 
     ''' <summary>Carico la tabella con i valori del grafico</summary>
-    Private Sub LoadGridModeGraph(ByVal MyCTExcConf As RenriZa.structures.struct_CT_EXCITATION)
+    Private Sub LoadGridModeGraph(ByVal MyCTExcConf As STSPrint.structures.struct_CT_EXCITATION)
 
         gcNomProc.Add("ucCTExcitation:LoadGridModeGraph")
         On Error GoTo GestError
@@ -660,9 +660,9 @@ EXIT_LABEL:
 
         'Imposto la modalità di visualizzazione sui valori dummy
         If CType(sender, TabControl).SelectedTab Is tbpTableMode Then
-            m_DummyData.TestMode = RenriZa.CommonEnums.CTEXC_TEST_MODE.TEST_TABLE_
+            m_DummyData.TestMode = STSPrint.CommonEnums.CTEXC_TEST_MODE.TEST_TABLE_
         Else
-            m_DummyData.TestMode = RenriZa.CommonEnums.CTEXC_TEST_MODE.TEST_GRAPH_
+            m_DummyData.TestMode = STSPrint.CommonEnums.CTEXC_TEST_MODE.TEST_GRAPH_
         End If
 
         Dim nIdx As Integer
@@ -769,7 +769,7 @@ EXIT_LABEL:
     ''' <remarks>default</remarks>
     Private Sub TableRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxMenuTableRemove.Click
 
-        Dim arTmpTestPoints() As RenriZa.structures.struct_CTEXC_TestPoints, tpValue As Object
+        Dim arTmpTestPoints() As STSPrint.structures.struct_CTEXC_TestPoints, tpValue As Object
         If griModeTable.Rows.Count = 0 Then Exit Sub
 
         ' Upper bound Count - 2 holds one element fewer than the grid. With a single row this
@@ -789,7 +789,7 @@ EXIT_LABEL:
 
         'prendo l'array modificato
         tpValue = arTmpTestPoints.Clone
-        m_DummyData.TestPoints = CType(tpValue, RenriZa.structures.struct_CTEXC_TestPoints())
+        m_DummyData.TestPoints = CType(tpValue, STSPrint.structures.struct_CTEXC_TestPoints())
         Call FillControlValues()
 
     End Sub
@@ -805,7 +805,7 @@ EXIT_LABEL:
             If griModeTable.CurrentRow.Index >= 0 AndAlso griModeTable.CurrentRow.Index < m_DummyData.TestPoints.Length Then
                 Dim nNum As Integer = m_DummyData.TestPoints(griModeTable.CurrentRow.Index).Number
                 Dim nVoltage As Integer = CInt(m_DummyData.TestPoints(griModeTable.CurrentRow.Index).Voltage)
-                m_DummyData.TestPoints(griModeTable.CurrentRow.Index) = New RenriZa.structures.struct_CTEXC_TestPoints
+                m_DummyData.TestPoints(griModeTable.CurrentRow.Index) = New STSPrint.structures.struct_CTEXC_TestPoints
                 m_DummyData.TestPoints(griModeTable.CurrentRow.Index).Number = nNum
                 m_DummyData.TestPoints(griModeTable.CurrentRow.Index).Voltage = nVoltage
                 Call FillControlValues()
@@ -820,12 +820,12 @@ EXIT_LABEL:
 
 #Region "GetLocalExcitation"
 
-    Private Function GetLocalExcitation() As RenriZa.structures.struct_CT_EXCITATION()
+    Private Function GetLocalExcitation() As STSPrint.structures.struct_CT_EXCITATION()
 
         Try
             ' Only the excitation entries whose OrdinalKey belongs to the current plan test are
             ' returned. Any error returns Nothing.
-            Dim lstExc As New List(Of RenriZa.structures.struct_CT_EXCITATION)
+            Dim lstExc As New List(Of STSPrint.structures.struct_CT_EXCITATION)
             For nExcItem As Integer = 0 To m_MyData.CT_Excitation.GetUpperBound(0)
                 If PlanTest.ContainsOrdinalKey(m_MyData.CT_Excitation(nExcItem).OrdinalKey) Then lstExc.Add(m_MyData.CT_Excitation(nExcItem))
             Next
