@@ -1,6 +1,6 @@
 Namespace STSPrint
 ''' <summary>
-''' Number and date patterns of the current culture, read at each use so a culture change applies.
+''' Date and time patterns of the current culture, read at each use so a culture change applies.
 ''' </summary>
 Public Module MDGlobalization
 
@@ -13,12 +13,6 @@ Public Module MDGlobalization
     Public ReadOnly Property ShortTimePattern As String
         Get
             Return Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortTimePattern
-        End Get
-    End Property
-
-    Public ReadOnly Property NumberDecimalSeparator As String
-        Get
-            Return Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
         End Get
     End Property
 
