@@ -802,8 +802,8 @@ Public Class CustomChart
         End Set
     End Property
     ''' <summary>
-    ''' Returns -1 when there are no series. Otherwise it returns the first series flagged as
-    ''' selected.
+    ''' Returns -1 when there are no series or none is selected. Otherwise it returns the first
+    ''' series flagged as selected.
     ''' </summary>
     Public ReadOnly Property SeriesSelectedIndex() As Integer
         Get
@@ -814,6 +814,7 @@ Public Class CustomChart
                     Return i
                 End If
             Next
+            Return -1
         End Get
     End Property
     Public Property SeriesSelected(ByVal index As Integer) As Boolean
@@ -1273,16 +1274,16 @@ Public Class CustomChart
                 markersize *= 2
                 'draw markers
                 If m_chart.Series(index).custommarkers Then
-                    If m_chart.Series(index).markers(m_chart.Series(index).numberofelements - 1).visible = True Then
-                        If m_chart.Series(index).markers(m_chart.Series(index).numberofelements - 1).shape = enum_markershape.SQUARE_ Then
+                    If m_chart.Series(index).markers(m_chart.Series(index).selectedpointidx).visible = True Then
+                        If m_chart.Series(index).markers(m_chart.Series(index).selectedpointidx).shape = enum_markershape.SQUARE_ Then
                             e.Graphics.FillRectangle(CType(BMarkerColor, Brush), CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
                             e.Graphics.DrawRectangle(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
                         End If
-                        If m_chart.Series(index).markers(m_chart.Series(index).numberofelements - 1).shape = enum_markershape.CIRCLE_ Then
+                        If m_chart.Series(index).markers(m_chart.Series(index).selectedpointidx).shape = enum_markershape.CIRCLE_ Then
                             e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
                             e.Graphics.DrawEllipse(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
                         End If
-                        If m_chart.Series(index).markers(m_chart.Series(index).numberofelements - 1).shape = enum_markershape.ARROWUP_ Then
+                        If m_chart.Series(index).markers(m_chart.Series(index).selectedpointidx).shape = enum_markershape.ARROWUP_ Then
                             e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
                             e.Graphics.DrawLine(PMarkerBorder, CType(x0, Integer), CType(y0, Integer), CType(x0, Integer), CType(y0 + 2 * markersize, Integer))
                             e.Graphics.DrawLine(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 + markersize, Integer), CType(x0, Integer), CType(y0 + CInt((markersize - 1) / 2), Integer))
@@ -1290,7 +1291,7 @@ Public Class CustomChart
                             e.Graphics.DrawEllipse(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
                         End If
                         'draw markers
-                        If m_chart.Series(index).markers(m_chart.Series(index).numberofelements - 1).shape = enum_markershape.ARROWDOWN_ Then
+                        If m_chart.Series(index).markers(m_chart.Series(index).selectedpointidx).shape = enum_markershape.ARROWDOWN_ Then
 
                             e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
                             e.Graphics.DrawLine(PMarkerBorder, CType(x0, Integer), CType(y0, Integer), CType(x0, Integer), CType(y0 - 2 * markersize, Integer))
