@@ -918,7 +918,7 @@ Public Class cFTP
             Return True
 
         Catch ex As Exception
-            RaiseEvent ErrorOccured(ErrorList.FTPGetFileFailed, ex.ToString)
+            RaiseEvent ErrorOccured(ErrorList.FTPDeleteFileFailed, ex.ToString)
             Return False
         End Try
 
