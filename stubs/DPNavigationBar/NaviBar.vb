@@ -223,7 +223,11 @@ Public Class NaviBar
                         g.FillRectangle(b, r)
                     End Using
                 End If
-                If list(i).SmallImage IsNot Nothing Then g.DrawImage(list(i).SmallImage, Rectangle.Inflate(r, -6, -6))
+                If list(i).SmallImage IsNot Nothing Then
+                    g.DrawImage(list(i).SmallImage, Rectangle.Inflate(r, -6, -6))
+                ElseIf list(i).Text.Length > 0 Then
+                    TextRenderer.DrawText(g, list(i).Text.Substring(0, 1), boldFont, r, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+                End If
             Next
             g.DrawLine(pen, 0, rowTop, Width, rowTop)
             g.DrawRectangle(pen, 0, 0, Width - 1, Height - 1)
