@@ -6,6 +6,7 @@ Public Class NaviGroup
     Inherits Panel
     Implements ISupportInitialize
 
+    Private m_Caption As String = ""
     Private m_Expanded As Boolean = True
     Private m_ExpandedHeight As Integer
     Private m_Initializing As Boolean
@@ -20,10 +21,10 @@ Public Class NaviGroup
 
     Public Property Caption As String
         Get
-            Return Text
+            Return m_Caption
         End Get
         Set(ByVal value As String)
-            Text = value
+            m_Caption = value
             Invalidate()
         End Set
     End Property
