@@ -643,7 +643,7 @@ ExitPoint:
 
                 ' Image (binary) transfer type, so result bytes are not altered by ASCII
                 ' line-ending conversion.
-                FileMS = g_cFTP.FTPGetFile(FTPClient.cFTP.FTPTypeMode.FTPTypeImage, FileName, FileSize)
+                FileMS = g_cFTP.FTPGetFile(FTPClient.cFTP.FTPTypeMode.Binary, FileName, FileSize)
                 ' A Nothing stream means the download failed; returning False keeps the caller
                 ' from using FileMS.
                 If FileMS Is Nothing Then GoTo ExitPoint

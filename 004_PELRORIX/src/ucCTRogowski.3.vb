@@ -8,6 +8,7 @@ Imports ProtocolEnums
 
 Partial Public Class ucCTRogowski
     Inherits System.Windows.Forms.UserControl
+    Implements IUserControl
 
     ''' <summary>
     ''' Each routine pushes its name on gcNomProc at entry and removes the last entry at EXIT_LABEL,
