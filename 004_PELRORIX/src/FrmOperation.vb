@@ -64,7 +64,7 @@ ExitProcedure:
         Exit Sub
 
 GestError:
-        nGestError = PELRORIX.GestError()
+        nGestError = Utilities.GestError()
         If nGestError = gnRESUME_EXECUTION Then
             ' Resume retries the statement that failed, so it repeats for as long as GestError
             ' keeps choosing it.
@@ -98,7 +98,7 @@ ExitProcedure:
         Exit Sub
 
 GestError:
-        nGestError = PELRORIX.GestError()
+        nGestError = Utilities.GestError()
         If nGestError = gnRESUME_EXECUTION Then
             Resume
         ElseIf nGestError = gnRESUME_NEXT_STATEMENT Then
@@ -126,7 +126,7 @@ ExitProcedure:
         Exit Sub
 
 GestError:
-        nGestError = PELRORIX.GestError()
+        nGestError = Utilities.GestError()
         If nGestError = gnRESUME_EXECUTION Then
             Resume
         ElseIf nGestError = gnRESUME_NEXT_STATEMENT Then

@@ -106,15 +106,4 @@ Public Module ProtocolEnums
         AlertIsPresent
     End Enum
 
-    ''' <summary>
-    ''' Models of other instrument lines named by some panels. The settings offer only
-    ''' CommonEnums.STSMODEL, so these follow its last member and never equal a configured model.
-    ''' </summary>
-    Public Enum InstrumentModel
-        STS250 = CommonEnums.STSMODEL.TDX_ + 1
-        STS350_HV
-        CPC100_OMICRON_
-        CPC100_EASYHV_
-    End Enum
-
 End Module
