@@ -46,9 +46,9 @@ Partial Class FrmCTTapEdit
         Me.txtVoltageKnee.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtVoltageKnee.PT_CtrlBlinkTime = 300
         Me.txtVoltageKnee.PT_CtrlEnableBlink = False
-        Me.txtVoltageKnee.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NORMAL
+        Me.txtVoltageKnee.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtVoltageKnee.PT_CtrlHasFocus = False
-        Me.txtVoltageKnee.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NORMAL
+        Me.txtVoltageKnee.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtVoltageKnee.PT_Multiplier = 1.0R
         Me.txtVoltageKnee.PT_ShowBackground = True
         Me.txtVoltageKnee.PT_ShowBtnCopy = False
@@ -81,9 +81,9 @@ Partial Class FrmCTTapEdit
         Me.txtCurrentKnee.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtCurrentKnee.PT_CtrlBlinkTime = 300
         Me.txtCurrentKnee.PT_CtrlEnableBlink = False
-        Me.txtCurrentKnee.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NORMAL
+        Me.txtCurrentKnee.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtCurrentKnee.PT_CtrlHasFocus = False
-        Me.txtCurrentKnee.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NORMAL
+        Me.txtCurrentKnee.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtCurrentKnee.PT_Multiplier = 1.0R
         Me.txtCurrentKnee.PT_ShowBackground = True
         Me.txtCurrentKnee.PT_ShowBtnCopy = False
@@ -116,9 +116,9 @@ Partial Class FrmCTTapEdit
         Me.txtPrimaryCurrent.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtPrimaryCurrent.PT_CtrlBlinkTime = 300
         Me.txtPrimaryCurrent.PT_CtrlEnableBlink = False
-        Me.txtPrimaryCurrent.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NORMAL
+        Me.txtPrimaryCurrent.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtPrimaryCurrent.PT_CtrlHasFocus = False
-        Me.txtPrimaryCurrent.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NORMAL
+        Me.txtPrimaryCurrent.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtPrimaryCurrent.PT_Multiplier = 1.0R
         Me.txtPrimaryCurrent.PT_ShowBackground = True
         Me.txtPrimaryCurrent.PT_ShowBtnCopy = False

@@ -225,9 +225,9 @@ Partial Class ucCTALF
         Me.txtNomALF.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtNomALF.PT_CtrlBlinkTime = 300
         Me.txtNomALF.PT_CtrlEnableBlink = False
-        Me.txtNomALF.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.OK
+        Me.txtNomALF.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtNomALF.PT_CtrlHasFocus = False
-        Me.txtNomALF.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.OK
+        Me.txtNomALF.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtNomALF.PT_Multiplier = 1.0R
         Me.txtNomALF.PT_ShowBackground = True
         Me.txtNomALF.PT_ShowBtnCopy = False
@@ -261,9 +261,9 @@ Partial Class ucCTALF
         Me.txtNomSecondaryI.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtNomSecondaryI.PT_CtrlBlinkTime = 300
         Me.txtNomSecondaryI.PT_CtrlEnableBlink = False
-        Me.txtNomSecondaryI.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.OK
+        Me.txtNomSecondaryI.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtNomSecondaryI.PT_CtrlHasFocus = False
-        Me.txtNomSecondaryI.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.OK
+        Me.txtNomSecondaryI.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtNomSecondaryI.PT_Multiplier = 1.0R
         Me.txtNomSecondaryI.PT_ShowBackground = True
         Me.txtNomSecondaryI.PT_ShowBtnCopy = False
@@ -297,9 +297,9 @@ Partial Class ucCTALF
         Me.txtNomVARating.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtNomVARating.PT_CtrlBlinkTime = 300
         Me.txtNomVARating.PT_CtrlEnableBlink = False
-        Me.txtNomVARating.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.OK
+        Me.txtNomVARating.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtNomVARating.PT_CtrlHasFocus = False
-        Me.txtNomVARating.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.OK
+        Me.txtNomVARating.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtNomVARating.PT_Multiplier = 1.0R
         Me.txtNomVARating.PT_ShowBackground = True
         Me.txtNomVARating.PT_ShowBtnCopy = False

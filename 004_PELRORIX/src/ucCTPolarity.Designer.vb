@@ -285,9 +285,9 @@ Partial Class ucCTPolarity
         Me.txtToff.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtToff.PT_CtrlBlinkTime = 300
         Me.txtToff.PT_CtrlEnableBlink = False
-        Me.txtToff.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Normal
+        Me.txtToff.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtToff.PT_CtrlHasFocus = False
-        Me.txtToff.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Normal
+        Me.txtToff.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtToff.PT_Multiplier = 1.0R
         Me.txtToff.PT_ShowBackground = True
         Me.txtToff.PT_ShowBtnCopy = False
@@ -330,9 +330,9 @@ Partial Class ucCTPolarity
         Me.txtTon.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtTon.PT_CtrlBlinkTime = 300
         Me.txtTon.PT_CtrlEnableBlink = False
-        Me.txtTon.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Normal
+        Me.txtTon.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTon.PT_CtrlHasFocus = False
-        Me.txtTon.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Normal
+        Me.txtTon.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTon.PT_Multiplier = 1.0R
         Me.txtTon.PT_ShowBackground = True
         Me.txtTon.PT_ShowBtnCopy = False
@@ -365,9 +365,9 @@ Partial Class ucCTPolarity
         Me.txtTestCurrent.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtTestCurrent.PT_CtrlBlinkTime = 300
         Me.txtTestCurrent.PT_CtrlEnableBlink = False
-        Me.txtTestCurrent.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Normal
+        Me.txtTestCurrent.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTestCurrent.PT_CtrlHasFocus = False
-        Me.txtTestCurrent.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Normal
+        Me.txtTestCurrent.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTestCurrent.PT_Multiplier = 1.0R
         Me.txtTestCurrent.PT_ShowBackground = True
         Me.txtTestCurrent.PT_ShowBtnCopy = False

@@ -106,9 +106,9 @@ Partial Class ucGGHeader
         Me.txtTolerancesRes.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtTolerancesRes.PT_CtrlBlinkTime = 300
         Me.txtTolerancesRes.PT_CtrlEnableBlink = False
-        Me.txtTolerancesRes.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.SINGLE_DIGIT
+        Me.txtTolerancesRes.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTolerancesRes.PT_CtrlHasFocus = False
-        Me.txtTolerancesRes.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.SINGLE_DIGIT
+        Me.txtTolerancesRes.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTolerancesRes.PT_Multiplier = 1
         Me.txtTolerancesRes.PT_ShowBackground = True
         Me.txtTolerancesRes.PT_ShowBtnCopy = False
@@ -239,9 +239,9 @@ Partial Class ucGGHeader
         Me.txtResistance.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtResistance.PT_CtrlBlinkTime = 300
         Me.txtResistance.PT_CtrlEnableBlink = False
-        Me.txtResistance.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.SINGLE_DIGIT
+        Me.txtResistance.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtResistance.PT_CtrlHasFocus = False
-        Me.txtResistance.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.SINGLE_DIGIT
+        Me.txtResistance.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtResistance.PT_Multiplier = 1
         Me.txtResistance.PT_ShowBackground = True
         Me.txtResistance.PT_ShowBtnCopy = False

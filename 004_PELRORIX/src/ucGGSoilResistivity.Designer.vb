@@ -301,9 +301,9 @@ Partial Class ucGGSoilResistivity
         Me.txtFrequency.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtFrequency.PT_CtrlBlinkTime = 300
         Me.txtFrequency.PT_CtrlEnableBlink = False
-        Me.txtFrequency.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NONE
+        Me.txtFrequency.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtFrequency.PT_CtrlHasFocus = False
-        Me.txtFrequency.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NONE
+        Me.txtFrequency.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtFrequency.PT_Multiplier = 1
         Me.txtFrequency.PT_ShowBackground = True
         Me.txtFrequency.PT_ShowBtnCopy = False
@@ -338,9 +338,9 @@ Partial Class ucGGSoilResistivity
         Me.txtTestVoltage.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtTestVoltage.PT_CtrlBlinkTime = 300
         Me.txtTestVoltage.PT_CtrlEnableBlink = False
-        Me.txtTestVoltage.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NONE
+        Me.txtTestVoltage.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTestVoltage.PT_CtrlHasFocus = False
-        Me.txtTestVoltage.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NONE
+        Me.txtTestVoltage.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTestVoltage.PT_Multiplier = 1
         Me.txtTestVoltage.PT_ShowBackground = True
         Me.txtTestVoltage.PT_ShowBtnCopy = False
@@ -469,9 +469,9 @@ Partial Class ucGGSoilResistivity
         Me.txtResSoilResistivity.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtResSoilResistivity.PT_CtrlBlinkTime = 300
         Me.txtResSoilResistivity.PT_CtrlEnableBlink = False
-        Me.txtResSoilResistivity.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NONE
+        Me.txtResSoilResistivity.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtResSoilResistivity.PT_CtrlHasFocus = False
-        Me.txtResSoilResistivity.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.NONE
+        Me.txtResSoilResistivity.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtResSoilResistivity.PT_Multiplier = 1
         Me.txtResSoilResistivity.PT_ShowBackground = True
         Me.txtResSoilResistivity.PT_ShowBtnCopy = False

@@ -496,9 +496,9 @@
       Me.txtTestFrequency.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
       Me.txtTestFrequency.PT_CtrlBlinkTime = 300
       Me.txtTestFrequency.PT_CtrlEnableBlink = False
-      Me.txtTestFrequency.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.TEXTBOX
+      Me.txtTestFrequency.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
       Me.txtTestFrequency.PT_CtrlHasFocus = False
-      Me.txtTestFrequency.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.TEXTBOX
+      Me.txtTestFrequency.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
       Me.txtTestFrequency.PT_Multiplier = 1.0R
       Me.txtTestFrequency.PT_ShowBackground = True
       Me.txtTestFrequency.PT_ShowBtnCopy = False
@@ -531,9 +531,9 @@
       Me.txtTestVoltage.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
       Me.txtTestVoltage.PT_CtrlBlinkTime = 300
       Me.txtTestVoltage.PT_CtrlEnableBlink = False
-      Me.txtTestVoltage.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.TEXTBOX
+      Me.txtTestVoltage.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
       Me.txtTestVoltage.PT_CtrlHasFocus = False
-      Me.txtTestVoltage.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.TEXTBOX
+      Me.txtTestVoltage.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
       Me.txtTestVoltage.PT_Multiplier = 1.0R
       Me.txtTestVoltage.PT_ShowBackground = True
       Me.txtTestVoltage.PT_ShowBtnCopy = False
@@ -621,9 +621,9 @@
       Me.txtUnbalance.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
       Me.txtUnbalance.PT_CtrlBlinkTime = 300
       Me.txtUnbalance.PT_CtrlEnableBlink = False
-      Me.txtUnbalance.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.TEXTBOX
+      Me.txtUnbalance.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
       Me.txtUnbalance.PT_CtrlHasFocus = False
-      Me.txtUnbalance.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.TEXTBOX
+      Me.txtUnbalance.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
       Me.txtUnbalance.PT_Multiplier = 1.0R
       Me.txtUnbalance.PT_ShowBackground = True
       Me.txtUnbalance.PT_ShowBtnCopy = False

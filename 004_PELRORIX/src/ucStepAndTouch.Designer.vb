@@ -412,9 +412,9 @@ Partial Class ucStepAndTouch
         Me.txtFaultClearingTime.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtFaultClearingTime.PT_CtrlBlinkTime = 300
         Me.txtFaultClearingTime.PT_CtrlEnableBlink = False
-        Me.txtFaultClearingTime.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Standard
+        Me.txtFaultClearingTime.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtFaultClearingTime.PT_CtrlHasFocus = False
-        Me.txtFaultClearingTime.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Standard
+        Me.txtFaultClearingTime.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtFaultClearingTime.PT_Multiplier = 1.0R
         Me.txtFaultClearingTime.PT_ShowBackground = True
         Me.txtFaultClearingTime.PT_ShowBtnCopy = False
@@ -501,9 +501,9 @@ Partial Class ucStepAndTouch
         Me.txtTestFrequency.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtTestFrequency.PT_CtrlBlinkTime = 300
         Me.txtTestFrequency.PT_CtrlEnableBlink = False
-        Me.txtTestFrequency.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Standard
+        Me.txtTestFrequency.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTestFrequency.PT_CtrlHasFocus = False
-        Me.txtTestFrequency.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Standard
+        Me.txtTestFrequency.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTestFrequency.PT_Multiplier = 1.0R
         Me.txtTestFrequency.PT_ShowBackground = True
         Me.txtTestFrequency.PT_ShowBtnCopy = False
@@ -549,9 +549,9 @@ Partial Class ucStepAndTouch
         Me.txtTestCurrent.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtTestCurrent.PT_CtrlBlinkTime = 300
         Me.txtTestCurrent.PT_CtrlEnableBlink = False
-        Me.txtTestCurrent.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Standard
+        Me.txtTestCurrent.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTestCurrent.PT_CtrlHasFocus = False
-        Me.txtTestCurrent.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Standard
+        Me.txtTestCurrent.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtTestCurrent.PT_Multiplier = 1.0R
         Me.txtTestCurrent.PT_ShowBackground = True
         Me.txtTestCurrent.PT_ShowBtnCopy = False
@@ -585,9 +585,9 @@ Partial Class ucStepAndTouch
         Me.txtMaxVoltage.PT_CtrlBlinkColor = System.Drawing.SystemColors.Control
         Me.txtMaxVoltage.PT_CtrlBlinkTime = 300
         Me.txtMaxVoltage.PT_CtrlEnableBlink = False
-        Me.txtMaxVoltage.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Standard
+        Me.txtMaxVoltage.PT_CtrlFocusType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtMaxVoltage.PT_CtrlHasFocus = False
-        Me.txtMaxVoltage.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.Standard
+        Me.txtMaxVoltage.PT_CtrlType = Ext_Controls.Ext_Textbox.CTRL_TYPE.GENERIC
         Me.txtMaxVoltage.PT_Multiplier = 1.0R
         Me.txtMaxVoltage.PT_ShowBackground = True
         Me.txtMaxVoltage.PT_ShowBtnCopy = False
