@@ -761,8 +761,8 @@ Partial Public Class FrmMain
                         ' Adds Rogowski Ratio Tests
                         With result_db.CT_Rogowski(i - 1)
                             .OrdinalKey = iPrevIndex + (i - 1)
-                            .Evaluation.evaluated = EVALUATED_.evaluated
-                            .Evaluation.execution = EXECUTION_.TESTED_NO_SAVED
+                            .Evaluation.evaluated = EVALUATED_.OK_
+                            .Evaluation.execution = EXECUTION_.EXECUTED_
 
                             .NomIPrimary = 800
                             .NomVSecondary = 220
@@ -822,8 +822,8 @@ Partial Public Class FrmMain
                     ' Adds Demo Data
                     With result_db.CT_LowPower(0)
 
-                        .Evaluation.evaluated = EVALUATED_.evaluated
-                        .Evaluation.execution = EXECUTION_.TESTED_NO_SAVED
+                        .Evaluation.evaluated = EVALUATED_.OK_
+                        .Evaluation.execution = EXECUTION_.EXECUTED_
                         .AutomaticTest = False
                         .NomIPrimary = 200
                         .NomVSecondary = 5
@@ -1618,11 +1618,11 @@ Partial Public Class FrmMain
 
                             'options part
                             If (i Mod 2) <> 0 Then
-                                .Evaluation.evaluated = CommonEnums.EVALUATED_.CONTINUOS
+                                .Evaluation.evaluated = structures.EVALUATED_.OK_
                                 .TestRange = CommonEnums.RANGE_OUTPUTS.RESISTANCE_500_mOHMS
                                 .InputRange = CommonEnums.RANGE_INPUTS.RESISTANCE_500_mOHMS
                             Else
-                                .Evaluation.evaluated = CommonEnums.EVALUATED_.PRECEDING
+                                .Evaluation.evaluated = structures.EVALUATED_.KO_
                                 .TestRange = CommonEnums.RANGE_OUTPUTS.PMU_3_IR
                                 .InputRange = CommonEnums.RANGE_INPUTS.PMU_3_IR
                             End If

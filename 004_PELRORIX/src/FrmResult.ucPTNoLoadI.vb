@@ -100,7 +100,7 @@ Err_:
                         row("colVout") = FormatValue(Measures(i).Vout, " ", 1, True)
                         row("colFrequency") = FormatValue(Measures(i).Frequency, " ", 1, True)
                         'MEASURES
-                        If Measures(i).evaluation.execution = EXECUTION_.EXECUTED_CONFIRMED Or Measures(i).evaluation.execution = EXECUTION_.EXECUTED_AUTOMATIC Then
+                        If Measures(i).evaluation.execution = EXECUTION_.EXECUTED_ Or Measures(i).evaluation.execution = EXECUTION_.EXECUTING_ Then
                             row("colVoutMis") = FormatValue(Measures(i).VoutMis, " ", 1, True)
                             row("colIoutMis") = FormatValue(Measures(i).IoutMis, " ", 3, True)
                             row("colIoutAtVRef") = FormatValue(Measures(i).IoutAtVRef, " ", 3, True)
@@ -427,7 +427,7 @@ Err_:
         ' One confirmed measure is enough to ask; Exit For keeps it to a single prompt, and
         ' answering No restores the UI and keeps the old results.
         For i = 0 To m_DummyData.Measures.GetUpperBound(0)
-            If m_DummyData.Measures(i).evaluation.execution = EXECUTION_.EXECUTED_CONFIRMED Then
+            If m_DummyData.Measures(i).evaluation.execution = EXECUTION_.EXECUTED_ Then
                 If MessageBox.Show(g_fMain.Translations.GetString("messageBox(12)", ""), "PADS", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                     Call UpdateUI(m_DummyData)
                     Exit Sub
@@ -481,7 +481,7 @@ Err_:
             For i = m_DummyData.Measures.GetLowerBound(0) To m_DummyData.Measures.GetUpperBound(0)
                 ' Double division does not throw, so a zero VoutMis or IoutMis yields Infinity or
                 ' NaN in these fields rather than reaching the Catch.
-                If m_DummyData.Measures(i).evaluation.execution = EXECUTION_.EXECUTED_CONFIRMED Or m_DummyData.Measures(i).evaluation.execution = EXECUTION_.EXECUTED_AUTOMATIC Then
+                If m_DummyData.Measures(i).evaluation.execution = EXECUTION_.EXECUTED_ Or m_DummyData.Measures(i).evaluation.execution = EXECUTION_.EXECUTING_ Then
                     ' Current is scaled linearly to the reference voltage, e.g. 0.5 A measured at
                     ' 100 V with ReferenceV 200 V gives 1.0 A.
                     m_DummyData.Measures(i).IoutAtVRef = m_DummyData.Measures(i).IoutMis * m_DummyData.ReferenceV / m_DummyData.Measures(i).VoutMis

@@ -662,7 +662,7 @@ ExitProc:
             ' An executed test locks every edit control whatever the argument says. The tap combo
             ' stays usable so other taps can be browsed. The secondary voltage is editable only
             ' with a manual reading.
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 enable = False
                 Me.cmbTaps.Enabled = True
                 Me.txtMeasVSecondary.Enabled = chkMeasVPrimManualInput.Checked
@@ -698,7 +698,7 @@ ExitProc:
 
             ' This block decides the visibility of Clear and Evaluate in every case, after the
             ' block above and after CheckLicense.
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 Me.btnClear.Visible = True
                 Me.btnEvaluate.Visible = True
             Else
@@ -750,7 +750,7 @@ ExitProc:
         m_DummyData.OrdinalKey = ordinalKey
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
             '
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
 
                 Me.FillControlValues()
                 If Not CheckTapNrIsDefined(m_LastSelectedTap) Then

@@ -176,7 +176,7 @@ Partial Public Class ucCTExcitation
         chkDrawAll.Checked = Item.DrawAll
 
         'EVALUATION MEASURES
-        If (Item.ResKnee IsNot Nothing) AndAlso (Item.ResKnee.Count > 0) AndAlso (Item.Evaluation.execution = EXECUTION_.EV_EXEC) Then
+        If (Item.ResKnee IsNot Nothing) AndAlso (Item.ResKnee.Count > 0) AndAlso (Item.Evaluation.execution = EXECUTION_.EXECUTED_) Then
             Dim lTmpResKnee As structures.struct_CT_RESKNEE = Item.ResKnee.Item(0)
             If lTmpResKnee.KneeValid = True Then
                 SetTextBoxValue(txtResIKnee, Item.ResKnee.Item(0).ResIKnee, "A", True)
@@ -302,7 +302,7 @@ Partial Public Class ucCTExcitation
             Dim j As Integer
             For j = m_MyData.CT_Excitation.GetLowerBound(0) To m_MyData.CT_Excitation.GetUpperBound(0)
                 With m_MyData.CT_Excitation(j)
-                    If .Evaluation.execution <> EXECUTION_.EV_EXEC Then
+                    If .Evaluation.execution <> EXECUTION_.EXECUTED_ Then
                         .TestVoltage = Item.TestVoltage
                         .TestFrequency = Item.TestFrequency
                     End If
@@ -474,7 +474,7 @@ HandlerError:
             ' limits, nominal values, frequency and the start, stop, tap and keep buttons are
             ' locked whatever the caller asked. The tap combo and measures stay usable so other
             ' taps can still be viewed.
-            If CType(m_DummyData.Evaluation.execution, EXECUTION_) = EXECUTION_.EV_EXEC Then
+            If CType(m_DummyData.Evaluation.execution, EXECUTION_) = EXECUTION_.EXECUTED_ Then
                 ctxMenuTable.Enabled = enable
                 enable = False
                 cmbTaps.Enabled = True
@@ -547,7 +547,7 @@ HandlerError:
         ' added through BtnAddTap_Click, which also saves. Any other response only refreshes the
         ' screen.
         If responceGetMeasure = ResponseValueGetMeasure.HighLight Then
-            If (m_DummyData.Evaluation.execution = EXECUTION_.EV_EXEC) Then
+            If (m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_) Then
                 FillControlValues()
                 If Not CheckTapNrIsDefined(m_LastSelectedTap) Then
                     BtnAddTap_Click(Nothing, Nothing)

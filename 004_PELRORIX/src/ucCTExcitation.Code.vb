@@ -126,14 +126,14 @@ EXIT_LABEL:
                     rowNew.Item("colMTNumber") = .Number
                     ' RowIDX ends on the last point still in progress, or stays 0 when there is
                     ' none; the grid is scrolled to it below.
-                    If .Evaluation.execution = EXECUTION_.EXEC_IN_PROGRESS Then
+                    If .Evaluation.execution = EXECUTION_.EXECUTING_ Then
                         RowIDX = nTpIdx
                     End If
                     ' Execution values outside the image list show image 0. Any point whose
-                    ' execution state is not EXEC_NO locks the editable columns.
+                    ' execution state is not NOT_EXECUTED_ locks the editable columns.
                     If CInt(.Evaluation.execution) >= 0 And CInt(.Evaluation.execution) < imgExecuted.Images.Count Then
                         nExecutionIdx = CInt(.Evaluation.execution)
-                        If .Evaluation.execution <> EXECUTION_.EXEC_NO Then
+                        If .Evaluation.execution <> EXECUTION_.NOT_EXECUTED_ Then
                             bFound = True
                         End If
                     Else

@@ -495,7 +495,7 @@ GestError:
             ' the values they ran with. Any exception here is swallowed, and Item stays as filled
             ' above.
             For I As Integer = Me.m_MyData.CT_LowPower.GetLowerBound(0) To Me.m_MyData.CT_LowPower.GetUpperBound(0)
-                If (Me.m_MyData.CT_LowPower(I).Evaluation.execution <> EXECUTION_.Passed) Then
+                If (Me.m_MyData.CT_LowPower(I).Evaluation.execution <> EXECUTION_.EXECUTED_) Then
                     Me.m_MyData.CT_LowPower(I).TestRange = Item.TestRange
                     Me.m_MyData.CT_LowPower(I).TestI = Item.TestI
                     Me.m_MyData.CT_LowPower(I).TestFrequency = Item.TestFrequency
@@ -884,7 +884,7 @@ GestError:
         'Save result of test when alarm is inactive, hide results
         If (responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight) Then
             'Update UI if is used "Keep Values" button to save
-            If (Me.m_DummyData.Evaluation.execution = EXECUTION_.Passed) Then
+            If (Me.m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_) Then
 
 
                 Me.FillControlValues()
@@ -911,7 +911,7 @@ GestError:
 
             ' A Passed test locks every body control whatever the argument. Only the measured
             ' voltage box stays editable, and only with manual reading checked.
-            If (Me.m_DummyData.Evaluation.execution = EXECUTION_.Passed) Then
+            If (Me.m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_) Then
                 enable = False
 
                 Me.txtMeasVSecondary.Enabled = Me.chkManualReading.Checked
@@ -935,7 +935,7 @@ GestError:
             Me.gboResults.Enabled = enable
 
             ' Clear and Evaluate are shown only for a Passed test.
-            If (Me.m_DummyData.Evaluation.execution = EXECUTION_.Passed) Then
+            If (Me.m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_) Then
                 Me.btnClear.Visible = True
                 Me.btnEvaluate.Visible = True
             Else

@@ -516,8 +516,8 @@ LeaveSubTag:
                 fMnl.Evaluation = m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate
                 If fMnl.ShowDialog = Windows.Forms.DialogResult.OK Then
                     m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate = fMnl.Evaluation
-                    ' Any evaluation, Pass or Fail also marks the point's execution as REQUIRED.
-                    m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.execution = structures.EXECUTION_.REQUIRED
+                    ' Any evaluation, Pass or Fail also marks the point's execution as EXECUTED_.
+                    m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.execution = structures.EXECUTION_.EXECUTED_
                     If griTestPoints.CurrentRow IsNot Nothing Then
                         tmpIndex = griTestPoints.CurrentRow.Index
                     End If
@@ -814,9 +814,9 @@ LeaveSubTag:
 
         If griTestPoints.CurrentRow.Index >= 0 AndAlso griTestPoints.CurrentRow.Index < m_DummyData.TestPoints.Length Then
             m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.evaluated = _
-                STSPrint.structures.EVALUATED_.PASS
+                STSPrint.structures.EVALUATED_.OK_
             m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.execution = _
-                STSPrint.structures.EXECUTION_.REQUIRED
+                STSPrint.structures.EXECUTION_.EXECUTED_
             If griTestPoints.CurrentRow IsNot Nothing Then
                 tmpIndex = griTestPoints.CurrentRow.Index
             End If
@@ -839,9 +839,9 @@ LeaveSubTag:
 
         If griTestPoints.CurrentRow.Index >= 0 AndAlso griTestPoints.CurrentRow.Index < m_DummyData.TestPoints.Length Then
             m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.evaluated = _
-                STSPrint.structures.EVALUATED_.FAIL
+                STSPrint.structures.EVALUATED_.KO_
             m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.execution = _
-                STSPrint.structures.EXECUTION_.REQUIRED
+                STSPrint.structures.EXECUTION_.EXECUTED_
             If griTestPoints.CurrentRow IsNot Nothing Then
                 tmpIndex = griTestPoints.CurrentRow.Index
             End If

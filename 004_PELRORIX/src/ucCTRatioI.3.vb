@@ -356,7 +356,7 @@ ExitProc:
             FillControlValues()
 
             ' Auto-executed results are saved as soon as they arrive.
-            If m_DummyData.Evaluation.execution = EXECUTION_.AUTO_EXECUTION Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 Save()
             End If
         Catch ex As Exception
@@ -449,7 +449,7 @@ ExitProc:
             cmbTaps.SelectedIndex = m_LastSelectedTap - 1
         End If
 
-        If Item.Evaluation.execution = EXECUTION_.AUTO_EXECUTION Then
+        If Item.Evaluation.execution = EXECUTION_.EXECUTED_ Then
             btnClear.Visible = True
             btnEvaluate.Visible = True
         Else
@@ -548,7 +548,7 @@ ExitProc:
             ' and into the defaults, so all taps and new taps share the same source settings;
             ' executed tests keep theirs.
             For ii = m_MyData.CT_RatioI.GetLowerBound(0) To m_MyData.CT_RatioI.GetUpperBound(0)
-                If m_MyData.CT_RatioI(ii).Evaluation.execution <> EXECUTION_.AUTO_EXECUTION Then
+                If m_MyData.CT_RatioI(ii).Evaluation.execution <> EXECUTION_.EXECUTED_ Then
                     m_MyData.CT_RatioI(ii).TestRange = Item.TestRange
                     m_MyData.CT_RatioI(ii).TestI = Item.TestI
                     m_MyData.CT_RatioI(ii).TestFrequency = Item.TestFrequency

@@ -372,11 +372,11 @@ Partial Public Class ucCTRatioI
         ' restored so the record keeps its own key.
         m_DummyData = Database.GetFirstTest(PlanTest.testtype)
         m_DummyData.OrdinalKey = key
-        ' HighLight responses refill the controls only for FROM_PRINTER results, which are then
+        ' HighLight responses refill the controls only for EXECUTED_ results, which are then
         ' saved at once. If the last selected tap does not exist yet, a tap is added instead.
         ' Every other response always refills the controls.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If m_DummyData.Evaluation.execution = structures.EXECUTION_.FROM_PRINTER Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 FillControlValues()
                 'automatic save test from printer...
                 If CheckTapNrIsDefined(m_LastSelectedTap) = False Then
@@ -396,9 +396,9 @@ Partial Public Class ucCTRatioI
     Private Sub EnableBodyControl(ByVal enable As Boolean)
         Try
             chkAuto.Enabled = enable
-            ' FROM_PRINTER results lock the body but leave the tap list enabled. The secondary
+            ' EXECUTED_ results lock the body but leave the tap list enabled. The secondary
             ' current is then editable only in manual input mode; otherwise it is never editable.
-            If m_DummyData.Evaluation.execution = structures.EXECUTION_.FROM_PRINTER Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 enable = False
                 cmbTaps.Enabled = True
 
@@ -439,8 +439,8 @@ Partial Public Class ucCTRatioI
             chkResMeasureBurden.Enabled = enable
 
 
-            ' Clear and Evaluate are shown only for FROM_PRINTER results.
-            If m_DummyData.Evaluation.execution = structures.EXECUTION_.FROM_PRINTER Then
+            ' Clear and Evaluate are shown only for EXECUTED_ results.
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
             Else

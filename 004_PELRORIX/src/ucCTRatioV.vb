@@ -381,7 +381,7 @@ EXIT_HANDLER:
             Try
                 For i As Integer = m_MyData.CT_RatioV.GetLowerBound(0) To m_MyData.CT_RatioV.GetUpperBound(0)
                     With m_MyData.CT_RatioV(i)
-                        If .Evaluation.execution <> STSPrint.structures.EXECUTION_.TESTED_ Then
+                        If .Evaluation.execution <> STSPrint.structures.EXECUTION_.EXECUTED_ Then
                             .TestRange = Item.TestRange
                             .TestV = Item.TestV
                             .TestFrequency = Item.TestFrequency
@@ -699,7 +699,7 @@ ERR_HANDLER:
         ' if it is missing (adding also saves); otherwise it is saved. Other responses only
         ' refresh the display.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.TESTED_ Then
+            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                 FillControlValues()
                 If Not CheckTapNrIsDefined(m_LastSelectedTap) Then
                     btnAddTap_Click(Nothing, Nothing)
@@ -719,7 +719,7 @@ ERR_HANDLER:
             chkAuto.Enabled = enable
             ' A tested tap locks the whole body. The tap combo stays usable so other taps can be
             ' opened, and the primary reading is editable only in manual-reading mode.
-            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.TESTED_ Then
+            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                 enable = False
                 cmbTaps.Enabled = True
                 txtMeasVPrimary.Enabled = chkMeasVPrimManualInput.Checked
@@ -742,7 +742,7 @@ ERR_HANDLER:
             gboResults.Enabled = enable
             cmbExternalV.Enabled = enable
             ' Clear and Evaluate apply only to tested results.
-            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.TESTED_ Then
+            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
             Else

@@ -439,7 +439,7 @@ EXIT_LABEL:
                 Dim ctr As Integer
                 For ctr = m_MyData.CT_Rogowski.GetLowerBound(0) To m_MyData.CT_Rogowski.GetUpperBound(0)
                     With m_MyData.CT_Rogowski(ctr)
-                        If .Evaluation.execution <> EXECUTION_.EXEC_DELETED Then
+                        If .Evaluation.execution <> EXECUTION_.EXECUTED_ Then
                             'Data header
                             .TestRange = Item.TestRange
                             .TestI = Item.TestI

@@ -167,11 +167,11 @@ Partial Public Class ucCTRogowski
         m_DummyData.OrdinalKey = OrdKey
 
         ' A HighLight response marks a reading to store. For OUTPUT_MEASURE it is stored only when
-        ' the evaluation is EX_SIA; otherwise only m_IsLoaded is set again and the controls are
+        ' the evaluation is EXECUTED_; otherwise only m_IsLoaded is set again and the controls are
         ' not refilled.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
             If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.OUTPUT_MEASURE Then
-                If m_DummyData.Evaluation.execution = EXECUTION_.EX_SIA Then
+                If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                     FillControlValues()
 
                     ' A plan test with an empty OrdinalKey gets a new tap row through the Add Tap
@@ -204,10 +204,10 @@ Partial Public Class ucCTRogowski
         Try
             chkAuto.Enabled = enable
 
-            ' In EX_SIA the enable flag is forced to False for everything below, but chkAuto has
+            ' In EXECUTED_ the enable flag is forced to False for everything below, but chkAuto has
             ' already taken the caller's value. The secondary voltage box follows the manual input
             ' checkbox only in this mode.
-            If m_DummyData.Evaluation.execution = EXECUTION_.EX_SIA Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 enable = False
                 txtMeasVSecondary.Enabled = chkMeasVManualInput.Checked
             Else
@@ -219,7 +219,7 @@ Partial Public Class ucCTRogowski
                 txtTestFrequency.Enabled = enable
                 txtTestI.Enabled = enable
             ElseIf m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.AC_CURRENT_MEASURE Then
-                If m_DummyData.Evaluation.execution = EXECUTION_.EX_SIA Then
+                If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                     cmbTestRange.Enabled = False
                     txtTestFrequency.Enabled = False
                     txtTestI.Enabled = False
@@ -235,7 +235,7 @@ Partial Public Class ucCTRogowski
             gboResults.Enabled = enable
 
             'gestione pulsanti clear e evaluate
-            If m_DummyData.Evaluation.execution = EXECUTION_.EX_SIA Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
             Else
@@ -715,10 +715,10 @@ err_:
             frm.Evaluation = m_DummyData.Measures(griMeasures.CurrentRow.Index).Evaluation
 
 
-            ' The edited evaluation is written back only on OK, and is then always marked EX_SIA.
+            ' The edited evaluation is written back only on OK, and is then always marked EXECUTED_.
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 m_DummyData.Measures(griMeasures.CurrentRow.Index).Evaluation = frm.Evaluation
-                m_DummyData.Measures(griMeasures.CurrentRow.Index).Evaluation.execution = structures.EXECUTION_.EX_SIA
+                m_DummyData.Measures(griMeasures.CurrentRow.Index).Evaluation.execution = structures.EXECUTION_.EXECUTED_
 
                 Dim Idx As Integer
 

@@ -559,7 +559,7 @@ ExitProcedure:
             Dim i As Integer
             For i = m_MyData.CT_Winding.GetLowerBound(0) To m_MyData.CT_Winding.GetUpperBound(0)
                 With m_MyData.CT_Winding(i)
-                    If .Evaluation.execution <> STSPrint.structures.EXECUTION_.EXECUTED Then
+                    If .Evaluation.execution <> STSPrint.structures.EXECUTION_.EXECUTED_ Then
                         .TestRange = Item.TestRange
                         .TestI = Item.TestI
                     End If
@@ -861,7 +861,7 @@ ExitProcedure:
         ' On a HighLight response, only an executed result is stored. A tap that is not yet in the
         ' plan is added (which also saves); otherwise the result is saved directly.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                 FillControlValues()
                 If Not CheckTapNrIsDefined(m_LastSelectedTap) Then
                     btnAddTap_Click(Nothing, Nothing)
@@ -899,7 +899,7 @@ ExitProcedure:
             chkAuto.Enabled = enable
             ' Once a result is executed, editing is locked whatever enable says, but the tap combo
             ' stays usable so other taps can be picked. chkAuto still follows the argument.
-            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                 enable = False
                 cmbTaps.Enabled = True
             Else
@@ -918,7 +918,7 @@ ExitProcedure:
             gboCompensation.Enabled = enable
 
             ' Clear and Evaluate are only offered for an executed result.
-            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
 
                 btnClear.Visible = True
                 btnEvaluate.Visible = True

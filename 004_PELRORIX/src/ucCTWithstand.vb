@@ -356,7 +356,7 @@ ErrorHandler:
         Try
             For i As Integer = m_MyData.CT_Withstand.GetLowerBound(0) To m_MyData.CT_Withstand.GetUpperBound(0)
                 With m_MyData.CT_Withstand(i)
-                    If .Evaluation.execution <> EXECUTION_.EXECUTED Then
+                    If .Evaluation.execution <> EXECUTION_.EXECUTED_ Then
                         .TestRange = Item.TestRange
                         .TestVoltage = Item.TestVoltage
                         .TestFrequency = Item.TestFrequency
@@ -624,7 +624,7 @@ Ending:
         ' A HighLight response on an executed test stores the result. If this test is not yet in
         ' the plan it is added, and BtnAddTap_Click saves. Otherwise the test is saved directly.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If (Me.m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED) Then
+            If (Me.m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_) Then
                 FillControlValues()
                 If Me.PlanTest.OrdinalKey.Length = 0 Then BtnAddTap_Click(Nothing, Nothing) Else Me.Save()
             End If
@@ -642,7 +642,7 @@ Ending:
     Private Sub EnableBodyControl(ByVal enable As Boolean)
         Try
             chkAuto.Enabled = enable
-            If (Me.m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED) Then
+            If (Me.m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_) Then
                 enable = False
             End If
             gboNominal.Enabled = enable
@@ -657,7 +657,7 @@ Ending:
 
             cmbTestRange.Enabled = enable
 
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
             Else

@@ -748,7 +748,7 @@ EXT_SaveControlValues:
         If griTestPoints.CurrentRow.Index >= 0 AndAlso griTestPoints.CurrentRow.Index < m_DummyData.TestPoints.Length Then
             Dim Index As Integer
 
-            m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.evaluated = EVALUATED_.PASS
+            m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.evaluated = EVALUATED_.OK_
             If griTestPoints.CurrentRow IsNot Nothing Then
                 Index = griTestPoints.CurrentRow.Index
             End If
@@ -768,7 +768,7 @@ EXT_SaveControlValues:
         If griTestPoints.CurrentRow.Index >= 0 AndAlso griTestPoints.CurrentRow.Index < m_DummyData.TestPoints.Length Then
             Dim Index As Integer
 
-            m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.evaluated = EVALUATED_.FAIL
+            m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.evaluated = EVALUATED_.KO_
             If griTestPoints.CurrentRow IsNot Nothing Then
                 Index = griTestPoints.CurrentRow.Index
             End If

@@ -138,10 +138,10 @@ Partial Public Class ucManMeasures
         m_DummyData = Database.GetFirstTest(PlanTest.testtype)
         m_DummyData.OrdinalKey = _currentOrdinalKey
 
-        ' A HighLight response refills and stores the values only when evaluation is MANUAL_CLICK.
+        ' A HighLight response refills and stores the values only when evaluation is EXECUTED_.
         ' Otherwise the controls are left as they were.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If m_DummyData.Evaluation.execution = EXECUTION_.MANUAL_CLICK Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 FillControlValues()
                 ' With no plan ordinal key the values are added as a new tap. Otherwise the
                 ' existing record is saved.
@@ -162,8 +162,8 @@ Partial Public Class ucManMeasures
 
     Private Sub EnableBodyControl(enable As Boolean)
         Try
-            ' Evaluate is enabled only for MANUAL_CLICK execution, even when enable is True.
-            If m_DummyData.Evaluation.execution = EXECUTION_.MANUAL_CLICK Then
+            ' Evaluate is enabled only for EXECUTED_ execution, even when enable is True.
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 btnEvaluate.Enabled = enable
             Else
                 btnEvaluate.Enabled = False

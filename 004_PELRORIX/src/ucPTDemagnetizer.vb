@@ -364,9 +364,9 @@ Exit_Renamed:
     End Sub
     Private Sub EnableProtocolControls(ByVal enable As Boolean)
         Try
-            ' Clear and Evaluate are shown only for a CONFIRMED_ execution. This runs after
+            ' Clear and Evaluate are shown only for a EXECUTED_ execution. This runs after
             ' CheckLicense and overrides the visibility it set.
-            If m_DummyData.Evaluation.execution = structures.EXECUTION_.CONFIRMED_ Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
             Else
@@ -417,10 +417,10 @@ Exit_Renamed:
         Dim OrdinalKey As Integer = m_DummyData.OrdinalKey
         m_DummyData = Database.GetFirstTest(PlanTest.testtype)
         m_DummyData.OrdinalKey = OrdinalKey
-        ' Only a HighLight response with a CONFIRMED_ execution is persisted. A test not yet in
+        ' Only a HighLight response with a EXECUTED_ execution is persisted. A test not yet in
         ' the plan is added, which also saves it. Other responses only refresh the screen.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If m_DummyData.Evaluation.execution = structures.EXECUTION_.CONFIRMED_ Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 FillControlValues()
                 If PlanTest.OrdinalKey.Length = 0 Then
                     btnAddTap_Click(Nothing, Nothing)
@@ -438,7 +438,7 @@ Exit_Renamed:
         Try
             m_DummyData = Data.Clone()
             FillControlValues()
-            If m_DummyData.Evaluation.execution = structures.EXECUTION_.CONFIRMED_ Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 Save()
             End If
         Catch ex As Exception

@@ -403,7 +403,7 @@ EXIT_SUB:
 
                ' Values are shown only for runs that were executed or calculated. Other runs show
                ' blank cells.
-               If .execution1.execution = EXECUTION_.EXECUTION_YES Or .execution1.execution = EXECUTION_.CALCULATE Then
+               If .execution1.execution = EXECUTION_.EXECUTED_ Or .execution1.execution = EXECUTION_.EXECUTING_ Then
                   row.Item("colMeasureVTest1") = Utilities.FormatValue(.measvtest1, " ", 3, True)
                   row.Item("colMeasV1") = Utilities.FormatValue(.measv1, " ", 3, True)
                   row.Item("colMeasV1Unbalance") = Utilities.FormatValue(.measv1unbalance, " ", 3, True)
@@ -413,7 +413,7 @@ EXIT_SUB:
                   row.Item("colMeasV1Unbalance") = ""
                End If
 
-               If .execution2.execution = EXECUTION_.EXECUTION_YES Or .execution2.execution = EXECUTION_.CALCULATE Then
+               If .execution2.execution = EXECUTION_.EXECUTED_ Or .execution2.execution = EXECUTION_.EXECUTING_ Then
                   row.Item("colMeasureVTest2") = Utilities.FormatValue(.measvtest2, " ", 3, True)
                   row.Item("colMeasV2") = Utilities.FormatValue(.measv2, " ", 3, True)
                   row.Item("colMeasV2Unbalance") = Utilities.FormatValue(.measv2unbalance, " ", 3, True)
@@ -721,7 +721,7 @@ EXIT_SUB:
    End Sub
 
    ''' <summary>
-   ''' The current row counts only when one of its runs is EXECUTION_YES. CALCULATE does not count.
+   ''' The current row counts only when one of its runs is EXECUTED_. EXECUTING_ does not count.
    ''' </summary>
    Private Function ExistMeasureEvaluated() As Integer
       Try
@@ -735,8 +735,8 @@ EXIT_SUB:
          If rowIndex > Me.m_DummyData.Measures.GetUpperBound(0) Then
             Return -1
          End If
-         If Me.m_DummyData.Measures(rowIndex).execution1.execution = EXECUTION_.EXECUTION_YES _
-            Or Me.m_DummyData.Measures(rowIndex).execution2.execution = EXECUTION_.EXECUTION_YES Then
+         If Me.m_DummyData.Measures(rowIndex).execution1.execution = EXECUTION_.EXECUTED_ _
+            Or Me.m_DummyData.Measures(rowIndex).execution2.execution = EXECUTION_.EXECUTED_ Then
             Return rowIndex
          End If
          Return -1
@@ -759,7 +759,7 @@ EXIT_SUB:
    Private Sub EnableProtocolControls(ByVal enable As Boolean)
       Try
          ' Only the first measure decides whether Clear and Evaluate are shown.
-         If m_DummyData.Measures(0).execution1.execution = EXECUTION_.EXECUTION_YES Or m_DummyData.Measures(0).execution2.execution = EXECUTION_.EXECUTION_YES Then
+         If m_DummyData.Measures(0).execution1.execution = EXECUTION_.EXECUTED_ Or m_DummyData.Measures(0).execution2.execution = EXECUTION_.EXECUTED_ Then
             btnClear.Visible = True
             btnEvaluate.Visible = True
          Else
@@ -855,10 +855,10 @@ EXIT_SUB:
          With m_MyData.PT_MagneticUnbalance(testIndex)
             If Not .Measures Is Nothing Then
                For MeasIndex = .Measures.GetLowerBound(0) To .Measures.GetUpperBound(0)
-                  ' The first measure marked CALCULATE in any test decides which winding side is
+                  ' The first measure marked EXECUTING_ in any test decides which winding side is
                   ' shown. This path exits before the HighLight save below, so nothing is saved
                   ' here.
-                  If .Measures(MeasIndex).execution1.execution = EXECUTION_.CALCULATE Or .Measures(MeasIndex).execution2.execution = EXECUTION_.CALCULATE Then
+                  If .Measures(MeasIndex).execution1.execution = EXECUTION_.EXECUTING_ Or .Measures(MeasIndex).execution2.execution = EXECUTION_.EXECUTING_ Then
                      m_LastSelectedWindingSide = .WindingSide
                      m_DummyData = CType(m_MyData.PT_MagneticUnbalance(testIndex).Clone, STSPrint.structures.struct_PT_MAGNETICUNBALANCE)
                      FillControlValues()
@@ -897,8 +897,8 @@ EXIT_SUB:
          m_DummyData = CType(Data.Clone, STSPrint.structures.struct_PT_MAGNETICUNBALANCE)
          FillControlValues()
          ' Data is saved only when the first measure has a run executed.
-         If m_DummyData.Measures(0).execution1.execution = EXECUTION_.EXECUTION_YES _
-            Or m_DummyData.Measures(0).execution2.execution = EXECUTION_.EXECUTION_YES Then
+         If m_DummyData.Measures(0).execution1.execution = EXECUTION_.EXECUTED_ _
+            Or m_DummyData.Measures(0).execution2.execution = EXECUTION_.EXECUTED_ Then
             Save()
          End If
       Catch ex As Exception
@@ -1068,8 +1068,8 @@ EXIT_SUB:
 
       Try
          For measureIndex As Integer = 0 To m_DummyData.Measures.GetUpperBound(0)
-            If m_DummyData.Measures(measureIndex).execution1.execution = EXECUTION_.EXECUTION_YES _
-               Or m_DummyData.Measures(measureIndex).execution2.execution = EXECUTION_.EXECUTION_YES Then
+            If m_DummyData.Measures(measureIndex).execution1.execution = EXECUTION_.EXECUTED_ _
+               Or m_DummyData.Measures(measureIndex).execution2.execution = EXECUTION_.EXECUTED_ Then
                Return True
             End If
          Next

@@ -89,8 +89,8 @@ Partial Public Class ucPTNoLoadI
                 With Database.PT_NoLoadI(i)
                     If .Measures Is Nothing = False Then
                         For e = .Measures.GetLowerBound(0) To .Measures.GetUpperBound(0)
-                            If .Measures(e).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_TOEXECUTE Then
-                                ' The selection moves to the first record with a pending measure,
+                            If .Measures(e).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTING_ Then
+                                ' The selection moves to the first record with a measure executing,
                                 ' so the screen follows the instrument.
                                 m_LastSelectedTap = .Tap
                                 m_LastSelectedWindingSide = .WindingSide
@@ -102,7 +102,7 @@ Partial Public Class ucPTNoLoadI
                                 ' check below keeps the grid index valid then, and also when the
                                 ' grid has fewer rows.
                                 For p = 0 To (m_DummyData.Measures.Length - 1)
-                                    If m_DummyData.Measures(p).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_TOEXECUTE Then Exit For
+                                    If m_DummyData.Measures(p).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTING_ Then Exit For
                                 Next
 
                                 If p >= 0 AndAlso p < griMeasures.RowCount Then
@@ -210,7 +210,7 @@ Partial Public Class ucPTNoLoadI
             ' executed measure triggers one prompt. No restores the controls from m_DummyData and
             ' leaves without saving.
             For i As Integer = 0 To m_DummyData.Measures.GetUpperBound(0)
-                If m_DummyData.Measures(i).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_EXECUTED Then
+                If m_DummyData.Measures(i).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                     If MessageBox.Show(g_fMain.Translations.GetString("messageBox(32)", ""), "PADS", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                         UpdateUI(m_DummyData)
                         Exit Sub
@@ -242,7 +242,7 @@ Partial Public Class ucPTNoLoadI
                 If griMeasures.Rows.Count > 0 AndAlso griMeasures.CurrentCell IsNot Nothing AndAlso griMeasures.CurrentCell.RowIndex >= 0 Then
                     ' The grid row index is used directly as an index into Measures, so the rows
                     ' must follow the order of Measures.
-                    If m_DummyData.Measures(griMeasures.CurrentCell.RowIndex).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_EXECUTED Then
+                    If m_DummyData.Measures(griMeasures.CurrentCell.RowIndex).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                         btnEvaluate.Visible = True
                         btnClear.Visible = True
                     Else : btnEvaluate.Visible = False

@@ -224,7 +224,7 @@ ExitProc:
                     End Select
                     aRow("colVPrimNom") = FormatValue(.VPrimNom, " ", 1)
                     '--------------------------------------
-                    If (.Evaluation.execution = structures.EXECUTION_.VERIFIED Or .Evaluation.execution = structures.EXECUTION_.NOVERIFIED) Then
+                    If (.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Or .Evaluation.execution = structures.EXECUTION_.EXECUTING_) Then
                         aRow("colVPrim") = FormatValue(.VPrim, " ", 1)
                         aRow("colIPrim") = FormatValue(.IPrim, " ", 3)
                         aRow("colFiIPrim") = FormatValue(.FiIPrim, " ", 1)
@@ -350,7 +350,7 @@ ExitProc:
                 For i = 0 To m_MyData.PT_RatioTap.GetUpperBound(0)
                     With m_MyData.PT_RatioTap(i)
                         For j = 0 To .Measures.GetUpperBound(0)
-                            If (.Measures(j).Evaluation.execution = structures.EXECUTION_.VERIFIED) Then
+                            If (.Measures(j).Evaluation.execution = structures.EXECUTION_.EXECUTED_) Then
                                 Dim aMsgClass As New DecodeErrorMessage
                                 '-----------------
                                 If MessageBox.Show(aMsgClass.HandleProgramMessage(9), "PADS", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
@@ -480,7 +480,7 @@ ExitProc:
             If currentPos > m_DummyData.Measures.GetUpperBound(0) Then
                 Return -1
             End If
-            If m_DummyData.Measures(currentPos).Evaluation.execution = structures.EXECUTION_.VERIFIED Then
+            If m_DummyData.Measures(currentPos).Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 Return currentPos
             Else
                 Return -1
@@ -491,7 +491,7 @@ ExitProc:
         End Try
     End Function
     Private Sub CheckEvaluateClear()
-        ' Clear and Evaluate are shown only when the current row holds a VERIFIED measure.
+        ' Clear and Evaluate are shown only when the current row holds a EXECUTED_ measure.
         If ExistMeasureEvaluated() <> -1 Then
             btnClear.Visible = True
             btnEvaluate.Visible = True

@@ -70,12 +70,12 @@ Partial Public Class ucPTRatioTap
 		'--- Clear side's arrays value
 		m_MyData.FillSideArrays(PlanTest, m_RatioTypeIdxs, m_LastSelectedRatioType, m_HVTapsIdxs, m_HVLastSelectedTap, m_LVTapsIdxs, m_LVLastSelectedTap, m_TTapsIdxs, m_TLastSelectedTap)
 
-		' The first incoming measure still marked TO_EXEC decides which tap is shown. The sub then
+		' The first incoming measure still marked EXECUTING_ decides which tap is shown. The sub then
 		' leaves early, which skips the lookup and the Save below.
 		For k = 0 To CInt(Database.PT_RatioTap.GetUpperBound(0))
 			If Not Database.PT_RatioTap(k).Measures Is Nothing Then
 				For j = Database.PT_RatioTap(k).Measures.GetLowerBound(0) To Database.PT_RatioTap(k).Measures.GetUpperBound(0)
-					If Database.PT_RatioTap(k).Measures(j).Evaluation.execution = EXECUTION_.TO_EXEC Then
+					If Database.PT_RatioTap(k).Measures(j).Evaluation.execution = EXECUTION_.EXECUTING_ Then
 						m_LastSelectedRatioType = Database.PT_RatioTap(k).RatioType
 						m_HVLastSelectedTap = Database.PT_RatioTap(k).TapPrimary
 						m_LVLastSelectedTap = Database.PT_RatioTap(k).TapSecondary
@@ -84,11 +84,11 @@ Partial Public Class ucPTRatioTap
 						m_DummyData = CType(Database.PT_RatioTap(k).Clone, struct_PT_RATIO)
 						FillControlValues()
 
-						'------ IF MEASURE.EXECUTION == TO_EXEC THEN EXIT and SELECT the ROW
+						'------ IF MEASURE.EXECUTION == EXECUTING_ THEN EXIT and SELECT the ROW
 						For dummy = 0 To m_DummyData.Measures.Length - 1
-							If m_DummyData.Measures(dummy).Evaluation.execution = EXECUTION_.TO_EXEC Then Exit For
+							If m_DummyData.Measures(dummy).Evaluation.execution = EXECUTION_.EXECUTING_ Then Exit For
 						Next
-						' If no row is TO_EXEC, the loop ends with dummy equal to the measure
+						' If no row is EXECUTING_, the loop ends with dummy equal to the measure
 						' count, and this range check stops that value from being used as a grid
 						' row.
 						If dummy >= 0 AndAlso dummy < griMeasures.RowCount Then
@@ -194,7 +194,7 @@ Partial Public Class ucPTRatioTap
 		Try
 			Dim IndexMeasure As Integer
 			IndexMeasure = g_fMain.TCPProtocol.Device.Index1
-			IsTapExecuted = (m_DummyData.Measures(IndexMeasure).Evaluation.execution = EXECUTION_.EXEC)
+			IsTapExecuted = (m_DummyData.Measures(IndexMeasure).Evaluation.execution = EXECUTION_.EXECUTED_)
 		Catch ex As Exception
 			g_fMain.ManageInternalError(ex)
 		End Try
@@ -207,7 +207,7 @@ Partial Public Class ucPTRatioTap
 		Try
 			Dim i As Integer
 			For i = 0 To CInt(m_DummyData.Measures.GetUpperBound(0))
-				If m_DummyData.Measures(i).Evaluation.execution = EXECUTION_.EXEC Then
+				If m_DummyData.Measures(i).Evaluation.execution = EXECUTION_.EXECUTED_ Then
 					Return True
 				End If
 			Next
@@ -412,7 +412,7 @@ Partial Public Class ucPTRatioTap
 							phaseCellStyle = phaseC_CellStyle
 					End Select
 
-					If .Measures(j).Evaluation.execution = EXECUTION_.EXEC Then
+					If .Measures(j).Evaluation.execution = EXECUTION_.EXECUTED_ Then
 						'--- EXIST EXECUTED MEASURE
 						SetSheetCell(Sheet, currentRow, 4 + phaseIdx, .Measures(j).VPrim, True, esponential)
 						SetSheetCell(Sheet, currentRow, 5 + phaseIdx, .Measures(j).VSec, True, esponential)
@@ -424,13 +424,13 @@ Partial Public Class ucPTRatioTap
 						' use the exponential format.
 						SetSheetCell(Sheet, currentRow, 10 + phaseIdx, .Measures(j).Err100, True, phaseCellStyle)
 						Select Case .Measures(j).Evaluation.evaluated
-							Case EVALUATED_.FAILED
+							Case EVALUATED_.OK_
 								SetSheetCell(Sheet, currentRow, 11 + phaseIdx, MDMessages.ReportMessages(816), False, phaseCellStyle)
-							Case EVALUATED_.WARNING
+							Case EVALUATED_.MIDDLE_
 								SetSheetCell(Sheet, currentRow, 11 + phaseIdx, MDMessages.ReportMessages(818), False, phaseCellStyle)
-							Case EVALUATED_.WARNING_OVERRANGE
+							Case EVALUATED_.KO_
 								SetSheetCell(Sheet, currentRow, 11 + phaseIdx, MDMessages.ReportMessages(817), False, phaseCellStyle)
-							Case EVALUATED_.NO
+							Case EVALUATED_.UNDETERMINED_
 								SetSheetCell(Sheet, currentRow, 11 + phaseIdx, String.Empty, False, phaseCellStyle)
 						End Select
 					Else

@@ -71,11 +71,11 @@ Partial Public Class ucPTShortZ
                     lDataRow("colMNumber") = .number
 
                     ' EXECUTION
-                    If .evaluation.execution >= EXECUTION_.EXECUTION_NONE And .evaluation.execution < Me.imgExecuted.Images.Count Then
+                    If .evaluation.execution >= EXECUTION_.NOT_EXECUTED_ And .evaluation.execution < Me.imgExecuted.Images.Count Then
                         iImage = .evaluation.execution
 
                     Else
-                        iImage = EXECUTION_.EXECUTION_NONE
+                        iImage = EXECUTION_.NOT_EXECUTED_
                     End If
                     lDataRow("colMExecution") = New Bitmap(Me.imgExecuted.Images(iImage))
 
@@ -88,7 +88,7 @@ Partial Public Class ucPTShortZ
 
 
                     'If evaluated
-                    If .evaluation.execution = EXECUTION_.EXECUTION_GOOD Or .evaluation.execution = EXECUTION_.EXECUTION_DISCARDED Then
+                    If .evaluation.execution = EXECUTION_.EXECUTED_ Or .evaluation.execution = EXECUTION_.EXECUTING_ Then
 
 
                         ' VOLTAGEMEASURED
@@ -257,16 +257,16 @@ ExitSub:
         If CalcMeasures IsNot Nothing Then
             For i = CalcMeasures.GetLowerBound(0) To CalcMeasures.GetUpperBound(0)
                 With CalcMeasures(i)
-                    If .evaluation.execution = EXECUTION_.EXECUTION_GOOD Then 'okey
+                    If .evaluation.execution = EXECUTION_.EXECUTED_ Then 'okey
 
                         lDataRow = lDataTable.NewRow()
 
                         lDataRow("colCMNumber") = .number
 
-                        If .evaluation.execution >= EXECUTION_.EXECUTION_NONE And .evaluation.execution < Me.imgExecuted.Images.Count Then
+                        If .evaluation.execution >= EXECUTION_.NOT_EXECUTED_ And .evaluation.execution < Me.imgExecuted.Images.Count Then
                             iImage = .evaluation.execution
                         Else
-                            iImage = EXECUTION_.EXECUTION_NONE
+                            iImage = EXECUTION_.NOT_EXECUTED_
                         End If
 
                         lDataRow("colCMZk100") = Utilities.FormatValue(.Zk100, " ", 3, True)

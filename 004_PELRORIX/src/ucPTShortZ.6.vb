@@ -218,7 +218,7 @@ Partial Public Class ucPTShortZ
 
             Dim i As Int32 = GetMeasureIndex(Meastype, griMeasures.CurrentRow.Index)
             If i >= 0 AndAlso i <= UBound(m_DummyData.Measures) Then
-                If m_DummyData.Measures(i).evaluation.execution <> structures.EXECUTION_.IN_SPEC_OR_OUT_OF_SPEC Then Return
+                If m_DummyData.Measures(i).evaluation.execution <> structures.EXECUTION_.EXECUTED_ Then Return
                 Dim fEval As New FrmEvaluation
                 fEval.Evaluation = m_DummyData.Measures(i).evaluation
                 If fEval.ShowDialog() = DialogResult.OK Then

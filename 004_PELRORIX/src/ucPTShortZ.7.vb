@@ -327,10 +327,10 @@ ExitManage:
                 'Selezione della pagina corretta della griglia dei parametri calcolati
                 CalcMeasureRow = 0
                 If m_DummyData.CalcMeasures IsNot Nothing Then
-                    ' Each SELECTED row overwrites the scroll position, so the grid ends on the
+                    ' Each EXECUTED_ row overwrites the scroll position, so the grid ends on the
                     ' last selected calculated measure.
                     For Each CalcMeasure As structures.struct_shortzcalcmeasures In m_DummyData.CalcMeasures
-                        If CalcMeasure.evaluation.execution = structures.EXECUTION_.SELECTED Then
+                        If CalcMeasure.evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                             griCalcmeasures.FirstDisplayedScrollingRowIndex = CalcMeasureRow
                         End If
                         CalcMeasureRow = CalcMeasureRow + 1
@@ -361,7 +361,7 @@ ExitManage:
             Dim index As Integer = g_fMain.TCPProtocol.Device.Index1
             ' An Index1 outside Measures throws. The error is reported, and the function then
             ' returns False.
-            Return m_DummyData.Measures(index).evaluation.execution = structures.EXECUTION_.DONE
+            Return m_DummyData.Measures(index).evaluation.execution = structures.EXECUTION_.EXECUTED_
         Catch ex As Exception
             g_fMain.ManageInternalError(ex)
         End Try
@@ -373,7 +373,7 @@ ExitManage:
             If m_DummyData.Measures Is Nothing Then Exit Function
 
             For index = 0 To m_DummyData.Measures.GetUpperBound(0)
-                If m_DummyData.Measures(index).evaluation.execution = structures.EXECUTION_.DONE Then
+                If m_DummyData.Measures(index).evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                     Return True
                 End If
             Next

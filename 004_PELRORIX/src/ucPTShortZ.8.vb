@@ -46,7 +46,7 @@ Partial Public Class ucPTShortZ
         ' type, the later one in the array overwrites the earlier.
         For i = 0 To m_DummyData.Measures.Length() - 1
 
-            If m_DummyData.Measures(i).evaluation.execution = EXECUTION_.EXECUTION_COMPLETED_OK _
+            If m_DummyData.Measures(i).evaluation.execution = EXECUTION_.EXECUTED_ _
             And m_DummyData.Measures(i).frequency = m_DummyData.NominalFrequency Then
 
                 With m_DummyData.Measures(i)
@@ -220,7 +220,7 @@ Partial Public Class ucPTShortZ
 
 
 
-            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_COMPLETED_OK
+            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_
 
 
         Else
@@ -272,7 +272,7 @@ Partial Public Class ucPTShortZ
             End If
 
 
-            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_COMPLETED_OK
+            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_
 
 
         Else
@@ -322,7 +322,7 @@ Partial Public Class ucPTShortZ
             End If
 
 
-            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_COMPLETED_OK
+            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_
 
 
         Else
@@ -381,7 +381,7 @@ Partial Public Class ucPTShortZ
                 m_DummyData.CalcMeasures(x).DevXk100 = 100 * (m_DummyData.CalcMeasures(x).Xk100 - m_DummyData.CalcMeasures(x).XkNom100) / m_DummyData.CalcMeasures(x).XkNom100
             End If
 
-            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_COMPLETED_OK
+            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_
 
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_B_)
 
@@ -420,7 +420,7 @@ Partial Public Class ucPTShortZ
             End If
 
 
-            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_COMPLETED_OK
+            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_
 
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_C_)
 
@@ -458,7 +458,7 @@ Partial Public Class ucPTShortZ
                 m_DummyData.CalcMeasures(x).DevXk100 = 100 * (m_DummyData.CalcMeasures(x).Xk100 - m_DummyData.CalcMeasures(x).XkNom100) / m_DummyData.CalcMeasures(x).XkNom100
             End If
 
-            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_COMPLETED_OK
+            m_DummyData.CalcMeasures(x).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_
         Else
             ' Three-phase results are all or nothing: a missing phase removes all three records.
             Call Me.CheckAndDeleteCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_A_)
@@ -499,9 +499,9 @@ Partial Public Class ucPTShortZ
 
                 CheckAndCreateCalcMeasure = m_DummyData.CalcMeasures.Length() - 1
 
-                ' Only a newly created entry is reset to NOT_EVALUATED. A reused entry keeps its
+                ' Only a newly created entry is reset to UNDETERMINED_. A reused entry keeps its
                 ' evaluation state.
-                m_DummyData.CalcMeasures(CheckAndCreateCalcMeasure).evaluation.evaluated = STSPrint.structures.EVALUATED_.NOT_EVALUATED
+                m_DummyData.CalcMeasures(CheckAndCreateCalcMeasure).evaluation.evaluated = STSPrint.structures.EVALUATED_.UNDETERMINED_
             End If
 
 
@@ -511,7 +511,7 @@ Partial Public Class ucPTShortZ
 
             CheckAndCreateCalcMeasure = 0
 
-            m_DummyData.CalcMeasures(CheckAndCreateCalcMeasure).evaluation.evaluated = STSPrint.structures.EVALUATED_.NOT_EVALUATED
+            m_DummyData.CalcMeasures(CheckAndCreateCalcMeasure).evaluation.evaluated = STSPrint.structures.EVALUATED_.UNDETERMINED_
 
         End If
 
@@ -571,8 +571,8 @@ Partial Public Class ucPTShortZ
 
         ' Partial executions are calculated here too, but CalculateShortCircuitZ later uses only
         ' those completed OK.
-        If (m_DummyData.Measures(m_DummyData.MeasureIndex).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_COMPLETED_OK _
-            Or m_DummyData.Measures(m_DummyData.MeasureIndex).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTION_PARTIAL) Then
+        If (m_DummyData.Measures(m_DummyData.MeasureIndex).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ _
+            Or m_DummyData.Measures(m_DummyData.MeasureIndex).evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTING_) Then
 
             ' A zero current gives Infinity or NaN here, and it spreads to every value below.
             m_DummyData.Measures(m_DummyData.MeasureIndex).ZkMeas = (m_DummyData.Measures(m_DummyData.MeasureIndex).voltagemeas / m_DummyData.Measures(m_DummyData.MeasureIndex).currentmeas)

@@ -913,11 +913,11 @@ GestError:
 
             'Si no puede ser editado, no se activa al actualizar los datos
 
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then enable = False
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then enable = False
 
             ' Clear and Evaluate are shown only for executed results, overriding the visibility
             ' set by CheckLicense.
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
             Else
@@ -1009,7 +1009,7 @@ GestError:
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
 
             'Check Result Evaluation
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
 
                 FillControlValues()
 
@@ -1050,7 +1050,7 @@ GestError:
             FillControlValues()
 
             ' Only executed results are persisted.
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then Save()
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then Save()
 
         Catch ex As Exception
             g_fMain.ManageInternalError(ex)

@@ -239,7 +239,7 @@ gest_fine:
 
 					' Measured values and the evaluation image appear only for executed or failed
 					' rows. Every other row shows empty cells and evaluation image 0.
-					If (.Evaluate.execution = structures.EXECUTION_.EXECUTED) Or (.Evaluate.execution = structures.EXECUTION_.FAILED) Then
+					If (.Evaluate.execution = structures.EXECUTION_.EXECUTED_) Or (.Evaluate.execution = structures.EXECUTION_.EXECUTING_) Then
 						row("colMeasIDC") = FormatValue(.IDC, " ", 3, True)
 						row("colMeasVDC") = FormatValue(.VDC, " ", 3, True)
 						row("colMeasTime") = FormatValue(.Time, "", 1, True)

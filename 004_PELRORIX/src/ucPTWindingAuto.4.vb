@@ -165,7 +165,7 @@ GestError:
                             ' CreateNewOrdinalKey makes sure the question is asked at most once,
                             ' even when several measures are evaluated. Answering No returns False
                             ' before any data is touched.
-                            If m_MyData.PT_WindingAuto(b).Measures(Measures).Evaluate.execution = structures.EXECUTION_.Selected AndAlso CreateNewOrdinalKey = False Then
+                            If m_MyData.PT_WindingAuto(b).Measures(Measures).Evaluate.execution = structures.EXECUTION_.EXECUTED_ AndAlso CreateNewOrdinalKey = False Then
                                 Dim objDecode As New DecodeErrorMessage
                                 If MessageBox.Show(objDecode.HandleProgramMessage(9), "PADS", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                                     Return False
@@ -276,7 +276,7 @@ GestError:
             If i > m_DummyData.Measures.GetUpperBound(0) Then
                 Return -1
 
-            ElseIf m_DummyData.Measures(i).Evaluate.execution = structures.EXECUTION_.Selected Then
+            ElseIf m_DummyData.Measures(i).Evaluate.execution = structures.EXECUTION_.EXECUTED_ Then
                 Return i
 
             Else

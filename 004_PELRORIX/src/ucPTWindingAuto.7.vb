@@ -54,7 +54,7 @@ Partial Public Class ucPTWindingAuto
             Dim phase = m_DummyData.Measures(n).Phase
 
             ' Only skipped measures take the nominal value; measured ones keep their own Rnom.
-            If m_DummyData.Measures(n).Evaluate.execution = EXECUTION_.SKIP Or m_DummyData.Measures(n).Evaluate.execution = EXECUTION_.SKIPPED_MANUALLY Then
+            If m_DummyData.Measures(n).Evaluate.execution = EXECUTION_.NOT_EXECUTED_ Or m_DummyData.Measures(n).Evaluate.execution = EXECUTION_.UNDETERMINED_ Then
                 m_DummyData.Measures(n).Rnom = NomResistance
             End If
 

@@ -387,7 +387,7 @@ l_exit:
         SetTextBoxValue(txtResMeasuredRes, Item.ResMeasuredRes, "Ω", True)
         SetTextBoxValue(txtResMeasuredRes100, Item.ResMeasuredRes100, "%", True)
 
-        If Item.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_IS Then
+        If Item.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
             btnClear.Visible = True
             btnEvaluate.Visible = True
         Else
@@ -743,7 +743,7 @@ l_exit:
         ' not executed leaves the screen as it was.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
 
-            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_IS Then
+            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                 FillControlValues()
 
                 If PlanTest.OrdinalKey.Length = 0 Then
@@ -767,7 +767,7 @@ l_exit:
         Try
             chkAuto.Enabled = enable
 
-            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_IS Then
+            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                 enable = False
             End If
 
@@ -779,7 +779,7 @@ l_exit:
             gboMeasures.Enabled = enable
             gboExternalV.Enabled = enable
 
-            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_IS Then
+            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
             Else

@@ -126,7 +126,7 @@ exit_:
         End If
 
         ' A test with no execution gets no data rows, but row is still advanced below.
-        If m_DummyData.Tests(testIdx).Evaluation.execution <> STSPrint.structures.EXECUTION_.NONE Then
+        If m_DummyData.Tests(testIdx).Evaluation.execution <> STSPrint.structures.EXECUTION_.NOT_EXECUTED_ Then
             Dim k As Integer = 0
             ' The loop bounds come from the array itself. An empty array writes no rows.
             For k = m_DummyData.Tests(testIdx).TestDetails.GetLowerBound(0) To m_DummyData.Tests(testIdx).TestDetails.GetUpperBound(0)

@@ -354,9 +354,9 @@ ErrorHandler:
 
             Dim auto As Integer = griTests.CurrentRow.Index
             Dim Sel As Integer = griTestsDetails.CurrentRow.Index
-            ' A detail whose execution equals ESTADO_DE_SOLO_LECTURA_EVALUADO_COMO_JUSTICIABLE is
+            ' A detail whose execution equals EXECUTED_ is
             ' never removed.
-            If m_DummyData.Tests(auto).TestDetails(Sel).Evaluation.execution = MDConstantsSTSPRO.Execution.ESTADO_DE_SOLO_LECTURA_EVALUADO_COMO_JUSTICIABLE Then Exit Sub
+            If m_DummyData.Tests(auto).TestDetails(Sel).Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then Exit Sub
             ' One slot fewer than the detail rows. The kept steps are copied in order and
             ' renumbered from 1.
             Dim DetailsHelper(griTestsDetails.Rows.Count - 2) As STSPrint.structures.struct_TDTestsAutoDetails
@@ -476,8 +476,8 @@ ErrorHandler:
 
             auto = Me.griTests.CurrentRow.Index
             ' The evaluation dialog opens only for tests whose execution equals
-            ' ESTADO_DE_SOLO_LECTURA_EVALUADO_COMO_JUSTICIABLE; any other state leaves silently.
-            If m_DummyData.Tests(auto).Evaluation.execution <> MDConstantsSTSPRO.Execution.ESTADO_DE_SOLO_LECTURA_EVALUADO_COMO_JUSTICIABLE Then
+            ' EXECUTED_; any other state leaves silently.
+            If m_DummyData.Tests(auto).Evaluation.execution <> structures.EXECUTION_.EXECUTED_ Then
                 Exit Sub
             End If
             Dim fEval As New FrmEvaluation
@@ -517,8 +517,8 @@ ErrorHandler:
             auto = Me.griTests.CurrentRow.Index
             Index = Me.griTestsDetails.CurrentRow.Index
             ' Same rule as for tests: only details in the
-            ' ESTADO_DE_SOLO_LECTURA_EVALUADO_COMO_JUSTICIABLE state can be evaluated.
-            If m_DummyData.Tests(auto).TestDetails(Index).Evaluation.execution <> MDConstantsSTSPRO.Execution.ESTADO_DE_SOLO_LECTURA_EVALUADO_COMO_JUSTICIABLE Then
+            ' EXECUTED_ state can be evaluated.
+            If m_DummyData.Tests(auto).TestDetails(Index).Evaluation.execution <> structures.EXECUTION_.EXECUTED_ Then
                 Exit Sub
             End If
             Dim fEval As New FrmEvaluation

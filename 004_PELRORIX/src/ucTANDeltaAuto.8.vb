@@ -149,7 +149,7 @@ Partial Public Class ucTANDeltaAuto
             If (g_fMain.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE) Then
 
                 ' The selected grid rows are passed along and come back as Device.Index1 and
-                ' Index2. The callback uses them to reselect rows when nothing is found EXECUTING.
+                ' Index2. The callback uses them to reselect rows when nothing is found EXECUTING_.
                 g_fMain.TCPProtocol.StartTestWithIndex(temp, m_DummyData.OrdinalKey, Me.PlanTest.testtype, New MDGlobal.DelegateEventDeviceValues(AddressOf DeviceValuesCallback), griTests.CurrentRow.Index, griTestsDetails.CurrentRow.Index)
                 btnStart.Enabled = False
             End If
@@ -219,7 +219,7 @@ Partial Public Class ucTANDeltaAuto
                             ' defined yet. m_IsLoaded is set here because this early exit skips
                             ' the final assignment.
                             If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-                                If m_DummyData.Tests(iCons).Evaluation.execution = structures.EXECUTION_.EXECUTED Then
+                                If m_DummyData.Tests(iCons).Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                                     FillControlValues()
                                     If Not CheckTDTestTypeIsDefined(m_LastSelectedTestType) Then btnAddTap_Click(Nothing, Nothing) Else Save()
                                     m_IsLoaded = True
@@ -235,13 +235,13 @@ Partial Public Class ucTANDeltaAuto
                     Dim row As Integer = -1
                     Dim Column As Integer = -1
                     Dim find As Boolean = False
-                    ' If no detail is EXECUTING, both loops run to the end, so row ends one past
+                    ' If no detail is EXECUTING_, both loops run to the end, so row ends one past
                     ' the last test. With 3 tests, row is 3 and the check below fails, so the
                     ' instrument's own Index1 is used instead.
                     For row = 0 To m_DummyData.Tests.Length - 1 Step 1
                         find = False
                         For Column = 0 To m_DummyData.Tests(row).TestDetails.Length - 1 Step 1
-                            If (m_DummyData.Tests(row).TestDetails(Column).Evaluation.execution = structures.EXECUTION_.EXECUTING) Then
+                            If (m_DummyData.Tests(row).TestDetails(Column).Evaluation.execution = structures.EXECUTION_.EXECUTING_) Then
                                 find = True
                                 Exit For
                             End If
@@ -258,7 +258,7 @@ Partial Public Class ucTANDeltaAuto
                         griTests.CurrentCell = griTests(0, g_fMain.TCPProtocol.Device.Index1)
                     End If
                     ' Column comes from the last row searched. It is only a valid detail index
-                    ' when an EXECUTING detail was found; otherwise the fallback is Device.Index2.
+                    ' when an EXECUTING_ detail was found; otherwise the fallback is Device.Index2.
                     If (Column >= 0 AndAlso Column < griTestsDetails.RowCount) Then
                         griTestsDetails.FirstDisplayedScrollingRowIndex = Column
                         griTestsDetails.CurrentCell = griTestsDetails(0, Column)

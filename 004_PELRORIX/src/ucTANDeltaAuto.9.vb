@@ -133,7 +133,7 @@ Partial Public Class ucTANDeltaAuto
             SetSheetCell(sheet, row, 4, m_DummyData.Tests(testIdx).k, True, headerData)
             ' For a test not done, only columns 0 to 4 are filled, but row still advances once per
             ' detail.
-            If m_DummyData.Tests(testIdx).Evaluation.execution <> structures.EXECUTION_.NOT_DONE Then
+            If m_DummyData.Tests(testIdx).Evaluation.execution <> structures.EXECUTION_.NOT_EXECUTED_ Then
                 SetSheetCell(sheet, row, 5, m_DummyData.Tests(testIdx).Frequency, True, detailData)
                 ' "#.0" keeps one decimal and drops a leading zero, so 0.46 is written as ".5",
                 ' which still parses as 0.5.

@@ -628,8 +628,8 @@ case_TYPE:
 
             ' An executed test keeps its inputs locked whatever the caller asked. chkAuto has
             ' already taken the requested value above.
-            If Me.m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED Then enable = False
-            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED Then
+            If Me.m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then enable = False
+            If m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
                 ' The measured current is editable only after execution, and only for a manual
@@ -726,7 +726,7 @@ case_TYPE:
         ' On a HighLight response an executed test is stored. It is added to the plan if it is not
         ' there yet, otherwise saved. Unexecuted HighLight data is not shown.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If Me.m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED Then
+            If Me.m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then
                 FillControlValues()
                 If Me.PlanTest.OrdinalKey.Length = 0 Then
                     BtnAddTap_Click(Nothing, Nothing)
@@ -750,7 +750,7 @@ case_TYPE:
 
             FillControlValues()
             ' Only an executed test is written back.
-            If Me.m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED Then Save()
+            If Me.m_DummyData.Evaluation.execution = STSPrint.structures.EXECUTION_.EXECUTED_ Then Save()
         Catch ex As Exception
             MDGlobal.g_fMain.ManageInternalError(ex)
         End Try

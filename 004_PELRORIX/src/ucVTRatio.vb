@@ -796,7 +796,7 @@ Exit_Proc:
         ' On HighLight, the screen is refilled and stored only for an executed test. It is added
         ' to the plan if absent, otherwise saved. Other responses just refill the screen.
         If (responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight) Then
-            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 FillControlValues()
                 If PlanTest.OrdinalKey.Length = 0 Then
                     BtnAddTap_Click(Nothing, Nothing)
@@ -817,7 +817,7 @@ Exit_Proc:
 
             ' An executed test locks the body. Only the secondary voltage may be edited, and only
             ' when manual reading is checked.
-            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 enable = False
                 txtMeasVSecondary.Enabled = chkMeasIManualInput.Checked
             Else
@@ -839,7 +839,7 @@ Exit_Proc:
 
             gboResults.Enabled = enable
 
-            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
             Else

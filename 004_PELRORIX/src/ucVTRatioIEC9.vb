@@ -764,7 +764,7 @@ Gest_Error:
         ' execution state leaves the controls untouched.
         If responceGetMeasure = ResponseValueGetMeasure.HighLight Then
             'Se i valori sono da spuntare, al primo giro salva addTap
-            If m_DummyData.Evaluation.execution = EXECUTION_.CHECKED_EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 FillControlValues()
                 If PlanTest.OrdinalKey.Length = 0 Then
                     BtnAddTap_Click(Nothing, Nothing)
@@ -783,7 +783,7 @@ Gest_Error:
         Try
             ' An executed test locks the body whatever enable says. txtMeasVSecondary is only ever
             ' disabled here.
-            If m_DummyData.Evaluation.execution = EXECUTION_.CHECKED_EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 enable = False
             Else
                 txtMeasVSecondary.Enabled = False
@@ -802,7 +802,7 @@ Gest_Error:
             gboResults.Enabled = enable
 
             ' Clear and Evaluate are shown only for an executed test.
-            If m_DummyData.Evaluation.execution = EXECUTION_.CHECKED_EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
             Else

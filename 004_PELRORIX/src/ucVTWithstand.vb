@@ -633,12 +633,12 @@ EndSub:
 
             ' An executed test keeps the body locked whatever the caller asks. chkAuto is set
             ' before this override, so it still follows the argument.
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 enable = False
             End If
 
             ' Clear and Evaluate are offered only for an executed test.
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
 
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
@@ -711,7 +711,7 @@ EndSub:
         ' refreshes the screen.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
 
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 FillControlValues()
                 If PlanTest.OrdinalKey.Length = 0 Then
                     BtnAddTap_Click(Nothing, Nothing)
