@@ -736,7 +736,7 @@ Partial Public Class FrmMain
                             ReDim Preserve result_db.CT_TestPlan(nItems)
                             result_db.CT_TestPlan(nItems).rowid = nItems
                             result_db.CT_TestPlan(nItems).OrdinalKey = mstyleMap
-                            result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CT_POLARITY
+                            result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CT_POLARITY_BY_IMPULSES
                         End If
                     Next i
                     ' Updates the previous index value
@@ -868,7 +868,7 @@ Partial Public Class FrmMain
                             ReDim Preserve result_db.CT_TestPlan(nItems)
                             result_db.CT_TestPlan(nItems).rowid = nItems
                             result_db.CT_TestPlan(nItems).OrdinalKey = mstyleMap
-                            result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.MANUAL_MEASURES
+                            result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CT_MANUAL_MEASURE
                         End If
                     Next i
                     'update the previous index value
@@ -890,7 +890,7 @@ Partial Public Class FrmMain
                         result_db.CT_TAN_DELTAAUTO(i).OrdinalKey = iPrevIndex + i
                     Next
                     result_db.CT_TestPlan(nItems).OrdinalKey = mstyleMap
-                    result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CT_TANDELTA
+                    result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CT_TANGENT_DELTAAUTO
 
                     'update previous index
                     iPrevIndex = iPrevIndex + NrRes
@@ -964,7 +964,7 @@ Partial Public Class FrmMain
                                 ReDim Preserve result_db.VT_TestPlan(nItems)
                                 result_db.VT_TestPlan(nItems).rowid = nItems
                                 result_db.VT_TestPlan(nItems).OrdinalKey = mstyleMap
-                                result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_MANUAL_MEASURES
+                                result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_MANUAL_MEASURE
                             End If
                         Next i
                         'update the previous index value
@@ -1223,7 +1223,7 @@ Partial Public Class FrmMain
                                 ReDim Preserve result_db.VT_TestPlan(nItems)
                                 result_db.VT_TestPlan(nItems).rowid = nItems
                                 result_db.VT_TestPlan(nItems).OrdinalKey = mstyleMap
-                                result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_POLARITY
+                                result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_POLARITY_BY_IMPULSES
                             End If
                         Next i
                         ' Updates the previous index value
@@ -1243,7 +1243,7 @@ Partial Public Class FrmMain
                             result_db.VT_TAN_DELTAAUTO(i).OrdinalKey = iPrevIndex + i
                         Next
                         result_db.VT_TestPlan(nItems).OrdinalKey = mstyleMap
-                        result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_TANDELTA
+                        result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_TANGENT_DELTAAUTO
                         'update previous index
                         iPrevIndex = iPrevIndex + NrRes
                     End If
@@ -1465,7 +1465,7 @@ Partial Public Class FrmMain
                         result_db.PT_TAN_DELTAAUTO(i).OrdinalKey = iPrevIndex + i
                     Next
                     result_db.PT_TestPlan(nItems).OrdinalKey = mstyleMap
-                    result_db.PT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.PT_TANDELTA
+                    result_db.PT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.PT_TANGENT_DELTAAUTO
                     'update previous index
                     iPrevIndex = iPrevIndex + NrRes
                 End If
@@ -1527,7 +1527,7 @@ Partial Public Class FrmMain
                     Next i
 
                     result_db.CB_TestPlan(nItems).OrdinalKey = mstyleMap
-                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_MANUAL_MEASURES
+                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_MANUAL_MEASURE
 
                     ' c) Adds Demo Data
                     For i = 0 To NrRes - 1
@@ -1607,7 +1607,7 @@ Partial Public Class FrmMain
                         mstyleMap(i) = iPrevIndex + i
                     Next i
                     result_db.CB_TestPlan(nItems).OrdinalKey = mstyleMap
-                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_DYNAMIC_RESISTANCE
+                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_RESISTANCE
 
                     ' c) Adds Demo Data
                     For i = 0 To NrRes - 1
@@ -1661,7 +1661,7 @@ Partial Public Class FrmMain
                         result_db.CB_TAN_DELTAAUTO(i).OrdinalKey = iPrevIndex + i
                     Next
                     result_db.CB_TestPlan(nItems).OrdinalKey = mstyleMap
-                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_TANDELTA
+                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_TANGENT_DELTAAUTO
                     'update previous index
                     iPrevIndex = iPrevIndex + NrRes
                 End If

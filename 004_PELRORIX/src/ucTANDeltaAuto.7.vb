@@ -12,11 +12,11 @@ Partial Public Class ucTANDeltaAuto
         tmpOldData = CType(m_DummyData.Clone, STSPrint.structures.struct_TANDELTAAUTO)
 
         If m_MyData.REACTOR_TAN_DELTAAUTO IsNot Nothing Then
-            ' PlanTest reports a TANDELTA testtype for the reactor and generic result types, so
+            ' PlanTest reports a TANGENT_DELTAAUTO testtype for the reactor and generic result types, so
             ' this branch is used only there. If several entries match the last selected test
             ' type, the last one wins. If none match, tmpForDefault stays False and defaults are
             ' used.
-            If PlanTest.testtype = STSPrint.structures.MODULE_ID.TANDELTA And m_MyData.REACTOR_TAN_DELTAAUTO.Length > 0 Then
+            If PlanTest.testtype = STSPrint.structures.MODULE_ID.TANGENT_DELTAAUTO And m_MyData.REACTOR_TAN_DELTAAUTO.Length > 0 Then
                 tmpForDefault = False
                 For I As Integer = m_MyData.REACTOR_TAN_DELTAAUTO.GetLowerBound(0) To m_MyData.REACTOR_TAN_DELTAAUTO.GetUpperBound(0)
                     If m_LastSelectedTestType = m_MyData.REACTOR_TAN_DELTAAUTO(I).TDTestType Then
@@ -27,7 +27,7 @@ Partial Public Class ucTANDeltaAuto
             End If
         ElseIf m_MyData.TAN_DELTAAUTO IsNot Nothing Then
             ' The generic list always takes its first entry, whatever the selected test type is.
-            If PlanTest.testtype = STSPrint.structures.MODULE_ID.TANDELTA And m_MyData.TAN_DELTAAUTO.Length > 0 Then
+            If PlanTest.testtype = STSPrint.structures.MODULE_ID.TANGENT_DELTAAUTO And m_MyData.TAN_DELTAAUTO.Length > 0 Then
                 m_DummyData = m_MyData.TAN_DELTAAUTO(0)
                 tmpForDefault = True
             Else
@@ -281,7 +281,7 @@ Partial Public Class ucTANDeltaAuto
         ' While a test runs, control values still reach m_DummyData but are not written into
         ' m_MyData.
         If Not IsRunningTest Then
-            If PlanTest.testtype = STSPrint.structures.MODULE_ID.TANDELTA Then
+            If PlanTest.testtype = STSPrint.structures.MODULE_ID.TANGENT_DELTAAUTO Then
                 m_MyData.SaveTanDeltaGeneric(m_DummyData)
             Else
                 m_MyData.SaveTanDelta(PlanTest.testtype, m_DummyData)
@@ -419,8 +419,8 @@ P_ERR:
                     Case MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER : Return m_MyData.PT_TestPlan(m_TestPlanIndex)
                     ' TANDELTA and REACTOR get a new plan with only testtype set. Its OrdinalKey
                     ' is not set, so CheckTap disables both buttons for them.
-                    Case MD_STSPRO.RESULT_TYPE.TANDELTA : Return New STSPrint.structures.struct_Testplan With {.testtype = STSPrint.structures.MODULE_ID.TANDELTA}
-                    Case MD_STSPRO.RESULT_TYPE.REACTOR : Return New STSPrint.structures.struct_Testplan With {.testtype = STSPrint.structures.MODULE_ID.TANDELTA}
+                    Case MD_STSPRO.RESULT_TYPE.TANDELTA : Return New STSPrint.structures.struct_Testplan With {.testtype = STSPrint.structures.MODULE_ID.TANGENT_DELTAAUTO}
+                    Case MD_STSPRO.RESULT_TYPE.REACTOR : Return New STSPrint.structures.struct_Testplan With {.testtype = STSPrint.structures.MODULE_ID.TANGENT_DELTAAUTO}
                     Case Else : Return Nothing
                 End Select
             Catch ex As Exception

@@ -44,7 +44,7 @@ Public Class ucVTRatio
             Try
                 ' PT_Electronic must be set before ResetDummyData, because ResetDummyData reads it
                 ' to choose RatioType.
-                If m_MyData.VT_TestPlan(m_TestPlanIndex).testtype = structures.MODULE_ID.VT_RATIO_ELECTRONIC Then
+                If m_MyData.VT_TestPlan(m_TestPlanIndex).testtype = structures.MODULE_ID.VT_RATIO_ELECTRONICS Then
                     PT_Electronic = True
                     lblHeader.Text = MDGlobal.g_fMain.Translations.GetString("ucVTRatio.lblHeader.Text1", "")
                 Else
@@ -282,7 +282,7 @@ Exit_Proc:
         ' picture and any other index the 3V one. An unknown type leaves only ".jpg".
         Select Case m_MyData.VT_TestPlan(m_TestPlanIndex).testtype
 
-            Case structures.MODULE_ID.VT_RATIO_ELECTRONIC
+            Case structures.MODULE_ID.VT_RATIO_ELECTRONICS
                 Query = "VT - Ratio Electronic"
 
             Case structures.MODULE_ID.VT_RATIO
