@@ -568,7 +568,7 @@ Partial Public Class FrmMain
                             .MeasVoltageDC = 73.15
 
                             .TempCompensation = True
-                            .Material = PT_MATERIAL_.COPPER
+                            .Material = PT_MATERIAL_.CU_
                             .TempType = TEMP_TYPE.Measure
                             .TempAmbientTemp = 25
                             .TempReferenceTemp = 40

@@ -6,7 +6,6 @@ Imports STSPrint
 Partial Public Class FrmResult
     Inherits System.Windows.Forms.Form
 
-    Public Property m_LastSelectedCtlName As String
 
 #Region "Create UserControlIfNotExist"
 

@@ -15,11 +15,11 @@ Partial Public Class frmTimingShifting
 
     ''' <summary>
     ''' Each marker array holds four point indices into the matching series, in slider order A, B,
-    ''' C1, C2. A Nothing array or any negative entry makes Load recompute all four.
+    ''' C1, C2; each starts with four slots, 0 to 3. A Nothing array or any negative entry makes Load recompute all four.
     ''' </summary>
-    Public Property MarkersPhaseA As Integer()
-    Public Property MarkersPhaseB As Integer()
-    Public Property MarkersPhaseC As Integer()
+    Public Property MarkersPhaseA As Integer() = New Integer(3) {}
+    Public Property MarkersPhaseB As Integer() = New Integer(3) {}
+    Public Property MarkersPhaseC As Integer() = New Integer(3) {}
 
     Private Sub frmTimingShifting_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try

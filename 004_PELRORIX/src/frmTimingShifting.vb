@@ -44,13 +44,6 @@ Partial Public Class frmTimingShifting
     Friend WithEvents btnPlotResetZoom As System.Windows.Forms.Button
 
     ''' <summary>
-    ''' VB array bounds are upper indices, so (3) gives four elements, 0 to 3, one slot for each of
-    ''' the four markers on a phase. The same holds for the B and C arrays.
-    ''' </summary>
-    Private _markersPhaseA(3) As Integer
-    Private _markersPhaseB(3) As Integer
-    Private _markersPhaseC(3) As Integer
-    ''' <summary>
     ''' All four colours have alpha 255, so they are fully opaque. The first is written in hex:
     ''' &amp;HFF, &amp;HED, &amp;H1C, &amp;H24 are 255, 237, 28, 36 in decimal.
     ''' </summary>

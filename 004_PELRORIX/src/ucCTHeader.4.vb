@@ -101,7 +101,6 @@ Fine:
 
         Dim fs As StreamReader = New StreamReader(strFilePath)
 
-        Try
             StrAppo = fs.ReadLine
             ' A string compared to Nothing is also equal to "", so reading stops at end of file or
             ' at the first empty line.
@@ -129,10 +128,7 @@ Fine:
                 StrAppo = fs.ReadLine
                 SampleIndex += 1
             Loop
-        Finally
             If fs IsNot Nothing Then CType(fs, IDisposable).Dispose()
-
-        End Try
 
         LoadStreams(m_CT_Header.CapturedIEC61850_9)
 

@@ -311,8 +311,8 @@ removeSub:
         rowIndex += 1
         'Create the settings for the second row 
         GetSheetRow(sheet, rowIndex).CreateCell(0).SetCellValue(String.Format("{0} < {1:0.0} {2}", ReportMessages(169), m_DummyData.MaxVoltage, ReportMessages(169)))
-        ' IIf evaluates both Combos entries before it chooses one.
-        GetSheetRow(sheet, rowIndex).CreateCell(2).SetCellValue(String.Format("{0}: {1}", ReportMessages(632), IIf(m_DummyData.Material = PT_MATERIAL_.MAT_STEEL, Combos(85), Combos(86))))
+        ' IIf evaluates both MDMessages.Combos entries before it chooses one.
+        GetSheetRow(sheet, rowIndex).CreateCell(2).SetCellValue(String.Format("{0}: {1}", ReportMessages(632), IIf(m_DummyData.Material = PT_MATERIAL_.ALU_, MDMessages.Combos(85), MDMessages.Combos(86))))
 
         rowIndex += 1
         'Create the settings I_test

@@ -93,7 +93,7 @@ Partial Public Class ucPTWindingAuto
                 nRowIndex += 1
                 nRow = GetSheetRow(sheet, nRowIndex)
                 nRow.CreateCell(0).SetCellValue(String.Format("{0}:", MDMessages.ReportMessages(632).ToString))
-                nRow.CreateCell(1).SetCellValue(IIf(m_DummyData.Material = PT_MATERIAL_.PT_ALUMINIUM, MDMessages.Combos(85), MDMessages.Combos(86)).ToString())
+                nRow.CreateCell(1).SetCellValue(IIf(m_DummyData.Material = PT_MATERIAL_.ALU_, MDMessages.Combos(85), MDMessages.Combos(86)).ToString())
                 nRowIndex += 1
                 Dim sTempUnit As String = IIf(m_DummyData.TempType = TEMP_TYPE.TEMP_FAHRENHEIT, MDMessages.UnitOfMeasures(12), MDMessages.UnitOfMeasures(12))
                 nRow = GetSheetRow(sheet, nRowIndex)
