@@ -26,7 +26,7 @@ Public Class DeviceInfo
     Public Property TestType() As structures.MODULE_ID
 
     'RUN PLAN
-    Public Property PlanType() As MD_PELRORIX.RESULT_TYPE
+    Public Property PlanType() As MD_STSPRO.RESULT_TYPE
     Public Property PlanTypeIndex() As Integer = 0
     Public Property PlanOrdinalKeyIndex() As Integer = -1
 

@@ -137,7 +137,7 @@ Partial Public Class ucCTExcitation
         If isNumber = True Then
             ' Both '.' and ',' become the local decimal separator, so "1.5" and "1,5" parse alike;
             ' the text must hold at most one separator and no digit grouping.
-            Dim valore As Double = CDbl(value.Replace(".", MDGlobalization.NumberDecimalSeparator).Replace(",", MDGlobalization.NumberDecimalSeparator))
+            Dim valore As Double = CDbl(value.Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator).Replace(",", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
             sheetCell.SetCellValue(valore)
         Else
             sheetCell.SetCellValue(value)

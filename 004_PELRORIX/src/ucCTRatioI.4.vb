@@ -455,13 +455,13 @@ Partial Public Class ucCTRatioI
     End Sub
 
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
-        ' An STS350_HV never starts a test from this panel.
-        If g_fMain.instrumentModel = InstrumentModel.STS350_HV = True Then
+        ' A TDX_ never starts a test from this panel.
+        If g_fMain.instrumentModel = CommonEnums.STSMODEL.TDX_ = True Then
             MessageBox.Show(Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
-        ElseIf g_fMain.instrumentModel = InstrumentModel.STS250 = True Then
+        ElseIf g_fMain.instrumentModel = CommonEnums.STSMODEL.EKAM_ = True Then
 
-            ' Only the six 100A/50A ranges may start on an STS250. The same list selects the BUX
+            ' Only the six 100A/50A ranges may start on an EKAM_. The same list selects the BUX
             ' help image, so keep both in step.
             If m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A And
                 m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_10 And

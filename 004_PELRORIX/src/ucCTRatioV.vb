@@ -757,7 +757,7 @@ ERR_HANDLER:
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
         ' For the two instrument models listed here, a message is shown instead of starting a
         ' test.
-        If g_fMain.instrumentModel = STSPrint.ProtocolEnums.InstrumentModel.CPC100_OMICRON_ Or g_fMain.instrumentModel = STSPrint.ProtocolEnums.InstrumentModel.CPC100_EASYHV_ Then
+        If g_fMain.instrumentModel = CommonEnums.STSMODEL.EKAM_ Or g_fMain.instrumentModel = CommonEnums.STSMODEL.TDX_ Then
 
             MessageBox.Show(CStr(MDMessages.Messages(535)), _
                       "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -249,8 +249,8 @@ Partial Public Class ucCTRogowski
     End Sub
 
     Private Sub btnStart_Click(sender As System.Object, e As System.EventArgs) Handles btnStart.Click
-        ' STS750 and STS1000 cannot start this test; message 535 is shown and nothing is sent.
-        If g_fMain.instrumentModel = instrumentModels.STS750 Or g_fMain.instrumentModel = instrumentModels.STS1000 Then
+        ' EKAM_ and TDX_ cannot start this test; message 535 is shown and nothing is sent.
+        If g_fMain.instrumentModel = CommonEnums.STSMODEL.EKAM_ Or g_fMain.instrumentModel = CommonEnums.STSMODEL.TDX_ Then
             MessageBox.Show(MDMessages.Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If

@@ -672,7 +672,7 @@ Ending:
 
     Private Sub btnStart_Click(sender As System.Object, e As System.EventArgs) Handles btnStart.Click
         ' These instrument models show a warning and the test is not started.
-        If g_fMain.instrumentModel = ANALOG_ENCODER.NEW_ANALOG Or g_fMain.instrumentModel = ANALOG_ENCODER.NEW_HS_ANALOG Then
+        If g_fMain.instrumentModel = CommonEnums.STSMODEL.EKAM_ Or g_fMain.instrumentModel = CommonEnums.STSMODEL.TDX_ Then
             MessageBox.Show(MDMessages.Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If

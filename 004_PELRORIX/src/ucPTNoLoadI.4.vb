@@ -146,13 +146,13 @@ Partial Public Class ucPTNoLoadI
     Private Sub BtnStart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnStart.Click
 
         ' On this model, Start is refused unless the output range is TD_12KV_.
-        If g_fMain.instrumentModel = InstrumentModelList.iPPT_A_S1_RRIP_ AndAlso m_DummyData.OutputRange <> CommonEnums.RANGE_OUTPUTS.TD_12KV_ Then
+        If g_fMain.instrumentModel = CommonEnums.STSMODEL.TDX_ AndAlso m_DummyData.OutputRange <> CommonEnums.RANGE_OUTPUTS.TD_12KV_ Then
             MessageBox.Show(Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
 
         ' On this model, Start is always refused with the same message.
-        If g_fMain.instrumentModel = InstrumentModelList.PT_C_W_RRIP_S2_ = True Then
+        If g_fMain.instrumentModel = CommonEnums.STSMODEL.EKAM_ = True Then
             MessageBox.Show(Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If

@@ -137,7 +137,7 @@ EndProc:
             ' Both "." and "," become the configured decimal separator, so "1.5" and "1,5" parse
             ' alike. A value with a thousands separator such as "1,234.5" ends up with two
             ' separators and fails, and an empty value also fails in CDbl.
-            Dim num As Double = CDbl(value.Replace(".", MDGlobalization.NumberDecimalSeparator).Replace(",", MDGlobalization.NumberDecimalSeparator))
+            Dim num As Double = CDbl(value.Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator).Replace(",", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
             mCell.SetCellValue(num)
         Else
             mCell.SetCellValue(value)

@@ -429,8 +429,8 @@ ExitManage:
         End Try
     End Sub
     Private Sub btnStart_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnStart.Click
-        ' Both PVT_2000 models are refused with a warning before any data is saved.
-        If g_fMain.instrumentModel = CommonEnums.INSTRUMENT_NAME.PVT_2000 Or g_fMain.instrumentModel = CommonEnums.INSTRUMENT_NAME.PVT_2000_E Then
+        ' EKAM_ and TDX_ are refused with a warning before any data is saved.
+        If g_fMain.instrumentModel = CommonEnums.STSMODEL.EKAM_ Or g_fMain.instrumentModel = CommonEnums.STSMODEL.TDX_ Then
             MessageBox.Show(CStr(MDMessages.Messages(535)), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If

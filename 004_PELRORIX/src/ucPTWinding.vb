@@ -1060,7 +1060,7 @@ GestError:
 
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
         ' These instrument models get a warning and the test is not started.
-        If g_fMain.instrumentModel = Utilities.MODEL.CPC100 Or g_fMain.instrumentModel = Utilities.MODEL.CPC80 Then
+        If g_fMain.instrumentModel = CommonEnums.STSMODEL.EKAM_ Or g_fMain.instrumentModel = CommonEnums.STSMODEL.TDX_ Then
             MessageBox.Show(Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             StartTest()

@@ -144,7 +144,7 @@ Partial Public Class ucPTWindingAuto
                                 sDirection = MDMessages.ReportMessages(760)
                         End Select
 
-                        Dim sPhase As String = MD_PELRORIX.GetPhaseDesc(m_DummyData.Measures(n).Phase)
+                        Dim sPhase As String = MD_STSPRO.GetPhaseDesc(m_DummyData.Measures(n).Phase)
 
                         'measure in each positions
                         nRow = GetSheetRow(sheet, nRowIndex)

@@ -95,7 +95,7 @@ Partial Public Class ucTANDeltaAuto
             ' "1,5" parse alike. A value with a thousands separator, such as "1,234.5", becomes
             ' "1.234.5" and CDbl throws InvalidCastException. Numeric arguments reach this
             ' parameter already converted to String.
-            Dim doubleVal As Double = CDbl(value.Replace(".", MDGlobalization.NumberDecimalSeparator).Replace(",", MDGlobalization.NumberDecimalSeparator))
+            Dim doubleVal As Double = CDbl(value.Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator).Replace(",", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
             sheetCell.SetCellValue(doubleVal)
         Else
             sheetCell.SetCellValue(value)
