@@ -18,7 +18,7 @@ Partial Public Class ucPTShortZ
     myChartSettings.BackColor = Color.White
     myChartSettings.Borders.color = Color.DarkGray
     myChartSettings.Borders.size = 2
-    myChartSettings.Borders.style = BordStyle.None
+    myChartSettings.Borders.style = BordStyle.SOLID_
     myChartSettings.Borders.visible = True
     myChartSettings.SelectionMargins.bottom = 4
     myChartSettings.SelectionMargins.left = 4
@@ -27,7 +27,7 @@ Partial Public Class ucPTShortZ
     myChartSettings.ChartArea.BackColor = Color.AntiqueWhite
     myChartSettings.ChartArea.Borders.color = Color.Gray
     myChartSettings.ChartArea.Borders.size = 1
-    myChartSettings.ChartArea.Borders.style = BordStyle.None
+    myChartSettings.ChartArea.Borders.style = BordStyle.SOLID_
     myChartSettings.ChartArea.Borders.visible = True
     myChartSettings.ChartArea.BottomCursor.visible = False
     myChartSettings.ChartArea.HorizontalGrid.color = Color.LightGray
@@ -46,7 +46,7 @@ Partial Public Class ucPTShortZ
     myChartSettings.ChartArea.Markers.color = Color.LightSkyBlue
     myChartSettings.ChartArea.Markers.bordercolor = Color.Blue
     myChartSettings.ChartArea.Markers.bordersize = 1
-    myChartSettings.ChartArea.Markers.shape = enum_markershape.triangle
+    myChartSettings.ChartArea.Markers.shape = enum_markershape.CIRCLE_
     myChartSettings.ChartArea.Markers.size = 5
     myChartSettings.ChartArea.Markers.visible = True
     myChartSettings.ChartArea.Markers.useseriecolor = True
@@ -134,9 +134,9 @@ Partial Public Class ucPTShortZ
     myChartSettings.Legend.border.visible = True
     myChartSettings.Legend.border.color = Color.Black
     myChartSettings.Legend.border.size = 1
-    myChartSettings.Legend.border.style = BordStyle.None
+    myChartSettings.Legend.border.style = BordStyle.SOLID_
     myChartSettings.Legend.font = New Font("Tahoma", 10, FontStyle.Regular)
-    myChartSettings.Legend.position = enum_legendposition.bottom
+    myChartSettings.Legend.position = enum_legendposition.RIGHT_
     myChartSettings.Legend.size = 40
     myChartSettings.SelectionMode = False
     ' The chart gets nothing until this assignment, so every setting must be made above it.
