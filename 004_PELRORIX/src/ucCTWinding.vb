@@ -936,7 +936,7 @@ ExitProcedure:
     Private Sub btnStart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStart.Click
         ' For instrumentModel 5 or 6 the test is not started and a warning is shown instead.
         If MDGlobal.g_fMain.instrumentModel = 5 Or MDGlobal.g_fMain.instrumentModel = 6 Then
-            MessageBox.Show(PELRORIX.MDMessages.Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(MDMessages.Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             StartTest()
         End If

@@ -52,17 +52,17 @@ Partial Public Class ucTANDeltaAuto
             ' any result type not listed falls back to CUSTOM_.
             Select Case resType
                 Case MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER
-                    m_LastSelectedTestType = PELRORIX.structures.TDTESTTYPE.VT_
+                    m_LastSelectedTestType = STSPrint.structures.TDTESTTYPE.VT_
                 Case MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER
-                    m_LastSelectedTestType = PELRORIX.structures.TDTESTTYPE.CT_
+                    m_LastSelectedTestType = STSPrint.structures.TDTESTTYPE.CT_
                 Case MD_STSPRO.RESULT_TYPE.CIRCUIT_BREAKER
-                    m_LastSelectedTestType = PELRORIX.structures.TDTESTTYPE.CB_
+                    m_LastSelectedTestType = STSPrint.structures.TDTESTTYPE.CB_
                 Case MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER
-                    m_LastSelectedTestType = PELRORIX.structures.TDTESTTYPE.PT_HV_WINDING_
+                    m_LastSelectedTestType = STSPrint.structures.TDTESTTYPE.PT_HV_WINDING_
                 Case MD_STSPRO.RESULT_TYPE.REACTOR
-                    m_LastSelectedTestType = PELRORIX.structures.TDTESTTYPE.REACTOR_A_
+                    m_LastSelectedTestType = STSPrint.structures.TDTESTTYPE.REACTOR_A_
                 Case Else
-                    m_LastSelectedTestType = PELRORIX.structures.TDTESTTYPE.CUSTOM_
+                    m_LastSelectedTestType = STSPrint.structures.TDTESTTYPE.CUSTOM_
             End Select
             ' ReDim to -1 leaves an empty array rather than Nothing, so the fill starts from no
             ' entries and CheckTDTestTypeIsDefined returns False until one is added.
@@ -75,7 +75,7 @@ Partial Public Class ucTANDeltaAuto
         End Set
     End Property
 
-    Private Function CheckTDTestTypeIsDefined(ByVal TDTestType As PELRORIX.structures.TDTESTTYPE) As Boolean
+    Private Function CheckTDTestTypeIsDefined(ByVal TDTestType As STSPrint.structures.TDTESTTYPE) As Boolean
         ' A missing array and an empty one both give False; for the empty one the loop runs from 0
         ' to -1 and never enters.
         If m_TestTypeIdxs Is Nothing Then
@@ -92,7 +92,7 @@ Partial Public Class ucTANDeltaAuto
         CheckTDTestTypeIsDefined = False
     End Function
 
-    Private Sub LoadTDTestValues(ByVal TestSweep As PELRORIX.structures.TDTESTSWEEP)
+    Private Sub LoadTDTestValues(ByVal TestSweep As STSPrint.structures.TDTESTSWEEP)
         gcNomProc.Add("ucTANDeltaAuto:LoadTDTestValues")
         ' Every exit path must reach ExitProc so the entry added above is removed and the
         ' procedure name stack stays balanced.
@@ -106,14 +106,14 @@ Partial Public Class ucTANDeltaAuto
         ' among its items.
         Combos.LoadComboTDMode(cmbSweepMode, m_DummyData.TDTestType)
 
-        If TestSweep = PELRORIX.structures.TDTESTSWEEP.NONE_ Then
+        If TestSweep = STSPrint.structures.TDTESTSWEEP.NONE_ Then
             Call Combos.SetComboTDMode(cmbSweepMode, m_DummyData.SingleMode)
             Call Utilities.SetTextBoxValue(txtVoltage, m_DummyData.SingleVoltage, "V", True)
             Call Utilities.SetTextBoxValue(txtFrequency, m_DummyData.SingleFrequency, "Hz", True)
-        ElseIf TestSweep = PELRORIX.structures.TDTESTSWEEP.VOLTAGE_ Then
+        ElseIf TestSweep = STSPrint.structures.TDTESTSWEEP.VOLTAGE_ Then
             Call Combos.SetComboTDMode(cmbSweepMode, m_DummyData.VSweepMode)
             Call Utilities.SetTextBoxValue(txtFrequency, m_DummyData.VSweepFrequency, "Hz", True)
-        ElseIf TestSweep = PELRORIX.structures.TDTESTSWEEP.FREQUENCY_ Then
+        ElseIf TestSweep = STSPrint.structures.TDTESTSWEEP.FREQUENCY_ Then
             Call Combos.SetComboTDMode(cmbSweepMode, m_DummyData.FSweepMode)
             Call Utilities.SetTextBoxValue(txtVoltage, m_DummyData.FSweepVoltage, "V", True)
         End If
