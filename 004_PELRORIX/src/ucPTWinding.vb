@@ -913,11 +913,11 @@ GestError:
 
             'Si no puede ser editado, no se activa al actualizar los datos
 
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then enable = False
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then enable = False
 
             ' Clear and Evaluate are shown only for executed results, overriding the visibility
             ' set by CheckLicense.
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
             Else
@@ -1009,7 +1009,7 @@ GestError:
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
 
             'Check Result Evaluation
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
 
                 FillControlValues()
 
@@ -1050,7 +1050,7 @@ GestError:
             FillControlValues()
 
             ' Only executed results are persisted.
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED Then Save()
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then Save()
 
         Catch ex As Exception
             g_fMain.ManageInternalError(ex)
@@ -1060,7 +1060,7 @@ GestError:
 
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
         ' These instrument models get a warning and the test is not started.
-        If g_fMain.instrumentModel = Utilities.MODEL.CPC100 Or g_fMain.instrumentModel = Utilities.MODEL.CPC80 Then
+        If g_fMain.instrumentModel = CommonEnums.STSMODEL.EKAM_ Or g_fMain.instrumentModel = CommonEnums.STSMODEL.TDX_ Then
             MessageBox.Show(Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             StartTest()
