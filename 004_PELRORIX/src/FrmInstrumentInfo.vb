@@ -35,7 +35,7 @@ ExitProc:
 
         Dim str As String
 
-        str = "C:\xtest\STSPRO\"
+        str = Application.StartupPath & "\"
 
         If Instrument.Connected = False Then
             Me.txtInstrument.Text = ""

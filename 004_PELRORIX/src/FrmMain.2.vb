@@ -73,7 +73,7 @@ Partial Public Class FrmMain
                 Return String.Empty
             End If
 
-            Dim helpImagePath As String = "C:\\XTest\\PADS\\HelpImages\\"
+            Dim helpImagePath As String = Constants.HELP_IMAGES_FOLDER
             Dim cultureName As String = "en-US"
 
             Select Case IniMngr.g_EnvironmentPref.Language
@@ -111,7 +111,7 @@ Partial Public Class FrmMain
 
             helpImagePath = Path.Combine(helpImagePath, cultureName, imageFilename)
             If Not File.Exists(helpImagePath) Then
-                helpImagePath = Path.Combine("C:\\XTest\\PADS\\HelpImages\\", "en-US", imageFilename)
+                helpImagePath = Path.Combine(Constants.HELP_IMAGES_FOLDER, "en-US", imageFilename)
             End If
 
             Return helpImagePath

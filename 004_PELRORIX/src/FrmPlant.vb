@@ -69,19 +69,19 @@ Public Class FrmPlant
             stbDirectory = stbDirectory.Split("\")(stbDirectory.Split("\").Length - 1)
         End If
 
-        If Not Directory.Exists("C:\\xtest\PADS\Templates\temp\" + stbName) Then
-            If Not Directory.Exists("C:\\xtest\PADS\Templates\temp\") Then
-                Directory.CreateDirectory("C:\\xtest\PADS\Templates\temp\" + stbName)
+        If Not Directory.Exists(General.DIR_UNZIP_STB + stbName) Then
+            If Not Directory.Exists(General.DIR_UNZIP_STB) Then
+                Directory.CreateDirectory(General.DIR_UNZIP_STB + stbName)
             Else
-                Directory.Delete("C:\\xtest\PADS\Templates\temp\" + stbDirectory, True)
-                Directory.CreateDirectory("C:\\xtest\PADS\Templates\temp\" + stbName)
+                Directory.Delete(General.DIR_UNZIP_STB + stbDirectory, True)
+                Directory.CreateDirectory(General.DIR_UNZIP_STB + stbName)
             End If
             Dim zip As New FastZip
             Try
-                zip.ExtractZip(fileName, "C:\\xtest\PADS\Templates\temp\" + stbName, "")
+                zip.ExtractZip(fileName, General.DIR_UNZIP_STB + stbName, "")
                 Dim STBPath As String
 
-                For Each stb As String In Directory.GetFiles("C:\\xtest\PADS\Templates\temp\" + stbName, "*.stb")
+                For Each stb As String In Directory.GetFiles(General.DIR_UNZIP_STB + stbName, "*.stb")
                     STBPath = stb
                     General.stbFileName = stb
                 Next
@@ -90,7 +90,7 @@ Public Class FrmPlant
 
             Catch ex As Exception
                 General.stbFileName = String.Empty
-                Directory.Delete("C:\\xtest\PADS\Templates\temp\" + stbName, True)
+                Directory.Delete(General.DIR_UNZIP_STB + stbName, True)
                 Me.TreeSTB.Nodes.Clear()
                 Return Nothing
             End Try

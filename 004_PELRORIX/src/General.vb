@@ -15,7 +15,7 @@ Imports Resco.Data.CSV
 ''' </summary>
 Public Module General
 
-    Public Const DIR_UNZIP_STB As String = "C:\\xtest\PADS\Templates\temp\"
+    Public ReadOnly DIR_UNZIP_STB As String = Application.StartupPath & "\Templates\temp\"
     Public stbFileName As String = ""
 
 #Region "Remove Array Index"

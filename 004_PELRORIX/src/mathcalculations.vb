@@ -271,7 +271,7 @@ Public Class Constants
     Public Const CAPTUREFILEFAILURE As Integer = 8 'Capture file failure
 
 
-    Public Const IEC9_FOLDER As String = "C:\xtest\PADS\IEC9"
+    Public Shared ReadOnly IEC9_FOLDER As String = Application.StartupPath & "\IEC9"
     Public Const IEC9_ADAPTER_FILENAME As String = "NetworkAdapters.csv"
     Public Const IEC9_FILENAME As String = "Streams.csv"
     Public Const IEC9_FILE_EXTENSION As String = ".csv"
@@ -281,6 +281,6 @@ Public Class Constants
     ''' This path ends in a separator, but IEC9_FOLDER does not, so joining a file name differs
     ''' between the two.
     ''' </summary>
-    Public Const HELP_IMAGES_FOLDER As String = "C:\\XTest\\PADS\\HelpImages\\"
+    Public Shared ReadOnly HELP_IMAGES_FOLDER As String = Application.StartupPath & "\HelpImages\"
 End Class
 #End Region

@@ -177,7 +177,7 @@ Partial Public Class ucCTExcitation
             Dim results As DialogResult = sfdDialog.ShowDialog()
             If results = System.Windows.Forms.DialogResult.OK Then
                 Cursor = Cursors.WaitCursor
-                Dim template As New System.IO.FileStream("C:\xtest\PADS\Templates\CTExcitation.xls", System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                Dim template As New System.IO.FileStream(Application.StartupPath & "\Templates\CTExcitation.xls", System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 Dim xlApp As New HSSFWorkbook(template, True)
                 Dim f As IDataFormat = xlApp.CreateDataFormat()
                 ' Cell styles belong to one workbook, so both exponential styles are created again

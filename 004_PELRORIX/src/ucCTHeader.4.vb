@@ -35,7 +35,7 @@ Partial Public Class ucCTHeader
 
         dgvAvailableStreams.DataSource = Nothing
 
-        Dim strFilePath As String = IO.Path.Combine("C:\xtest\PADS\IEC9", "Streams.csv")
+        Dim strFilePath As String = IO.Path.Combine(Constants.IEC9_FOLDER, "Streams.csv")
 
         ' sostituito con dll
 
@@ -97,7 +97,7 @@ Fine:
         Me.dllIdOperation = 0
         Me.prgStreamSearch.Visible = False
         Dim SampleIndex As Integer = 0
-        Dim strFilePath As String = IO.Path.Combine("C:\xtest\PADS\IEC9", "Streams.csv")
+        Dim strFilePath As String = IO.Path.Combine(Constants.IEC9_FOLDER, "Streams.csv")
 
         Dim fs As StreamReader = New StreamReader(strFilePath)
 

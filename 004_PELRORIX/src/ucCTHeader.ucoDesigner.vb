@@ -708,11 +708,11 @@ EXIT_Function:
         On Error GoTo ERR_Control
 
 
-        If Not System.IO.Directory.Exists("C:\xtest\PADS\IEC9") Then
-            System.IO.Directory.CreateDirectory("C:\xtest\PADS\IEC9")
+        If Not System.IO.Directory.Exists(Constants.IEC9_FOLDER) Then
+            System.IO.Directory.CreateDirectory(Constants.IEC9_FOLDER)
         End If
 
-        Dim strAdapters As String = System.IO.Path.Combine("C:\xtest\PADS\IEC9", "NetworkAdapters.csv")
+        Dim strAdapters As String = System.IO.Path.Combine(Constants.IEC9_FOLDER, "NetworkAdapters.csv")
         ' The directory is created first because File.Delete needs an existing folder. It does not
         ' fail when only the file is missing. The old list is removed so a scan that writes
         ' nothing cannot show adapters from an earlier scan.

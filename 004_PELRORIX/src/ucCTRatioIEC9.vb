@@ -963,14 +963,14 @@ Endsub:
             tmrPollingIEC9.Stop()
             tmrEndCapture.Stop()
 
-            If Not System.IO.Directory.Exists("C:\xtest\PADS\IEC9") Then _
-                System.IO.Directory.CreateDirectory("C:\xtest\PADS\IEC9")
+            If Not System.IO.Directory.Exists(Constants.IEC9_FOLDER) Then _
+                System.IO.Directory.CreateDirectory(Constants.IEC9_FOLDER)
 
-            Dim filename As String = System.IO.Path.Combine("C:\xtest\PADS\IEC9", "Streams.csv")
+            Dim filename As String = System.IO.Path.Combine(Constants.IEC9_FOLDER, "Streams.csv")
             ' ':' and '.' from the time string are replaced because ':' is not allowed in Windows
             ' file names; for example 14:05:09 gives "Packets 14_05_09". The format follows the
             ' current culture. Two starts within the same second reuse the same name.
-            dllCapturedFileName = System.IO.Path.Combine("C:\xtest\PADS\IEC9",
+            dllCapturedFileName = System.IO.Path.Combine(Constants.IEC9_FOLDER,
                                                          "Packets " & System.DateTime.Now().ToLongTimeString().Replace(":", "_").Replace(".", "_"))
             log.Debug("dllCapturedFileName = {0}", dllCapturedFileName)
 
@@ -1024,7 +1024,7 @@ Endsub:
                     Dim content As String
                     ' dllCapturedFileName is already a full rooted path, so Path.Combine returns
                     ' it unchanged and the folder argument has no effect.
-                    Using sr As New StreamReader(Path.Combine("C:\xtest\PADS\IEC9", dllCapturedFileName & ".csv"))
+                    Using sr As New StreamReader(Path.Combine(Constants.IEC9_FOLDER, dllCapturedFileName & ".csv"))
                         content = sr.ReadToEnd()
                     End Using
                     If Not String.IsNullOrEmpty(content) Then

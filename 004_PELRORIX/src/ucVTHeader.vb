@@ -453,10 +453,10 @@ EndProc:
         On Error GoTo Err_Renamed
         ' The folder is created first, so the File.Delete below cannot fail on a missing
         ' directory.
-        If Not Directory.Exists("C:\xtest\PADS\IEC9") Then
-            Directory.CreateDirectory("C:\xtest\PADS\IEC9")
+        If Not Directory.Exists(Constants.IEC9_FOLDER) Then
+            Directory.CreateDirectory(Constants.IEC9_FOLDER)
         End If
-        Dim networkscsv As String = Path.Combine("C:\xtest\PADS\IEC9", "NetworkAdapters.csv")
+        Dim networkscsv As String = Path.Combine(Constants.IEC9_FOLDER, "NetworkAdapters.csv")
         ' The old adapter list is removed, so a list from an earlier run cannot be read as the new
         ' result.
         File.Delete(networkscsv)
@@ -514,7 +514,7 @@ EndProc:
         ReDim m_VT_Header.CapturedIEC61850_9(0)
         dgvAvailableStreams.DataSource = Nothing
 
-        Dim streamscsv As String = System.IO.Path.Combine("C:\xtest\PADS\IEC9", "Streams.csv")
+        Dim streamscsv As String = System.IO.Path.Combine(Constants.IEC9_FOLDER, "Streams.csv")
         ' Removes the earlier result so that the tick reads only this scan's output.
         File.Delete(streamscsv)
         dllIdOperation = FrmMain.eth_scan(cmbNetworks.SelectedIndex + 1, streamscsv, 3000)
@@ -569,7 +569,7 @@ EndProc:
         prgStreamSearch.Visible = False
 
         iCnt = 0
-        streamscsv = Path.Combine("C:\xtest\PADS\IEC9", "Streams.csv")
+        streamscsv = Path.Combine(Constants.IEC9_FOLDER, "Streams.csv")
         Using sr As New StreamReader(streamscsv)
             Dim line As String = sr.ReadLine
             Do Until line = Nothing

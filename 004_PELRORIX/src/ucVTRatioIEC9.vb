@@ -869,15 +869,15 @@ Gest_Error:
             tmrEndCapture.Stop()
 
             ' If cartella C:\xtest\PADS\IEC9 non esiste --> crearla
-            If Not IO.Directory.Exists("C:\xtest\PADS\IEC9") Then IO.Directory.CreateDirectory("C:\xtest\PADS\IEC9")
+            If Not IO.Directory.Exists(Constants.IEC9_FOLDER) Then IO.Directory.CreateDirectory(Constants.IEC9_FOLDER)
 
             ' path + nome file
-            Dim FilenameConfig As String = IO.Path.Combine("C:\xtest\PADS\IEC9", "Streams.csv")
+            Dim FilenameConfig As String = IO.Path.Combine(Constants.IEC9_FOLDER, "Streams.csv")
 
             ' The path is rooted, and ':' and '.' from the time string are replaced because ':'
             ' cannot appear in a Windows file name. Example: 14:05:09 gives "Packets 14_05_09".
             ' The same base name is used with ".csv" for the packets and ".log" for the log.
-            dllCapturedFileName = IO.Path.Combine("C:\xtest\PADS\IEC9", "Packets " & DateTime.Now.ToLongTimeString().Replace(":", "_").Replace(".", "_"))
+            dllCapturedFileName = IO.Path.Combine(Constants.IEC9_FOLDER, "Packets " & DateTime.Now.ToLongTimeString().Replace(":", "_").Replace(".", "_"))
 
             log.Debug("dllCapturedFileName = {0}", dllCapturedFileName)
             log.Debug("Pronto a chiamare eth_start_capture")
@@ -935,7 +935,7 @@ Gest_Error:
 
                     ' dllCapturedFileName is already rooted, so Path.Combine returns it unchanged
                     ' and this is that name plus ".csv".
-                    Dim filedata As String = IO.Path.Combine("C:\xtest\PADS\IEC9", dllCapturedFileName + ".csv")
+                    Dim filedata As String = IO.Path.Combine(Constants.IEC9_FOLDER, dllCapturedFileName + ".csv")
 
                     Using reader As IO.StreamReader = New IO.StreamReader(filedata)
                         fileContent = reader.ReadToEnd()
