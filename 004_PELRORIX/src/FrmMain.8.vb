@@ -403,7 +403,7 @@ cleanUp:
 
             End Select
 
-            Dim resourcesFolder = System.IO.Path.Combine(IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().CodeBase).Replace("file:\", String.Empty), "Resources")
+            Dim resourcesFolder = System.IO.Path.Combine(Application.StartupPath, "Resources")
             resxFilename = System.IO.Path.Combine(resourcesFolder, resxFilename)
 
             ' The path is stored before loading, so it names the resource file currently in use.
