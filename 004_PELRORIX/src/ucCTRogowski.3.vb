@@ -8,6 +8,7 @@ Imports ProtocolEnums
 
 Partial Public Class ucCTRogowski
     Inherits System.Windows.Forms.UserControl
+    Implements IUserControl
 
     ''' <summary>
     ''' Each routine pushes its name on gcNomProc at entry and removes the last entry at EXIT_LABEL,
@@ -439,7 +440,7 @@ EXIT_LABEL:
                 Dim ctr As Integer
                 For ctr = m_MyData.CT_Rogowski.GetLowerBound(0) To m_MyData.CT_Rogowski.GetUpperBound(0)
                     With m_MyData.CT_Rogowski(ctr)
-                        If .Evaluation.execution <> EXECUTION_.EXEC_DELETED Then
+                        If .Evaluation.execution <> EXECUTION_.EXECUTED_ Then
                             'Data header
                             .TestRange = Item.TestRange
                             .TestI = Item.TestI
