@@ -34,6 +34,8 @@ Public Class ModelTests
 
         Assert.True(SaveToXML(file, db, False))
         Dim loaded As New structDatabase
+        ' The bytes as downloaded from the instrument, decoded as UTF-8, load too.
+        Assert.Equal(ErrorEnums.LOAD_ERRORS.NO_ERROR, LoadFromXMLString(Text.Encoding.UTF8.GetString(IO.File.ReadAllBytes(file)), loaded))
         Assert.Equal(ErrorEnums.LOAD_ERRORS.NO_ERROR, LoadFromXMLFile(file, loaded))
 
         Assert.Equal(ToXml(db), ToXml(loaded))

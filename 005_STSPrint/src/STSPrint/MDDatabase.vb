@@ -821,10 +821,13 @@ Public Module MDDatabase
         End Try
     End Function
 
-    ''' <summary>Writes db as XML to path; readOnly_ also marks the file read-only. False on failure.</summary>
+    ''' <summary>
+    ''' Writes db as UTF-8 XML without byte order mark to path, so that the bytes decoded as UTF-8
+    ''' load again with LoadFromXMLString; readOnly_ also marks the file read-only. False on failure.
+    ''' </summary>
     Public Function SaveToXML(ByVal path As String, ByVal db As structDatabase, ByVal readOnly_ As Boolean) As Boolean
         Try
-            Using writer As New StreamWriter(path, False, Text.Encoding.UTF8)
+            Using writer As New StreamWriter(path, False, New Text.UTF8Encoding(False))
                 Serializer.Serialize(writer, db)
             End Using
             If readOnly_ Then File.SetAttributes(path, File.GetAttributes(path) Or FileAttributes.ReadOnly)
