@@ -87,7 +87,7 @@ Partial Public Class FrmMain
                             ' preferences changes what every new record is pre-filled with.
                             .Substation = g_EnvironmentPref.HeaderSubstation
                             .Feeder = g_EnvironmentPref.HeaderFeeder
-                            .Phase = structures.CT_PHASE_.L1
+                            .Phase = structures.CT_PHASE_.PHASE_A
                             .Location = g_EnvironmentPref.HeaderLocation
                             .Operator_ = g_EnvironmentPref.HeaderOperator
                             .Manufacturer = g_EnvironmentPref.HeaderManufacturer
@@ -161,7 +161,7 @@ Partial Public Class FrmMain
                             .Substation = g_EnvironmentPref.HeaderSubstation
                             .Feeder = g_EnvironmentPref.HeaderFeeder
                             ' The VT phase uses the CT phase enum.
-                            .Phase = structures.CT_PHASE_.L1
+                            .Phase = structures.CT_PHASE_.PHASE_A
                             .Location = g_EnvironmentPref.HeaderLocation
                             .Operator_ = g_EnvironmentPref.HeaderOperator
                             .Manufacturer = g_EnvironmentPref.HeaderManufacturer
@@ -215,8 +215,8 @@ Partial Public Class FrmMain
                             .SerialNumber = g_EnvironmentPref.HeaderSerialNumber
                             .isLoaded = True
 
-                            .PtConfiguration.PTPhase = structures.PT_PHASES.threephase
-                            .PtConfiguration.PTType = structures.PT_TYPES.power
+                            .PtConfiguration.PTPhase = structures.PT_PHASES.THREE_
+                            .PtConfiguration.PTType = structures.PT_TYPES.TWOWINDING_
                             .PtConfiguration.PTOnePhase = 0
                             .PtConfiguration.NominalPower = 250000000.0
                             .PtConfiguration.PrimaryVoltage = 400000.0
@@ -277,7 +277,7 @@ Partial Public Class FrmMain
                             Next
 
                             .OLTCpresent = False
-                            .OLTCside = structures.PT_WINDING_SIDE.secondary
+                            .OLTCside = structures.PT_WINDING_SIDE.LV_
                             .OLTCSerialNUmber = ""
                             .OLTCManufacturer = ""
                             .OLTCModel = ""
@@ -287,7 +287,7 @@ Partial Public Class FrmMain
                             .OLTCtaps = Nothing
 
                             .DETCpresent = False
-                            .DETCside = structures.PT_WINDING_SIDE.secondary
+                            .DETCside = structures.PT_WINDING_SIDE.LV_
                             .DETCSerialNUmber = ""
                             .DETCManufacturer = ""
                             .DETCModel = ""
@@ -330,7 +330,7 @@ Partial Public Class FrmMain
                         With tmpMyDatabase.CB_Header(0)
                             .Substation = g_EnvironmentPref.HeaderSubstation
                             .Feeder = g_EnvironmentPref.HeaderFeeder
-                            .Phase = structures.CT_PHASE_.L1
+                            .Phase = structures.CT_PHASE_.PHASE_A
                             .Location = g_EnvironmentPref.HeaderLocation
                             .Operator_ = g_EnvironmentPref.HeaderOperator
                             .Manufacturer = g_EnvironmentPref.HeaderManufacturer

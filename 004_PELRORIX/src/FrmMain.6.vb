@@ -107,7 +107,7 @@ Partial Public Class FrmMain
                 With result_db.CT_Header(0)
                     .Substation = "MILANO"
                     .Feeder = "RHO"
-                    .Phase = CT_PHASE_.CT_3PHASE
+                    .Phase = CT_PHASE_.PHASE_A
                     .Location = "NEW YORK"
                     .Operator_ = "JOHN DOE"
                     .Manufacturer = "SIEMENS"
@@ -121,21 +121,21 @@ Partial Public Class FrmMain
                     Select Case b
                         Case 1
                             .Standard = CT_EXT_STANDARD.AIE
-                            .CTType = CT_TYPE.Analog
+                            .CTType = CT_TYPE.MEASURING_
                             .Class_ = 2
                         Case 2
                             .Standard = CT_EXT_STANDARD.AIE
-                            .CTType = CT_TYPE.Analog_Extended
+                            .CTType = CT_TYPE.PROTECTION_
                             .Class_ = 1
 
                         Case 3
                             .Standard = CT_EXT_STANDARD.IEC
-                            .CTType = CT_TYPE.Analog
+                            .CTType = CT_TYPE.MEASURING_
                             .Class_ = 3
 
                         Case Else
                             .Standard = CT_EXT_STANDARD.IEC
-                            .CTType = CT_TYPE.Analog_Extended
+                            .CTType = CT_TYPE.PROTECTION_
                             .Class_ = 13
 
                     End Select
@@ -273,7 +273,7 @@ Partial Public Class FrmMain
                             .MeasCurrentClamp.Enabled = True
                             .MeasCurrentClamp.Primary = 10
                             .MeasCurrentClamp.Secondary = 1
-                            .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC
+                            .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC_300V_
 
                             ' b is 1 or 2, so MeasIManualInput is True about half the time.
                             b = Int(2 * Rnd()) + 1
@@ -295,17 +295,17 @@ Partial Public Class FrmMain
                             .ResPowerFactor = 0.819
 
                             ' Resets validity data
-                            .ResultValidity.Ratio.Validity = VALIDITY_.ENABLED
-                            .ResultValidity.Ratio.PassFail = PASSFAIL_.NOT_EVALUATED
+                            .ResultValidity.Ratio.Validity = VALIDITY_.VALID_
+                            .ResultValidity.Ratio.PassFail = PASSFAIL_.UNDETERMINED_
 
-                            .ResultValidity.Polarity.Validity = VALIDITY_.ENABLED
-                            .ResultValidity.Polarity.PassFail = PASSFAIL_.NOT_EVALUATED
+                            .ResultValidity.Polarity.Validity = VALIDITY_.VALID_
+                            .ResultValidity.Polarity.PassFail = PASSFAIL_.UNDETERMINED_
 
-                            .ResultValidity.Burden.Validity = VALIDITY_.ENABLED
-                            .ResultValidity.Burden.PassFail = PASSFAIL_.NOT_EVALUATED
+                            .ResultValidity.Burden.Validity = VALIDITY_.VALID_
+                            .ResultValidity.Burden.PassFail = PASSFAIL_.UNDETERMINED_
 
-                            .ResultValidity.PowerFactor.Validity = VALIDITY_.ENABLED
-                            .ResultValidity.PowerFactor.PassFail = PASSFAIL_.NOT_EVALUATED
+                            .ResultValidity.PowerFactor.Validity = VALIDITY_.VALID_
+                            .ResultValidity.PowerFactor.PassFail = PASSFAIL_.UNDETERMINED_
 
                         End With
                     Next
@@ -507,11 +507,11 @@ Partial Public Class FrmMain
                             .ResErr100 = True
 
                             ' Resets validity data
-                            .ResultValidity.KneeVoltage.PassFail = PASSFAIL_.NOT_EVALUATED
-                            .ResultValidity.KneeVoltage.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.KneeVoltage.PassFail = PASSFAIL_.UNDETERMINED_
+                            .ResultValidity.KneeVoltage.Validity = VALIDITY_.VALID_
 
-                            .ResultValidity.KneeCurrent.PassFail = PASSFAIL_.NOT_EVALUATED
-                            .ResultValidity.KneeCurrent.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.KneeCurrent.PassFail = PASSFAIL_.UNDETERMINED_
+                            .ResultValidity.KneeCurrent.Validity = VALIDITY_.VALID_
 
                         End With
                     Next
@@ -569,7 +569,7 @@ Partial Public Class FrmMain
 
                             .TempCompensation = True
                             .Material = PT_MATERIAL_.CU_
-                            .TempType = TEMP_TYPE.Measure
+                            .TempType = TEMP_TYPE.CELSIUS_
                             .TempAmbientTemp = 25
                             .TempReferenceTemp = 40
                             .ResMeasuredRes = 10
@@ -785,8 +785,8 @@ Partial Public Class FrmMain
                             .ResVSecErrorPer100 = 0.7623
 
                             .ResPolarity = CommonEnums.POLARITY_.POLARITY_NORMAL
-                            .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL
-                            .ResultValidity.Polarity.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL_
+                            .ResultValidity.Polarity.Validity = VALIDITY_.VALID_
 
                             ' Updates result Test Plan
                             nItems = nItems + 1
@@ -841,8 +841,8 @@ Partial Public Class FrmMain
                         .ResErrorPer100 = 15
                         .ResPolarity = CommonEnums.POLARITY_.POLARITY_REVERSED
 
-                        .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL
-                        .ResultValidity.Polarity.Validity = VALIDITY_.ENABLED
+                        .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL_
+                        .ResultValidity.Polarity.Validity = VALIDITY_.VALID_
 
                     End With
 
@@ -1188,7 +1188,7 @@ Partial Public Class FrmMain
                                     .MeasCurrentClamp.Enabled = False
                                     .MeasCurrentClamp.Primary = 1
                                     .MeasCurrentClamp.Secondary = 1
-                                    .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC
+                                    .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC_300V_
                                 End If
                                 .MeasIManualInput = False
                                 ' The burden is 0.15 for the first test, 1.15 for the second, and
@@ -1271,9 +1271,9 @@ Partial Public Class FrmMain
                     .Model = "ATR"
                     .SerialNumber = s
                     .Operator_ = "MARK KNOPFLER"
-                    .PtConfiguration.PTPhase = PT_PHASES.PT_3PHASE
-                    .PtConfiguration.PTType = PT_TYPES.THREE_WINDING
-                    .PtConfiguration.PTOnePhase = PT_PHASE_.PT_A
+                    .PtConfiguration.PTPhase = PT_PHASES.THREE_
+                    .PtConfiguration.PTType = PT_TYPES.THREEWINDING_
+                    .PtConfiguration.PTOnePhase = PT_PHASE_.PHASE_A
                     .PtConfiguration.NominalPower = 400000000
                     .PtConfiguration.PrimaryVoltage = 400000
                     .PtConfiguration.SecondaryVoltage = 235000
@@ -1342,7 +1342,7 @@ Partial Public Class FrmMain
 
                     'oltc
                     .OLTCpresent = True
-                    .OLTCside = structures.PT_WINDING_SIDE.MEASURE_IN_SEC
+                    .OLTCside = structures.PT_WINDING_SIDE.LV_
                     .OLTCSerialNUmber = "OLTC_SN"
                     .OLTCManufacturer = "OLTC_MAN"
                     .OLTCModel = "OLTC_MODEL"
@@ -1361,7 +1361,7 @@ Partial Public Class FrmMain
 
                     'detc
                     .DETCpresent = True
-                    .DETCside = structures.PT_WINDING_SIDE.MEASURE_IN_SEC
+                    .DETCside = structures.PT_WINDING_SIDE.LV_
                     .DETCSerialNUmber = "DETC_SN"
                     .DETCManufacturer = "DECT_MANUF"
                     .DETCModel = "DETC_MODEL"
@@ -1443,7 +1443,7 @@ Partial Public Class FrmMain
                             .TapChanger.StopTap = 1
                             .TapChanger.BothDirections = False
                             .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.APT_A
-                            .TapChanger.Phase = PT_PHASE_.PT_A
+                            .TapChanger.Phase = PT_PHASE_.PHASE_A
                         End With
                     Next
 
@@ -1638,8 +1638,8 @@ Partial Public Class FrmMain
                             .ResMeasuredRes = Math.Exp(b)
                             .ResMeasuredRes100 = 111114.32858953279
 
-                            .ResultValidity.Resistance.PassFail = PASSFAIL_.NOT_EVALUATED
-                            .ResultValidity.Resistance.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.Resistance.PassFail = PASSFAIL_.UNDETERMINED_
+                            .ResultValidity.Resistance.Validity = VALIDITY_.VALID_
 
                         End With
                     Next

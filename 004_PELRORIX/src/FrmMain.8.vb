@@ -29,15 +29,15 @@ Partial Public Class FrmMain
         For I = TD.GetLowerBound(0) To TD.GetUpperBound(0)
             Select Case ResultType
                 Case RESULT_TYPE.VOLTAGE_TRANSFORMER
-                    TD(I).TDTestType = structures.TDTESTTYPE.USTAT
-                    TD(I).TDCapacitance = structures.TDCAPACITANCE.Cx
+                    TD(I).TDTestType = structures.TDTESTTYPE.VT_
+                    TD(I).TDCapacitance = structures.TDCAPACITANCE.VT_C_
                 Case RESULT_TYPE.CURRENT_TRANSFORMER
-                    TD(I).TDTestType = structures.TDTESTTYPE.GSTAT
+                    TD(I).TDTestType = structures.TDTESTTYPE.CT_
                     Random = Int((2 * Rnd()) + 1)
                     If Random = 1 Then
-                        TD(I).TDCapacitance = structures.TDCAPACITANCE.C1
+                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CT_C1_
                     Else
-                        TD(I).TDCapacitance = structures.TDCAPACITANCE.C2
+                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CT_C2_
                     End If
                 Case RESULT_TYPE.POWER_TRANSFORMER
                     ' This gives a test type code from 4 to 18. Option Strict Off lets the Integer
@@ -46,21 +46,21 @@ Partial Public Class FrmMain
                     If Random < 4 Then Random = 4
                     If Random > 19 Then Random = 19
                     TD(I).TDTestType = Random
-                    TD(I).TDCapacitance = structures.TDCAPACITANCE.C0
+                    TD(I).TDCapacitance = structures.TDCAPACITANCE.CUSTOM_
                 Case RESULT_TYPE.CIRCUIT_BREAKER
-                    TD(I).TDTestType = structures.TDTESTTYPE.CB
+                    TD(I).TDTestType = structures.TDTESTTYPE.CB_
                     Random = Int((2 * Rnd()) + 1)
                     If Random = 1 Then
-                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CHLG
+                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CB_A_
                     Else
-                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CHL
+                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CB_B_
                     End If
                 Case RESULT_TYPE.TANDELTA
-                    TD(I).TDTestType = structures.TDTESTTYPE.NoType
-                    TD(I).TDCapacitance = structures.TDCAPACITANCE.NoType
+                    TD(I).TDTestType = structures.TDTESTTYPE.CUSTOM_
+                    TD(I).TDCapacitance = structures.TDCAPACITANCE.CUSTOM_
                 Case RESULT_TYPE.REACTOR
-                    TD(I).TDTestType = structures.TDTESTTYPE.NoType
-                    TD(I).TDCapacitance = structures.TDCAPACITANCE.NoType
+                    TD(I).TDTestType = structures.TDTESTTYPE.CUSTOM_
+                    TD(I).TDCapacitance = structures.TDCAPACITANCE.CUSTOM_
             End Select
 
             Random = Int((2 * Rnd()) + 1)
@@ -114,7 +114,7 @@ Partial Public Class FrmMain
             Random = Int((2 * Rnd()) + 0)
             TD(I).AmbientCondition.BushingType = Random
 
-            TD(I).GraphMode = structures.TD_CURVE_MODE.VOLTAGE_STEP_MULTI
+            TD(I).GraphMode = structures.TD_CURVE_MODE.CURVE_CHART_
             TD(I).GraphYAxis = 0
 
             Random = Int((10 * Rnd()) + 1)
@@ -127,7 +127,7 @@ Partial Public Class FrmMain
                 If Random > 3 Then Random = 3
                 TD(I).Tests(J).Evaluation.execution = Random
                 TD(I).Tests(J).TDType = TD(I).TDTestType
-                TD(I).Tests(J).TDCap = structures.TDCAPACITANCE.Cp
+                TD(I).Tests(J).TDCap = structures.TDCAPACITANCE.CUSTOM_
                 ' 0 selects the single test, 1 the voltage sweep and 2 the frequency sweep.
                 Random = Int((3 * Rnd()) + 0)
                 If Random < 0 Then Random = 0

@@ -641,12 +641,12 @@ GestError:
         ' With a manual reading, ratio and polarity are both marked Invalid and polarity stays
         ' NUL_, whatever angle is entered.
         If Me.m_DummyData.MeasVManualInput Then
-            Me.m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.Invalid
-            Me.m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.Invalid
+            Me.m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.NOT_VALID_
+            Me.m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.NOT_VALID_
             Me.m_DummyData.ResPolarity = POLARITY_.NUL_
         Else
-            Me.m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.Valid
-            Me.m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.Valid
+            Me.m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.VALID_
+            Me.m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALID_
             Me.m_DummyData.ResPolarity = POLARITY_.NUL_
 
             'Tolleranza in centesimi di grado

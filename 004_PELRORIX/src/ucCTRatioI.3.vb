@@ -248,7 +248,7 @@ ExitProc:
             m_DummyData.MeasCurrentClamp.Output = cmbMeasCurrentClampInput.SelectedIndex
             ' A clamp with current output has its secondary in amperes, otherwise in volts;
             ' UpdateUI applies the same rule.
-            If m_DummyData.MeasCurrentClamp.Output = CLAMP_OUTPUT.CLAMP_OUT_YES Then
+            If m_DummyData.MeasCurrentClamp.Output = CLAMP_OUTPUT.ACDC_10A_ Then
                 txtMeasCurrentClampSecondary.PT_TxtUnitsText = "A"
             Else
                 txtMeasCurrentClampSecondary.PT_TxtUnitsText = "V"
@@ -491,7 +491,7 @@ ExitProc:
         SetComboClampOutput(cmbMeasCurrentClampInput, Item.MeasCurrentClamp.Output)
         SetTextBoxValue(txtMeasCurrentClampPrimary, Item.MeasCurrentClamp.Primary, "A", True)
         SetTextBoxValue(txtMeasCurrentClampSecondary, Item.MeasCurrentClamp.Secondary, "A", True)
-        If m_DummyData.MeasCurrentClamp.Output = CLAMP_OUTPUT.CLAMP_OUT_YES Then
+        If m_DummyData.MeasCurrentClamp.Output = CLAMP_OUTPUT.ACDC_10A_ Then
             txtMeasCurrentClampSecondary.PT_TxtUnitsText = "A"
         Else
             txtMeasCurrentClampSecondary.PT_TxtUnitsText = "V"

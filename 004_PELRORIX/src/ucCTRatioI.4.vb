@@ -106,13 +106,13 @@ Partial Public Class ucCTRatioI
             ' Hand-typed currents carry no phase angle, so ratio and polarity are flagged
             ' NOT_VALID and polarity stays NOT_DEF.
             If m_DummyData.MeasIManualInput = True Then
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID_
 
                 m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEF
             Else
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
                 m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEF
 
                 ' Only the tolerance of CT_Header(0) is used. With a tolerance of 30, an angle of
@@ -148,22 +148,22 @@ Partial Public Class ucCTRatioI
                 ' × (2 × 5 / 1) = 50 VA.
                 m_DummyData.ResBurden = m_DummyData.NomISecondary * (m_DummyData.ResMeasVSecondary * m_DummyData.NomISecondary / m_DummyData.MeasISecondary)
                 If m_DummyData.ResMeasVManualInput = True Then
-                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID
-                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID
+                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID_
+                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID_
                     ' A hand-typed voltage has no angle, so the power factor is zeroed and flagged
                     ' NOT_VALID. Burden is still computed from the typed voltage.
                     m_DummyData.ResPowerFactor = 0
                 Else
-                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.VALID
-                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.VALID
+                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.VALID_
+                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.VALID_
                     ' The angle is in degrees and is converted to radians for Math.Cos. For
                     ' example, 60° gives a power factor of 0.5.
                     m_DummyData.ResPowerFactor = Math.Cos(m_DummyData.ResMeasVSecondaryAngle * System.Math.PI / 180)
                 End If
 
             Else
-                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID
-                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID
+                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResBurden = 0
                 m_DummyData.ResPowerFactor = 0
             End If
@@ -179,7 +179,7 @@ Partial Public Class ucCTRatioI
             ' Burden measurement together with an enabled clamp is accepted only for the 10A clamp
             ' output. If an exception is raised here, it is reported and True is still returned.
             If m_DummyData.ResMeasureBurden = True And
-               m_DummyData.MeasCurrentClamp.Output <> CLAMP_OUTPUT._10A And
+               m_DummyData.MeasCurrentClamp.Output <> CLAMP_OUTPUT.ACDC_10A_ And
                m_DummyData.MeasCurrentClamp.Enabled = True Then
                 MessageBox.Show(g_fMain.Translations.GetString("messageBox(7)", "") & Environment.NewLine &
                                 g_fMain.Translations.GetString("messageBox(8)", ""),
@@ -521,13 +521,13 @@ Partial Public Class ucCTRatioI
             ' An unlisted clamp output adds nothing after "_ current clamp ".
             Select Case m_DummyData.MeasCurrentClamp.Output
 
-                Case CLAMP_OUTPUT._3V
+                Case CLAMP_OUTPUT.AC_3V_
 
                     sHelpFileName &= "3V "
-                Case CLAMP_OUTPUT._10A
+                Case CLAMP_OUTPUT.ACDC_10A_
 
                     sHelpFileName &= "10A "
-                Case CLAMP_OUTPUT._300V
+                Case CLAMP_OUTPUT.AC_300V_
 
                     sHelpFileName &= "300V "
             End Select

@@ -668,8 +668,8 @@ Endsub:
             m_DummyData.ResCorrectedISec = m_DummyData.MeasISecondary * m_DummyData.NomIPrimary / m_DummyData.MeasIPrimary
             SetTextBoxValue(txtResCorrectedISec, m_DummyData.ResCorrectedISec, "A", True)
 
-            m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_DEFINED
-            m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_DEFINED
+            m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
+            m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
             m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEFINED
 
             ' The comparison is strict, so an angle exactly equal to TolPolarity counts as

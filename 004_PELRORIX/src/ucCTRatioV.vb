@@ -496,12 +496,12 @@ EXIT_HANDLER:
             ' A manually typed primary reading has no trustworthy angle. So ratio and polarity are
             ' marked ALLOW_ and polarity stays undetermined instead of being judged.
             If m_DummyData.MeasVPrimManualInput Then
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.ALLOW_
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.ALLOW_
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResPolarity = CommonEnums.POLARITY_.UNDETERMINED
             Else
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NONE
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NONE
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
                 m_DummyData.ResPolarity = CommonEnums.POLARITY_.UNDETERMINED
                 ' The comparison is strict. With a tolerance of 30, an angle of -10 gives positive
                 ' polarity, while 30 or 175 gives negative.

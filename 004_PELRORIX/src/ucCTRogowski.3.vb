@@ -575,11 +575,11 @@ EXIT_LABEL:
             ' A manual voltage reading has no angle to judge, so the polarity is left unknown and
             ' not calculated.
             If m_DummyData.MeasVManualInput Then
-                m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALIDITY_RESET 'Not calculated
+                m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.NOT_VALID_ 'Not calculated
                 m_DummyData.ResPolarity = POLARITY_.POL_UNKNOWN
             Else
-                m_DummyData.ResultValidity.VoltageError.Validity = VALIDITY_.VALIDITY_NONE
-                m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALIDITY_NONE
+                m_DummyData.ResultValidity.VoltageError.Validity = VALIDITY_.VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALID_
                 m_DummyData.ResPolarity = POLARITY_.POL_UNKNOWN
                 ' The secondary voltage is expected about 90° away from the primary current, so
                 ' only the offset from 90° is compared with the polarity tolerance. For example,

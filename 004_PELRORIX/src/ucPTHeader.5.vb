@@ -127,12 +127,12 @@ ExitProc:
 
             ' With no phase selected, the whole vector group is cleared, so no group from the
             ' previous phase count remains.
-            If m_PT_Header.PtConfiguration.PTPhase = PT_PHASES.PH_NONE Then
+            If m_PT_Header.PtConfiguration.PTPhase = PT_PHASES.ONE_ Then
                 m_PT_Header.PtConfiguration.VectorGroup.Primary = GROUP_PRIMARY_._NONE_
                 m_PT_Header.PtConfiguration.VectorGroup.Secondary = GROUP_SECONDARY_._NONE_
-                m_PT_Header.PtConfiguration.VectorGroup.NumberSecondary = GROUP_NUMBER_._NONE
+                m_PT_Header.PtConfiguration.VectorGroup.NumberSecondary = GROUP_NUMBER_._0_
                 m_PT_Header.PtConfiguration.VectorGroup.Tertiary = GROUP_TERTIARY_._NONE_
-                m_PT_Header.PtConfiguration.VectorGroup.NumberTertiary = GROUP_NUMBER_._NONE
+                m_PT_Header.PtConfiguration.VectorGroup.NumberTertiary = GROUP_NUMBER_._0_
             End If
 
         ElseIf sender Is cmbPTWindings Then
@@ -141,10 +141,10 @@ ExitProc:
 
             ' Open delta and open wye have no primary group, and their secondary is fixed to
             ' _OPEN_. The tertiary values are left unchanged.
-            If m_PT_Header.PtConfiguration.PTType = PT_TYPES.TYP_OPEN_DELTA Or m_PT_Header.PtConfiguration.PTType = PT_TYPES.TYP_OPEN_WYE Then
+            If m_PT_Header.PtConfiguration.PTType = PT_TYPES.AUTOTRASFO2WIND_ Or m_PT_Header.PtConfiguration.PTType = PT_TYPES.AUTOTRASFO3WIND_ Then
                 m_PT_Header.PtConfiguration.VectorGroup.Primary = GROUP_PRIMARY_._NONE_
                 m_PT_Header.PtConfiguration.VectorGroup.Secondary = GROUP_SECONDARY_._OPEN_
-                m_PT_Header.PtConfiguration.VectorGroup.NumberSecondary = GROUP_NUMBER_._NONE
+                m_PT_Header.PtConfiguration.VectorGroup.NumberSecondary = GROUP_NUMBER_._0_
             End If
 
             Combos.LoadComboGroupSecondary(cmbGroupSecondary, m_PT_Header.PtConfiguration.VectorGroup.Primary, m_PT_Header.PtConfiguration.PTType)
@@ -481,9 +481,9 @@ ManageErr:
             ' The side is recorded before the load guard, so radio states set while loading still
             ' reach m_PT_Header. Any state other than HV checked maps to SECONDARY.
             If rdOptOLTCHV.Checked Then
-                Me.m_PT_Header.OLTCside = PT_WINDING_SIDE.PRIMARY
+                Me.m_PT_Header.OLTCside = PT_WINDING_SIDE.HV_
             Else
-                Me.m_PT_Header.OLTCside = PT_WINDING_SIDE.SECONDARY
+                Me.m_PT_Header.OLTCside = PT_WINDING_SIDE.LV_
             End If
             If Not m_IsLoaded Then
                 Exit Sub
@@ -502,9 +502,9 @@ ManageErr:
     Private Sub rdOptDETCHV_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdOptDETCHV.CheckedChanged, rdOptDETCLV.CheckedChanged
         Try
             If rdOptDETCHV.Checked Then
-                Me.m_PT_Header.DETCside = PT_WINDING_SIDE.PRIMARY
+                Me.m_PT_Header.DETCside = PT_WINDING_SIDE.HV_
             Else
-                Me.m_PT_Header.DETCside = PT_WINDING_SIDE.SECONDARY
+                Me.m_PT_Header.DETCside = PT_WINDING_SIDE.LV_
             End If
             If Not m_IsLoaded Then
                 Exit Sub

@@ -30,17 +30,17 @@ Partial Public Class ucPTWindingAuto
         item.DeltaTTotal = -1
 
         ' Insertion-tap measures never get timing values.
-        If (item.TestDir = structures.PTWINDING_DIRECTION_.PREVIOUS_INSERTION_TAP) Or (item.TestDir = structures.PTWINDING_DIRECTION_.FINAL_INSERTION_TAP) Then Exit Sub
+        If (item.TestDir = structures.PTWINDING_DIRECTION_.NONE_) Or (item.TestDir = structures.PTWINDING_DIRECTION_.NONEDOWN_) Then Exit Sub
 
         'filter data selection
-        If ((graphType = structures.PTWINDING_DIRECTION_.PREVIOUS_INSERTION_TAP) And (item.TestDir = structures.PTWINDING_DIRECTION_.POSITIVE_)) Or _
+        If ((graphType = structures.PTWINDING_DIRECTION_.DOWN_) And (item.TestDir = structures.PTWINDING_DIRECTION_.UP_)) Or _
            (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then
             ' The previous-insertion-tap graph ignores positive measures, and the positive graph
             ' ignores negative ones below. A missing or empty current wave skips the measure in
             ' either case.
             Exit Sub
         End If
-        If ((graphType = structures.PTWINDING_DIRECTION_.POSITIVE_) And (item.TestDir = structures.PTWINDING_DIRECTION_.NEGATIVE_)) Or _
+        If ((graphType = structures.PTWINDING_DIRECTION_.UP_) And (item.TestDir = structures.PTWINDING_DIRECTION_.DOWN_)) Or _
            (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then
             Exit Sub
         End If
@@ -156,7 +156,7 @@ Partial Public Class ucPTWindingAuto
         '''''''''''''''''''''''''''''
         'calculate the time shift with the step 3
         Select Case graphType
-            Case structures.PTWINDING_DIRECTION_.NEGATIVE_
+            Case structures.PTWINDING_DIRECTION_.DOWN_
                 ' A -1 in any slot means the markers were never set, so all four are recomputed
                 ' from the curve. Stored markers are indexes into serieCorrente and must lie
                 ' between 0 and its count minus 1.
@@ -167,13 +167,13 @@ Partial Public Class ucPTWindingAuto
                 ' Only the min/max pair for this measure's phase is written; the other ByRef
                 ' outputs keep what the caller passed in.
                 Select Case item.Phase
-                    Case structures.PT_PHASE_.PHV_A
+                    Case structures.PT_PHASE_.PHASE_A
                         minPhaseADown = serieCorrente(item.TimingShiftingMarkerDown(0)).X
                         maxPhaseADown = serieCorrente(item.TimingShiftingMarkerDown(1)).X
-                    Case structures.PT_PHASE_.PHV_B
+                    Case structures.PT_PHASE_.PHASE_B
                         minPhaseBDown = serieCorrente(item.TimingShiftingMarkerDown(0)).X
                         maxPhaseBDown = serieCorrente(item.TimingShiftingMarkerDown(1)).X
-                    Case structures.PT_PHASE_.PHV_C
+                    Case structures.PT_PHASE_.PHASE_C
                         minPhaseCDown = serieCorrente(item.TimingShiftingMarkerDown(0)).X
                         maxPhaseCDown = serieCorrente(item.TimingShiftingMarkerDown(1)).X
                 End Select
@@ -187,19 +187,19 @@ Partial Public Class ucPTWindingAuto
                 ' equals DeltaT1 + DeltaT2 + DeltaT3. Example: markers 0, 2, 3, 1 at X 10, 20, 35,
                 ' 50 give 10, 15, 15 and a total of 40.
                 item.DeltaTTotal = serieCorrente(item.TimingShiftingMarkerDown(1)).X - serieCorrente(item.TimingShiftingMarkerDown(0)).X
-            Case structures.PTWINDING_DIRECTION_.POSITIVE_
+            Case structures.PTWINDING_DIRECTION_.UP_
                 If item.TimingShiftingMarkerUp.Any(Function(x) x = -1) Then
                     'ricalcola gli indici di esempio in caso di nuove misure
                     ResetMarker(item.TimingShiftingMarkerUp, serieCorrente)
                 End If
                 Select Case item.Phase
-                    Case structures.PT_PHASE_.PHV_A
+                    Case structures.PT_PHASE_.PHASE_A
                         minPhaseAUp = serieCorrente(item.TimingShiftingMarkerUp(0)).X
                         maxPhaseAUp = serieCorrente(item.TimingShiftingMarkerUp(1)).X
-                    Case structures.PT_PHASE_.PHV_B
+                    Case structures.PT_PHASE_.PHASE_B
                         minPhaseBUp = serieCorrente(item.TimingShiftingMarkerUp(0)).X
                         maxPhaseBUp = serieCorrente(item.TimingShiftingMarkerUp(1)).X
-                    Case structures.PT_PHASE_.PHV_C
+                    Case structures.PT_PHASE_.PHASE_C
                         minPhaseCUp = serieCorrente(item.TimingShiftingMarkerUp(0)).X
                         maxPhaseCUp = serieCorrente(item.TimingShiftingMarkerUp(1)).X
                 End Select
@@ -405,11 +405,11 @@ Exit_Function:
                 Dim index As Integer = 0
 
                 Select Case item.Phase
-                    Case PT_PHASE_.PHV_A
+                    Case PT_PHASE_.PHASE_A
                         wndTimes.SeriePhaseA = lineSeries
-                    Case PT_PHASE_.PHV_B
+                    Case PT_PHASE_.PHASE_B
                         wndTimes.SeriePhaseB = lineSeries
-                    Case PT_PHASE_.PHV_C
+                    Case PT_PHASE_.PHASE_C
                         wndTimes.SeriePhaseC = lineSeries
                 End Select
 
@@ -441,15 +441,15 @@ Exit_Function:
         For Each item In m_DummyData.Measures
             ' This repeats the direction and empty-wave filter of DecompressData, so markers go
             ' only to the measures whose curves carry them.
-            If (item.TestDir = structures.PTWINDING_DIRECTION_.PREVIOUS_INSERTION_TAP) Or (item.TestDir = structures.PTWINDING_DIRECTION_.FINAL_INSERTION_TAP) Then Continue For
+            If (item.TestDir = structures.PTWINDING_DIRECTION_.NONE_) Or (item.TestDir = structures.PTWINDING_DIRECTION_.NONEDOWN_) Then Continue For
 
             'filter data selection
 
-            If (graphType = MDDatabase.OLTCGraphTypes.Down And item.TestDir = PTWINDING_DIRECTION_.POSITIVE_) Or _
+            If (graphType = MDDatabase.OLTCGraphTypes.Down And item.TestDir = PTWINDING_DIRECTION_.UP_) Or _
                (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then
                 Continue For
             End If
-            If (graphType = MDDatabase.OLTCGraphTypes.Up And item.TestDir = PTWINDING_DIRECTION_.NEGATIVE_) Or _
+            If (graphType = MDDatabase.OLTCGraphTypes.Up And item.TestDir = PTWINDING_DIRECTION_.DOWN_) Or _
                (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then
                 Continue For
             End If
@@ -457,20 +457,20 @@ Exit_Function:
             index = 0
             If graphType = MDDatabase.OLTCGraphTypes.Down Then
                 Select Case item.Phase
-                    Case PT_PHASE_.PHV_A
+                    Case PT_PHASE_.PHASE_A
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerDown, wndTimes.MarkersPhaseA)
-                    Case PT_PHASE_.PHV_B
+                    Case PT_PHASE_.PHASE_B
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerDown, wndTimes.MarkersPhaseB)
-                    Case PT_PHASE_.PHV_C
+                    Case PT_PHASE_.PHASE_C
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerDown, wndTimes.MarkersPhaseC)
                 End Select
             Else
                 Select Case item.Phase
-                    Case PT_PHASE_.PHV_A
+                    Case PT_PHASE_.PHASE_A
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerUp, wndTimes.MarkersPhaseA)
-                    Case PT_PHASE_.PHV_B
+                    Case PT_PHASE_.PHASE_B
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerUp, wndTimes.MarkersPhaseB)
-                    Case PT_PHASE_.PHV_C
+                    Case PT_PHASE_.PHASE_C
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerUp, wndTimes.MarkersPhaseC)
                 End Select
             End If
@@ -524,11 +524,11 @@ Exit_Function:
         Dim counter As Integer = 0
         For Each marker In measureMarkers
             Select Case measure.Phase
-                Case PT_PHASE_.PHV_A
+                Case PT_PHASE_.PHASE_A
                     wndTimes.MarkersPhaseA(counter) = marker
-                Case PT_PHASE_.PHV_B
+                Case PT_PHASE_.PHASE_B
                     wndTimes.MarkersPhaseB(counter) = marker
-                Case PT_PHASE_.PHV_C
+                Case PT_PHASE_.PHASE_C
                     wndTimes.MarkersPhaseC(counter) = marker
             End Select
             counter += 1

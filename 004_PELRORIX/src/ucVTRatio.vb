@@ -588,12 +588,12 @@ Exit_Proc:
             ' A manual reading gives no polarity result and leaves both validities NOT_SET. Only
             ' an instrument reading is checked against the polarity tolerance.
             If m_DummyData.MeasVSecManualInput Then
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_SET
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_SET
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_SET
             Else
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
                 m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_SET
                 TolPol = m_MyData.VT_Header(0).Tolerances.TolPolarity
                 ' The comparison is strict. With TolPol 5, an angle of −3° is correct, but exactly

@@ -544,8 +544,8 @@ Gest_Error:
             SetTextBoxValue(txtResCorrectedVSec, m_DummyData.ResCorrectedVSec, "V", True)
 
             ' Validity is reset so an old pass or fail is not kept with new numbers.
-            m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.VALIDITY_NULL
-            m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALIDITY_NULL
+            m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.VALID_
+            m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALID_
 
             m_DummyData.ResPolarity = POLARITY_.Undefined
 
