@@ -361,7 +361,7 @@ ExitProc:
 
             With CType(sender, ucVTHeader)
 
-                ' IIf returns Object, hence the CType. bFlag is False only for a single-phase
+                ' IIf returns Object, hence the CType. bFlag is False only for an IEC 61850-9
                 ' transformer. In that case the IEC9 ratio button is shown and the other ratio
                 ' and test buttons are disabled. Any other type gives the reverse.
                 bFlag = CType(IIf(.PT_VT_HEADER.TrasfoType = enum_TRASFOTYPE.IEC61850_9_, False, True), Boolean)

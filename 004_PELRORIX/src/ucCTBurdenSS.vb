@@ -511,7 +511,7 @@ ExitProc:
             SetTextBoxValue(txtResBurden, m_DummyData.ResBurden, "VA", True)
 
             ' A manual reading has no measured angle, so the power factor is forced to 0 and both
-            ' results are marked MANUAL_TEST.
+            ' results are marked NOT_VALID_.
             If m_DummyData.MeasVManualInput Then
                 m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID_

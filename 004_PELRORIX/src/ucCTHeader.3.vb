@@ -191,7 +191,7 @@ SetUserControlLayoutXt:
             .Tolerances.ChkDF = chkDF.Checked
             .Tolerances.TolDF = txtTolDF.PT_TxtValue
 
-            ' Any state other than optConventional being checked is saved as NOT_CONVENTIONAL.
+            ' Any state other than optConventional being checked is saved as IEC61850_9_.
             .TrasfoType = IIf(optConventional.Checked, structures.enum_TRASFOTYPE.TRADITIONAL_, structures.enum_TRASFOTYPE.IEC61850_9_)
             .IEC9PrimaryCurrent = txtIEC9PrimaryCurrent.PT_TxtValue
 
@@ -311,7 +311,7 @@ DisplayXmlDataXt:
             chkDF.Checked = .Tolerances.ChkDF
             Utilities.SetTextBoxValue(txtTolDF, .Tolerances.TolDF, GetTDToleranceUOM(m_MyData.SwInfo.SW_PFValue), True)
 
-            ' Any value other than NOT_CONVENTIONAL is shown as conventional.
+            ' Any value other than IEC61850_9_ is shown as conventional.
             If .TrasfoType = structures.enum_TRASFOTYPE.IEC61850_9_ Then
                 optNotConventional.Checked = True
             Else

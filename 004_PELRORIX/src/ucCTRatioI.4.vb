@@ -104,7 +104,7 @@ Partial Public Class ucCTRatioI
             m_DummyData.ResCorrectedISec = m_DummyData.MeasISecondary * m_DummyData.NomIPrimary / m_DummyData.MeasIPrimary
             Utilities.SetTextBoxValue(txtResCorrectedISec, m_DummyData.ResCorrectedISec, "A", True)
             ' Hand-typed currents carry no phase angle, so ratio and polarity are flagged
-            ' NOT_VALID and polarity stays NOT_DEF.
+            ' NOT_VALID_ and polarity stays NOT_DEF.
             If m_DummyData.MeasIManualInput = True Then
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID_
@@ -151,7 +151,7 @@ Partial Public Class ucCTRatioI
                     m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID_
                     m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID_
                     ' A hand-typed voltage has no angle, so the power factor is zeroed and flagged
-                    ' NOT_VALID. Burden is still computed from the typed voltage.
+                    ' NOT_VALID_. Burden is still computed from the typed voltage.
                     m_DummyData.ResPowerFactor = 0
                 Else
                     m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.VALID_

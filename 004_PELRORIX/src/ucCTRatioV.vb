@@ -494,7 +494,7 @@ EXIT_HANDLER:
             m_DummyData.ResActualISec = (m_DummyData.MeasVPrimary * m_DummyData.NomIPrimary / m_DummyData.MeasVSecondary)
             SetTextBoxValue(txtResActualISec, m_DummyData.ResActualISec, "A", True)
             ' A manually typed primary reading has no trustworthy angle. So ratio and polarity are
-            ' marked ALLOW_ and polarity stays undetermined instead of being judged.
+            ' marked NOT_VALID_ and polarity stays undetermined instead of being judged.
             If m_DummyData.MeasVPrimManualInput Then
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID_

@@ -108,7 +108,7 @@ Exit_Renamed:
         SetTextBoxValue(txtSecondary, GetNominalCurrent(structures.PT_WINDING_SIDE.LV_), "A", True)
         SetTextBoxValue(txtTertiary, GetNominalCurrent(structures.PT_WINDING_SIDE.T_), "A", True)
 
-        ' The tertiary field, radio button and check boxes are shown only for THREE_PHASES
+        ' The tertiary field, radio button and check boxes are shown only for THREEWINDING_
         ' transformers.
         bFlag = If(m_MyData.PT_Header(0).PtConfiguration.PTType = structures.PT_TYPES.THREEWINDING_, True, False)
         txtTertiary.Visible = bFlag
@@ -201,7 +201,7 @@ Exit_Renamed:
         gcNomProc.Remove(gcNomProc.Count)
     End Sub
     ''' <summary>
-    ''' If no winding or phase radio button is checked, the values fall back to T_ and L3_.
+    ''' If no winding or phase radio button is checked, the values fall back to T_ and PHASE_C.
     ''' </summary>
     Private Sub SaveValues(ByRef Item As structures.struct_PT_DEMAGNETIZER)
         If radioHV.Checked Then

@@ -250,7 +250,7 @@ ErrorHandler:
                         bVisible = True
                 End Select
 
-                ' The group combos are editable only for the PT types, not the CT types. When the
+                ' The group combos are editable only for the two- and three-winding types, not the auto types. When the
                 ' file is read-only they are left as the tab lock set them.
                 If Not m_MyData.FileHeader.ReadOnly_ Then
                     cmbGroupPrimary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.TWOWINDING_) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.THREEWINDING_)
@@ -272,8 +272,8 @@ ErrorHandler:
                     ' ---------------------------------------------------------------
                     Select Case m_PT_Header.PtConfiguration.PTType
                         Case structures.PT_TYPES.TWOWINDING_
-                            ' Visible Cn/TDn rows per type are: PT rows 0, 3, 4; CT row 3; PT with
-                            ' three windings all six; CT with three windings rows 2, 3, 5.
+                            ' Visible Cn/TDn rows per type are: two windings rows 0, 3, 4; auto row 3;
+                            ' three windings all six; auto with tertiary rows 2, 3, 5.
                             bVisible = (nRow = 0) Or (nRow = 3) Or (nRow = 4)
                         Case structures.PT_TYPES.AUTOTRASFO2WIND_
                             bVisible = (nRow = 3)
@@ -322,7 +322,7 @@ ErrorHandler:
                             bVisible = True
                     End Select
 
-                    ' This runs after the group Select so it overrides it. Both CT types hide row
+                    ' This runs after the group Select so it overrides it. Both auto types hide row
                     ' 7 whatever secondary group is chosen.
                     If (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.AUTOTRASFO2WIND_ Or m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.AUTOTRASFO3WIND_) _
                     And nRow = 7 Then
@@ -452,7 +452,7 @@ ErrorHandler:
                             bVisible = (nRow = 6) Or (nRow = 7)
                     End Select
 
-                    ' This is the same override as in three phase: CT types never show row 7.
+                    ' This is the same override as in three phase: auto types never show row 7.
                     If (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.AUTOTRASFO2WIND_ Or m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.AUTOTRASFO3WIND_) _
                     And nRow = 7 Then
                         bVisible = False

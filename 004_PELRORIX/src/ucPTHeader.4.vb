@@ -294,7 +294,7 @@ Errore:
         Next
 
         chkOLTCPresent.Checked = m_PT_Header.OLTCpresent
-        ' Any stored side other than SIDE_HV checks the LV option.
+        ' Any stored side other than HV_ checks the LV option.
         If m_PT_Header.OLTCside = structures.PT_WINDING_SIDE.HV_ Then
             rdOptOLTCHV.Checked = True
         Else

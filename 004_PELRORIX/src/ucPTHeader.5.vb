@@ -125,7 +125,7 @@ ExitProc:
         If sender Is cmbPTPhases Then
             m_PT_Header.PtConfiguration.PTPhase = Combos.GetOutputTrasfoNumPhases(selIndex)
 
-            ' With no phase selected, the whole vector group is cleared, so no group from the
+            ' With a single phase, the whole vector group is cleared, so no group from the
             ' previous phase count remains.
             If m_PT_Header.PtConfiguration.PTPhase = PT_PHASES.ONE_ Then
                 m_PT_Header.PtConfiguration.VectorGroup.Primary = GROUP_PRIMARY_._NONE_
@@ -139,7 +139,7 @@ ExitProc:
 
             m_PT_Header.PtConfiguration.PTType = Combos.GetOutputTrasfoType(selIndex, m_PT_Header.PtConfiguration.PTPhase)
 
-            ' Open delta and open wye have no primary group, and their secondary is fixed to
+            ' Autotransformers have no primary group, and their secondary is fixed to
             ' _OPEN_. The tertiary values are left unchanged.
             If m_PT_Header.PtConfiguration.PTType = PT_TYPES.AUTOTRASFO2WIND_ Or m_PT_Header.PtConfiguration.PTType = PT_TYPES.AUTOTRASFO3WIND_ Then
                 m_PT_Header.PtConfiguration.VectorGroup.Primary = GROUP_PRIMARY_._NONE_

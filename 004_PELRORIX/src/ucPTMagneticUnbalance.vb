@@ -185,7 +185,7 @@ EXIT_SUB:
       Utilities.SetTextBoxValue(txtTestVoltage, Item.TestV, "V", True)
       Utilities.SetTextBoxValue(txtTestFrequency, Item.TestFrequency, "Hz", True)
 
-      ' Test 1, 2 and 3 map to CHANGEDASSIGN, FIXVRESULT and FIXIRESULT. Measure 1 and 2 reuse the
+      ' Test 1, 2 and 3 map to FIRST_, SECOND_ and THIRD_. Measure 1 and 2 reuse the
       ' first two members of the same enum.
       radioTest1.Checked = IIf(Item.TestType = PTMAGNETICUNBALANCE_TYPE.FIRST_, True, False)
       radioTest2.Checked = IIf(Item.TestType = PTMAGNETICUNBALANCE_TYPE.SECOND_, True, False)

@@ -139,7 +139,7 @@ Partial Public Class ucPTNoLoadI
         ' WINDING SIDE
         Item.WindingSide = Combos.GetOutputWindingSide(cmbWindingSide.SelectedIndex)
 
-        ' The vector group is stored only when the phase choice is valid; any side other than
+        ' The vector group is stored only for three phases; any side other than
         ' primary or secondary is written to the tertiary group.
         Item.ptConfiguration.PTPhase = cmbPTPhases.SelectedIndex
         If Item.ptConfiguration.PTPhase <> PT_PHASES.ONE_ Then

@@ -216,7 +216,7 @@ ExitProc:
                         imageIdx = 0
                     End If
                     aRow("colExecution") = New Drawing.Bitmap(imgExecuted.Images(imageIdx))
-                    ' A phase other than Ph1_/Ph2_/Ph3_ leaves the cell empty.
+                    ' A phase other than PHASE_A/PHASE_B/PHASE_C leaves the cell empty.
                     Select Case .Phase
                         Case structures.PT_PHASE_.PHASE_A : aRow("colPhase") = "A"
                         Case structures.PT_PHASE_.PHASE_B : aRow("colPhase") = "B"

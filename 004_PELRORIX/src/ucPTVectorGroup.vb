@@ -264,7 +264,7 @@ Exit_:
         End If
 
         ' The stored TestType follows PictureBox7's visibility, which UpdateUI shows only for
-        ' TEST_2. This overwrites the value just taken from the radio buttons, so the saved type
+        ' SECOND_. This overwrites the value just taken from the radio buttons, so the saved type
         ' is whatever was last passed to UpdateUI.
         If Me.PictureBox7.Visible Then
             Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.SECOND_

@@ -592,8 +592,8 @@ Gest_Exit:
     End Sub
 
     ''' <summary>
-    ''' Saves first so that the compensation inputs from the controls are in m_DummyData. ThreePhase
-    ''' recalculates two resistances, MultiPhase six, and any other configuration none.
+    ''' Saves first so that the compensation inputs from the controls are in m_DummyData. ONE_
+    ''' recalculates two resistances, THREE_ six, and any other configuration none.
     ''' </summary>
     Private Sub RecalculateResults()
 

@@ -271,7 +271,7 @@ Exit_Renamed:
             Return points
         End If
 
-        ' The Down graph skips UPPER measures and the Up graph skips LOWER ones. Missing or empty
+        ' The Down graph skips UP_ measures and the Up graph skips DOWN_ ones. Missing or empty
         ' current data yields no points.
         If ((graphType = OLTCGraphTypes.Down) And (item.TestDir = PTWINDING_DIRECTION_.UP_)) _
             Or (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then

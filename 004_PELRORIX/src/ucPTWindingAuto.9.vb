@@ -29,14 +29,14 @@ Partial Public Class ucPTWindingAuto
         item.DeltaT3 = -1
         item.DeltaTTotal = -1
 
-        ' Insertion-tap measures never get timing values.
+        ' Measures with no direction (NONE_, NONEDOWN_) never get timing values.
         If (item.TestDir = structures.PTWINDING_DIRECTION_.NONE_) Or (item.TestDir = structures.PTWINDING_DIRECTION_.NONEDOWN_) Then Exit Sub
 
         'filter data selection
         If ((graphType = structures.PTWINDING_DIRECTION_.DOWN_) And (item.TestDir = structures.PTWINDING_DIRECTION_.UP_)) Or _
            (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then
-            ' The previous-insertion-tap graph ignores positive measures, and the positive graph
-            ' ignores negative ones below. A missing or empty current wave skips the measure in
+            ' The down graph ignores up measures, and the up graph ignores down ones
+            ' below. A missing or empty current wave skips the measure in
             ' either case.
             Exit Sub
         End If

@@ -130,7 +130,7 @@ exit_:
             Dim k As Integer = 0
             ' The loop bounds come from the array itself. An empty array writes no rows.
             For k = m_DummyData.Tests(testIdx).TestDetails.GetLowerBound(0) To m_DummyData.Tests(testIdx).TestDetails.GetUpperBound(0)
-                ' Only frequency sweeps fill column 0; for other sweep types it stays empty.
+                ' Voltage and frequency sweeps fill column 0; for other sweep types it stays empty.
                 Select Case m_DummyData.Tests(testIdx).Sweep
                     Case STSPrint.structures.TDTESTSWEEP.FREQUENCY_
                         SetSheetCell(sheet, row, 0, m_DummyData.Tests(testIdx).TestDetails(k).Frequency, True, detailData)

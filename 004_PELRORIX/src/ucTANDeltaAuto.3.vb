@@ -451,7 +451,7 @@ finalize:
         PrepareChartTanDelta(chartCapacitance)
         PrepareChartTanDelta(chartTANDelta)
 
-        ' Charts are drawn only when the sweep is not SWEEP_BOTH. For SWEEP_BOTH they are prepared
+        ' Charts are drawn only when the sweep is not NONE_. For NONE_ they are prepared
         ' and then emptied.
         If Not bIsVoltageReturn Then
             'Redrawing the graphs
@@ -492,7 +492,7 @@ finalError:
         End If
         Select Case m_DummyData.TDTestType
             Case TDTESTTYPE.PT_HV_BUSHING_N_
-                ' BUSHING_1PU_HV_B uses slot 3 and BUSHING_1PU_HV_G uses slot 0, so slot order
+                ' PT_HV_BUSHING_N_ uses slot 3 and PT_HV_BUSHING_R_ uses slot 0, so slot order
                 ' does not follow the order of the cases.
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(3)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(3)
@@ -518,7 +518,7 @@ finalError:
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(6)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(6)
             Case TDTESTTYPE.PT_T_BUSHING_N_
-                ' SINUSOIDAL_SHUNT uses slot 11, after SERIES at 8 and the DISSIPATION_FACTOR pair
+                ' PT_T_BUSHING_N_ uses slot 11, after PT_T_BUSHING_R_ at 8 and the S_/T_ pair
                 ' at 9 and 10.
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(11)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(11)

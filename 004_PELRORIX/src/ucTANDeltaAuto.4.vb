@@ -113,8 +113,8 @@ Partial Public Class ucTANDeltaAuto
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVLV
                                 End If
                             Case TDCAPACITANCE.PT_WINDING_CHT_
-                                ' Only UST and GSTGg are matched here. A GST test on this
-                                ' capacitance keeps its earlier modes.
+                                ' Only PT_HV_WINDING_ and PT_T_WINDING_ are matched here. Any other
+                                ' test type on this capacitance keeps its earlier modes.
                                 Select Case m_DummyData.TDTestType
                                     Case TDTESTTYPE.PT_HV_WINDING_
                                         m_DummyData.SingleMode = enum_TDMODES.AUTO_GUARD
@@ -269,7 +269,7 @@ Partial Public Class ucTANDeltaAuto
                                 m_DummyData.FSweepMode = enum_TDMODES.AUTO
                                 m_DummyData.VSweepMode = enum_TDMODES.AUTO
                         End Select
-                    ' This table covers the W2_AUTO winding type. Only the capacitances listed
+                    ' This table covers the AUTOTRASFO3WIND_ winding type. Only the capacitances listed
                     ' here receive defaults for it.
                     Case PT_TYPES.AUTOTRASFO3WIND_
                         Select Case m_DummyData.TDCapacitance
@@ -323,7 +323,7 @@ Partial Public Class ucTANDeltaAuto
                                 m_DummyData.FSweepMode = enum_TDMODES.AUTO
                                 m_DummyData.VSweepMode = enum_TDMODES.AUTO
                         End Select
-                    ' For the W1 winding type, only the bushings and PT_HVgnd are matched.
+                    ' For the AUTOTRASFO2WIND_ winding type, only the bushings and PT_WINDING_CH_ are matched.
                     Case PT_TYPES.AUTOTRASFO2WIND_
                         Select Case m_DummyData.TDCapacitance
                             Case TDCAPACITANCE.PT_BUSHING_C1_

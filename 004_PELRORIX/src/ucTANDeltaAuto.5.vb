@@ -397,8 +397,8 @@ ExitSub:
     End Function
 
     ''' <summary>
-    ''' The power-transformer ambient capacitance is compensated by ambient temperature, and every
-    ''' other capacitance by oil temperature.
+    ''' The power-transformer oil sample is compensated by ambient temperature, and every other
+    ''' capacitance by oil temperature.
     ''' </summary>
     Private Sub CalculateCompensationFactor()
         Try

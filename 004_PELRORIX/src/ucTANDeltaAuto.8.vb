@@ -299,7 +299,7 @@ Partial Public Class ucTANDeltaAuto
             MessageBox.Show(Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
-        ' A power transformer with 10 kV capacitance needs the user to confirm before starting.
+        ' A power-transformer bushing C2 test needs the user to confirm before starting.
         If (resultType = MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER And m_DummyData.TDCapacitance = STSPrint.structures.TDCAPACITANCE.PT_BUSHING_C2_) Then
             Dim rta As DialogResult
             rta = MessageBox.Show(Messages(475), "PADS", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)

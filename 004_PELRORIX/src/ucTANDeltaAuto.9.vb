@@ -24,7 +24,7 @@ Partial Public Class ucTANDeltaAuto
     ''' </summary>
     Private Function FormatSheetName(test As structures.struct_TDTestsAuto) As String
         Dim TestDescription As String = String.Empty
-        ' An unrecognised sweep gets the same description as DEGAUSS.
+        ' An unrecognised sweep gets the same description as NONE_.
         Select Case test.Sweep
             Case structures.TDTESTSWEEP.NONE_ : TestDescription = MDMessages.ReportMessages(820)
             Case structures.TDTESTSWEEP.VOLTAGE_ : TestDescription = MDMessages.ReportMessages(821)
@@ -62,7 +62,7 @@ Partial Public Class ucTANDeltaAuto
             Case structures.TDTESTTYPE.REACTOR_BC_ : TDTestType = MDMessages.Combos(244)
             Case structures.TDTESTTYPE.REACTOR_CA_ : TDTestType = MDMessages.Combos(245)
             Case structures.TDTESTTYPE.PT_OIL_ : TDTestType = MDMessages.Combos(90)
-            ' An unrecognised type gets the same text as TDM_AC.
+            ' An unrecognised type gets the same text as CUSTOM_.
             Case Else : TDTestType = MDMessages.Combos(111)
         End Select
         ' The result has the form "description (type)".

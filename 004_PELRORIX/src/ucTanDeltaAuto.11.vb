@@ -217,7 +217,7 @@ error_2:
                         STSPrint.structures.TDTESTTYPE.PT_T_BUSHING_N_
 
                         ' Three-winding tests restart the name, so the winding suffix from above
-                        ' is dropped. For example, PC1 gives "TD - PT bushing C1.jpg".
+                        ' is dropped. For example, PT_BUSHING_C1_ gives "TD - PT bushing C1.jpg".
                         strFilename = "TD - PT"
                         Select Case m_DummyData.TDCapacitance
                             Case STSPrint.structures.TDCAPACITANCE.PT_BUSHING_C1_

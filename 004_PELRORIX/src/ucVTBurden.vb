@@ -468,7 +468,7 @@ GestError:
             SetTextBoxValue(txtResBurden, m_DummyData.ResBurden, "VA", True)
 
             ' A manual current reading has no angle, so power factor is forced to 0 and both
-            ' results are flagged NOT_PRESENT.
+            ' results are flagged NOT_VALID_.
             If m_DummyData.MeasIManualInput Then
                 m_DummyData.ResultValidity.Burden.Validity = STSPrint.structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResultValidity.PowerFactor.Validity = STSPrint.structures.VALIDITY_.NOT_VALID_

@@ -585,7 +585,7 @@ Exit_Proc:
             ' V and measured secondary 1.0 V, the result is 1.0 × 11000 / 110 = 100 V.
             m_DummyData.ResCorrectedVSec = (MeasSecondaryLineRMS * MeasPrimaryLineRMS) / m_DummyData.MeasVPrimary
             Call SetTextBoxValue(txtResCorrectedVSec, m_DummyData.ResCorrectedVSec, "V", True)
-            ' A manual reading gives no polarity result and leaves both validities NOT_SET. Only
+            ' A manual reading gives no polarity result and leaves both validities NOT_VALID_. Only
             ' an instrument reading is checked against the polarity tolerance.
             If m_DummyData.MeasVSecManualInput Then
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
