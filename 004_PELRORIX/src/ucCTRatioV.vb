@@ -494,14 +494,14 @@ EXIT_HANDLER:
             m_DummyData.ResActualISec = (m_DummyData.MeasVPrimary * m_DummyData.NomIPrimary / m_DummyData.MeasVSecondary)
             SetTextBoxValue(txtResActualISec, m_DummyData.ResActualISec, "A", True)
             ' A manually typed primary reading has no trustworthy angle. So ratio and polarity are
-            ' marked ALLOW_ and polarity stays undetermined instead of being judged.
+            ' marked NOT_VALID_ and polarity stays undetermined instead of being judged.
             If m_DummyData.MeasVPrimManualInput Then
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.ALLOW_
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.ALLOW_
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResPolarity = CommonEnums.POLARITY_.UNDETERMINED
             Else
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NONE
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NONE
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
                 m_DummyData.ResPolarity = CommonEnums.POLARITY_.UNDETERMINED
                 ' The comparison is strict. With a tolerance of 30, an angle of -10 gives positive
                 ' polarity, while 30 or 175 gives negative.

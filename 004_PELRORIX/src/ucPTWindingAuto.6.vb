@@ -592,8 +592,8 @@ Gest_Exit:
     End Sub
 
     ''' <summary>
-    ''' Saves first so that the compensation inputs from the controls are in m_DummyData. ThreePhase
-    ''' recalculates two resistances, MultiPhase six, and any other configuration none.
+    ''' Saves first so that the compensation inputs from the controls are in m_DummyData. ONE_
+    ''' recalculates two resistances, THREE_ six, and any other configuration none.
     ''' </summary>
     Private Sub RecalculateResults()
 
@@ -602,10 +602,10 @@ Gest_Exit:
 
         Select Case m_DummyData.ptConfiguration.PTPhase
 
-            Case PT_PHASES.ThreePhase
+            Case PT_PHASES.ONE_
                 CalcResults(m_DummyData, PT_Winding_Resistance.R_AN)
                 CalcResults(m_DummyData, PT_Winding_Resistance.R_BN)
-            Case PT_PHASES.MultiPhase
+            Case PT_PHASES.THREE_
                 CalcResults(m_DummyData, PT_Winding_Resistance.R_AN)
                 CalcResults(m_DummyData, PT_Winding_Resistance.R_BN)
                 CalcResults(m_DummyData, PT_Winding_Resistance.R_CN)
