@@ -69,19 +69,22 @@ Public Class InstrumentTests
     Public Sub ResultFilesGoThroughMDConnection()
         Dim root As String = Path.Combine(Path.GetTempPath(), "instrument-" & Guid.NewGuid().ToString("N"))
         Dim ftp As New Global.Instrument.FtpServer(root, 0)
+        Dim cwd As String = Environment.CurrentDirectory
         ftp.Start()
         Try
             Dim result As String = Path.Combine(root, "STS5000DATA", "RESULTS", "CT bay 1 20261214225600.sts")
             File.WriteAllText(result, "<STS_RESULT_DB />")
+            Utilities.gcNomProc = New Collection
             MDConnection.Instrument.ConnProperties.ConnectionType = IniMngr.CONNECTION_TYPE.FTP
             MDConnection.Instrument.Connected = MDEthernet.FTPConnect("127.0.0.1", ftp.Port, "FTP_USER", "FTP_PASSWORD")
             Assert.True(MDConnection.Instrument.Connected)
             g_FTPServerDir = g_cFTP.GetCurrentDir
 
-            Dim header As String = Path.Combine(root, "CT bay 2")
-            File.WriteAllText(header, "<STS_RESULT_DB />")
+            ' GetFileName cuts the folder at a backslash only, so the header goes by its bare name
+            Environment.CurrentDirectory = root
+            File.WriteAllText("CT bay 2", "<STS_RESULT_DB />")
             Assert.True(InstrumentSetCurrentDir(MDEthernet.FTP_SET_CURRENT_DIR.HEADERS_))
-            Assert.True(InstrumentFilePut(header))
+            Assert.True(InstrumentFilePut("CT bay 2"))
             Assert.True(File.Exists(Path.Combine(root, "STS5000DATA", "HEADERS", "CT bay 2.sts")))
 
             Assert.True(InstrumentSetCurrentDir(MDEthernet.FTP_SET_CURRENT_DIR.RESULTS_))
@@ -93,6 +96,7 @@ Public Class InstrumentTests
             Assert.True(InstrumentFileDelete(files(0).FileIdx, files(0).FileName, files(0).FileLength))
             Assert.False(File.Exists(result))
         Finally
+            Environment.CurrentDirectory = cwd
             InstrumentDisconnect()
             ftp.Stop()
             Directory.Delete(root, True)

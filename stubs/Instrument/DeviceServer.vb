@@ -61,8 +61,8 @@ Public Class DeviceServer
                     Serve(client.GetStream())
                 End Using
             End While
-        Catch ex As SocketException
-            ' listener stopped
+        Catch ex As Exception
+            ' listener stopped (SocketException, or InvalidOperationException under Mono)
         End Try
     End Sub
 
@@ -120,10 +120,10 @@ Public Class DeviceServer
                     m_Alert = Nothing
                 Case ProtocolEnums.CommandType.SET_BIG_TIMEOUT, ProtocolEnums.CommandType.KEEP_VALUES
                 Case ProtocolEnums.CommandType.START_TYPE_PLAN
-                    ok = m_Level = ProtocolEnums.DeviceLevel.START AndAlso FromXml(data) IsNot Nothing
+                    ok = m_Level = ProtocolEnums.DeviceLevel.START AndAlso Load(data, New MDDatabase.structDatabase)
                     If ok Then m_Level = ProtocolEnums.DeviceLevel.TYPE
                 Case ProtocolEnums.CommandType.SEND_PLAN
-                    ok = m_Level = ProtocolEnums.DeviceLevel.TYPE AndAlso FromXml(data) IsNot Nothing
+                    ok = m_Level = ProtocolEnums.DeviceLevel.TYPE AndAlso Load(data, New MDDatabase.structDatabase)
                 Case ProtocolEnums.CommandType.EXIT_TYPE
                     ok = m_Level = ProtocolEnums.DeviceLevel.TYPE
                     If ok Then m_Level = ProtocolEnums.DeviceLevel.START
@@ -138,8 +138,8 @@ Public Class DeviceServer
                     If ok Then m_Level = ProtocolEnums.DeviceLevel.TYPE
                 Case ProtocolEnums.CommandType.SEND_TEST
                     ' while running it replaces the settings of the running test (ResendTest)
-                    Dim test As MDDatabase.structDatabase = FromXml(data)
-                    ok = m_Level >= ProtocolEnums.DeviceLevel.TEST AndAlso data(2) = m_Module AndAlso test IsNot Nothing
+                    Dim test As New MDDatabase.structDatabase
+                    ok = m_Level >= ProtocolEnums.DeviceLevel.TEST AndAlso data(2) = m_Module AndAlso Load(data, test)
                     If ok Then
                         m_Test = test
                         If m_Level <> ProtocolEnums.DeviceLevel.RUNNING Then m_Level = ProtocolEnums.DeviceLevel.RUNTEST
@@ -203,7 +203,7 @@ Public Class DeviceServer
 
     Private Sub Reset()
         m_Level = ProtocolEnums.DeviceLevel.START
-        m_Test = Nothing
+        m_Test = New MDDatabase.structDatabase
         m_Alert = Nothing
         m_Stopped = False
     End Sub
@@ -255,14 +255,8 @@ Public Class DeviceServer
     ''' <summary>
     ''' The database a command carries after its code byte (START_TYPE_PLAN, SEND_PLAN, SEND_TEST).
     ''' </summary>
-    Private Shared Function FromXml(ByVal data As Byte()) As MDDatabase.structDatabase
-        Try
-            Using reader As New StringReader(Encoding.UTF8.GetString(data, 3, data.Length - 3))
-                Return CType(New XmlSerializer(GetType(MDDatabase.structDatabase)).Deserialize(reader), MDDatabase.structDatabase)
-            End Using
-        Catch ex As InvalidOperationException
-            Return Nothing
-        End Try
+    Private Shared Function Load(ByVal data As Byte(), ByRef db As MDDatabase.structDatabase) As Boolean
+        Return MDDatabase.LoadFromXMLString(Encoding.UTF8.GetString(data, 3, data.Length - 3), db) = ErrorEnums.LOAD_ERRORS.NO_ERROR
     End Function
 
 End Class

@@ -40,8 +40,8 @@ Public Class FtpServer
                 t.IsBackground = True
                 t.Start(client)
             End While
-        Catch ex As SocketException
-            ' listener stopped
+        Catch ex As Exception
+            ' listener stopped (SocketException, or InvalidOperationException under Mono)
         End Try
     End Sub
 
@@ -109,6 +109,7 @@ Public Class FtpServer
                         reply("226 Transfer complete")
                     Case "STOR"
                         Dim file As String = Local(Combine(cwd, arg))
+                        If Not Directory.Exists(Path.GetDirectoryName(file)) Then reply("550 " & arg & ": no such directory") : Continue While
                         reply("150 Ok to send data")
                         Using data = OpenData(passive)
                             If data Is Nothing Then reply("425 No data connection") : Continue While

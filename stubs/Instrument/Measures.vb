@@ -34,7 +34,7 @@ Public Module Measures
     ''' ramped to fraction (0 to 1) of the test setting; at 1 the test is marked executed.
     ''' False when the test is not simulated or its settings leave nothing to measure.
     ''' </summary>
-    Public Function Measure(ByVal module_ As MODULE_ID, ByVal db As MDDatabase.structDatabase, ByVal fraction As Double) As Boolean
+    Public Function Measure(ByVal module_ As MODULE_ID, ByRef db As MDDatabase.structDatabase, ByVal fraction As Double) As Boolean
         Select Case module_
             Case MODULE_ID.CT_RATIO_POLARITY_CURRENT_MODE
                 If db.CT_RatioI Is Nothing OrElse db.CT_RatioI.Length = 0 Then Return False
