@@ -18,7 +18,7 @@ Public Class DeviceServer
     ''' <summary>
     ''' GET_MEASURE replies that say Running before the one that says HighLight.
     ''' </summary>
-    Public Const RUNNING_REPLIES As Integer = 3
+    Private Const RUNNING_REPLIES As Integer = 3
 
     Private ReadOnly m_Model As STSMODEL
     Private ReadOnly m_Serial As String
@@ -94,74 +94,72 @@ Public Class DeviceServer
         Dim payload As New List(Of Byte)
         Dim ok As Boolean = True
 
-        SyncLock Me
-            Select Case type
-                Case ProtocolEnums.CommandType.ACTIVATE_REMOTE_CONTROL
-                    Reset()
-                    ' firmware major version, then the tan-delta unit and its diagnostic (none)
-                    payload.AddRange({FW_REVISION, 0, 0, 0})
-                Case ProtocolEnums.CommandType.DEACTIVATE_REMOTE_CONTROL
-                    Reset()
-                Case ProtocolEnums.CommandType.GET_MODEL
-                    payload.AddRange(ToXml(ModelDatabase()))
-                Case ProtocolEnums.CommandType.KEEP_ALIVE
-                    payload.Add(If(m_Alert Is Nothing, ProtocolEnums.KeepAliveResult.NoAlert, ProtocolEnums.KeepAliveResult.AlertIsPresent))
-                Case ProtocolEnums.CommandType.GET_ALERT
-                    ok = m_Alert IsNot Nothing
-                    If ok Then
-                        payload.Add(&H40) ' dialog with an OK button
-                        payload.Add(CByte(m_Alert.MessageType))
-                        payload.AddRange(BitConverter.GetBytes(m_Alert.Code))
-                        payload.Add(m_Alert.Icon)
-                    End If
-                Case ProtocolEnums.CommandType.SET_ALERT
-                    ' the user has seen it: the test that raised it does not go on
-                    If m_Alert IsNot Nothing Then m_Stopped = True
-                    m_Alert = Nothing
-                Case ProtocolEnums.CommandType.SET_BIG_TIMEOUT, ProtocolEnums.CommandType.KEEP_VALUES
-                Case ProtocolEnums.CommandType.START_TYPE_PLAN
-                    ok = m_Level = ProtocolEnums.DeviceLevel.START AndAlso Load(data, New MDDatabase.structDatabase)
-                    If ok Then m_Level = ProtocolEnums.DeviceLevel.TYPE
-                Case ProtocolEnums.CommandType.SEND_PLAN
-                    ok = m_Level = ProtocolEnums.DeviceLevel.TYPE AndAlso Load(data, New MDDatabase.structDatabase)
-                Case ProtocolEnums.CommandType.EXIT_TYPE
-                    ok = m_Level = ProtocolEnums.DeviceLevel.TYPE
-                    If ok Then m_Level = ProtocolEnums.DeviceLevel.START
-                Case ProtocolEnums.CommandType.START_TYPE_TEST
-                    ok = m_Level = ProtocolEnums.DeviceLevel.TYPE
-                    If ok Then
-                        m_Module = data(2)
-                        m_Level = ProtocolEnums.DeviceLevel.TEST
-                    End If
-                Case ProtocolEnums.CommandType.EXIT_TEST
-                    ok = m_Level = ProtocolEnums.DeviceLevel.TEST OrElse m_Level = ProtocolEnums.DeviceLevel.RUNTEST
-                    If ok Then m_Level = ProtocolEnums.DeviceLevel.TYPE
-                Case ProtocolEnums.CommandType.SEND_TEST
-                    ' while running it replaces the settings of the running test (ResendTest)
-                    Dim test As New MDDatabase.structDatabase
-                    ok = m_Level >= ProtocolEnums.DeviceLevel.TEST AndAlso data(2) = m_Module AndAlso Load(data, test)
-                    If ok Then
-                        m_Test = test
-                        If m_Level <> ProtocolEnums.DeviceLevel.RUNNING Then m_Level = ProtocolEnums.DeviceLevel.RUNTEST
-                    End If
-                Case ProtocolEnums.CommandType.RUN_TEST
-                    ok = m_Level = ProtocolEnums.DeviceLevel.RUNTEST
-                    If ok Then
-                        m_Level = ProtocolEnums.DeviceLevel.RUNNING
-                        m_Step = 0
-                        m_Stopped = False
-                        m_Alert = Measures.Check(m_Module, m_Test)
-                    End If
-                Case ProtocolEnums.CommandType.STOP_TEST
-                    ok = m_Level = ProtocolEnums.DeviceLevel.RUNNING
-                    If ok Then m_Stopped = True
-                Case ProtocolEnums.CommandType.GET_MEASURE
-                    payload.AddRange(MeasureReply())
-                Case Else
-                    ' cable compensation and sampled-value files are not simulated
-                    ok = False
-            End Select
-        End SyncLock
+        Select Case type
+            Case ProtocolEnums.CommandType.ACTIVATE_REMOTE_CONTROL
+                Reset()
+                ' firmware major version, then the tan-delta unit and its diagnostic (none)
+                payload.AddRange({FW_REVISION, 0, 0, 0})
+            Case ProtocolEnums.CommandType.DEACTIVATE_REMOTE_CONTROL
+                Reset()
+            Case ProtocolEnums.CommandType.GET_MODEL
+                payload.AddRange(ToXml(ModelDatabase()))
+            Case ProtocolEnums.CommandType.KEEP_ALIVE
+                payload.Add(If(m_Alert Is Nothing, ProtocolEnums.KeepAliveResult.NoAlert, ProtocolEnums.KeepAliveResult.AlertIsPresent))
+            Case ProtocolEnums.CommandType.GET_ALERT
+                ok = m_Alert IsNot Nothing
+                If ok Then
+                    payload.Add(&H40) ' dialog with an OK button
+                    payload.Add(CByte(m_Alert.MessageType))
+                    payload.AddRange(BitConverter.GetBytes(m_Alert.Code))
+                    payload.Add(m_Alert.Icon)
+                End If
+            Case ProtocolEnums.CommandType.SET_ALERT
+                ' the user has seen it: the test that raised it does not go on
+                If m_Alert IsNot Nothing Then m_Stopped = True
+                m_Alert = Nothing
+            Case ProtocolEnums.CommandType.SET_BIG_TIMEOUT, ProtocolEnums.CommandType.KEEP_VALUES
+            Case ProtocolEnums.CommandType.START_TYPE_PLAN
+                ok = m_Level = ProtocolEnums.DeviceLevel.START AndAlso Load(data, New MDDatabase.structDatabase)
+                If ok Then m_Level = ProtocolEnums.DeviceLevel.TYPE
+            Case ProtocolEnums.CommandType.SEND_PLAN
+                ok = m_Level = ProtocolEnums.DeviceLevel.TYPE AndAlso Load(data, New MDDatabase.structDatabase)
+            Case ProtocolEnums.CommandType.EXIT_TYPE
+                ok = m_Level = ProtocolEnums.DeviceLevel.TYPE
+                If ok Then m_Level = ProtocolEnums.DeviceLevel.START
+            Case ProtocolEnums.CommandType.START_TYPE_TEST
+                ok = m_Level = ProtocolEnums.DeviceLevel.TYPE
+                If ok Then
+                    m_Module = data(2)
+                    m_Level = ProtocolEnums.DeviceLevel.TEST
+                End If
+            Case ProtocolEnums.CommandType.EXIT_TEST
+                ok = m_Level = ProtocolEnums.DeviceLevel.TEST OrElse m_Level = ProtocolEnums.DeviceLevel.RUNTEST
+                If ok Then m_Level = ProtocolEnums.DeviceLevel.TYPE
+            Case ProtocolEnums.CommandType.SEND_TEST
+                ' while running it replaces the settings of the running test (ResendTest)
+                Dim test As New MDDatabase.structDatabase
+                ok = m_Level >= ProtocolEnums.DeviceLevel.TEST AndAlso data(2) = m_Module AndAlso Load(data, test)
+                If ok Then
+                    m_Test = test
+                    If m_Level <> ProtocolEnums.DeviceLevel.RUNNING Then m_Level = ProtocolEnums.DeviceLevel.RUNTEST
+                End If
+            Case ProtocolEnums.CommandType.RUN_TEST
+                ok = m_Level = ProtocolEnums.DeviceLevel.RUNTEST
+                If ok Then
+                    m_Level = ProtocolEnums.DeviceLevel.RUNNING
+                    m_Step = 0
+                    m_Stopped = False
+                    m_Alert = Measures.Check(m_Module, m_Test)
+                End If
+            Case ProtocolEnums.CommandType.STOP_TEST
+                ok = m_Level = ProtocolEnums.DeviceLevel.RUNNING
+                If ok Then m_Stopped = True
+            Case ProtocolEnums.CommandType.GET_MEASURE
+                payload.AddRange(MeasureReply())
+            Case Else
+                ' cable compensation and sampled-value files are not simulated
+                ok = False
+        End Select
 
         Dim reply As New List(Of Byte) From {data(0), data(1), If(ok, ACK, NAK)}
         reply.AddRange(payload)
