@@ -393,7 +393,7 @@ Partial Public Class FrmMain
                 tmpMyDatabase.HwInfo.HW_ExtBUX = g_EnvironmentPref.HW_BUXOption
 
                 ' Fixed to EU rather than read from preferences.
-                tmpMyDatabase.SwInfo.SW_DateFormat = CommonEnums.SWINFO_DATE_AND_TIME_FORMAT.EU
+                tmpMyDatabase.SwInfo.SW_DateFormat = CommonEnums.SWINFO_DATE_AND_TIME_FORMAT.DAY_MONTH_YEAR
                 tmpMyDatabase.SwInfo.SW_DateTime = TimeNow
                 ' Fixed value, not read from preferences. DB_Version and FileHeader.FileVersion
                 ' both follow RSLT_DB_VER.

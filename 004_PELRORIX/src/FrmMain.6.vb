@@ -120,21 +120,21 @@ Partial Public Class FrmMain
                     b = Int(4 * Rnd()) + 0
                     Select Case b
                         Case 1
-                            .Standard = CT_EXT_STANDARD.AIE
+                            .Standard = CT_EXT_STANDARD.ANSI30_
                             .CTType = CT_TYPE.Analog
                             .Class_ = 2
                         Case 2
-                            .Standard = CT_EXT_STANDARD.AIE
+                            .Standard = CT_EXT_STANDARD.ANSI30_
                             .CTType = CT_TYPE.Analog_Extended
                             .Class_ = 1
 
                         Case 3
-                            .Standard = CT_EXT_STANDARD.IEC
+                            .Standard = CT_EXT_STANDARD.IEC_BS_
                             .CTType = CT_TYPE.Analog
                             .Class_ = 3
 
                         Case Else
-                            .Standard = CT_EXT_STANDARD.IEC
+                            .Standard = CT_EXT_STANDARD.IEC_BS_
                             .CTType = CT_TYPE.Analog_Extended
                             .Class_ = 13
 
@@ -281,7 +281,7 @@ Partial Public Class FrmMain
 
                             .ResCorrectedISec = 5
                             .ResRatio = 40
-                            .ResPolarity = CommonEnums.POLARITY_.POLARITY_NORMAL
+                            .ResPolarity = CommonEnums.POLARITY_.OK_
                             .ResErrorPer100 = 0
                             .ResMeasureBurden = True
                             ' Starts at 30.039 mV and adds 0.1 mV per index, stored in volts:
@@ -375,9 +375,9 @@ Partial Public Class FrmMain
                             ' Even indexes use the internal source and odd indexes the external
                             ' one, alternating down the list.
                             If i Mod 2 = 0 Then
-                                .ExternalV = EXTERNAL_V.Internal
+                                .ExternalV = EXTERNAL_V.V_300V_
                             Else
-                                .ExternalV = EXTERNAL_V.External
+                                .ExternalV = EXTERNAL_V.V_3V_
                             End If
                             ' In VB, / is floating division, so i / 10 adds 0.1 to the exponent
                             ' per test: 8.607 for i = 0 and about 23.40 for i = 10.
@@ -434,13 +434,13 @@ Partial Public Class FrmMain
                             .Tap = i + 1                            ' Tap
 
                             .AutomaticTest = False
-                            .TestMode = CTEXC_TEST_MODE.Residual_Flux_Test
-                            .GraphMode = CTEXC_CURVE_MODE.Automatic
-                            .TableMode = CTEXC_CURVE_MODE.Automatic
+                            .TestMode = CTEXC_TEST_MODE.TEST_CHART_
+                            .GraphMode = CTEXC_CURVE_MODE.CURVE_CHART_
+                            .TableMode = CTEXC_CURVE_MODE.CURVE_TABLE_
                             .DrawAll = False
                             .NomIKnee = 25 + (2 * (i))
                             .NomVKnee = 270
-                            .NomMethod = CT_EXT_STANDARD.AIE
+                            .NomMethod = CT_EXT_STANDARD.ANSI30_
                             .TestVoltage = 250
                             .TestFrequency = 50
                             .TestVmax = 250
@@ -642,7 +642,7 @@ Partial Public Class FrmMain
                             .MeasVSecondary = 5
                             .MeasVSecCurrent = 5
                             .ResActualISec = 5
-                            .ResPolarity = CommonEnums.POLARITY_.POLARITY_NORMAL
+                            .ResPolarity = CommonEnums.POLARITY_.OK_
                             .ResRatio = 40
                             .ResErrorPer100 = 0
 
@@ -784,7 +784,7 @@ Partial Public Class FrmMain
                             .CorrectedISecAngle = -15.623
                             .ResVSecErrorPer100 = 0.7623
 
-                            .ResPolarity = CommonEnums.POLARITY_.POLARITY_NORMAL
+                            .ResPolarity = CommonEnums.POLARITY_.OK_
                             .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL
                             .ResultValidity.Polarity.Validity = VALIDITY_.ENABLED
 
@@ -839,7 +839,7 @@ Partial Public Class FrmMain
                         .ResCorrectedVSec = 230
                         .ResRatio = 33
                         .ResErrorPer100 = 15
-                        .ResPolarity = CommonEnums.POLARITY_.POLARITY_REVERSED
+                        .ResPolarity = CommonEnums.POLARITY_.KO_
 
                         .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL
                         .ResultValidity.Polarity.Validity = VALIDITY_.ENABLED
@@ -996,7 +996,7 @@ Partial Public Class FrmMain
                             With result_db.VT_Ratio(i - 1)
                                 ' Assigns mstyle Item (Subitem)
                                 .OrdinalKey = iPrevIndex + (i - 1)
-                                .RatioType = RATIO_TYPE.RATIO
+                                .RatioType = RATIO_TYPE.RATIOV_
                                 b = Int(1 * Rnd()) + 0
                                 .Evaluation.evaluated = b
 
@@ -1046,7 +1046,7 @@ Partial Public Class FrmMain
                                 ' A ResRatio of 1.05 gives 0.0105.
                                 .ResErrorPer100 = .ResRatio / 100
 
-                                .ResPolarity = CommonEnums.POLARITY_.POLARITY_NORMAL
+                                .ResPolarity = CommonEnums.POLARITY_.OK_
                         End With
                         Next
                         iPrevIndex = iPrevIndex + NrRes
@@ -1075,7 +1075,7 @@ Partial Public Class FrmMain
                             With result_db.VT_RatioElec(i - 1)
                                 ' Assigns mstyle Item (Subitem)
                                 .OrdinalKey = iPrevIndex + (i - 1)
-                                .RatioType = RATIO_TYPE.RATIOE
+                                .RatioType = RATIO_TYPE.RATIOELECTRONIC_
 
                                 b = Int(1 * Rnd()) + 0
                                 .Evaluation.evaluated = b
@@ -1116,7 +1116,7 @@ Partial Public Class FrmMain
                                 End If
                                 .ResErrorPer100 = .ResRatio / 100
 
-                                .ResPolarity = CommonEnums.POLARITY_.POLARITY_NORMAL
+                                .ResPolarity = CommonEnums.POLARITY_.OK_
                         End With
                         Next
                         iPrevIndex = iPrevIndex + NrRes
@@ -1428,7 +1428,7 @@ Partial Public Class FrmMain
                             ' 3.
                             .TapSecondary = 1 + i
                             .TapTertiary = 1
-                            .RatioType = PT_RATIOTYPE.Ratio
+                            .RatioType = PT_RATIOTYPE.HV_LV_
                             .ptConfiguration = result_db.PT_Header(0).PtConfiguration
                             ' 1.70212765957447 is 400000 / 235000, the primary voltage over the
                             ' secondary voltage set in the header. Each further test divides it by
@@ -1438,11 +1438,11 @@ Partial Public Class FrmMain
                             .TestV = 100
                             .TestFrequency = 50
                             .TapChanger.STCS = False
-                            .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.PT_TAP
+                            .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.NONE_
                             .TapChanger.StartTap = 0
                             .TapChanger.StopTap = 1
                             .TapChanger.BothDirections = False
-                            .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.APT_A
+                            .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.NONE_
                             .TapChanger.Phase = PT_PHASE_.PT_A
                         End With
                     Next
@@ -1543,8 +1543,8 @@ Partial Public Class FrmMain
                             .TestSettings.SyncV1AC = False
                             .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.MANMEASURE_IDROP
                             .TestSettings.TriggerThreshold = 0.3
-                            .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.DEFAULT_QUAD
-                            .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.BINARY_OP
+                            .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.NORM_OPEN_
+                            .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.DRY_
                             .TestSettings.Frequency = 50
                             .TestSettings.TriggerTime = 0.231
 
@@ -1681,8 +1681,8 @@ Partial Public Class FrmMain
                     .TestSettings.SyncV1AC = False
                     .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.MANMEASURE_IDROP
                     .TestSettings.TriggerThreshold = 0.3
-                    .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.DEFAULT_QUAD
-                    .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.BINARY_OP
+                    .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.NORM_OPEN_
+                    .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.DRY_
                     .TestSettings.Frequency = 50
                     .TestSettings.TriggerTime = 0.231
 
@@ -1734,7 +1734,7 @@ Partial Public Class FrmMain
             result_db.HwInfo.HW_ExtSTCS = IniMngr.g_EnvironmentPref.HW_STCSOption
             result_db.HwInfo.HW_ExtBUX = IniMngr.g_EnvironmentPref.HW_BUXOption
 
-            result_db.SwInfo.SW_DateFormat = CommonEnums.SWINFO_DATE_AND_TIME_FORMAT.DD_MM_YYYY_nn_mm_ss
+            result_db.SwInfo.SW_DateFormat = CommonEnums.SWINFO_DATE_AND_TIME_FORMAT.DAY_MONTH_YEAR
             ' Uses the same dt as FileDate, so both record one moment.
             result_db.SwInfo.SW_DateTime = dt
             result_db.SwInfo.SW_Version = 111

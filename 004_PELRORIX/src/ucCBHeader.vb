@@ -96,7 +96,7 @@ Uscita:
         On Error GoTo Errore
         Dim Factor As Double
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PF_100 Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             Factor = 100  ' From pu To %
         Else
             Factor = 1
@@ -151,7 +151,7 @@ Uscita:
         SetUserControlLayout()
         ChangeUserControlMessages()
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PF_100 Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             Factor = 100  ' From pu To %
         Else
             Factor = 1

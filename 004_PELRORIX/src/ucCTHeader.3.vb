@@ -137,7 +137,7 @@ SetUserControlLayoutXt:
 
         ' This must match the factor in FillControlValues, or each save and reload cycle rescales
         ' Td1 and Td2.
-        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE._100_PF, 100, 1)
+        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE, 100, 1)
 
         With m_CT_Header
 
@@ -240,7 +240,7 @@ DisplayXmlDataXt:
         SetUserControlLayout()
         ChangeUserControlMessages()
 
-        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE._100_PF, 100, 1)
+        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE, 100, 1)
 
 
         With m_CT_Header

@@ -318,10 +318,10 @@ ExitProc:
             Exit Sub
         End If
 
-        If m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_YES Then
-            m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_NO
+        If m_DummyData.TestFeedback = BUX_FEEDBACK.V_10V_ Then
+            m_DummyData.TestFeedback = BUX_FEEDBACK.V_3V_
         Else
-            m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_YES
+            m_DummyData.TestFeedback = BUX_FEEDBACK.V_10V_
         End If
         ' Current control values are written back before UpdateUI refills every control from
         ' m_DummyData, so unsaved edits are kept.
@@ -430,7 +430,7 @@ ExitProc:
             lblBUXVoltageSelector.Visible = False
         End If
 
-        If m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_YES Then
+        If m_DummyData.TestFeedback = BUX_FEEDBACK.V_10V_ Then
             ' Image 0 shows feedback on, image 1 feedback off.
             lblBUXVoltageSelector.ImageIndex = 0
         Else

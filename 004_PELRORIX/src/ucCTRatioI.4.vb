@@ -109,18 +109,18 @@ Partial Public Class ucCTRatioI
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID
                 m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID
 
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEF
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
             Else
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID
                 m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEF
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
 
                 ' Only the tolerance of CT_Header(0) is used. With a tolerance of 30, an angle of
                 ' -12 is NORMAL and an angle of 178 is REVERSE.
                 If Math.Abs(m_DummyData.MeasISecondaryAngle) < m_MyData.CT_Header(0).Tolerances.TolPolarity Then
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.NORMAL
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
                 Else
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.REVERSE
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.KO_
                 End If
             End If
             txtResPolarity.Text = MD_STSPRO.GetPolarityDesc(m_DummyData.ResPolarity)
@@ -542,7 +542,7 @@ Partial Public Class ucCTRatioI
            m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_Phase1 Then
             sHelpFileName &= " BUX "
             ' Any feedback other than 3V maps to the 10V image.
-            If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK._3V Then
+            If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_3V_ Then
                 sHelpFileName &= "3V"
             Else
                 sHelpFileName &= "10V"

@@ -321,10 +321,10 @@ Endsub:
     Private Sub lblBUXVoltageSelector_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblBUXVoltageSelector.Click
         If Not m_IsLoaded Then Exit Sub
 
-        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.VOLTAGE Then
-            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.CURRENT
+        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_10V_ Then
+            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_3V_
         Else
-            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.VOLTAGE
+            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_10V_
         End If
 
         ' SaveValues does not touch TestFeedback, so the toggle survives reading the controls
@@ -445,7 +445,7 @@ MngError:
             lblBUXVoltageSelector.Visible = False
         End If
         ' Image 0 marks VOLTAGE feedback and image 1 marks any other value.
-        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.VOLTAGE Then
+        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_10V_ Then
             lblBUXVoltageSelector.ImageIndex = 0
         Else
             lblBUXVoltageSelector.ImageIndex = 1
@@ -670,16 +670,16 @@ Endsub:
 
             m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_DEFINED
             m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_DEFINED
-            m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEFINED
+            m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
 
             ' The comparison is strict, so an angle exactly equal to TolPolarity counts as
             ' REVERSE. With a 30° tolerance, -12° is DIRECT and 170° is REVERSE.
             If _
                 Math.Abs(m_DummyData.MeasISecondaryAngle) <
                 m_MyData.CT_Header(0).Tolerances.TolPolarity Then
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.DIRECT
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
             Else
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.REVERSE
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.KO_
             End If
 
             txtResPolarity.Text = GetPolarityDesc(m_DummyData.ResPolarity)

@@ -498,17 +498,17 @@ EXIT_HANDLER:
             If m_DummyData.MeasVPrimManualInput Then
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.ALLOW_
                 m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.ALLOW_
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.UNDETERMINED
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
             Else
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NONE
                 m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NONE
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.UNDETERMINED
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
                 ' The comparison is strict. With a tolerance of 30, an angle of -10 gives positive
                 ' polarity, while 30 or 175 gives negative.
                 If Math.Abs(m_DummyData.MeasVPrimaryAngle) < (m_MyData.CT_Header(0).Tolerances.TolPolarity) Then
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.POSITIVE_
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
                 Else
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.NEGATIVE_
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.KO_
                 End If
             End If
 

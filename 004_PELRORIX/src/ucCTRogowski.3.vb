@@ -430,9 +430,9 @@ EXIT_LABEL:
             .ResPolarity = GetPolarityValue(txtResPolarity.Text)
             ' The first tab means automatic test points. Any other tab means a manual test.
             If tabMeasures.SelectedIndex = 0 Then
-                .MeasType = CTROGOWSKI_MEASTYPE.AUTO_TEST_POINT
+                .MeasType = CTROGOWSKI_MEASTYPE.SINGLE_
             Else
-                .MeasType = CTROGOWSKI_MEASTYPE.MANUAL_TEST
+                .MeasType = CTROGOWSKI_MEASTYPE.STABILITY_
             End If
             ' Range, current and frequency are copied to every Rogowski test that is not deleted,
             ' and to the defaults, so all of them and any new test share one source setting.
@@ -576,18 +576,18 @@ EXIT_LABEL:
             ' not calculated.
             If m_DummyData.MeasVManualInput Then
                 m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALIDITY_RESET 'Not calculated
-                m_DummyData.ResPolarity = POLARITY_.POL_UNKNOWN
+                m_DummyData.ResPolarity = POLARITY_.NOT_VALID_
             Else
                 m_DummyData.ResultValidity.VoltageError.Validity = VALIDITY_.VALIDITY_NONE
                 m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALIDITY_NONE
-                m_DummyData.ResPolarity = POLARITY_.POL_UNKNOWN
+                m_DummyData.ResPolarity = POLARITY_.NOT_VALID_
                 ' The secondary voltage is expected about 90° away from the primary current, so
                 ' only the offset from 90° is compared with the polarity tolerance. For example,
                 ' 92° with a tolerance of 5 gives 2 < 5, so the polarity is direct.
                 If Math.Abs(CastTo180(m_DummyData.MeasVSecondaryAngle - 90)) < m_MyData.CT_Header(0).Tolerances.TolPolarity Then
-                    m_DummyData.ResPolarity = POLARITY_.POL_DIRECT
+                    m_DummyData.ResPolarity = POLARITY_.OK_
                 Else
-                    m_DummyData.ResPolarity = POLARITY_.POL_INVERSE
+                    m_DummyData.ResPolarity = POLARITY_.KO_
                 End If
             End If
             txtResPolarity.Text = GetPolarityDesc(m_DummyData.ResPolarity)

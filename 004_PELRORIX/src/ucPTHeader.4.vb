@@ -22,7 +22,7 @@ Partial Class ucPTHeader
         ' on every load and save.
         Dim TDfactor As Double
         'Conversion Between F and Pf
-        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.SWINFO_PF_VALUE_EXTERNAL_PF Then
+        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             TDfactor = 100
         Else
             TDfactor = 1
@@ -193,7 +193,7 @@ Errore:
 
         Dim TDfactor As Double
         'Conversion between F and PF
-        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.SWINFO_PF_VALUE_EXTERNAL_PF Then
+        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             TDfactor = 100
         Else
             TDfactor = 1

@@ -439,7 +439,7 @@ ExitFunc:
 
         ' Tap lists are rebuilt only for REFLECT_PLUS_ or AUTO_ with STCS on. A saved tap is
         ' selected again only if it lies in 1..Count, otherwise the combo keeps its default.
-        If m_DummyData.TapChanger.STCS = True And (m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.REFLECT_PLUS_ Or m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.AUTO_) Then
+        If m_DummyData.TapChanger.STCS = True And (m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.DETC_) Then
             Combos.LoadComboSTCSTaps(Me.cmbSTCSActualTap, m_DummyData.TapChanger.AutoTap, m_MyData.PT_Header)
             If m_DummyData.TapChanger.ActualTap > 0 And m_DummyData.TapChanger.ActualTap <= cmbSTCSActualTap.Items.Count Then
                 cmbSTCSActualTap.SelectedIndex = m_DummyData.TapChanger.ActualTap - 1
@@ -484,7 +484,7 @@ ExitFunc:
             cmbSTCSStopTap.Visible = True
         End If
 
-        If Item.TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.SINGLEPHASE_ Then
+        If Item.TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.NONE_ Then
             cmbSTCSPhase.Visible = False
         Else
             cmbSTCSPhase.Visible = True

@@ -284,7 +284,7 @@ ExitProc:
         Try
             With Item
                 '---------------------
-                If .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.NO_ Then
+                If .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.NONE_ Then
                     lblSTCSActualTap.Visible = False
                     cmbSTCSActualTap.Visible = False
                     lblSTCSPulse.Visible = False
@@ -304,7 +304,7 @@ ExitProc:
                     cmbSTCSStopTap.Visible = True
                 End If
                 '-----------
-                If .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.ONE Then
+                If .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.NONE_ Then
                     cmbSTCSPhase.Visible = False
                 Else
                     cmbSTCSPhase.Visible = True

@@ -268,7 +268,7 @@ Gest_Exit:
                 ' Only STC_UP and STC_DOWN start from StartTap; any exception falls back to the
                 ' tap selected in the combo.
                 If (m_DummyData.TapChanger.STCS) AndAlso _
-                (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.STC_UP Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.STC_DOWN) Then     ' just for pt and ct
+                (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.DETC_) Then     ' just for pt and ct
                     m_DummyData.Tap = m_DummyData.TapChanger.StartTap
                 End If
             Catch ex As Exception

@@ -116,7 +116,7 @@ Partial Public Class ucTANDeltaAuto
         ' Scale for power-factor columns: 1 for a plain ratio, 100 for percent. For example,
         ' 0.0035 becomes 0.35.
         Dim pf As Integer = 1
-        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENT Then pf = 100
+        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then pf = 100
         Dim i As Integer = 0
         ' One spreadsheet row per entry in TestDetails. If TestDetails is Nothing, the bound
         ' lookup raises and control goes to Err_.
@@ -124,7 +124,7 @@ Partial Public Class ucTANDeltaAuto
 
             SetSheetCell(sheet, row, 0, MD_STSPRO.GetTDCapacitanceDesc(m_DummyData.Tests(testIdx).TDCap), False, headerData)
             SetSheetCell(sheet, row, 1, m_DummyData.Cnominal, True, headerDataEsp)
-            If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENT Then
+            If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
                 SetSheetCell(sheet, row, 2, m_DummyData.DFNominal * 100, True, headerData)
             Else
                 SetSheetCell(sheet, row, 2, m_DummyData.DFNominal, True, headerDataEsp)
@@ -150,7 +150,7 @@ Partial Public Class ucTANDeltaAuto
                 Select Case m_MyData.SwInfo.SW_PFNaming
                     Case CommonEnums.SWINFO_PF_NAMING.PF
                         SetSheetCell(sheet, row, 10, m_DummyData.Tests(testIdx).TestDetails(i).CosPhi * pf, True, detailDataEsp)
-                    Case CommonEnums.SWINFO_PF_NAMING.DF, CommonEnums.SWINFO_PF_NAMING.TDELTA
+                    Case CommonEnums.SWINFO_PF_NAMING.DF, CommonEnums.SWINFO_PF_NAMING.TANDELTA
                         SetSheetCell(sheet, row, 10, m_DummyData.Tests(testIdx).TestDetails(i).Td * pf, True, detailDataEsp)
                 End Select
                 Select Case m_MyData.SwInfo.SW_PFNaming
@@ -158,7 +158,7 @@ Partial Public Class ucTANDeltaAuto
                         ' The calculated value in column 11 is written without the pf scale,
                         ' unlike columns 10, 12 and 13.
                         SetSheetCell(sheet, row, 11, m_DummyData.Tests(testIdx).TestDetails(i).CosPhiCalc, True, detailDataEsp)
-                    Case CommonEnums.SWINFO_PF_NAMING.DF, CommonEnums.SWINFO_PF_NAMING.TDELTA
+                    Case CommonEnums.SWINFO_PF_NAMING.DF, CommonEnums.SWINFO_PF_NAMING.TANDELTA
                         SetSheetCell(sheet, row, 11, m_DummyData.Tests(testIdx).TestDetails(i).TdCalc, True, detailDataEsp)
                 End Select
                 ' Columns 12 and 13 always hold the power factor, whatever naming is chosen.

@@ -38,18 +38,18 @@ Partial Public Class ucTANDeltaAuto
         ' Any other naming value leaves this text empty, so the header shows only the unit suffix
         ' or nothing.
         Select Case m_MyData.SwInfo.SW_PFNaming
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.COS
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.TANDELTA
                 strOrgText = ReportMessages(825)
 
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.NONE
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PF
                 strOrgText = ReportMessages(849)
 
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.SIN
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.DF
                 strOrgText = ReportMessages(848)
 
         End Select
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PER Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             strOrgText = String.Format("{0} [%]", strOrgText)
 
         End If
@@ -61,7 +61,7 @@ Partial Public Class ucTANDeltaAuto
         SetSheetCell(sheet, row, 0, MD_STSPRO.GetTDCapacitanceDesc(m_DummyData.Tests(testIdx).TDCap), False, headerData)
         SetSheetCell(sheet, row, 1, m_DummyData.Cnominal, True, headerData)
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PER Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             ' Percent mode scales the nominal factor to match the [%] label, e.g. 0.0035 is
             ' written as 0.35. The plain value uses its own style.
             SetSheetCell(sheet, row, 2, m_DummyData.DFNominal * 100, True, headerData)
@@ -84,11 +84,11 @@ Partial Public Class ucTANDeltaAuto
         Select Case m_MyData.SwInfo.SW_PFNaming
             ' COS and NONE share the detail labels, although the nominal header above gives them
             ' different texts.
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.COS, STSPrint.CommonEnums.SWINFO_PF_NAMING.NONE
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.TANDELTA, STSPrint.CommonEnums.SWINFO_PF_NAMING.PF
                 DLabel = ReportMessages(833)
                 RDLabel = ReportMessages(834)
 
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.SIN
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.DF
                 DLabel = ReportMessages(850)
                 RDLabel = ReportMessages(851)
 
@@ -96,7 +96,7 @@ Partial Public Class ucTANDeltaAuto
 
         ' Columns 5 to 8 carry [%] under the same setting that scaled the nominal factor, so
         ' labels and values agree.
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PER Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             SetSheetCell(sheet, row, 5, DLabel & " [%]", False, detailHeader)
             SetSheetCell(sheet, row, 6, RDLabel & " [%]", False, detailHeader)
             SetSheetCell(sheet, row, 7, ReportMessages(835) & " [%]", False, detailHeader)

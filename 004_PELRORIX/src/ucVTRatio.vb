@@ -246,17 +246,17 @@ Exit_Proc:
             ' ratio is taken. With 11000 V Line over 110 V Line the ratio is 100. When both sides
             ' are Phase_Neutral the √3 cancels and the ratio is also 100.
             Select Case m_DummyData.NomVPrimType
-                Case CommonEnums.NOMINAL_VOLTAGE.Phase_Neutral
+                Case CommonEnums.NOMINAL_VOLTAGE.LN_
                     NumNom = m_DummyData.NomVPrimary / Math.Sqrt(3)
-                Case CommonEnums.NOMINAL_VOLTAGE.Line
+                Case CommonEnums.NOMINAL_VOLTAGE.LL_
                     NumNom = m_DummyData.NomVPrimary
             End Select
             Select Case m_DummyData.NomVSecType
-                Case CommonEnums.NOMINAL_VOLTAGE.Phase_Neutral
+                Case CommonEnums.NOMINAL_VOLTAGE.LN_
                     DenNom = m_DummyData.NomVSecondary / Math.Sqrt(3)
-                Case CommonEnums.NOMINAL_VOLTAGE.Line
+                Case CommonEnums.NOMINAL_VOLTAGE.LL_
                     DenNom = m_DummyData.NomVSecondary
-                Case CommonEnums.NOMINAL_VOLTAGE.Open_Delta
+                Case CommonEnums.NOMINAL_VOLTAGE.OD_
                     DenNom = m_DummyData.NomVSecondary / 3
             End Select
 
@@ -352,9 +352,9 @@ Gest_Err:
             m_DummyData.NomVRatio = m_DummyData.NomVPrimary / m_DummyData.NomVSecondary
         End If
         If PT_Electronic Then
-            m_DummyData.RatioType = CommonEnums.RATIO_TYPE.ELECTRONIC
+            m_DummyData.RatioType = CommonEnums.RATIO_TYPE.RATIOELECTRONIC_
         Else
-            m_DummyData.RatioType = CommonEnums.RATIO_TYPE.EXTERNAL_TRANSFORMERS
+            m_DummyData.RatioType = CommonEnums.RATIO_TYPE.RATIOV_
         End If
         m_DummyData.AutomaticTest = True
         Call FillControlValues()
@@ -554,17 +554,17 @@ Exit_Proc:
             ' If the primary type matches neither case, this term stays 0 and the corrected
             ' secondary comes out as 0.
             Select Case m_DummyData.NomVPrimType
-                Case CommonEnums.NOMINAL_VOLTAGE.Phase_Neutral
+                Case CommonEnums.NOMINAL_VOLTAGE.LN_
                     MeasPrimaryLineRMS = m_DummyData.NomVPrimary / Math.Sqrt(3)
-                Case CommonEnums.NOMINAL_VOLTAGE.Line
+                Case CommonEnums.NOMINAL_VOLTAGE.LL_
                     MeasPrimaryLineRMS = m_DummyData.NomVPrimary
             End Select
             Select Case m_DummyData.NomVSecType
-                Case CommonEnums.NOMINAL_VOLTAGE.Phase_Neutral
+                Case CommonEnums.NOMINAL_VOLTAGE.LN_
                     MeasSecondaryLineRMS = m_DummyData.MeasVSecondary * Math.Sqrt(3)
-                Case CommonEnums.NOMINAL_VOLTAGE.Line
+                Case CommonEnums.NOMINAL_VOLTAGE.LL_
                     MeasSecondaryLineRMS = m_DummyData.MeasVSecondary
-                Case CommonEnums.NOMINAL_VOLTAGE.Open_Delta
+                Case CommonEnums.NOMINAL_VOLTAGE.OD_
                     MeasSecondaryLineRMS = m_DummyData.MeasVSecondary * 3
             End Select
 
@@ -590,18 +590,18 @@ Exit_Proc:
             If m_DummyData.MeasVSecManualInput Then
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_SET
                 m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_SET
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_SET
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
             Else
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID
                 m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_SET
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
                 TolPol = m_MyData.VT_Header(0).Tolerances.TolPolarity
                 ' The comparison is strict. With TolPol 5, an angle of −3° is correct, but exactly
                 ' 5° is not correct.
                 If (Math.Abs(m_DummyData.MeasVSecondaryAngle) < TolPol) Then
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.CORRECT
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
                 Else
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_CORRECT
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.KO_
                 End If
             End If
             txtResPolarity.Text = GetPolarityDesc(m_DummyData.ResPolarity)

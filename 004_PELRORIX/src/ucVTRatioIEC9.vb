@@ -243,11 +243,11 @@ Gest_Error:
             Dim NomVSec As Double = 0
 
             Select Case m_DummyData.NomVPrimType
-                Case NOMINAL_VOLTAGE.V_PHASE
+                Case NOMINAL_VOLTAGE.LN_
                     ' A phase value is the line value divided by √3. Example: 20000 V gives about
                     ' 11547 V.
                     NomVPrim = m_DummyData.NomVPrimary / Math.Sqrt(3)
-                Case NOMINAL_VOLTAGE.V_CONCATENATE
+                Case NOMINAL_VOLTAGE.LL_
                     NomVPrim = m_DummyData.NomVPrimary
             End Select
 
@@ -526,9 +526,9 @@ Gest_Error:
             Dim NomVSec As Double = 0
 
             Select Case m_DummyData.NomVPrimType
-                Case NOMINAL_VOLTAGE.V_PHASE
+                Case NOMINAL_VOLTAGE.LN_
                     NomVPrim = m_DummyData.NomVPrimary / Math.Sqrt(3)
-                Case NOMINAL_VOLTAGE.V_CONCATENATE
+                Case NOMINAL_VOLTAGE.LL_
                     NomVPrim = m_DummyData.NomVPrimary
             End Select
 
@@ -547,7 +547,7 @@ Gest_Error:
             m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.VALIDITY_NULL
             m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALIDITY_NULL
 
-            m_DummyData.ResPolarity = POLARITY_.Undefined
+            m_DummyData.ResPolarity = POLARITY_.NOT_VALID_
 
             Dim IPhase As Double
 
@@ -556,9 +556,9 @@ Gest_Error:
 
             ' Calcolo della polarità
             If Math.Abs(m_DummyData.MeasVSecondaryAngle) < IPhase Then
-                m_DummyData.ResPolarity = POLARITY_.Positive
+                m_DummyData.ResPolarity = POLARITY_.OK_
             Else
-                m_DummyData.ResPolarity = POLARITY_.Negative
+                m_DummyData.ResPolarity = POLARITY_.KO_
             End If
             ' Polarità
             txtResPolarity.Text = GetPolarityDesc(m_DummyData.ResPolarity)
