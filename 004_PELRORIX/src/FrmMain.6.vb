@@ -1538,21 +1538,21 @@ Partial Public Class FrmMain
                             .OrdinalKey = iPrevIndex + i
 
                             ' Result data part
-                            .TestSettings.Output = CommonEnums.RANGE_OUTPUTS.PMU_3_UR
+                            .TestSettings.Output = CommonEnums.RANGE_OUTPUTS.AC_500V_
                             .TestSettings.OutputValue = 200
                             .TestSettings.SyncV1AC = False
-                            .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.MANMEASURE_IDROP
+                            .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.SELOUTCURR_LESSTHAN_
                             .TestSettings.TriggerThreshold = 0.3
                             .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.NORM_OPEN_
                             .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.DRY_
                             .TestSettings.Frequency = 50
                             .TestSettings.TriggerTime = 0.231
 
-                            .Meas1 = CommonEnums.MANMEASURE_MEASURE.IDROP
-                            .Meas2 = CommonEnums.MANMEASURE_MEASURE.RES_VOLTAGE
+                            .Meas1 = CommonEnums.MANMEASURE_MEASURE.INIAC_
+                            .Meas2 = CommonEnums.MANMEASURE_MEASURE.INVAC300V_
 
-                            .Calc1 = CommonEnums.MANMEASURE_CALC.NONE
-                            .Calc2 = CommonEnums.MANMEASURE_CALC.NONE
+                            .Calc1 = CommonEnums.MANMEASURE_CALC.OFF_
+                            .Calc2 = CommonEnums.MANMEASURE_CALC.OFF_
 
                             Dim numMeasures As Integer
                             ' numMeasures is 1 to 10.
@@ -1619,12 +1619,12 @@ Partial Public Class FrmMain
                             'options part
                             If (i Mod 2) <> 0 Then
                                 .Evaluation.evaluated = structures.EVALUATED_.OK_
-                                .TestRange = CommonEnums.RANGE_OUTPUTS.RESISTANCE_500_mOHMS
-                                .InputRange = CommonEnums.RANGE_INPUTS.RESISTANCE_500_mOHMS
+                                .TestRange = CommonEnums.RANGE_OUTPUTS.DC_400A_
+                                .InputRange = CommonEnums.RANGE_INPUTS.DC_10V_
                             Else
                                 .Evaluation.evaluated = structures.EVALUATED_.KO_
-                                .TestRange = CommonEnums.RANGE_OUTPUTS.PMU_3_IR
-                                .InputRange = CommonEnums.RANGE_INPUTS.PMU_3_IR
+                                .TestRange = CommonEnums.RANGE_OUTPUTS.DC_6A_
+                                .InputRange = CommonEnums.RANGE_INPUTS.AC_V1_300V_
                             End If
 
                             'Result data part
@@ -1676,10 +1676,10 @@ Partial Public Class FrmMain
                     .OrdinalKey = 1
 
                     'define the settings
-                    .TestSettings.Output = CommonEnums.RANGE_OUTPUTS.PMU_3_UR
+                    .TestSettings.Output = CommonEnums.RANGE_OUTPUTS.AC_500V_
                     .TestSettings.OutputValue = 200
                     .TestSettings.SyncV1AC = False
-                    .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.MANMEASURE_IDROP
+                    .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.SELOUTCURR_LESSTHAN_
                     .TestSettings.TriggerThreshold = 0.3
                     .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.NORM_OPEN_
                     .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.DRY_
@@ -1687,12 +1687,12 @@ Partial Public Class FrmMain
                     .TestSettings.TriggerTime = 0.231
 
                     'define measures type
-                    .Meas1 = CommonEnums.MANMEASURE_MEASURE.IDROP
-                    .Meas2 = CommonEnums.MANMEASURE_MEASURE.RES_VOLTAGE
+                    .Meas1 = CommonEnums.MANMEASURE_MEASURE.INIAC_
+                    .Meas2 = CommonEnums.MANMEASURE_MEASURE.INVAC300V_
 
                     'define calculations type
-                    .Calc1 = CommonEnums.MANMEASURE_CALC.NONE
-                    .Calc2 = CommonEnums.MANMEASURE_CALC.NONE
+                    .Calc1 = CommonEnums.MANMEASURE_CALC.OFF_
+                    .Calc2 = CommonEnums.MANMEASURE_CALC.OFF_
 
                     'define measures values / phases
                     ReDim .Measures(4)

@@ -357,12 +357,12 @@ Partial Public Class ucManMeasures
             ' value is never overwritten.
             Select Case m_DummyData.Measures(rownr).TestSettings.Trigger
                 Case Is = CommonEnums.MANMEASURE_TRIGGER.OFF_
-                    If m_DummyData.Calc1 <> CommonEnums.MANMEASURE_CALC.VALUE Then
+                    If m_DummyData.Calc1 <> CommonEnums.MANMEASURE_CALC.TRIGGER_ Then
                         m_DummyData.Measures(rownr).Calc1.value = res.value
                         m_DummyData.Measures(rownr).Calc1.phase = res.phase
                     End If
                 Case Else
-                    If m_DummyData.Calc1 <> CommonEnums.MANMEASURE_CALC.VALUE Then
+                    If m_DummyData.Calc1 <> CommonEnums.MANMEASURE_CALC.TRIGGER_ Then
                         m_DummyData.Measures(rownr).Calc1.value = res.value
                         m_DummyData.Measures(rownr).Calc1.phase = res.phase
                     End If
@@ -374,12 +374,12 @@ Partial Public Class ucManMeasures
             res = ExecuteCalc(rownr, m_DummyData.Calc2, m_DummyData.Measures(rownr).Meas1, m_DummyData.Measures(rownr).Meas2)
             Select Case m_DummyData.Measures(rownr).TestSettings.Trigger
                 Case Is = CommonEnums.MANMEASURE_TRIGGER.OFF_
-                    If m_DummyData.Calc2 <> CommonEnums.MANMEASURE_CALC.VALUE Then
+                    If m_DummyData.Calc2 <> CommonEnums.MANMEASURE_CALC.TRIGGER_ Then
                         m_DummyData.Measures(rownr).Calc2.value = res.value
                         m_DummyData.Measures(rownr).Calc2.phase = res.phase
                     End If
                 Case Else
-                    If m_DummyData.Calc2 <> CommonEnums.MANMEASURE_CALC.VALUE Then
+                    If m_DummyData.Calc2 <> CommonEnums.MANMEASURE_CALC.TRIGGER_ Then
                         m_DummyData.Measures(rownr).Calc2.value = res.value
                         m_DummyData.Measures(rownr).Calc2.phase = res.phase
                     End If

@@ -56,7 +56,7 @@ Partial Public Class ucManMeasures
                                     btnStop.Enabled = False
                                 End If
                                 ' Keeping values by hand applies only to the manual trigger.
-                                If m_DummyData.TestSettings.Trigger = MANMEASURE_TRIGGER.MANU Then
+                                If m_DummyData.TestSettings.Trigger = MANMEASURE_TRIGGER.OFF_ Then
                                     btnKeepValues.Enabled = True
                                 Else
                                     btnKeepValues.Enabled = False

@@ -670,11 +670,11 @@ Partial Public Class ucPTShortZ
         ' Ranges not listed leave sRange empty, and the name then carries no range text.
         Select Case m_DummyData.TestRange
 
-            Case RANGE_OUTPUTS.AC_MED_VOAUX, RANGE_OUTPUTS.AC_LOW_VOAUX
+            Case RANGE_OUTPUTS.AC_140V_, RANGE_OUTPUTS.AC_70V_
 
                 sRange = "140_70V"
 
-            Case RANGE_OUTPUTS.AC_LOW_VHVLV
+            Case RANGE_OUTPUTS.AC_500V_
 
                 sRange = "500V"
 
