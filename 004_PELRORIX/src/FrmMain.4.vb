@@ -45,7 +45,7 @@ Partial Public Class FrmMain
                   Exit Sub
                End If
 
-               ' A file with no external range output (NONE_) is accepted whatever is configured.
+               ' A file with no external range output (OFF_) is accepted whatever is configured.
                ' Otherwise its HW_ExtBUXType must match the configured one.
                If (myDatabase.HwInfo.HW_ExtBUXType <> STSPrint.CommonEnums.RANGE_OUTPUTS.OFF_) And (myDatabase.HwInfo.HW_ExtBUXType <> IniMngr.g_EnvironmentPref.HW_ExtBUXType) Then
                   messageErrorCheckToolset = String.Format(MDMessages.Messages(527), Environment.NewLine, _

@@ -281,7 +281,7 @@ DisplayXmlDataXt:
             Utilities.SetTextBoxValue(txtFactor, .Factor, "", True)
             Utilities.SetTextBoxValue(txtPowerFactor, .PowerFactor, "", True)
             Utilities.SetTextBoxValue(txtCn1, .Cn1, "F", True)
-            ' A stored 0.005 shows as 0.5 when SW_PFValue is _100_PF. The unit text follows the
+            ' A stored 0.005 shows as 0.5 when SW_PFValue is PERCENTAGE. The unit text follows the
             ' same setting.
             Utilities.SetTextBoxValue(txtTd1, .Td1 * TD_PF_Value, GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
             Utilities.SetTextBoxValue(txtCn2, .Cn2, "F", True)

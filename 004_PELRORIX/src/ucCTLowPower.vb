@@ -639,7 +639,7 @@ GestError:
         Dim AngleVoltage As Double
 
         ' With a manual reading, ratio and polarity are both marked Invalid and polarity stays
-        ' NUL_, whatever angle is entered.
+        ' NOT_VALID_, whatever angle is entered.
         If Me.m_DummyData.MeasVManualInput Then
             Me.m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.Invalid
             Me.m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.Invalid

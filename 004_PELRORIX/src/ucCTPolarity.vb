@@ -371,7 +371,7 @@ LeaveSubTag:
 
         m_DummyData.Range = Combos.GetOutputHIGHIAC(CType(sender, ComboBox).SelectedIndex, m_ModuleID, m_MyData)
 
-        ' The LOW_2 range hides the amplitude box.
+        ' The OFF_ range hides the amplitude box.
         If m_DummyData.Range = STSPrint.CommonEnums.RANGE_OUTPUTS.OFF_ Then
             txtTestCurrent.Visible = False
         Else

@@ -431,7 +431,7 @@ ExitProc:
         End If
 
         If m_DummyData.TestFeedback = BUX_FEEDBACK.V_10V_ Then
-            ' Image 0 shows feedback on, image 1 feedback off.
+            ' Image 0 shows V_10V_ feedback, image 1 V_3V_.
             lblBUXVoltageSelector.ImageIndex = 0
         Else
             lblBUXVoltageSelector.ImageIndex = 1

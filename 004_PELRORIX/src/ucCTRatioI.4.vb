@@ -104,7 +104,7 @@ Partial Public Class ucCTRatioI
             m_DummyData.ResCorrectedISec = m_DummyData.MeasISecondary * m_DummyData.NomIPrimary / m_DummyData.MeasIPrimary
             Utilities.SetTextBoxValue(txtResCorrectedISec, m_DummyData.ResCorrectedISec, "A", True)
             ' Hand-typed currents carry no phase angle, so ratio and polarity are flagged
-            ' NOT_VALID and polarity stays NOT_DEF.
+            ' NOT_VALID and polarity stays NOT_VALID_.
             If m_DummyData.MeasIManualInput = True Then
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID
                 m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID
@@ -116,7 +116,7 @@ Partial Public Class ucCTRatioI
                 m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
 
                 ' Only the tolerance of CT_Header(0) is used. With a tolerance of 30, an angle of
-                ' -12 is NORMAL and an angle of 178 is REVERSE.
+                ' -12 is OK_ and an angle of 178 is KO_.
                 If Math.Abs(m_DummyData.MeasISecondaryAngle) < m_MyData.CT_Header(0).Tolerances.TolPolarity Then
                     m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
                 Else
@@ -461,7 +461,7 @@ Partial Public Class ucCTRatioI
             Exit Sub
         ElseIf g_fMain.instrumentModel = CommonEnums.STSMODEL.EKAM_ = True Then
 
-            ' Only the six 100A/50A ranges may start on an EKAM_. The same list selects the BUX
+            ' Only the six EXT_ ranges may start on an EKAM_. The same list selects the BUX
             ' help image, so keep both in step.
             If m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_3000A_ And
                 m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_2000A_ And
@@ -507,7 +507,7 @@ Partial Public Class ucCTRatioI
         Dim frmPS As FrmHelpImage
 
         ' The file name is built piece by piece and must match the image exactly, spaces included.
-        ' For example, burden with a 10A clamp on range _100A_50A with 3V feedback gives "CT -
+        ' For example, burden with a 10A clamp on range EXT_3000A_ with 3V feedback gives "CT -
         ' Ratio and Burden _ current clamp 10A (Current Mode) BUX 3V.jpg".
         If m_DummyData.ResMeasureBurden Then
             sHelpFileName = "CT - Ratio and Burden "

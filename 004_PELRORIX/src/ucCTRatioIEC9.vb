@@ -444,7 +444,7 @@ MngError:
         Else
             lblBUXVoltageSelector.Visible = False
         End If
-        ' Image 0 marks VOLTAGE feedback and image 1 marks any other value.
+        ' Image 0 marks V_10V_ feedback and image 1 marks any other value.
         If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_10V_ Then
             lblBUXVoltageSelector.ImageIndex = 0
         Else
@@ -673,7 +673,7 @@ Endsub:
             m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
 
             ' The comparison is strict, so an angle exactly equal to TolPolarity counts as
-            ' REVERSE. With a 30° tolerance, -12° is DIRECT and 170° is REVERSE.
+            ' KO_. With a 30° tolerance, -12° is OK_ and 170° is KO_.
             If _
                 Math.Abs(m_DummyData.MeasISecondaryAngle) <
                 m_MyData.CT_Header(0).Tolerances.TolPolarity Then

@@ -166,7 +166,7 @@ Partial Public Class ucCTRogowski
 
         m_DummyData.OrdinalKey = OrdKey
 
-        ' A HighLight response marks a reading to store. For OUTPUT_MEASURE it is stored only when
+        ' A HighLight response marks a reading to store. For SINGLE_ it is stored only when
         ' the evaluation is EXECUTED_; otherwise only m_IsLoaded is set again and the controls are
         ' not refilled.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then

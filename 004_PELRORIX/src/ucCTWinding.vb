@@ -212,8 +212,8 @@ ExitProcedure:
     End Sub
 
     ''' <summary>
-    ''' Limits are derived from TestI and the output and input ranges. Example: OUT20A at 2 A gives
-    ''' min 0.2/1000/2 = 0.0001 Ω and max 5/2 = 2.5 Ω. OUT4A at 2 A with input TWO gives min 0.0025
+    ''' Limits are derived from TestI and the output and input ranges. Example: DC_400A_ at 2 A gives
+    ''' min 0.2/1000/2 = 0.0001 Ω and max 5/2 = 2.5 Ω. DC_6A_ at 2 A with input AC_V1_300V_ gives min 0.0025
     ''' Ω and max 17.5 Ω. An unlisted range or input range leaves the previous values in place.
     ''' </summary>
     Private Sub CalcMinMaxRes()
@@ -544,7 +544,7 @@ ExitProcedure:
         Item.ResTime = txtResTime.PT_TxtValue
         Item.ResStdDev = txtResStdDev.PT_TxtValue
 
-        ' The 300V button maps to input range TWO and 10V to SIX, the reverse of the mapping in
+        ' The 300V button maps to input range AC_V1_300V_ and 10V to DC_10V_, as in
         ' UpdateUI and btnHelp_Click.
         If rbVoltage300.Checked Then
             Item.InputRange = STSPrint.CommonEnums.RANGE_INPUTS.AC_V1_300V_
@@ -673,7 +673,7 @@ ExitProcedure:
 
         Dim frm As FrmHelpImage
         Dim strVolt As String = String.Empty
-        ' Input range SIX selects the 10V help image; any other value selects the 300V one.
+        ' Input range DC_10V_ selects the 10V help image; any other value selects the 300V one.
         If m_DummyData.InputRange = STSPrint.CommonEnums.RANGE_INPUTS.DC_10V_ Then
             strVolt = "10V"
         Else

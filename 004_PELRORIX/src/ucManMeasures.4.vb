@@ -353,7 +353,7 @@ Partial Public Class ucManMeasures
         ' OFF_ keep their stored values.
         If Combos.GetOutputMeasureCalc(m_DummyData.Meas1, m_DummyData.Meas2, Me.cmbCalc1.SelectedIndex()) <> CommonEnums.MANMEASURE_CALC.OFF_ Then
             res = ExecuteCalc(rownr, m_DummyData.Calc1, m_DummyData.Measures(rownr).Meas1, m_DummyData.Measures(rownr).Meas2)
-            ' Both trigger branches store the result the same way. With calc VALUE the stored
+            ' Both trigger branches store the result the same way. With calc TRIGGER_ the stored
             ' value is never overwritten.
             Select Case m_DummyData.Measures(rownr).TestSettings.Trigger
                 Case Is = CommonEnums.MANMEASURE_TRIGGER.OFF_

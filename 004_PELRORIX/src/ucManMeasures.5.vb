@@ -331,7 +331,7 @@ Partial Public Class ucManMeasures
     End Sub
 
     Private Sub SetBUXSelectorVisibility()
-        ' The BUX selector is shown only for these outputs. Its image index is 0 for V1 and 1 for
+        ' The BUX selector is shown only for these outputs. Its image index is 0 for V_10V_ and 1 for
         ' any other feedback.
         If (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.EXT_3000A_) Or _
            (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.EXT_2000A_) Or _

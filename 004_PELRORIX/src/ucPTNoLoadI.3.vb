@@ -41,7 +41,7 @@ Partial Public Class ucPTNoLoadI
 
         ' FREQ
         If Item.OutputRange = RANGE_OUTPUTS.TD_12KV_ Then
-            ' The TD mode controls are shown only for the Pulse output range.
+            ' The TD mode controls are shown only for the TD_12KV_ output range.
             lblTDMode.Visible = True
             cmbTDMode.Visible = True
         Else

@@ -437,7 +437,7 @@ ExitFunc:
         m_DummyData.TapChanger.StartTap = cmbSTCSStartTap.SelectedIndex + 1
         m_DummyData.TapChanger.StopTap = cmbSTCSStopTap.SelectedIndex + 1
 
-        ' Tap lists are rebuilt only for REFLECT_PLUS_ or AUTO_ with STCS on. A saved tap is
+        ' Tap lists are rebuilt only for OLTC_ or DETC_ with STCS on. A saved tap is
         ' selected again only if it lies in 1..Count, otherwise the combo keeps its default.
         If m_DummyData.TapChanger.STCS = True And (m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.DETC_) Then
             Combos.LoadComboSTCSTaps(Me.cmbSTCSActualTap, m_DummyData.TapChanger.AutoTap, m_MyData.PT_Header)
@@ -459,7 +459,7 @@ ExitFunc:
     End Sub
 
     ''' <summary>
-    ''' AutoTap NONE_ hides every tap option. The phase combo is hidden for single phase; otherwise
+    ''' AutoTap NONE_ hides every tap option. The phase combo is hidden for AutoPhase NONE_; otherwise
     ''' it is refilled and set to Item's phase.
     ''' </summary>
     Private Sub SetSTCSOptionsVisibility(ByRef Item As structures.struct_PT_NOLOADI)

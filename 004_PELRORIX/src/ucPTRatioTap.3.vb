@@ -309,7 +309,7 @@ ExitProc:
                 Else
                     cmbSTCSPhase.Visible = True
                     ' The phase combo is reloaded and reselected on each call when the tap changer
-                    ' is not single phase.
+                    ' has an AutoPhase other than NONE_.
                     Call Combos.LoadComboSTCSPhases(cmbSTCSPhase)
                     Call Combos.SetComboSTCSPhases(cmbSTCSPhase, .TapChanger.Phase)
                 End If

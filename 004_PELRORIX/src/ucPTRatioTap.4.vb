@@ -21,7 +21,7 @@ Partial Public Class ucPTRatioTap
         m_DummyData.TapChanger.StartTap = cmbSTCSStartTap.SelectedIndex + 1
         m_DummyData.TapChanger.StopTap = cmbSTCSStopTap.SelectedIndex + 1
 
-        ' The tap lists depend on the stepping direction, so they are reloaded only for Up or Down
+        ' The tap lists depend on AutoTap, so they are reloaded only for OLTC_ or DETC_
         ' with STCS on. A stored tap is reselected only if it still falls within the new list.
         ' Otherwise the reloaded combo keeps its own selection.
         If m_DummyData.TapChanger.STCS And (m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.DETC_) Then

@@ -351,7 +351,7 @@ Partial Public Class ucPTRatioTap
 
             Try
                 ' With STCS on, the two auto modes replace the tap of one winding with StartTap.
-                ' AUTO_ACTUAL_DOWNUP follows the OLTC side and AUTO_DOWNUP follows the DETC side.
+                ' OLTC_ follows the OLTC side and DETC_ follows the DETC side.
                 ' Other AutoTap values keep the combo taps.
                 If (m_DummyData.TapChanger.STCS = True) Then
                     'Autotap DOWN/UP, i must set the actual tap to the start tap

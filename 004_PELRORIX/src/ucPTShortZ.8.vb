@@ -725,7 +725,7 @@ Partial Public Class ucPTShortZ
 
         End Select
 
-        ' Example: per-phase, range AC_LOW_VHVLV, type LV_HV gives "PT - Short Z <group> per phase
+        ' Example: per-phase, range AC_500V_, type LV_HV gives "PT - Short Z <group> per phase
         ' 500V LV HV.jpg" before ConstructImageFilename.
         nomeImmagine = g_fMain.ConstructImageFilename(String.Format("PT - Short Z {0} {1} {2}{3}.jpg", sGroup, sRelType, sRange, sType))
         nomeimmaginestcs = String.Empty
@@ -807,8 +807,8 @@ Errp:
 
         If m_DummyData.TapChanger.STCS = True And (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.DETC_) Then
 
-            ' The tap list depends on AutoTap, so it is rebuilt only for PHASE and
-            ' PRIMARY_SECONDARY with STCS on.
+            ' The tap list depends on AutoTap, so it is rebuilt only for OLTC_ and
+            ' DETC_ with STCS on.
             Combos.LoadComboSTCSTaps(cmbSTCSActualTap, m_DummyData.TapChanger.AutoTap, m_MyData.PT_Header)
 
             ' The previous tap is restored only if it still fits the reloaded list. Otherwise the

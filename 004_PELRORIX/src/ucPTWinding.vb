@@ -217,8 +217,8 @@ GestError:
     ''' <remarks></remarks>
     Private Sub CalcMinMaxRes()
 
-        ' Limits are a fixed voltage bound divided by the test current. For example, CT_LO_6A on
-        ' the 10V input at 2 A gives min 0.005/2 = 0.0025 Ω and max 7/2 = 3.5 Ω. CT_HI_400A at 100
+        ' Limits are a fixed voltage bound divided by the test current. For example, DC_6A_ on
+        ' the 10V input at 2 A gives min 0.005/2 = 0.0025 Ω and max 7/2 = 3.5 Ω. DC_400A_ at 100
         ' A gives 0.000002 Ω to 0.05 Ω. Any other range or input range leaves the previous limits
         ' as they were.
         If (m_DummyData.TestI <> 0) Then

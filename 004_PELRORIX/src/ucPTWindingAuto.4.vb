@@ -74,7 +74,7 @@ GestError:
 
 #Region "SET OPTIONS VISIBILITY"
     Private Sub SetSTCSOptionsVisibility(ByRef Item As STSPrint.structures.struct_PT_WINDINGAUTO)
-        ' With Tap_Nothing every stepping option is hidden, including Skip OLTC.
+        ' With NONE_ every stepping option is hidden, including Skip OLTC.
         If Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.NONE_ Then
             lblBothDirections.Visible = False
             lblSTCSActualTap.Visible = False
