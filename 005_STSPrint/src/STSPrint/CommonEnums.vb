@@ -427,6 +427,12 @@ Public Module CommonEnums
         EKAM_
         TDX_
     End Enum
+    Enum VERSION
+        None
+    End Enum
+    Enum TD_DIAGNOSTIC_ERROR
+        Nessuno
+    End Enum
 #End Region
 #Region "Line impedance"
     Enum LINEIMPEDANCE_MEASTYPE
