@@ -104,23 +104,23 @@ Partial Public Class ucCTRatioI
             m_DummyData.ResCorrectedISec = m_DummyData.MeasISecondary * m_DummyData.NomIPrimary / m_DummyData.MeasIPrimary
             Utilities.SetTextBoxValue(txtResCorrectedISec, m_DummyData.ResCorrectedISec, "A", True)
             ' Hand-typed currents carry no phase angle, so ratio and polarity are flagged
-            ' NOT_VALID_ and polarity stays NOT_DEF.
+            ' NOT_VALID_ and polarity stays NOT_VALID_.
             If m_DummyData.MeasIManualInput = True Then
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID_
 
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEF
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
             Else
                 m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
                 m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEF
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
 
                 ' Only the tolerance of CT_Header(0) is used. With a tolerance of 30, an angle of
-                ' -12 is NORMAL and an angle of 178 is REVERSE.
+                ' -12 is OK_ and an angle of 178 is KO_.
                 If Math.Abs(m_DummyData.MeasISecondaryAngle) < m_MyData.CT_Header(0).Tolerances.TolPolarity Then
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.NORMAL
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
                 Else
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.REVERSE
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.KO_
                 End If
             End If
             txtResPolarity.Text = MD_STSPRO.GetPolarityDesc(m_DummyData.ResPolarity)
@@ -461,14 +461,14 @@ Partial Public Class ucCTRatioI
             Exit Sub
         ElseIf g_fMain.instrumentModel = CommonEnums.STSMODEL.EKAM_ = True Then
 
-            ' Only the six 100A/50A ranges may start on an EKAM_. The same list selects the BUX
+            ' Only the six EXT_ ranges may start on an EKAM_. The same list selects the BUX
             ' help image, so keep both in step.
-            If m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_10 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase2 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase1 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_Phase2 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_Phase1 Then
+            If m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_3000A_ And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_2000A_ And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_5000A_ And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_7000A_ And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_5000A_2 And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_5000A_4 Then
                 MessageBox.Show(Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
@@ -507,7 +507,7 @@ Partial Public Class ucCTRatioI
         Dim frmPS As FrmHelpImage
 
         ' The file name is built piece by piece and must match the image exactly, spaces included.
-        ' For example, burden with a 10A clamp on range _100A_50A with 3V feedback gives "CT -
+        ' For example, burden with a 10A clamp on range EXT_3000A_ with 3V feedback gives "CT -
         ' Ratio and Burden _ current clamp 10A (Current Mode) BUX 3V.jpg".
         If m_DummyData.ResMeasureBurden Then
             sHelpFileName = "CT - Ratio and Burden "
@@ -534,15 +534,15 @@ Partial Public Class ucCTRatioI
         End If
         sHelpFileName &= "(Current Mode)"
 
-        If m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_10 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase2 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase1 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_Phase2 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_Phase1 Then
+        If m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_3000A_ Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_2000A_ Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_5000A_ Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_7000A_ Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_5000A_2 Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_5000A_4 Then
             sHelpFileName &= " BUX "
             ' Any feedback other than 3V maps to the 10V image.
-            If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK._3V Then
+            If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_3V_ Then
                 sHelpFileName &= "3V"
             Else
                 sHelpFileName &= "10V"

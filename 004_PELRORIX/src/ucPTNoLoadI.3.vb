@@ -40,8 +40,8 @@ Partial Public Class ucPTNoLoadI
         Combos.SetComboTrasfoNumPhases(cmbPTPhases, Item.ptConfiguration.PTPhase)
 
         ' FREQ
-        If Item.OutputRange = RANGE_OUTPUTS.Pulse Then
-            ' The TD mode controls are shown only for the Pulse output range.
+        If Item.OutputRange = RANGE_OUTPUTS.TD_12KV_ Then
+            ' The TD mode controls are shown only for the TD_12KV_ output range.
             lblTDMode.Visible = True
             cmbTDMode.Visible = True
         Else
@@ -413,7 +413,7 @@ Err:  nGestError = GestError(False) : Select Case nGestError
             ' In caso di STSC prendi il tap di avvio. N.B. Test A049
             Try
                 If m_DummyData.TapChanger.STCS Then
-                    If m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.DRIVE_TAPS Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.RUNTESTTAPS Then
+                    If m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.DETC_ Then
                         m_DummyData.Tap = m_DummyData.TapChanger.StartTap
                     End If
                 End If
