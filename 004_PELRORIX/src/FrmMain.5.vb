@@ -277,7 +277,7 @@ Partial Public Class FrmMain
                             Next
 
                             .OLTCpresent = False
-                            .OLTCside = structures.PT_WINDING_SIDE.secondary
+                            .OLTCside = structures.PT_WINDING_SIDE.LV_
                             .OLTCSerialNUmber = ""
                             .OLTCManufacturer = ""
                             .OLTCModel = ""
@@ -287,7 +287,7 @@ Partial Public Class FrmMain
                             .OLTCtaps = Nothing
 
                             .DETCpresent = False
-                            .DETCside = structures.PT_WINDING_SIDE.secondary
+                            .DETCside = structures.PT_WINDING_SIDE.LV_
                             .DETCSerialNUmber = ""
                             .DETCManufacturer = ""
                             .DETCModel = ""

@@ -281,7 +281,7 @@ Partial Public Class FrmMain
 
                             .ResCorrectedISec = 5
                             .ResRatio = 40
-                            .ResPolarity = CommonEnums.POLARITY_.POLARITY_NORMAL
+                            .ResPolarity = CommonEnums.POLARITY_.OK_
                             .ResErrorPer100 = 0
                             .ResMeasureBurden = True
                             ' Starts at 30.039 mV and adds 0.1 mV per index, stored in volts:
@@ -295,16 +295,16 @@ Partial Public Class FrmMain
                             .ResPowerFactor = 0.819
 
                             ' Resets validity data
-                            .ResultValidity.Ratio.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.Ratio.Validity = VALIDITY_.VALID_
                             .ResultValidity.Ratio.PassFail = PASSFAIL_.NOT_EVALUATED
 
-                            .ResultValidity.Polarity.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.Polarity.Validity = VALIDITY_.VALID_
                             .ResultValidity.Polarity.PassFail = PASSFAIL_.NOT_EVALUATED
 
-                            .ResultValidity.Burden.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.Burden.Validity = VALIDITY_.VALID_
                             .ResultValidity.Burden.PassFail = PASSFAIL_.NOT_EVALUATED
 
-                            .ResultValidity.PowerFactor.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.PowerFactor.Validity = VALIDITY_.VALID_
                             .ResultValidity.PowerFactor.PassFail = PASSFAIL_.NOT_EVALUATED
 
                         End With
@@ -508,10 +508,10 @@ Partial Public Class FrmMain
 
                             ' Resets validity data
                             .ResultValidity.KneeVoltage.PassFail = PASSFAIL_.NOT_EVALUATED
-                            .ResultValidity.KneeVoltage.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.KneeVoltage.Validity = VALIDITY_.VALID_
 
                             .ResultValidity.KneeCurrent.PassFail = PASSFAIL_.NOT_EVALUATED
-                            .ResultValidity.KneeCurrent.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.KneeCurrent.Validity = VALIDITY_.VALID_
 
                         End With
                     Next
@@ -569,7 +569,7 @@ Partial Public Class FrmMain
 
                             .TempCompensation = True
                             .Material = PT_MATERIAL_.CU_
-                            .TempType = TEMP_TYPE.Measure
+                            .TempType = TEMP_TYPE.CELSIUS_
                             .TempAmbientTemp = 25
                             .TempReferenceTemp = 40
                             .ResMeasuredRes = 10
@@ -642,7 +642,7 @@ Partial Public Class FrmMain
                             .MeasVSecondary = 5
                             .MeasVSecCurrent = 5
                             .ResActualISec = 5
-                            .ResPolarity = CommonEnums.POLARITY_.POLARITY_NORMAL
+                            .ResPolarity = CommonEnums.POLARITY_.OK_
                             .ResRatio = 40
                             .ResErrorPer100 = 0
 
@@ -784,9 +784,9 @@ Partial Public Class FrmMain
                             .CorrectedISecAngle = -15.623
                             .ResVSecErrorPer100 = 0.7623
 
-                            .ResPolarity = CommonEnums.POLARITY_.POLARITY_NORMAL
+                            .ResPolarity = CommonEnums.POLARITY_.OK_
                             .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL
-                            .ResultValidity.Polarity.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.Polarity.Validity = VALIDITY_.VALID_
 
                             ' Updates result Test Plan
                             nItems = nItems + 1
@@ -839,10 +839,10 @@ Partial Public Class FrmMain
                         .ResCorrectedVSec = 230
                         .ResRatio = 33
                         .ResErrorPer100 = 15
-                        .ResPolarity = CommonEnums.POLARITY_.POLARITY_REVERSED
+                        .ResPolarity = CommonEnums.POLARITY_.KO_
 
                         .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL
-                        .ResultValidity.Polarity.Validity = VALIDITY_.ENABLED
+                        .ResultValidity.Polarity.Validity = VALIDITY_.VALID_
 
                     End With
 
@@ -1046,7 +1046,7 @@ Partial Public Class FrmMain
                                 ' A ResRatio of 1.05 gives 0.0105.
                                 .ResErrorPer100 = .ResRatio / 100
 
-                                .ResPolarity = CommonEnums.POLARITY_.POLARITY_NORMAL
+                                .ResPolarity = CommonEnums.POLARITY_.OK_
                         End With
                         Next
                         iPrevIndex = iPrevIndex + NrRes
@@ -1116,7 +1116,7 @@ Partial Public Class FrmMain
                                 End If
                                 .ResErrorPer100 = .ResRatio / 100
 
-                                .ResPolarity = CommonEnums.POLARITY_.POLARITY_NORMAL
+                                .ResPolarity = CommonEnums.POLARITY_.OK_
                         End With
                         Next
                         iPrevIndex = iPrevIndex + NrRes
@@ -1273,7 +1273,7 @@ Partial Public Class FrmMain
                     .Operator_ = "MARK KNOPFLER"
                     .PtConfiguration.PTPhase = PT_PHASES.PT_3PHASE
                     .PtConfiguration.PTType = PT_TYPES.THREE_WINDING
-                    .PtConfiguration.PTOnePhase = PT_PHASE_.PT_A
+                    .PtConfiguration.PTOnePhase = PT_PHASE_.PHASE_A
                     .PtConfiguration.NominalPower = 400000000
                     .PtConfiguration.PrimaryVoltage = 400000
                     .PtConfiguration.SecondaryVoltage = 235000
@@ -1342,7 +1342,7 @@ Partial Public Class FrmMain
 
                     'oltc
                     .OLTCpresent = True
-                    .OLTCside = structures.PT_WINDING_SIDE.MEASURE_IN_SEC
+                    .OLTCside = structures.PT_WINDING_SIDE.LV_
                     .OLTCSerialNUmber = "OLTC_SN"
                     .OLTCManufacturer = "OLTC_MAN"
                     .OLTCModel = "OLTC_MODEL"
@@ -1361,7 +1361,7 @@ Partial Public Class FrmMain
 
                     'detc
                     .DETCpresent = True
-                    .DETCside = structures.PT_WINDING_SIDE.MEASURE_IN_SEC
+                    .DETCside = structures.PT_WINDING_SIDE.LV_
                     .DETCSerialNUmber = "DETC_SN"
                     .DETCManufacturer = "DECT_MANUF"
                     .DETCModel = "DETC_MODEL"
@@ -1443,7 +1443,7 @@ Partial Public Class FrmMain
                             .TapChanger.StopTap = 1
                             .TapChanger.BothDirections = False
                             .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.APT_A
-                            .TapChanger.Phase = PT_PHASE_.PT_A
+                            .TapChanger.Phase = PT_PHASE_.PHASE_A
                         End With
                     Next
 
@@ -1639,7 +1639,7 @@ Partial Public Class FrmMain
                             .ResMeasuredRes100 = 111114.32858953279
 
                             .ResultValidity.Resistance.PassFail = PASSFAIL_.NOT_EVALUATED
-                            .ResultValidity.Resistance.Validity = VALIDITY_.ENABLED
+                            .ResultValidity.Resistance.Validity = VALIDITY_.VALID_
 
                         End With
                     Next

@@ -180,7 +180,7 @@ Err_:
         Dim i As Integer
         ' With a tap changer on the secondary side, a tap counts as defined only if it appears in
         ' m_TapsIdxs. Otherwise any non-empty OrdinalKey on the plan is enough.
-        If m_MyData.PT_Header(0).DETCside = PT_WINDING_SIDE.WSIDE_SECONDARY Or m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.WSIDE_SECONDARY Then
+        If m_MyData.PT_Header(0).DETCside = PT_WINDING_SIDE.LV_ Or m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.LV_ Then
             If m_TapsIdxs Is Nothing Then Return False
             For i = m_TapsIdxs.GetLowerBound(0) To m_TapsIdxs.GetUpperBound(0)
                 If m_TapsIdxs(i) = TapIdx Then Return True
@@ -580,13 +580,13 @@ Err_:
             ' voltage. Taps are 1-based, so tap 1 reads element 0.
             If m_MyData.PT_Header(0).DETCpresent Then
                 If Not IsNothing(m_MyData.PT_Header(0).DETCtaps) Then
-                    If m_MyData.PT_Header(0).DETCside = 0 And m_LastSelectedWindingSide = PT_WINDING_SIDE.WSIDE_PRIMARY Then
+                    If m_MyData.PT_Header(0).DETCside = 0 And m_LastSelectedWindingSide = PT_WINDING_SIDE.HV_ Then
 
                         If m_LastSelectedTap <= m_MyData.PT_Header(0).DETCtaps.Length Then
                             m_DummyData.NominalV = m_MyData.PT_Header(0).DETCtaps(m_LastSelectedTap - 1).Voltage
                         End If
 
-                    ElseIf m_MyData.PT_Header(0).DETCside = 1 And m_LastSelectedWindingSide = PT_WINDING_SIDE.WSIDE_SECONDARY Then
+                    ElseIf m_MyData.PT_Header(0).DETCside = 1 And m_LastSelectedWindingSide = PT_WINDING_SIDE.LV_ Then
 
                         If m_LastSelectedTap <= m_MyData.PT_Header(0).DETCtaps.Length Then
                             m_DummyData.NominalV = m_MyData.PT_Header(0).DETCtaps(m_LastSelectedTap - 1).Voltage
@@ -600,13 +600,13 @@ Err_:
             ' OLTC tap voltage wins.
             If m_MyData.PT_Header(0).OLTCpresent Then
                 If Not IsNothing(m_MyData.PT_Header(0).OLTCtaps) Then
-                    If m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.WSIDE_PRIMARY And m_LastSelectedWindingSide = PT_WINDING_SIDE.WSIDE_PRIMARY Then
+                    If m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.HV_ And m_LastSelectedWindingSide = PT_WINDING_SIDE.HV_ Then
 
                         If m_LastSelectedTap <= m_MyData.PT_Header(0).OLTCtaps.Length Then
                             m_DummyData.NominalV = m_MyData.PT_Header(0).OLTCtaps(m_LastSelectedTap - 1).Voltage
                         End If
 
-                    ElseIf m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.WSIDE_SECONDARY And m_LastSelectedWindingSide = PT_WINDING_SIDE.WSIDE_SECONDARY Then
+                    ElseIf m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.LV_ And m_LastSelectedWindingSide = PT_WINDING_SIDE.LV_ Then
 
                         If m_LastSelectedTap <= m_MyData.PT_Header(0).OLTCtaps.Length Then
                             m_DummyData.NominalV = m_MyData.PT_Header(0).OLTCtaps(m_LastSelectedTap - 1).Voltage

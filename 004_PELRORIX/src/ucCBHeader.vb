@@ -96,7 +96,7 @@ Uscita:
         On Error GoTo Errore
         Dim Factor As Double
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PF_100 Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             Factor = 100  ' From pu To %
         Else
             Factor = 1
@@ -113,7 +113,7 @@ Uscita:
             .SerialNumber = txtSerialNumber.Text
             .Operator_ = txtOperator.Text
             .CnA = txtCnA.PT_TxtValue
-            ' With PF_100 the box shows percent and the record holds per-unit. For example, 0.5 on
+            ' With PERCENTAGE the box shows percent and the record holds per-unit. For example, 0.5 on
             ' screen is stored as 0.005. This must stay the inverse of the multiply in
             ' FillControlValues.
             .TdnA = txtTdnA.PT_TxtValue / Factor
@@ -151,7 +151,7 @@ Uscita:
         SetUserControlLayout()
         ChangeUserControlMessages()
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PF_100 Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             Factor = 100  ' From pu To %
         Else
             Factor = 1
@@ -171,7 +171,7 @@ Uscita:
             Me.txtSerialNumber.Text = .SerialNumber
             Me.txtOperator.Text = .Operator_
             Utilities.SetTextBoxValue(Me.txtCnA, .CnA, "F", True)
-            ' With PF_100 a stored 0.005 is shown as 0.5 in the unit GetTDUOM returns.
+            ' With PERCENTAGE a stored 0.005 is shown as 0.5 in the unit GetTDUOM returns.
             Utilities.SetTextBoxValue(Me.txtTdnA, .TdnA * Factor, GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
             Utilities.SetTextBoxValue(Me.txtCnB, .CnB, "F", True)
             Utilities.SetTextBoxValue(Me.txtTdnB, .TdnB * Factor, GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)

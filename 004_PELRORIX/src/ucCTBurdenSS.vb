@@ -511,14 +511,14 @@ ExitProc:
             SetTextBoxValue(txtResBurden, m_DummyData.ResBurden, "VA", True)
 
             ' A manual reading has no measured angle, so the power factor is forced to 0 and both
-            ' results are marked MANUAL_TEST.
+            ' results are marked NOT_VALID_.
             If m_DummyData.MeasVManualInput Then
-                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.MANUAL_TEST
-                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.MANUAL_TEST
+                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResPowerFactor = 0.0
             Else
-                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.MEASURED
-                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.MEASURED
+                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.VALID_
                 ' The angle is stored in degrees and converted to radians for Cos. For example,
                 ' 60° gives a power factor of 0.5.
                 m_DummyData.ResPowerFactor = Math.Cos(m_DummyData.MeasVSecondaryAngle * Math.PI / 180)

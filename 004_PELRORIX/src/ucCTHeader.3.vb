@@ -137,7 +137,7 @@ SetUserControlLayoutXt:
 
         ' This must match the factor in FillControlValues, or each save and reload cycle rescales
         ' Td1 and Td2.
-        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE._100_PF, 100, 1)
+        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE, 100, 1)
 
         With m_CT_Header
 
@@ -240,7 +240,7 @@ DisplayXmlDataXt:
         SetUserControlLayout()
         ChangeUserControlMessages()
 
-        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE._100_PF, 100, 1)
+        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE, 100, 1)
 
 
         With m_CT_Header
@@ -281,7 +281,7 @@ DisplayXmlDataXt:
             Utilities.SetTextBoxValue(txtFactor, .Factor, "", True)
             Utilities.SetTextBoxValue(txtPowerFactor, .PowerFactor, "", True)
             Utilities.SetTextBoxValue(txtCn1, .Cn1, "F", True)
-            ' A stored 0.005 shows as 0.5 when SW_PFValue is _100_PF. The unit text follows the
+            ' A stored 0.005 shows as 0.5 when SW_PFValue is PERCENTAGE. The unit text follows the
             ' same setting.
             Utilities.SetTextBoxValue(txtTd1, .Td1 * TD_PF_Value, GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
             Utilities.SetTextBoxValue(txtCn2, .Cn2, "F", True)

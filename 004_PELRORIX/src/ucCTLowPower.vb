@@ -639,24 +639,24 @@ GestError:
         Dim AngleVoltage As Double
 
         ' With a manual reading, ratio and polarity are both marked Invalid and polarity stays
-        ' NUL_, whatever angle is entered.
+        ' NOT_VALID_, whatever angle is entered.
         If Me.m_DummyData.MeasVManualInput Then
-            Me.m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.Invalid
-            Me.m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.Invalid
-            Me.m_DummyData.ResPolarity = POLARITY_.NUL_
+            Me.m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.NOT_VALID_
+            Me.m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.NOT_VALID_
+            Me.m_DummyData.ResPolarity = POLARITY_.NOT_VALID_
         Else
-            Me.m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.Valid
-            Me.m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.Valid
-            Me.m_DummyData.ResPolarity = POLARITY_.NUL_
+            Me.m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.VALID_
+            Me.m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALID_
+            Me.m_DummyData.ResPolarity = POLARITY_.NOT_VALID_
 
             'Tolleranza in centesimi di grado
             AngleVoltage = Me.m_MyData.CT_Header(0).Tolerances.TolPolarity
 
             ' Strict less-than, so an angle exactly equal to the tolerance counts as Negative.
             If (Math.Abs(Me.m_DummyData.MeasVSecondaryAngle) < AngleVoltage) Then
-                Me.m_DummyData.ResPolarity = POLARITY_.Positive
+                Me.m_DummyData.ResPolarity = POLARITY_.OK_
             Else
-                Me.m_DummyData.ResPolarity = POLARITY_.Negative
+                Me.m_DummyData.ResPolarity = POLARITY_.KO_
             End If
         End If
 

@@ -104,23 +104,23 @@ Partial Public Class ucCTRatioI
             m_DummyData.ResCorrectedISec = m_DummyData.MeasISecondary * m_DummyData.NomIPrimary / m_DummyData.MeasIPrimary
             Utilities.SetTextBoxValue(txtResCorrectedISec, m_DummyData.ResCorrectedISec, "A", True)
             ' Hand-typed currents carry no phase angle, so ratio and polarity are flagged
-            ' NOT_VALID and polarity stays NOT_DEF.
+            ' NOT_VALID_ and polarity stays NOT_VALID_.
             If m_DummyData.MeasIManualInput = True Then
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID_
 
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEF
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
             Else
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEF
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
 
                 ' Only the tolerance of CT_Header(0) is used. With a tolerance of 30, an angle of
-                ' -12 is NORMAL and an angle of 178 is REVERSE.
+                ' -12 is OK_ and an angle of 178 is KO_.
                 If Math.Abs(m_DummyData.MeasISecondaryAngle) < m_MyData.CT_Header(0).Tolerances.TolPolarity Then
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.NORMAL
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
                 Else
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.REVERSE
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.KO_
                 End If
             End If
             txtResPolarity.Text = MD_STSPRO.GetPolarityDesc(m_DummyData.ResPolarity)
@@ -148,22 +148,22 @@ Partial Public Class ucCTRatioI
                 ' × (2 × 5 / 1) = 50 VA.
                 m_DummyData.ResBurden = m_DummyData.NomISecondary * (m_DummyData.ResMeasVSecondary * m_DummyData.NomISecondary / m_DummyData.MeasISecondary)
                 If m_DummyData.ResMeasVManualInput = True Then
-                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID
-                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID
+                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID_
+                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID_
                     ' A hand-typed voltage has no angle, so the power factor is zeroed and flagged
-                    ' NOT_VALID. Burden is still computed from the typed voltage.
+                    ' NOT_VALID_. Burden is still computed from the typed voltage.
                     m_DummyData.ResPowerFactor = 0
                 Else
-                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.VALID
-                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.VALID
+                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.VALID_
+                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.VALID_
                     ' The angle is in degrees and is converted to radians for Math.Cos. For
                     ' example, 60° gives a power factor of 0.5.
                     m_DummyData.ResPowerFactor = Math.Cos(m_DummyData.ResMeasVSecondaryAngle * System.Math.PI / 180)
                 End If
 
             Else
-                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID
-                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID
+                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResBurden = 0
                 m_DummyData.ResPowerFactor = 0
             End If

@@ -668,18 +668,18 @@ Endsub:
             m_DummyData.ResCorrectedISec = m_DummyData.MeasISecondary * m_DummyData.NomIPrimary / m_DummyData.MeasIPrimary
             SetTextBoxValue(txtResCorrectedISec, m_DummyData.ResCorrectedISec, "A", True)
 
-            m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_DEFINED
-            m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_DEFINED
-            m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEFINED
+            m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
+            m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
+            m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
 
             ' The comparison is strict, so an angle exactly equal to TolPolarity counts as
-            ' REVERSE. With a 30° tolerance, -12° is DIRECT and 170° is REVERSE.
+            ' KO_. With a 30° tolerance, -12° is OK_ and 170° is KO_.
             If _
                 Math.Abs(m_DummyData.MeasISecondaryAngle) <
                 m_MyData.CT_Header(0).Tolerances.TolPolarity Then
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.DIRECT
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
             Else
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.REVERSE
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.KO_
             End If
 
             txtResPolarity.Text = GetPolarityDesc(m_DummyData.ResPolarity)

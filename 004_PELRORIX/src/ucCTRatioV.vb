@@ -494,21 +494,21 @@ EXIT_HANDLER:
             m_DummyData.ResActualISec = (m_DummyData.MeasVPrimary * m_DummyData.NomIPrimary / m_DummyData.MeasVSecondary)
             SetTextBoxValue(txtResActualISec, m_DummyData.ResActualISec, "A", True)
             ' A manually typed primary reading has no trustworthy angle. So ratio and polarity are
-            ' marked ALLOW_ and polarity stays undetermined instead of being judged.
+            ' marked NOT_VALID_ and polarity stays undetermined instead of being judged.
             If m_DummyData.MeasVPrimManualInput Then
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.ALLOW_
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.ALLOW_
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.UNDETERMINED
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
             Else
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NONE
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NONE
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.UNDETERMINED
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
                 ' The comparison is strict. With a tolerance of 30, an angle of -10 gives positive
                 ' polarity, while 30 or 175 gives negative.
                 If Math.Abs(m_DummyData.MeasVPrimaryAngle) < (m_MyData.CT_Header(0).Tolerances.TolPolarity) Then
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.POSITIVE_
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
                 Else
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.NEGATIVE_
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.KO_
                 End If
             End If
 

@@ -574,19 +574,19 @@ EXIT_LABEL:
             ' A manual voltage reading has no angle to judge, so the polarity is left unknown and
             ' not calculated.
             If m_DummyData.MeasVManualInput Then
-                m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALIDITY_RESET 'Not calculated
-                m_DummyData.ResPolarity = POLARITY_.POL_UNKNOWN
+                m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.NOT_VALID_ 'Not calculated
+                m_DummyData.ResPolarity = POLARITY_.NOT_VALID_
             Else
-                m_DummyData.ResultValidity.VoltageError.Validity = VALIDITY_.VALIDITY_NONE
-                m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALIDITY_NONE
-                m_DummyData.ResPolarity = POLARITY_.POL_UNKNOWN
+                m_DummyData.ResultValidity.VoltageError.Validity = VALIDITY_.VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALID_
+                m_DummyData.ResPolarity = POLARITY_.NOT_VALID_
                 ' The secondary voltage is expected about 90° away from the primary current, so
                 ' only the offset from 90° is compared with the polarity tolerance. For example,
                 ' 92° with a tolerance of 5 gives 2 < 5, so the polarity is direct.
                 If Math.Abs(CastTo180(m_DummyData.MeasVSecondaryAngle - 90)) < m_MyData.CT_Header(0).Tolerances.TolPolarity Then
-                    m_DummyData.ResPolarity = POLARITY_.POL_DIRECT
+                    m_DummyData.ResPolarity = POLARITY_.OK_
                 Else
-                    m_DummyData.ResPolarity = POLARITY_.POL_INVERSE
+                    m_DummyData.ResPolarity = POLARITY_.KO_
                 End If
             End If
             txtResPolarity.Text = GetPolarityDesc(m_DummyData.ResPolarity)

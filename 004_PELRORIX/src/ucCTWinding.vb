@@ -175,7 +175,7 @@ ExitProcedure:
         gcNomProc.Add("ucCTWinding:ConfigureTemperatureFields")
         On Error GoTo ControlError
 
-        If m_DummyData.TempType = STSPrint.structures.TEMP_TYPE.TEMPERATURE_CELSIUS Then
+        If m_DummyData.TempType = STSPrint.structures.TEMP_TYPE.CELSIUS_ Then
 
             txtTempAmbientTemp.PT_TxtMinValue = -40.0
             txtTempAmbientTemp.PT_TxtMaxValue = 100
@@ -328,9 +328,9 @@ ExitProcedure:
             If Not m_IsLoaded Then Exit Sub
 
             If rdTempCelsius.Checked Then
-                m_DummyData.TempType = STSPrint.structures.TEMP_TYPE.TEMPERATURE_CELSIUS
+                m_DummyData.TempType = STSPrint.structures.TEMP_TYPE.CELSIUS_
             Else
-                m_DummyData.TempType = STSPrint.structures.TEMP_TYPE.TEMPERATURE_FAHRENHEIT
+                m_DummyData.TempType = STSPrint.structures.TEMP_TYPE.FAHRENHEIT_
             End If
 
             ' Only the limits and units change; the entered temperatures are not converted when
@@ -483,7 +483,7 @@ ExitProcedure:
         ' lines below reuse PT_TxtUnitsText from here.
         ConfigureTemperatureFields()
 
-        If Item.TempType = STSPrint.structures.TEMP_TYPE.TEMPERATURE_FAHRENHEIT Then
+        If Item.TempType = STSPrint.structures.TEMP_TYPE.FAHRENHEIT_ Then
             rdTempFahrenheit.Checked = True
             rdTempCelsius.Checked = False
         Else
@@ -532,9 +532,9 @@ ExitProcedure:
         Item.Material = cmbMaterial.SelectedIndex
 
         If rdTempFahrenheit.Checked Then
-            Item.TempType = STSPrint.structures.TEMP_TYPE.TEMPERATURE_FAHRENHEIT
+            Item.TempType = STSPrint.structures.TEMP_TYPE.FAHRENHEIT_
         Else
-            Item.TempType = STSPrint.structures.TEMP_TYPE.TEMPERATURE_CELSIUS
+            Item.TempType = STSPrint.structures.TEMP_TYPE.CELSIUS_
         End If
 
         Item.TempAmbientTemp = txtTempAmbientTemp.PT_TxtValue

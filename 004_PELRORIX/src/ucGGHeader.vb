@@ -115,7 +115,7 @@ ExitSub:
 
         Dim SingleFactor As Double
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PF_Decimals Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.ABSOLUTE Then
             SingleFactor = 100
         Else
             SingleFactor = 1
@@ -169,7 +169,7 @@ ExitSub:
         SetUserControlLayout()
         ChangeUserControlMessages()
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PF_Decimals Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.ABSOLUTE Then
             SingleFactor = 100
         Else
             SingleFactor = 1

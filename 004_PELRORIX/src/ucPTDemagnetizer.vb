@@ -123,9 +123,9 @@ Exit_Renamed:
         radioHV.Checked = If(Item.TestWinding = structures.PT_WINDING_SIDE.HV_, True, False)
         radioLV.Checked = If(Item.TestWinding = structures.PT_WINDING_SIDE.LV_, True, False)
         radioT.Checked = If(Item.TestWinding = structures.PT_WINDING_SIDE.T_, True, False)
-        radioA.Checked = If(Item.TestPhase = structures.PT_PHASE_.L1_, True, False)
-        radioB.Checked = If(Item.TestPhase = structures.PT_PHASE_.L2_, True, False)
-        radioC.Checked = If(Item.TestPhase = structures.PT_PHASE_.L3_, True, False)
+        radioA.Checked = If(Item.TestPhase = structures.PT_PHASE_.PHASE_A, True, False)
+        radioB.Checked = If(Item.TestPhase = structures.PT_PHASE_.PHASE_B, True, False)
+        radioC.Checked = If(Item.TestPhase = structures.PT_PHASE_.PHASE_C, True, False)
 
         SetLblEvaluated(lblEvaluated, Item.Evaluation.evaluated)
         SetLblExecuted(lblExecuted, Item.Evaluation.execution)
@@ -212,11 +212,11 @@ Exit_Renamed:
             Item.TestWinding = structures.PT_WINDING_SIDE.T_
         End If
         If radioA.Checked Then
-            Item.TestPhase = structures.PT_PHASE_.L1_
+            Item.TestPhase = structures.PT_PHASE_.PHASE_A
         ElseIf radioB.Checked Then
-            Item.TestPhase = structures.PT_PHASE_.L2_
+            Item.TestPhase = structures.PT_PHASE_.PHASE_B
         Else
-            Item.TestPhase = structures.PT_PHASE_.L3_
+            Item.TestPhase = structures.PT_PHASE_.PHASE_C
         End If
         Item.Evaluation.evaluated = GetLblEvaluated(lblEvaluated)
         Item.Evaluation.execution = GetLblExecuted(lblExecuted)
@@ -501,11 +501,11 @@ Exit_Renamed:
             ' Comparing with the previous phase keeps UpdateUI to one run per real change.
             Dim Temp As structures.PT_PHASE_ = m_DummyData.TestPhase
             If radioA.Checked Then
-                m_DummyData.TestPhase = structures.PT_PHASE_.L1_
+                m_DummyData.TestPhase = structures.PT_PHASE_.PHASE_A
             ElseIf radioB.Checked Then
-                m_DummyData.TestPhase = structures.PT_PHASE_.L2_
+                m_DummyData.TestPhase = structures.PT_PHASE_.PHASE_B
             Else
-                m_DummyData.TestPhase = structures.PT_PHASE_.L3_
+                m_DummyData.TestPhase = structures.PT_PHASE_.PHASE_C
             End If
             If Temp <> m_DummyData.TestPhase Then
                 UpdateUI(m_DummyData)

@@ -63,7 +63,7 @@ Partial Public Class ucPTHeader
         gcNomProc.Add("ucPTHeader:OLTCTapsAppend")
         On Error GoTo GestError
         Dim dNewVoltage As Double = 0
-        If m_PT_Header.OLTCside = structures.PT_WINDING_SIDE.PRIMARY Then
+        If m_PT_Header.OLTCside = structures.PT_WINDING_SIDE.HV_ Then
             dNewVoltage = m_PT_Header.PtConfiguration.PrimaryVoltage
         Else
             dNewVoltage = m_PT_Header.PtConfiguration.SecondaryVoltage
@@ -125,7 +125,7 @@ ReturnFunction:
         gcNomProc.Add("ucPTHeader:DETCTapsAppend")
         On Error GoTo GestError
         Dim dNewVoltage As Double = 0
-        If m_PT_Header.DETCside = structures.PT_WINDING_SIDE.PRIMARY Then
+        If m_PT_Header.DETCside = structures.PT_WINDING_SIDE.HV_ Then
             dNewVoltage = m_PT_Header.PtConfiguration.PrimaryVoltage
         Else
             dNewVoltage = m_PT_Header.PtConfiguration.SecondaryVoltage

@@ -421,14 +421,14 @@ ErrorHandler:
                     ' Only the bushing of the selected phase and the neutral (Row = 3)
                     ' ---------------------------------------------------------------------
                     Select Case m_PT_Header.PtConfiguration.PTOnePhase
-                        Case structures.PT_PHASE_.PT_PHASE_A
+                        Case structures.PT_PHASE_.PHASE_A
                             ' Only the chosen phase and the shared last row of each group stay
                             ' visible. For example, phase B shows rows 1 and 3 here, rows 5 and 7
                             ' below, and rows 9 and 11 for three-winding types.
                             bVisible = (nRow = 0) Or (nRow = 3)
-                        Case structures.PT_PHASE_.PT_PHASE_B
+                        Case structures.PT_PHASE_.PHASE_B
                             bVisible = (nRow = 1) Or (nRow = 3)
-                        Case structures.PT_PHASE_.PT_PHASE_C
+                        Case structures.PT_PHASE_.PHASE_C
                             bVisible = (nRow = 2) Or (nRow = 3)
                     End Select
 
@@ -443,12 +443,12 @@ ErrorHandler:
 
                 For nRow = 4 To 7
                     Select Case m_PT_Header.PtConfiguration.PTOnePhase
-                        Case structures.PT_PHASE_.PT_PHASE_A
+                        Case structures.PT_PHASE_.PHASE_A
                             ' Row 7 is shown with every phase, unless the CT rule below hides it.
                             bVisible = (nRow = 4) Or (nRow = 7)
-                        Case structures.PT_PHASE_.PT_PHASE_B
+                        Case structures.PT_PHASE_.PHASE_B
                             bVisible = (nRow = 5) Or (nRow = 7)
-                        Case structures.PT_PHASE_.PT_PHASE_C
+                        Case structures.PT_PHASE_.PHASE_C
                             bVisible = (nRow = 6) Or (nRow = 7)
                     End Select
 
@@ -474,11 +474,11 @@ ErrorHandler:
                         bVisible = False
                     Else
                         Select Case m_PT_Header.PtConfiguration.PTOnePhase
-                            Case structures.PT_PHASE_.PT_PHASE_A
+                            Case structures.PT_PHASE_.PHASE_A
                                 bVisible = (nRow = 8) Or (nRow = 11)
-                            Case structures.PT_PHASE_.PT_PHASE_B
+                            Case structures.PT_PHASE_.PHASE_B
                                 bVisible = (nRow = 9) Or (nRow = 11)
-                            Case structures.PT_PHASE_.PT_PHASE_C
+                            Case structures.PT_PHASE_.PHASE_C
                                 bVisible = (nRow = 10) Or (nRow = 11)
                         End Select
                     End If

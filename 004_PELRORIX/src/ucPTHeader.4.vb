@@ -22,7 +22,7 @@ Partial Class ucPTHeader
         ' on every load and save.
         Dim TDfactor As Double
         'Conversion Between F and Pf
-        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.SWINFO_PF_VALUE_EXTERNAL_PF Then
+        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             TDfactor = 100
         Else
             TDfactor = 1
@@ -109,9 +109,9 @@ Partial Class ucPTHeader
 
         ' Only HV or LV is recorded. Any state other than the HV option checked is saved as LV.
         If rdOptOLTCHV.Checked Then
-            m_PT_Header.OLTCside = structures.PT_WINDING_SIDE.SIDE_HV
+            m_PT_Header.OLTCside = structures.PT_WINDING_SIDE.HV_
         Else
-            m_PT_Header.OLTCside = structures.PT_WINDING_SIDE.SIDE_LV
+            m_PT_Header.OLTCside = structures.PT_WINDING_SIDE.LV_
         End If
         m_PT_Header.OLTCSerialNUmber = txtOLTCSN.Text
         m_PT_Header.OLTCManufacturer = txtOLTCManufacturer.Text
@@ -128,9 +128,9 @@ Partial Class ucPTHeader
 
         m_PT_Header.DETCpresent = chkDETCPresent.Checked
         If rdOptDETCHV.Checked Then
-            m_PT_Header.DETCside = structures.PT_WINDING_SIDE.SIDE_HV
+            m_PT_Header.DETCside = structures.PT_WINDING_SIDE.HV_
         Else
-            m_PT_Header.DETCside = structures.PT_WINDING_SIDE.SIDE_LV
+            m_PT_Header.DETCside = structures.PT_WINDING_SIDE.LV_
         End If
         m_PT_Header.DETCSerialNUmber = txtDETCSN.Text
         m_PT_Header.DETCManufacturer = txtDETCManufacturer.Text
@@ -193,7 +193,7 @@ Errore:
 
         Dim TDfactor As Double
         'Conversion between F and PF
-        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.SWINFO_PF_VALUE_EXTERNAL_PF Then
+        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             TDfactor = 100
         Else
             TDfactor = 1
@@ -294,8 +294,8 @@ Errore:
         Next
 
         chkOLTCPresent.Checked = m_PT_Header.OLTCpresent
-        ' Any stored side other than SIDE_HV checks the LV option.
-        If m_PT_Header.OLTCside = structures.PT_WINDING_SIDE.SIDE_HV Then
+        ' Any stored side other than HV_ checks the LV option.
+        If m_PT_Header.OLTCside = structures.PT_WINDING_SIDE.HV_ Then
             rdOptOLTCHV.Checked = True
         Else
             rdOptOLTCLV.Checked = True
@@ -310,7 +310,7 @@ Errore:
         LoadTaps(griOLTCTaps, m_PT_Header.OLTCtaps)
 
         chkDETCPresent.Checked = m_PT_Header.DETCpresent
-        If m_PT_Header.DETCside = structures.PT_WINDING_SIDE.SIDE_HV Then
+        If m_PT_Header.DETCside = structures.PT_WINDING_SIDE.HV_ Then
             rdOptDETCHV.Checked = True
         Else
             rdOptDETCLV.Checked = True

@@ -481,9 +481,9 @@ ManageErr:
             ' The side is recorded before the load guard, so radio states set while loading still
             ' reach m_PT_Header. Any state other than HV checked maps to SECONDARY.
             If rdOptOLTCHV.Checked Then
-                Me.m_PT_Header.OLTCside = PT_WINDING_SIDE.PRIMARY
+                Me.m_PT_Header.OLTCside = PT_WINDING_SIDE.HV_
             Else
-                Me.m_PT_Header.OLTCside = PT_WINDING_SIDE.SECONDARY
+                Me.m_PT_Header.OLTCside = PT_WINDING_SIDE.LV_
             End If
             If Not m_IsLoaded Then
                 Exit Sub
@@ -502,9 +502,9 @@ ManageErr:
     Private Sub rdOptDETCHV_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdOptDETCHV.CheckedChanged, rdOptDETCLV.CheckedChanged
         Try
             If rdOptDETCHV.Checked Then
-                Me.m_PT_Header.DETCside = PT_WINDING_SIDE.PRIMARY
+                Me.m_PT_Header.DETCside = PT_WINDING_SIDE.HV_
             Else
-                Me.m_PT_Header.DETCside = PT_WINDING_SIDE.SECONDARY
+                Me.m_PT_Header.DETCside = PT_WINDING_SIDE.LV_
             End If
             If Not m_IsLoaded Then
                 Exit Sub

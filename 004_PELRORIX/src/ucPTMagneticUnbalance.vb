@@ -206,7 +206,7 @@ EXIT_SUB:
       ' picture keep their previous visibility.
       Dim useN As Boolean = False
       Select Case Item.WindingSide
-         Case structures.PT_WINDING_SIDE.PRIMARY
+         Case structures.PT_WINDING_SIDE.HV_
             'For a delta primary there is no N
             Select Case Item.ptConfiguration.VectorGroup.Primary
                Case STSPrint.Combos.GROUP_PRIMARY_.DELTA, STSPrint.Combos.GROUP_PRIMARY_.UNGROUNDED_STAR
@@ -218,7 +218,7 @@ EXIT_SUB:
                   pctHV_N.Visible = True
                   useN = True
             End Select
-         Case structures.PT_WINDING_SIDE.SECONDARY
+         Case structures.PT_WINDING_SIDE.LV_
             'secondary is start, so for delta and ungrounded star it's not present the N connection
             'For a delta secondary there is no N. Can be a single phase transformer with grounded star secondary,
             'this is the only case where N is present.

@@ -24,12 +24,12 @@ Partial Public Class ucPTNoLoadI
         Combos.LoadComboTaps(cmbTaps, m_DummyData.WindingSide, m_MyData.PT_Header)
 
         If Item.Tap >= 0 And Item.Tap < cmbTaps.Items.Count + 1 Then cmbTaps.SelectedIndex = m_LastSelectedTap - 1
-        lblTaps.Visible = Not Item.WindingSide = PT_WINDING_SIDE.TERTIARYLV
-        cmbTaps.Visible = Not Item.WindingSide = PT_WINDING_SIDE.TERTIARYLV
+        lblTaps.Visible = Not Item.WindingSide = PT_WINDING_SIDE.T_
+        cmbTaps.Visible = Not Item.WindingSide = PT_WINDING_SIDE.T_
 
         ' A tertiary winding has no tap choice: the tap controls are hidden and the tap is forced
         ' to 1.
-        If Item.WindingSide = PT_WINDING_SIDE.TERTIARYLV Then
+        If Item.WindingSide = PT_WINDING_SIDE.T_ Then
             m_LastSelectedTap = 1
             m_DummyData.Tap = m_LastSelectedTap
         End If
@@ -143,9 +143,9 @@ Partial Public Class ucPTNoLoadI
         ' primary or secondary is written to the tertiary group.
         Item.ptConfiguration.PTPhase = cmbPTPhases.SelectedIndex
         If Item.ptConfiguration.PTPhase <> PT_PHASES.NOTVALID Then
-            If Item.WindingSide = PT_WINDING_SIDE.PRIMARYHV Then
+            If Item.WindingSide = PT_WINDING_SIDE.HV_ Then
                 Item.ptConfiguration.VectorGroup.Primary = cmbGroup.SelectedIndex
-            ElseIf Item.WindingSide = PT_WINDING_SIDE.SECONDARYMV Then
+            ElseIf Item.WindingSide = PT_WINDING_SIDE.LV_ Then
                 Item.ptConfiguration.VectorGroup.Secondary = cmbGroup.SelectedIndex
             Else
                 Item.ptConfiguration.VectorGroup.Tertiary = cmbGroup.SelectedIndex

@@ -218,9 +218,9 @@ ExitProc:
                     aRow("colExecution") = New Drawing.Bitmap(imgExecuted.Images(imageIdx))
                     ' A phase other than Ph1_/Ph2_/Ph3_ leaves the cell empty.
                     Select Case .Phase
-                        Case structures.PT_PHASE_.Ph1_ : aRow("colPhase") = "A"
-                        Case structures.PT_PHASE_.Ph2_ : aRow("colPhase") = "B"
-                        Case structures.PT_PHASE_.Ph3_ : aRow("colPhase") = "C"
+                        Case structures.PT_PHASE_.PHASE_A : aRow("colPhase") = "A"
+                        Case structures.PT_PHASE_.PHASE_B : aRow("colPhase") = "B"
+                        Case structures.PT_PHASE_.PHASE_C : aRow("colPhase") = "C"
                     End Select
                     aRow("colVPrimNom") = FormatValue(.VPrimNom, " ", 1)
                     '--------------------------------------

@@ -202,7 +202,7 @@ EX:
 
                 Select Case m_MyData.PT_Header(0).DETCside
 
-                    Case structures.PT_WINDING_SIDE.Primary
+                    Case structures.PT_WINDING_SIDE.HV_
 
                         ' Taps are 1-based. A tap beyond the tap table leaves the nominal voltage
                         ' from the configuration unchanged.
@@ -210,7 +210,7 @@ EX:
 
                         m_DummyData.ptConfiguration.PrimaryVoltage = m_MyData.PT_Header(0).DETCtaps(m_HVLastSelectedTap - 1).Voltage
 
-                    Case structures.PT_WINDING_SIDE.Secondary
+                    Case structures.PT_WINDING_SIDE.LV_
 
                         If (m_LVLastSelectedTap > m_MyData.PT_Header(0).DETCtaps.Length) Then Exit Select
 
@@ -225,13 +225,13 @@ EX:
 
                 Select Case m_MyData.PT_Header(0).OLTCside
 
-                    Case structures.PT_WINDING_SIDE.Primary
+                    Case structures.PT_WINDING_SIDE.HV_
 
                         If (m_HVLastSelectedTap > m_MyData.PT_Header(0).OLTCtaps.Length) Then Exit Select
 
                         m_DummyData.ptConfiguration.PrimaryVoltage = m_MyData.PT_Header(0).OLTCtaps(m_HVLastSelectedTap - 1).Voltage
 
-                    Case structures.PT_WINDING_SIDE.Secondary
+                    Case structures.PT_WINDING_SIDE.LV_
 
                         If (m_LVLastSelectedTap > m_MyData.PT_Header(0).OLTCtaps.Length) Then Exit Select
 
@@ -319,7 +319,7 @@ EX:
         End If
 
         ' RATIO KEY 
-        Combos.LoadComboTaps(cmbTapPrimary, structures.PT_WINDING_SIDE.Primary, m_MyData.PT_Header)
+        Combos.LoadComboTaps(cmbTapPrimary, structures.PT_WINDING_SIDE.HV_, m_MyData.PT_Header)
         ' The remembered tap is valid from 1 to the item count. Anything else selects the first
         ' tap.
         If (m_HVLastSelectedTap > 0) And (m_HVLastSelectedTap < cmbTapPrimary.Items.Count + 1) Then
@@ -328,7 +328,7 @@ EX:
             cmbTapPrimary.SelectedIndex = 0
         End If
 
-        Combos.LoadComboTaps(cmbTapSecondary, structures.PT_WINDING_SIDE.Secondary, m_MyData.PT_Header)
+        Combos.LoadComboTaps(cmbTapSecondary, structures.PT_WINDING_SIDE.LV_, m_MyData.PT_Header)
         If (m_LVLastSelectedTap > 0) And (m_LVLastSelectedTap < cmbTapSecondary.Items.Count + 1) Then
             cmbTapSecondary.SelectedIndex = (m_LVLastSelectedTap - 1)
         Else
@@ -501,11 +501,11 @@ EX:
 
             If (m_MyData.PT_Header(0).DETCpresent) Then
 
-                If (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.Primary) Then
+                If (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.HV_) Then
 
                     nBoolHV = True
 
-                ElseIf (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.Secondary) Then
+                ElseIf (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.LV_) Then
 
                     nBoolLV = True
 
@@ -515,11 +515,11 @@ EX:
 
             If (m_MyData.PT_Header(0).OLTCpresent) Then
 
-                If (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.Primary) Then
+                If (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.HV_) Then
 
                     nBoolHV = True
 
-                ElseIf (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.Secondary) Then
+                ElseIf (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.LV_) Then
 
                     nBoolLV = True
 

@@ -357,11 +357,11 @@ Partial Public Class ucPTRatioTap
                     'Autotap DOWN/UP, i must set the actual tap to the start tap
                     If (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.AUTO_ACTUAL_DOWNUP) Then
                         'Set the actual tap the start tap
-                        If (m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.PRIMARY) Then
+                        If (m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.HV_) Then
                             m_DummyData.TapPrimary = m_DummyData.TapChanger.StartTap
-                        ElseIf (m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.SECONDARY) Then
+                        ElseIf (m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.LV_) Then
                             m_DummyData.TapSecondary = m_DummyData.TapChanger.StartTap
-                        ElseIf (m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.TERTIARY) Then
+                        ElseIf (m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.T_) Then
                             m_DummyData.TapTertiary = m_DummyData.TapChanger.StartTap
                         End If
                     End If
@@ -369,11 +369,11 @@ Partial Public Class ucPTRatioTap
                     'Autotap DOWN/UP, i must set the actual tap to the start tap
                     If (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.AUTO_DOWNUP) Then
                         'Set the actual tap the start tap
-                        If (m_MyData.PT_Header(0).DETCside = PT_WINDING_SIDE.PRIMARY) Then
+                        If (m_MyData.PT_Header(0).DETCside = PT_WINDING_SIDE.HV_) Then
                             m_DummyData.TapPrimary = m_DummyData.TapChanger.StartTap
-                        ElseIf (m_MyData.PT_Header(0).DETCside = PT_WINDING_SIDE.SECONDARY) Then
+                        ElseIf (m_MyData.PT_Header(0).DETCside = PT_WINDING_SIDE.LV_) Then
                             m_DummyData.TapSecondary = m_DummyData.TapChanger.StartTap
-                        ElseIf (m_MyData.PT_Header(0).DETCside = PT_WINDING_SIDE.TERTIARY) Then
+                        ElseIf (m_MyData.PT_Header(0).DETCside = PT_WINDING_SIDE.T_) Then
                             m_DummyData.TapTertiary = m_DummyData.TapChanger.StartTap
                         End If
                     End If

@@ -118,7 +118,7 @@ Partial Public Class ucPTRatioTap
 				If m_MyData.PT_Header(0).DETCpresent Then
 					If Not IsNothing(m_MyData.PT_Header(0).DETCtaps) Then
 						Select Case m_MyData.PT_Header(0).DETCside
-							Case PT_WINDING_SIDE.SIDE_HV_2
+							Case PT_WINDING_SIDE.HV_
 								' Taps are numbered from 1, so tap n reads DETCtaps(n - 1). For
 								' example, tap 3 of a 5-entry table reads element 2. Only the
 								' upper bound is checked here.
@@ -126,7 +126,7 @@ Partial Public Class ucPTRatioTap
 									m_DummyData.ptConfiguration.PrimaryVoltage = m_MyData.PT_Header(0).DETCtaps(m_HVLastSelectedTap - 1).Voltage
 								End If
 
-							Case PT_WINDING_SIDE.SIDE_LV_4
+							Case PT_WINDING_SIDE.LV_
 								If m_LVLastSelectedTap <= m_MyData.PT_Header(0).DETCtaps.Length Then
 									m_DummyData.ptConfiguration.SecondaryVoltage = m_MyData.PT_Header(0).DETCtaps(m_LVLastSelectedTap - 1).Voltage
 								End If
@@ -141,11 +141,11 @@ Partial Public Class ucPTRatioTap
 				If m_MyData.PT_Header(0).OLTCpresent Then
 					If Not IsNothing(m_MyData.PT_Header(0).OLTCtaps) Then
 						Select Case m_MyData.PT_Header(0).OLTCside
-							Case PT_WINDING_SIDE.SIDE_HV_2
+							Case PT_WINDING_SIDE.HV_
 								If m_HVLastSelectedTap <= m_MyData.PT_Header(0).OLTCtaps.Length Then
 									m_DummyData.ptConfiguration.PrimaryVoltage = m_MyData.PT_Header(0).OLTCtaps(m_HVLastSelectedTap - 1).Voltage
 								End If
-							Case PT_WINDING_SIDE.SIDE_LV_4
+							Case PT_WINDING_SIDE.LV_
 								If m_LVLastSelectedTap <= m_MyData.PT_Header(0).OLTCtaps.Length Then
 									m_DummyData.ptConfiguration.SecondaryVoltage = m_MyData.PT_Header(0).OLTCtaps(m_LVLastSelectedTap - 1).Voltage
 								End If
@@ -401,13 +401,13 @@ Partial Public Class ucPTRatioTap
 					' 20–27. Any other phase value falls into the phase A columns with no fill
 					' style.
 					Select Case .Measures(j).Phase
-						Case PT_PHASE_.PT_PHASE_A
+						Case PT_PHASE_.PHASE_A
 							phaseIdx = 0
 							phaseCellStyle = phaseA_CellStyle
-						Case PT_PHASE_.PT_PHASE_B
+						Case PT_PHASE_.PHASE_B
 							phaseIdx = 8
 							phaseCellStyle = phaseB_CellStyle
-						Case PT_PHASE_.PT_PHASE_C
+						Case PT_PHASE_.PHASE_C
 							phaseIdx = 16
 							phaseCellStyle = phaseC_CellStyle
 					End Select

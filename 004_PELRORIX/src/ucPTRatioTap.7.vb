@@ -235,18 +235,18 @@ GestError:
 
         'check detc
         If m_MyData.PT_Header(0).DETCpresent Then
-            If m_MyData.PT_Header(0).DETCside = STSPrint.structures.PT_WINDING_SIDE.PRIMARY Then
+            If m_MyData.PT_Header(0).DETCside = STSPrint.structures.PT_WINDING_SIDE.HV_ Then
                 showTapPrimary = True
-            ElseIf m_MyData.PT_Header(0).DETCside = STSPrint.structures.PT_WINDING_SIDE.SECONDARY Then
+            ElseIf m_MyData.PT_Header(0).DETCside = STSPrint.structures.PT_WINDING_SIDE.LV_ Then
                 showTapSecondary = True
             End If
         End If
 
         'check oltc
         If m_MyData.PT_Header(0).OLTCpresent Then
-            If m_MyData.PT_Header(0).OLTCside = STSPrint.structures.PT_WINDING_SIDE.PRIMARY Then
+            If m_MyData.PT_Header(0).OLTCside = STSPrint.structures.PT_WINDING_SIDE.HV_ Then
                 showTapPrimary = True
-            ElseIf m_MyData.PT_Header(0).OLTCside = STSPrint.structures.PT_WINDING_SIDE.SECONDARY Then
+            ElseIf m_MyData.PT_Header(0).OLTCside = STSPrint.structures.PT_WINDING_SIDE.LV_ Then
                 showTapSecondary = True
             End If
         End If
@@ -264,11 +264,11 @@ GestError:
         Dim tapName As String = String.Empty
 
         If showPrimarySecondary Then
-            strTapValue = Combos.GetTapNameFromNumber(item.TapPrimary, STSPrint.structures.PT_WINDING_SIDE.PRIMARY, m_MyData.PT_Header)
+            strTapValue = Combos.GetTapNameFromNumber(item.TapPrimary, STSPrint.structures.PT_WINDING_SIDE.HV_, m_MyData.PT_Header)
         ElseIf showSecondaryTertiary Then
-            strTapValue = Combos.GetTapNameFromNumber(item.TapSecondary, STSPrint.structures.PT_WINDING_SIDE.SECONDARY, m_MyData.PT_Header)
+            strTapValue = Combos.GetTapNameFromNumber(item.TapSecondary, STSPrint.structures.PT_WINDING_SIDE.LV_, m_MyData.PT_Header)
         ElseIf showPrimaryTertiary Then
-            strTapValue = Combos.GetTapNameFromNumber(item.TapTertiary, STSPrint.structures.PT_WINDING_SIDE.TERTIARY, m_MyData.PT_Header)
+            strTapValue = Combos.GetTapNameFromNumber(item.TapTertiary, STSPrint.structures.PT_WINDING_SIDE.T_, m_MyData.PT_Header)
         End If
 
         GoTo EndProc

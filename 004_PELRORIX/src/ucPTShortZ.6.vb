@@ -398,21 +398,21 @@ Partial Public Class ucPTShortZ
             Dim tertiary As Boolean = False
 
             If (m_MyData.PT_Header(0).DETCpresent) Then
-                If (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.PRIMARY) Then
+                If (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.HV_) Then
                     primary = True
-                ElseIf (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.SECONDARY) Then
+                ElseIf (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.LV_) Then
                     secondary = True
-                ElseIf (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.TERTIARY) Then
+                ElseIf (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.T_) Then
                     tertiary = True
                 End If
             End If
 
             If (m_MyData.PT_Header(0).OLTCpresent) Then
-                If (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.PRIMARY) Then
+                If (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.HV_) Then
                     primary = True
-                ElseIf (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.SECONDARY) Then
+                ElseIf (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.LV_) Then
                     secondary = True
-                ElseIf (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.TERTIARY) Then
+                ElseIf (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.T_) Then
                     tertiary = True
                 End If
             End If
@@ -445,14 +445,14 @@ Partial Public Class ucPTShortZ
             If Not cmbTapSecondary.Visible Then m_LVLastSelectedTap = 1
             If Not cmbTapTertiary.Visible Then m_TLastSelectedTap = 1
 
-            Combos.LoadComboTaps(cmbTapPrimary, structures.PT_WINDING_SIDE.PRIMARY, m_MyData.PT_Header)
+            Combos.LoadComboTaps(cmbTapPrimary, structures.PT_WINDING_SIDE.HV_, m_MyData.PT_Header)
             ' Taps are 1-based. The selection is applied only for 1..Items.Count. For example, tap
             ' 3 of 5 gives SelectedIndex 2, while tap 7 of 5 leaves the loaded default.
             If m_HVLastSelectedTap > 0 And m_HVLastSelectedTap < cmbTapPrimary.Items.Count + 1 Then
                 cmbTapPrimary.SelectedIndex = m_HVLastSelectedTap - 1
             End If
 
-            Combos.LoadComboTaps(cmbTapSecondary, structures.PT_WINDING_SIDE.SECONDARY, m_MyData.PT_Header)
+            Combos.LoadComboTaps(cmbTapSecondary, structures.PT_WINDING_SIDE.LV_, m_MyData.PT_Header)
             If m_LVLastSelectedTap > 0 And m_LVLastSelectedTap < cmbTapSecondary.Items.Count + 1 Then
                 cmbTapSecondary.SelectedIndex = m_LVLastSelectedTap - 1
             End If

@@ -99,7 +99,7 @@ Partial Public Class ucPTShortZ
             Or (m_DummyData.ShortZType = STSPrint.CommonEnums.PTSHORTZ_TYPE.HV_T_) Then
             ' Upper voltage
 
-            If m_MyData.PT_Header(0).OLTCpresent = True And m_MyData.PT_Header(0).OLTCside = STSPrint.structures.PT_WINDING_SIDE.WINDING_PRIMARY Then
+            If m_MyData.PT_Header(0).OLTCpresent = True And m_MyData.PT_Header(0).OLTCside = STSPrint.structures.PT_WINDING_SIDE.HV_ Then
 
                 ' Taps are 1-based, and a tap past the end of the table falls back to the rated
                 ' primary voltage. Only the upper bound is checked, so TapPrimary must be at least
@@ -113,7 +113,7 @@ Partial Public Class ucPTShortZ
 
                 End If
 
-            ElseIf m_MyData.PT_Header(0).DETCpresent = True And m_MyData.PT_Header(0).DETCside = STSPrint.structures.PT_WINDING_SIDE.WINDING_PRIMARY Then
+            ElseIf m_MyData.PT_Header(0).DETCpresent = True And m_MyData.PT_Header(0).DETCside = STSPrint.structures.PT_WINDING_SIDE.HV_ Then
 
                 If ((m_DummyData.TapPrimary - 1) < m_MyData.PT_Header(0).DETCtaps.Length) Then
 
@@ -132,7 +132,7 @@ Partial Public Class ucPTShortZ
         Else
             ' Lower voltage
 
-            If m_MyData.PT_Header(0).OLTCpresent = True And m_MyData.PT_Header(0).OLTCside = STSPrint.structures.PT_WINDING_SIDE.WINDING_SECONDARY Then
+            If m_MyData.PT_Header(0).OLTCpresent = True And m_MyData.PT_Header(0).OLTCside = STSPrint.structures.PT_WINDING_SIDE.LV_ Then
 
                 ' Same rule as on the primary side: TapSecondary is 1-based, must be at least 1,
                 ' and a tap past the table falls back to the rated secondary voltage.
@@ -145,7 +145,7 @@ Partial Public Class ucPTShortZ
 
                 End If
 
-            ElseIf m_MyData.PT_Header(0).DETCpresent = True And m_MyData.PT_Header(0).DETCside = STSPrint.structures.PT_WINDING_SIDE.WINDING_SECONDARY Then
+            ElseIf m_MyData.PT_Header(0).DETCpresent = True And m_MyData.PT_Header(0).DETCside = STSPrint.structures.PT_WINDING_SIDE.LV_ Then
 
                 If ((m_DummyData.TapSecondary - 1) < m_MyData.PT_Header(0).DETCtaps.Length) Then
 

@@ -169,7 +169,7 @@ GestError:
 
         ' Only the limits and units text change here. Values already entered are not converted.
         ' Both units cover the same -40 to 100 °C band, which is -40 to 212 °F.
-        If m_DummyData.TempType = structures.TEMP_TYPE.CELSIUS Then
+        If m_DummyData.TempType = structures.TEMP_TYPE.CELSIUS_ Then
 
             txtTempAmbientTemp.PT_TxtMinValue = -40
             txtTempAmbientTemp.PT_TxtMaxValue = 100.0
@@ -352,9 +352,9 @@ GestError:
             If Not m_IsLoaded Then Exit Sub
 
             If Me.rdTempCelsius.Checked Then
-                m_DummyData.TempType = structures.TEMP_TYPE.CELSIUS
+                m_DummyData.TempType = structures.TEMP_TYPE.CELSIUS_
             Else
-                m_DummyData.TempType = structures.TEMP_TYPE.FAHRENHEIT
+                m_DummyData.TempType = structures.TEMP_TYPE.FAHRENHEIT_
             End If
 
             'Configures the label of the temperatures if they are in Celsius or Fahrenheits
@@ -550,7 +550,7 @@ GestError:
         Call ConfigureTemperatureFields()
         ' ConfigureTemperatureFields reads m_DummyData.TempType, not Item. It must run before the
         ' temperature values are set so their unit text and ranges match.
-        If Item.TempType = structures.TEMP_TYPE.FAHRENHEIT Then
+        If Item.TempType = structures.TEMP_TYPE.FAHRENHEIT_ Then
             Me.rdTempFahrenheit.Checked = True
             Me.rdTempCelsius.Checked = False
         Else
@@ -614,9 +614,9 @@ GestError:
 
         'Read the temp unit
         If Me.rdTempFahrenheit.Checked Then
-            Item.TempType = structures.TEMP_TYPE.FAHRENHEIT
+            Item.TempType = structures.TEMP_TYPE.FAHRENHEIT_
         Else
-            Item.TempType = structures.TEMP_TYPE.CELSIUS
+            Item.TempType = structures.TEMP_TYPE.CELSIUS_
         End If
 
         'Load the values

@@ -88,7 +88,7 @@ Partial Public Class ucPTWindingAuto
 		gcNomProc.Add("ucPTWindingAuto:ConfigureTemperatureFields")
 		On Error GoTo gest
 
-		If m_DummyData.TempType = structures.TEMP_TYPE.Celsius Then
+		If m_DummyData.TempType = structures.TEMP_TYPE.CELSIUS_ Then
 			txtTempAmbientTemp.PT_TxtMinValue = -40
 			txtTempAmbientTemp.PT_TxtMaxValue = 100
 			txtTempAmbientTemp.PT_TxtUnitsText = "°C"
@@ -218,13 +218,13 @@ gest_fine:
 
 					' Phase
 					Select Case .Phase
-						Case structures.PT_PHASE_.A
+						Case structures.PT_PHASE_.PHASE_A
 							row("colMeasPhase") = "A"
 
-						Case structures.PT_PHASE_.B
+						Case structures.PT_PHASE_.PHASE_B
 							row("colMeasPhase") = "B"
 
-						Case structures.PT_PHASE_.C
+						Case structures.PT_PHASE_.PHASE_C
 							row("colMeasPhase") = "C"
 
 					End Select

@@ -94,12 +94,12 @@ Partial Public Class ucPTWindingAuto
             ' array to those two.
             If m_DummyData.ptConfiguration.PTPhase = structures.PT_PHASES.ONE Then
                 Select Case m_DummyData.ptConfiguration.PTOnePhase
-                    Case structures.PT_PHASE_.A
+                    Case structures.PT_PHASE_.PHASE_A
                         Exit Select
-                    Case structures.PT_PHASE_.B
+                    Case structures.PT_PHASE_.PHASE_B
                         m_DummyData.Measures(0) = m_DummyData.Measures(2)
                         m_DummyData.Measures(1) = m_DummyData.Measures(3)
-                    Case structures.PT_PHASE_.C
+                    Case structures.PT_PHASE_.PHASE_C
                         m_DummyData.Measures(0) = m_DummyData.Measures(4)
                         m_DummyData.Measures(1) = m_DummyData.Measures(5)
                 End Select
@@ -217,7 +217,7 @@ Partial Public Class ucPTWindingAuto
         ConfigureTemperatureFields()
 
         'ConfigureTemperatureType
-        If Item.TempType = structures.TEMP_TYPE.FAHRENHEIT Then
+        If Item.TempType = structures.TEMP_TYPE.FAHRENHEIT_ Then
             rdTempFahrenheit.Checked = True
             rdTempCelsius.Checked = False
         Else
@@ -377,9 +377,9 @@ Partial Public Class ucPTWindingAuto
         Item.TempCompensation = chkTempCompensation.Checked
         'ConfigureTemperatureType
         If rdTempFahrenheit.Checked Then
-            Item.TempType = structures.TEMP_TYPE.FAHRENHEIT
+            Item.TempType = structures.TEMP_TYPE.FAHRENHEIT_
         Else
-            Item.TempType = structures.TEMP_TYPE.CELSIUS
+            Item.TempType = structures.TEMP_TYPE.CELSIUS_
         End If
         'Combos.GetOutputMaterial
         Item.Material = Combos.GetOutputMaterial(cmbMaterial.SelectedIndex)
@@ -523,7 +523,7 @@ ExitProc:
     Private Sub rdTempCelsius_CheckedChanged(sender As Object, e As EventArgs) Handles rdTempCelsius.CheckedChanged
         Try
             If rdTempCelsius.Checked Then
-                m_DummyData.TempType = structures.TEMP_TYPE.CELSIUS
+                m_DummyData.TempType = structures.TEMP_TYPE.CELSIUS_
                 ConfigureTemperatureFields()
             End If
             RecalculateResults()
@@ -536,7 +536,7 @@ ExitProc:
     Private Sub rdTempFahrenheit_CheckedChanged(sender As Object, e As EventArgs) Handles rdTempFahrenheit.CheckedChanged
         Try
             If rdTempFahrenheit.Checked Then
-                m_DummyData.TempType = structures.TEMP_TYPE.FAHRENHEIT
+                m_DummyData.TempType = structures.TEMP_TYPE.FAHRENHEIT_
                 ConfigureTemperatureFields()
             End If
             RecalculateResults()

@@ -167,13 +167,13 @@ Partial Public Class ucPTWindingAuto
                 ' Only the min/max pair for this measure's phase is written; the other ByRef
                 ' outputs keep what the caller passed in.
                 Select Case item.Phase
-                    Case structures.PT_PHASE_.PHV_A
+                    Case structures.PT_PHASE_.PHASE_A
                         minPhaseADown = serieCorrente(item.TimingShiftingMarkerDown(0)).X
                         maxPhaseADown = serieCorrente(item.TimingShiftingMarkerDown(1)).X
-                    Case structures.PT_PHASE_.PHV_B
+                    Case structures.PT_PHASE_.PHASE_B
                         minPhaseBDown = serieCorrente(item.TimingShiftingMarkerDown(0)).X
                         maxPhaseBDown = serieCorrente(item.TimingShiftingMarkerDown(1)).X
-                    Case structures.PT_PHASE_.PHV_C
+                    Case structures.PT_PHASE_.PHASE_C
                         minPhaseCDown = serieCorrente(item.TimingShiftingMarkerDown(0)).X
                         maxPhaseCDown = serieCorrente(item.TimingShiftingMarkerDown(1)).X
                 End Select
@@ -193,13 +193,13 @@ Partial Public Class ucPTWindingAuto
                     ResetMarker(item.TimingShiftingMarkerUp, serieCorrente)
                 End If
                 Select Case item.Phase
-                    Case structures.PT_PHASE_.PHV_A
+                    Case structures.PT_PHASE_.PHASE_A
                         minPhaseAUp = serieCorrente(item.TimingShiftingMarkerUp(0)).X
                         maxPhaseAUp = serieCorrente(item.TimingShiftingMarkerUp(1)).X
-                    Case structures.PT_PHASE_.PHV_B
+                    Case structures.PT_PHASE_.PHASE_B
                         minPhaseBUp = serieCorrente(item.TimingShiftingMarkerUp(0)).X
                         maxPhaseBUp = serieCorrente(item.TimingShiftingMarkerUp(1)).X
-                    Case structures.PT_PHASE_.PHV_C
+                    Case structures.PT_PHASE_.PHASE_C
                         minPhaseCUp = serieCorrente(item.TimingShiftingMarkerUp(0)).X
                         maxPhaseCUp = serieCorrente(item.TimingShiftingMarkerUp(1)).X
                 End Select
@@ -405,11 +405,11 @@ Exit_Function:
                 Dim index As Integer = 0
 
                 Select Case item.Phase
-                    Case PT_PHASE_.PHV_A
+                    Case PT_PHASE_.PHASE_A
                         wndTimes.SeriePhaseA = lineSeries
-                    Case PT_PHASE_.PHV_B
+                    Case PT_PHASE_.PHASE_B
                         wndTimes.SeriePhaseB = lineSeries
-                    Case PT_PHASE_.PHV_C
+                    Case PT_PHASE_.PHASE_C
                         wndTimes.SeriePhaseC = lineSeries
                 End Select
 
@@ -457,20 +457,20 @@ Exit_Function:
             index = 0
             If graphType = MDDatabase.OLTCGraphTypes.Down Then
                 Select Case item.Phase
-                    Case PT_PHASE_.PHV_A
+                    Case PT_PHASE_.PHASE_A
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerDown, wndTimes.MarkersPhaseA)
-                    Case PT_PHASE_.PHV_B
+                    Case PT_PHASE_.PHASE_B
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerDown, wndTimes.MarkersPhaseB)
-                    Case PT_PHASE_.PHV_C
+                    Case PT_PHASE_.PHASE_C
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerDown, wndTimes.MarkersPhaseC)
                 End Select
             Else
                 Select Case item.Phase
-                    Case PT_PHASE_.PHV_A
+                    Case PT_PHASE_.PHASE_A
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerUp, wndTimes.MarkersPhaseA)
-                    Case PT_PHASE_.PHV_B
+                    Case PT_PHASE_.PHASE_B
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerUp, wndTimes.MarkersPhaseB)
-                    Case PT_PHASE_.PHV_C
+                    Case PT_PHASE_.PHASE_C
                         CopyMarkerValuesIntoMeasure(item.TimingShiftingMarkerUp, wndTimes.MarkersPhaseC)
                 End Select
             End If
@@ -524,11 +524,11 @@ Exit_Function:
         Dim counter As Integer = 0
         For Each marker In measureMarkers
             Select Case measure.Phase
-                Case PT_PHASE_.PHV_A
+                Case PT_PHASE_.PHASE_A
                     wndTimes.MarkersPhaseA(counter) = marker
-                Case PT_PHASE_.PHV_B
+                Case PT_PHASE_.PHASE_B
                     wndTimes.MarkersPhaseB(counter) = marker
-                Case PT_PHASE_.PHV_C
+                Case PT_PHASE_.PHASE_C
                     wndTimes.MarkersPhaseC(counter) = marker
             End Select
             counter += 1

@@ -35,7 +35,7 @@ Partial Class ucTANDeltaAuto
                     pfNamingStr = ReportMessages(849)
             End Select
 
-            If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PFV_Perc Then
+            If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
                 pfNamingStr = String.Format("{0} [%]", pfNamingStr)
             End If
             SetSheetCell(sheet, row, 2, pfNamingStr, False, headerStyle)
@@ -63,7 +63,7 @@ Partial Class ucTANDeltaAuto
                     tdIIstr = ReportMessages(851)
             End Select
 
-            If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PFV_Perc Then
+            If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
                 SetSheetCell(sheet, row, 10, String.Concat(tdIstr, " [%]"), False, detailHeader)
                 SetSheetCell(sheet, row, 11, String.Concat(tdIIstr, " [%]"), False, detailHeader)
                 SetSheetCell(sheet, row, 12, ReportMessages(835) & " [%]", False, detailHeader)
@@ -121,7 +121,7 @@ exit_:
         ' Scale for power factor values shown in percent. For example, a CosPhi of 0.0035 is
         ' written as 0.35.
         Dim pf_value As Integer = 1
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PFV_Perc Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             pf_value = 100
         End If
 

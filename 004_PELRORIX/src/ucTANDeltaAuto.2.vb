@@ -21,7 +21,7 @@ Partial Public Class ucTANDeltaAuto
             ' it.
             If m_MyData.PT_Header Is Nothing Then
                 m_PTConf.PTPhase = STSPrint.structures.PT_PHASES.PT_THREE_PHASE
-                m_PTConf.PTOnePhase = STSPrint.structures.PT_PHASE_.PTPH_R
+                m_PTConf.PTOnePhase = STSPrint.structures.PT_PHASE_.PHASE_A
                 m_PTConf.PTType = STSPrint.structures.PT_TYPES.PTT_POWER
                 m_PTConf.VectorGroup.Primary = 2
                 m_PTConf.VectorGroup.Secondary = 2

@@ -612,7 +612,7 @@ ExitSub:
                     SetTextBoxValue(txtCnominal, m_DummyData.Cnominal, "F")
                     ' The dissipation factor is stored as a fraction and shown ×100 in percent
                     ' mode. For example, 0.005 is shown as 0.5.
-                    If m_MyData.SwInfo.SW_PFValue = SWINFO_PF_VALUE.SWINFO_PF_PERCENTAGE_ Then
+                    If m_MyData.SwInfo.SW_PFValue = SWINFO_PF_VALUE.PERCENTAGE Then
                         SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal * 100, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue))
                     Else
                         SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue))
@@ -626,7 +626,7 @@ ExitSub:
                         m_DummyData.DFNominal = m_MyData.CB_Header(0).TdnB
                     End If
                     SetTextBoxValue(txtCnominal, m_DummyData.Cnominal, "F")
-                    If m_MyData.SwInfo.SW_PFValue = SWINFO_PF_VALUE.SWINFO_PF_PERCENTAGE_ Then
+                    If m_MyData.SwInfo.SW_PFValue = SWINFO_PF_VALUE.PERCENTAGE Then
                         SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal * 100, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue))
                     Else
                         SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue))

@@ -88,7 +88,7 @@ Partial Public Class ucTANDeltaAuto
                         Utilities.SetTextBoxValue(txtCnominal, m_DummyData.Cnominal, "F", True)
                         ' DF is stored as a fraction and shown multiplied by 100 in percent mode,
                         ' e.g. 0.005 is shown as 0.5. SaveValues reverses this.
-                        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENT_PF Then
+                        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
                             Utilities.SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal * 100, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
                         Else
                             Utilities.SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
@@ -97,7 +97,7 @@ Partial Public Class ucTANDeltaAuto
                         m_DummyData.Cnominal = m_MyData.CT_Header(0).Cn2
                         m_DummyData.DFNominal = m_MyData.CT_Header(0).Td2
                         Utilities.SetTextBoxValue(txtCnominal, m_DummyData.Cnominal, "F", True)
-                        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENT_PF Then
+                        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
                             Utilities.SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal * 100, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
                         Else
                             Utilities.SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
@@ -112,7 +112,7 @@ Partial Public Class ucTANDeltaAuto
                         m_DummyData.DFNominal = m_MyData.CB_Header(0).TdnB
                     End If
                     Utilities.SetTextBoxValue(txtCnominal, m_DummyData.Cnominal, "F", True)
-                    If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENT_PF Then
+                    If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
                         Utilities.SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal * 100, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
                     Else
                         Utilities.SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
@@ -196,7 +196,7 @@ Partial Public Class ucTANDeltaAuto
         txtCnominal.Enabled = m_DummyData.SetNominals
         txtDFNominal.Enabled = m_DummyData.SetNominals
         Utilities.SetTextBoxValue(txtCnominal, m_DummyData.Cnominal, "F", True)
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENT_PF Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             Utilities.SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal * 100, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
         Else
             Utilities.SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
@@ -238,7 +238,7 @@ Partial Public Class ucTANDeltaAuto
         Item.Cnominal = txtCnominal.PT_TxtValue
         Item.DFNominal = txtDFNominal.PT_TxtValue
         ' Applied after the textbox value is read: a shown 0.5 % is stored as 0.005.
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENT_PF Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             Item.DFNominal *= 0.01
         End If
 

@@ -116,7 +116,7 @@ Partial Public Class ucTANDeltaAuto
         ' Scale for power-factor columns: 1 for a plain ratio, 100 for percent. For example,
         ' 0.0035 becomes 0.35.
         Dim pf As Integer = 1
-        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENT Then pf = 100
+        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then pf = 100
         Dim i As Integer = 0
         ' One spreadsheet row per entry in TestDetails. If TestDetails is Nothing, the bound
         ' lookup raises and control goes to Err_.
@@ -124,7 +124,7 @@ Partial Public Class ucTANDeltaAuto
 
             SetSheetCell(sheet, row, 0, MD_STSPRO.GetTDCapacitanceDesc(m_DummyData.Tests(testIdx).TDCap), False, headerData)
             SetSheetCell(sheet, row, 1, m_DummyData.Cnominal, True, headerDataEsp)
-            If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENT Then
+            If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
                 SetSheetCell(sheet, row, 2, m_DummyData.DFNominal * 100, True, headerData)
             Else
                 SetSheetCell(sheet, row, 2, m_DummyData.DFNominal, True, headerDataEsp)

@@ -49,7 +49,7 @@ Partial Public Class ucTANDeltaAuto
 
         End Select
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PER Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             strOrgText = String.Format("{0} [%]", strOrgText)
 
         End If
@@ -61,7 +61,7 @@ Partial Public Class ucTANDeltaAuto
         SetSheetCell(sheet, row, 0, MD_STSPRO.GetTDCapacitanceDesc(m_DummyData.Tests(testIdx).TDCap), False, headerData)
         SetSheetCell(sheet, row, 1, m_DummyData.Cnominal, True, headerData)
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PER Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             ' Percent mode scales the nominal factor to match the [%] label, e.g. 0.0035 is
             ' written as 0.35. The plain value uses its own style.
             SetSheetCell(sheet, row, 2, m_DummyData.DFNominal * 100, True, headerData)
@@ -96,7 +96,7 @@ Partial Public Class ucTANDeltaAuto
 
         ' Columns 5 to 8 carry [%] under the same setting that scaled the nominal factor, so
         ' labels and values agree.
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PER Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             SetSheetCell(sheet, row, 5, DLabel & " [%]", False, detailHeader)
             SetSheetCell(sheet, row, 6, RDLabel & " [%]", False, detailHeader)
             SetSheetCell(sheet, row, 7, ReportMessages(835) & " [%]", False, detailHeader)

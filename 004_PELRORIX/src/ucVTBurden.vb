@@ -468,14 +468,14 @@ GestError:
             SetTextBoxValue(txtResBurden, m_DummyData.ResBurden, "VA", True)
 
             ' A manual current reading has no angle, so power factor is forced to 0 and both
-            ' results are flagged NOT_PRESENT.
+            ' results are flagged NOT_VALID_.
             If m_DummyData.MeasIManualInput Then
-                m_DummyData.ResultValidity.Burden.Validity = STSPrint.structures.VALIDITY_.NOT_PRESENT
-                m_DummyData.ResultValidity.PowerFactor.Validity = STSPrint.structures.VALIDITY_.NOT_PRESENT
+                m_DummyData.ResultValidity.Burden.Validity = STSPrint.structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.PowerFactor.Validity = STSPrint.structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResPowerFactor = 0.0
             Else
-                m_DummyData.ResultValidity.Burden.Validity = STSPrint.structures.VALIDITY_.OK
-                m_DummyData.ResultValidity.PowerFactor.Validity = STSPrint.structures.VALIDITY_.OK
+                m_DummyData.ResultValidity.Burden.Validity = STSPrint.structures.VALIDITY_.VALID_
+                m_DummyData.ResultValidity.PowerFactor.Validity = STSPrint.structures.VALIDITY_.VALID_
                 ' The angle is in degrees. Example: 60° gives cos(π/3) = 0.5.
                 m_DummyData.ResPowerFactor = Math.Cos(m_DummyData.MeasISecondaryAngle * Math.PI / 180)
             End If

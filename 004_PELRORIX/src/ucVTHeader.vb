@@ -122,7 +122,7 @@ EndProc:
         Call ChangeUserControlMessages()
         ' In percent mode Td1 is shown times 100 and divided back when saved. Example: stored
         ' 0.002 is shown as 0.2, and 0.2 / 100 = 0.002 again.
-        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERC Then
+        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             dblUIScaleFactor = 100
         Else
             dblUIScaleFactor = 1
@@ -203,7 +203,7 @@ EndProc:
         gcNomProc.Add("ucVTHeader:SaveControlValues")
         On Error GoTo Err_Renamed
         Dim dblUIScaleFactor As Double
-        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERC Then
+        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             dblUIScaleFactor = 100
         Else
             dblUIScaleFactor = 1

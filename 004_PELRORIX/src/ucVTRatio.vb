@@ -585,23 +585,23 @@ Exit_Proc:
             ' V and measured secondary 1.0 V, the result is 1.0 × 11000 / 110 = 100 V.
             m_DummyData.ResCorrectedVSec = (MeasSecondaryLineRMS * MeasPrimaryLineRMS) / m_DummyData.MeasVPrimary
             Call SetTextBoxValue(txtResCorrectedVSec, m_DummyData.ResCorrectedVSec, "V", True)
-            ' A manual reading gives no polarity result and leaves both validities NOT_SET. Only
+            ' A manual reading gives no polarity result and leaves both validities NOT_VALID_. Only
             ' an instrument reading is checked against the polarity tolerance.
             If m_DummyData.MeasVSecManualInput Then
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_SET
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_SET
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_SET
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
             Else
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_SET
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
                 TolPol = m_MyData.VT_Header(0).Tolerances.TolPolarity
                 ' The comparison is strict. With TolPol 5, an angle of −3° is correct, but exactly
                 ' 5° is not correct.
                 If (Math.Abs(m_DummyData.MeasVSecondaryAngle) < TolPol) Then
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.CORRECT
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
                 Else
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_CORRECT
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.KO_
                 End If
             End If
             txtResPolarity.Text = GetPolarityDesc(m_DummyData.ResPolarity)

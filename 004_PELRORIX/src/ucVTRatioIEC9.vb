@@ -544,10 +544,10 @@ Gest_Error:
             SetTextBoxValue(txtResCorrectedVSec, m_DummyData.ResCorrectedVSec, "V", True)
 
             ' Validity is reset so an old pass or fail is not kept with new numbers.
-            m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.VALIDITY_NULL
-            m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALIDITY_NULL
+            m_DummyData.ResultValidity.Ratio.Validity = VALIDITY_.VALID_
+            m_DummyData.ResultValidity.Polarity.Validity = VALIDITY_.VALID_
 
-            m_DummyData.ResPolarity = POLARITY_.Undefined
+            m_DummyData.ResPolarity = POLARITY_.NOT_VALID_
 
             Dim IPhase As Double
 
@@ -556,9 +556,9 @@ Gest_Error:
 
             ' Calcolo della polarità
             If Math.Abs(m_DummyData.MeasVSecondaryAngle) < IPhase Then
-                m_DummyData.ResPolarity = POLARITY_.Positive
+                m_DummyData.ResPolarity = POLARITY_.OK_
             Else
-                m_DummyData.ResPolarity = POLARITY_.Negative
+                m_DummyData.ResPolarity = POLARITY_.KO_
             End If
             ' Polarità
             txtResPolarity.Text = GetPolarityDesc(m_DummyData.ResPolarity)
