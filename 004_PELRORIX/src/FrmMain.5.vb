@@ -215,16 +215,16 @@ Partial Public Class FrmMain
                             .SerialNumber = g_EnvironmentPref.HeaderSerialNumber
                             .isLoaded = True
 
-                            .PtConfiguration.PTPhase = structures.PT_PHASES.threephase
-                            .PtConfiguration.PTType = structures.PT_TYPES.power
+                            .PtConfiguration.PTPhase = structures.PT_PHASES.THREE_
+                            .PtConfiguration.PTType = structures.PT_TYPES.TWOWINDING_
                             .PtConfiguration.PTOnePhase = 0
                             .PtConfiguration.NominalPower = 250000000.0
                             .PtConfiguration.PrimaryVoltage = 400000.0
                             .PtConfiguration.SecondaryVoltage = 135000.0
                             .PtConfiguration.TertiaryVoltage = 10000.0
-                            .PtConfiguration.VectorGroup.Primary = Combos.GROUP_PRIMARY_.Yn
-                            .PtConfiguration.VectorGroup.Secondary = Combos.GROUP_SECONDARY_.Y
-                            .PtConfiguration.VectorGroup.Tertiary = Combos.GROUP_TERTIARY_.None
+                            .PtConfiguration.VectorGroup.Primary = Combos.GROUP_PRIMARY_.YN_
+                            .PtConfiguration.VectorGroup.Secondary = Combos.GROUP_SECONDARY_.y_
+                            .PtConfiguration.VectorGroup.Tertiary = Combos.GROUP_TERTIARY_.d_
                             .PtConfiguration.VectorGroup.NumberSecondary = 0
                             .PtConfiguration.VectorGroup.NumberTertiary = 0
                             .CnHvLv = 2.0E-10

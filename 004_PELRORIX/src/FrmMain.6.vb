@@ -1271,8 +1271,8 @@ Partial Public Class FrmMain
                     .Model = "ATR"
                     .SerialNumber = s
                     .Operator_ = "MARK KNOPFLER"
-                    .PtConfiguration.PTPhase = PT_PHASES.PT_3PHASE
-                    .PtConfiguration.PTType = PT_TYPES.THREE_WINDING
+                    .PtConfiguration.PTPhase = PT_PHASES.THREE_
+                    .PtConfiguration.PTType = PT_TYPES.THREEWINDING_
                     .PtConfiguration.PTOnePhase = PT_PHASE_.PHASE_A
                     .PtConfiguration.NominalPower = 400000000
                     .PtConfiguration.PrimaryVoltage = 400000

@@ -29,15 +29,15 @@ Partial Public Class FrmMain
         For I = TD.GetLowerBound(0) To TD.GetUpperBound(0)
             Select Case ResultType
                 Case RESULT_TYPE.VOLTAGE_TRANSFORMER
-                    TD(I).TDTestType = structures.TDTESTTYPE.USTAT
-                    TD(I).TDCapacitance = structures.TDCAPACITANCE.Cx
+                    TD(I).TDTestType = structures.TDTESTTYPE.VT_
+                    TD(I).TDCapacitance = structures.TDCAPACITANCE.VT_C_
                 Case RESULT_TYPE.CURRENT_TRANSFORMER
-                    TD(I).TDTestType = structures.TDTESTTYPE.GSTAT
+                    TD(I).TDTestType = structures.TDTESTTYPE.CT_
                     Random = Int((2 * Rnd()) + 1)
                     If Random = 1 Then
-                        TD(I).TDCapacitance = structures.TDCAPACITANCE.C1
+                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CT_C1_
                     Else
-                        TD(I).TDCapacitance = structures.TDCAPACITANCE.C2
+                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CT_C2_
                     End If
                 Case RESULT_TYPE.POWER_TRANSFORMER
                     ' This gives a test type code from 4 to 18. Option Strict Off lets the Integer
@@ -46,21 +46,21 @@ Partial Public Class FrmMain
                     If Random < 4 Then Random = 4
                     If Random > 19 Then Random = 19
                     TD(I).TDTestType = Random
-                    TD(I).TDCapacitance = structures.TDCAPACITANCE.C0
+                    TD(I).TDCapacitance = structures.TDCAPACITANCE.PT_WINDING_CH_
                 Case RESULT_TYPE.CIRCUIT_BREAKER
-                    TD(I).TDTestType = structures.TDTESTTYPE.CB
+                    TD(I).TDTestType = structures.TDTESTTYPE.CB_
                     Random = Int((2 * Rnd()) + 1)
                     If Random = 1 Then
-                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CHLG
+                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CB_A_
                     Else
-                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CHL
+                        TD(I).TDCapacitance = structures.TDCAPACITANCE.CB_B_
                     End If
                 Case RESULT_TYPE.TANDELTA
-                    TD(I).TDTestType = structures.TDTESTTYPE.NoType
-                    TD(I).TDCapacitance = structures.TDCAPACITANCE.NoType
+                    TD(I).TDTestType = structures.TDTESTTYPE.CUSTOM_
+                    TD(I).TDCapacitance = structures.TDCAPACITANCE.CUSTOM_
                 Case RESULT_TYPE.REACTOR
-                    TD(I).TDTestType = structures.TDTESTTYPE.NoType
-                    TD(I).TDCapacitance = structures.TDCAPACITANCE.NoType
+                    TD(I).TDTestType = structures.TDTESTTYPE.CUSTOM_
+                    TD(I).TDCapacitance = structures.TDCAPACITANCE.CUSTOM_
             End Select
 
             Random = Int((2 * Rnd()) + 1)
@@ -82,11 +82,11 @@ Partial Public Class FrmMain
             ' 2.0.
             TD(I).k = Math.Log10(Random)
 
-            TD(I).SingleMode = structures.enum_TDMODES.ADDICTIVE
+            TD(I).SingleMode = structures.enum_TDMODES.CALIB_
             TD(I).SingleFrequency = 50.0
             TD(I).SingleVoltage = 220.0
 
-            TD(I).VSweepMode = structures.enum_TDMODES.ADDICTIVE
+            TD(I).VSweepMode = structures.enum_TDMODES.CALIB_
             TD(I).VSweepFrequency = TD(I).SingleFrequency
             ' 5 to 14 steps at 230, 240, 250 and so on. For example, 5 steps run from 230 to 270.
             Random = Int((10 * Rnd()) + 5)
@@ -96,7 +96,7 @@ Partial Public Class FrmMain
                 TD(I).VSweepVoltage(J).Voltage = 220 + ((J + 1) * 10)
             Next
 
-            TD(I).FSweepMode = structures.enum_TDMODES.ADDICTIVE
+            TD(I).FSweepMode = structures.enum_TDMODES.CALIB_
             TD(I).FSweepVoltage = TD(I).SingleVoltage
             ' 5 to 14 steps at 55, 60, 65 and so on, all at FSweepVoltage (220).
             Random = Int((10 * Rnd()) + 5)

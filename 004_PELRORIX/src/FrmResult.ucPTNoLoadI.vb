@@ -629,7 +629,7 @@ Err_:
     End Sub
 
     Private Sub UpdateMeasures()
-        If m_DummyData.ptConfiguration.PTPhase = PT_PHASES.PT_3PH Then
+        If m_DummyData.ptConfiguration.PTPhase = PT_PHASES.THREE_ Then
             ' Upper bound 2 gives three rows, one per phase A, B and C.
             ReDim m_DummyData.Measures(2)
 

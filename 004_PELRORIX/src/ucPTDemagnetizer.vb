@@ -108,9 +108,9 @@ Exit_Renamed:
         SetTextBoxValue(txtSecondary, GetNominalCurrent(structures.PT_WINDING_SIDE.LV_), "A", True)
         SetTextBoxValue(txtTertiary, GetNominalCurrent(structures.PT_WINDING_SIDE.T_), "A", True)
 
-        ' The tertiary field, radio button and check boxes are shown only for THREE_PHASES
+        ' The tertiary field, radio button and check boxes are shown only for THREEWINDING_
         ' transformers.
-        bFlag = If(m_MyData.PT_Header(0).PtConfiguration.PTType = structures.PT_TYPES.THREE_PHASES, True, False)
+        bFlag = If(m_MyData.PT_Header(0).PtConfiguration.PTType = structures.PT_TYPES.THREEWINDING_, True, False)
         txtTertiary.Visible = bFlag
         radioT.Visible = bFlag
         chkResT_A.Visible = bFlag

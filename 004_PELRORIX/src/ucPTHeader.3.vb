@@ -234,7 +234,7 @@ ErrorHandler:
         ' visibility below as it was before this call.
         Select Case m_PT_Header.PtConfiguration.PTPhase
 
-            Case structures.PT_PHASES.PT_PHASE_THREE ' 3 - Visible All
+            Case structures.PT_PHASES.THREE_ ' 3 - Visible All
                 cmbPTOnePhase.Visible = False
                 cmbPTWindings.Visible = True
 
@@ -243,19 +243,19 @@ ErrorHandler:
                 ' bVisible here governs only the tertiary voltage and group fields, which appear
                 ' for the three-winding types alone.
                 Select Case m_PT_Header.PtConfiguration.PTType
-                    Case structures.PT_TYPES.VOLTAGE_PT, structures.PT_TYPES.VOLTAGE_CT
+                    Case structures.PT_TYPES.TWOWINDING_, structures.PT_TYPES.AUTOTRASFO2WIND_
                         bVisible = False
 
-                    Case structures.PT_TYPES.VOLTAGE_PT_3_WINDINGS, structures.PT_TYPES.VOLTAGE_CT_3_WINDINGS
+                    Case structures.PT_TYPES.THREEWINDING_, structures.PT_TYPES.AUTOTRASFO3WIND_
                         bVisible = True
                 End Select
 
                 ' The group combos are editable only for the PT types, not the CT types. When the
                 ' file is read-only they are left as the tab lock set them.
                 If Not m_MyData.FileHeader.ReadOnly_ Then
-                    cmbGroupPrimary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT_3_WINDINGS)
-                    cmbGroupSecondary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT_3_WINDINGS)
-                    cmbGroupNumberSecondary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT_3_WINDINGS)
+                    cmbGroupPrimary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.TWOWINDING_) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.THREEWINDING_)
+                    cmbGroupSecondary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.TWOWINDING_) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.THREEWINDING_)
+                    cmbGroupNumberSecondary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.TWOWINDING_) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.THREEWINDING_)
                 End If
 
                 lblTertiaryVoltage.Visible = bVisible
@@ -271,15 +271,15 @@ ErrorHandler:
                     ' Case of a PT 3 Windings - ALL
                     ' ---------------------------------------------------------------
                     Select Case m_PT_Header.PtConfiguration.PTType
-                        Case structures.PT_TYPES.VOLTAGE_PT
+                        Case structures.PT_TYPES.TWOWINDING_
                             ' Visible Cn/TDn rows per type are: PT rows 0, 3, 4; CT row 3; PT with
                             ' three windings all six; CT with three windings rows 2, 3, 5.
                             bVisible = (nRow = 0) Or (nRow = 3) Or (nRow = 4)
-                        Case structures.PT_TYPES.VOLTAGE_CT
+                        Case structures.PT_TYPES.AUTOTRASFO2WIND_
                             bVisible = (nRow = 3)
-                        Case structures.PT_TYPES.VOLTAGE_PT_3_WINDINGS
+                        Case structures.PT_TYPES.THREEWINDING_
                             bVisible = True
-                        Case structures.PT_TYPES.VOLTAGE_CT_3_WINDINGS
+                        Case structures.PT_TYPES.AUTOTRASFO3WIND_
                             bVisible = (nRow = 2) Or (nRow = 3) Or (nRow = 5)
                     End Select
 
@@ -295,11 +295,11 @@ ErrorHandler:
                     ' Primary Bshg = Invisible --> Row = 3
                     ' ----------------------------------------------------------------------------
                     Select Case m_PT_Header.PtConfiguration.VectorGroup.Primary
-                        Case Combos.GROUP_PRIMARY_.GROUP_ONE_2_TERMINALS, Combos.GROUP_PRIMARY_.GROUP_ONE_3_TERMINALS
+                        Case Combos.GROUP_PRIMARY_.D_, Combos.GROUP_PRIMARY_.Y_
                             ' A single primary group, with two or three terminals, hides row 3.
                             ' Three groups show all four primary rows.
                             bVisible = (nRow <> 3)
-                        Case Combos.GROUP_PRIMARY_.GROUP_THREE
+                        Case Combos.GROUP_PRIMARY_.YN_
                             bVisible = True
                     End Select
 
@@ -314,17 +314,17 @@ ErrorHandler:
 
                 For nRow = 4 To 7
                     Select Case m_PT_Header.PtConfiguration.VectorGroup.Secondary
-                        Case Combos.GROUP_SECONDARY_.GROUP_ONE_2_TERMINALS, Combos.GROUP_SECONDARY_.GROUP_ONE_3_TERMINALS, Combos.GROUP_SECONDARY_.GROUP_ONE_3_TERMINALS_LINKED
+                        Case Combos.GROUP_SECONDARY_.d_, Combos.GROUP_SECONDARY_.y_, Combos.GROUP_SECONDARY_.z_
                             ' Single-group secondaries hide row 7. Two groups show rows 4 to 7,
                             ' subject to the CT rule below.
                             bVisible = (nRow <> 7)
-                        Case Combos.GROUP_SECONDARY_.GROUP_TWO, Combos.GROUP_SECONDARY_.GROUP_TWO_LINKED
+                        Case Combos.GROUP_SECONDARY_.yn_, Combos.GROUP_SECONDARY_.zn_
                             bVisible = True
                     End Select
 
                     ' This runs after the group Select so it overrides it. Both CT types hide row
                     ' 7 whatever secondary group is chosen.
-                    If (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_CT Or m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_CT_3_WINDINGS) _
+                    If (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.AUTOTRASFO2WIND_ Or m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.AUTOTRASFO3WIND_) _
                     And nRow = 7 Then
                         bVisible = False
                     End If
@@ -341,13 +341,13 @@ ErrorHandler:
                 For nRow = 8 To 11
                     ' Two-winding types hide all tertiary rows 8 to 11, and the tertiary group is
                     ' not consulted at all.
-                    If m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT Or m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_CT Then
+                    If m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.TWOWINDING_ Or m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.AUTOTRASFO2WIND_ Then
                         bVisible = False
                     Else
                         Select Case m_PT_Header.PtConfiguration.VectorGroup.Tertiary
-                            Case Combos.GROUP_TERTIARY_.GROUP_ONE_2_TERMINALS, Combos.GROUP_TERTIARY_.GROUP_ONE_3_TERMINALS, Combos.GROUP_TERTIARY_.GROUP_ONE_3_TERMINALS_LINKED
+                            Case Combos.GROUP_TERTIARY_.d_, Combos.GROUP_TERTIARY_.y_, Combos.GROUP_TERTIARY_.z_
                                 bVisible = (nRow <> 11)
-                            Case Combos.GROUP_TERTIARY_.GROUP_TWO, Combos.GROUP_TERTIARY_.GROUP_TWO_LINKED
+                            Case Combos.GROUP_TERTIARY_.yn_, Combos.GROUP_TERTIARY_.zn_
                                 bVisible = True
                         End Select
                     End If
@@ -362,7 +362,7 @@ ErrorHandler:
 
             ' In single phase the phase selector replaces the configuration panel. The winding
             ' combo is shown in both modes.
-            Case structures.PT_PHASES.PT_PHASE_ONE ' 0 - SHow all single phase stuffs.
+            Case structures.PT_PHASES.ONE_ ' 0 - SHow all single phase stuffs.
                 cmbPTOnePhase.Visible = True
                 cmbPTWindings.Visible = True
 
@@ -371,17 +371,17 @@ ErrorHandler:
                 ' This is the same tertiary rule as the three-phase branch and should be kept in
                 ' step with it.
                 Select Case m_PT_Header.PtConfiguration.PTType
-                    Case structures.PT_TYPES.VOLTAGE_PT, structures.PT_TYPES.VOLTAGE_CT
+                    Case structures.PT_TYPES.TWOWINDING_, structures.PT_TYPES.AUTOTRASFO2WIND_
                         bVisible = False
 
-                    Case structures.PT_TYPES.VOLTAGE_PT_3_WINDINGS, structures.PT_TYPES.VOLTAGE_CT_3_WINDINGS
+                    Case structures.PT_TYPES.THREEWINDING_, structures.PT_TYPES.AUTOTRASFO3WIND_
                         bVisible = True
                 End Select
 
                 If Not m_MyData.FileHeader.ReadOnly_ Then
-                    cmbGroupPrimary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT_3_WINDINGS)
-                    cmbGroupSecondary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT_3_WINDINGS)
-                    cmbGroupNumberSecondary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT_3_WINDINGS)
+                    cmbGroupPrimary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.TWOWINDING_) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.THREEWINDING_)
+                    cmbGroupSecondary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.TWOWINDING_) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.THREEWINDING_)
+                    cmbGroupNumberSecondary.Enabled = (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.TWOWINDING_) Or (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.THREEWINDING_)
                 End If
 
                 lblTertiaryVoltage.Visible = bVisible
@@ -399,13 +399,13 @@ ErrorHandler:
                     Select Case m_PT_Header.PtConfiguration.PTType
                         ' This is the same row table as the three-phase branch. A change to one
                         ' branch has to be mirrored in the other.
-                        Case structures.PT_TYPES.VOLTAGE_PT
+                        Case structures.PT_TYPES.TWOWINDING_
                             bVisible = (nRow = 0) Or (nRow = 3) Or (nRow = 4)
-                        Case structures.PT_TYPES.VOLTAGE_CT
+                        Case structures.PT_TYPES.AUTOTRASFO2WIND_
                             bVisible = (nRow = 3)
-                        Case structures.PT_TYPES.VOLTAGE_PT_3_WINDINGS
+                        Case structures.PT_TYPES.THREEWINDING_
                             bVisible = True
-                        Case structures.PT_TYPES.VOLTAGE_CT_3_WINDINGS
+                        Case structures.PT_TYPES.AUTOTRASFO3WIND_
                             bVisible = (nRow = 2) Or (nRow = 3) Or (nRow = 5)
                     End Select
 
@@ -453,7 +453,7 @@ ErrorHandler:
                     End Select
 
                     ' This is the same override as in three phase: CT types never show row 7.
-                    If (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_CT Or m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_CT_3_WINDINGS) _
+                    If (m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.AUTOTRASFO2WIND_ Or m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.AUTOTRASFO3WIND_) _
                     And nRow = 7 Then
                         bVisible = False
                     End If
@@ -470,7 +470,7 @@ ErrorHandler:
                 For nRow = 8 To 11
                     ' Two-winding types hide the whole tertiary group, whichever phase is
                     ' selected.
-                    If m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_PT Or m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.VOLTAGE_CT Then
+                    If m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.TWOWINDING_ Or m_PT_Header.PtConfiguration.PTType = structures.PT_TYPES.AUTOTRASFO2WIND_ Then
                         bVisible = False
                     Else
                         Select Case m_PT_Header.PtConfiguration.PTOnePhase

@@ -125,26 +125,26 @@ ExitProc:
         If sender Is cmbPTPhases Then
             m_PT_Header.PtConfiguration.PTPhase = Combos.GetOutputTrasfoNumPhases(selIndex)
 
-            ' With no phase selected, the whole vector group is cleared, so no group from the
+            ' With no phase selected (NONE_), the vector group goes back to D_, d_ and 0, so no group from the
             ' previous phase count remains.
-            If m_PT_Header.PtConfiguration.PTPhase = PT_PHASES.PH_NONE Then
-                m_PT_Header.PtConfiguration.VectorGroup.Primary = GROUP_PRIMARY_._NONE_
-                m_PT_Header.PtConfiguration.VectorGroup.Secondary = GROUP_SECONDARY_._NONE_
-                m_PT_Header.PtConfiguration.VectorGroup.NumberSecondary = GROUP_NUMBER_._NONE
-                m_PT_Header.PtConfiguration.VectorGroup.Tertiary = GROUP_TERTIARY_._NONE_
-                m_PT_Header.PtConfiguration.VectorGroup.NumberTertiary = GROUP_NUMBER_._NONE
+            If m_PT_Header.PtConfiguration.PTPhase = PT_PHASES.NONE_ Then
+                m_PT_Header.PtConfiguration.VectorGroup.Primary = GROUP_PRIMARY_.D_
+                m_PT_Header.PtConfiguration.VectorGroup.Secondary = GROUP_SECONDARY_.d_
+                m_PT_Header.PtConfiguration.VectorGroup.NumberSecondary = GROUP_NUMBER_._0_
+                m_PT_Header.PtConfiguration.VectorGroup.Tertiary = GROUP_TERTIARY_.d_
+                m_PT_Header.PtConfiguration.VectorGroup.NumberTertiary = GROUP_NUMBER_._0_
             End If
 
         ElseIf sender Is cmbPTWindings Then
 
             m_PT_Header.PtConfiguration.PTType = Combos.GetOutputTrasfoType(selIndex, m_PT_Header.PtConfiguration.PTPhase)
 
-            ' Open delta and open wye have no primary group, and their secondary is fixed to
-            ' _OPEN_. The tertiary values are left unchanged.
-            If m_PT_Header.PtConfiguration.PTType = PT_TYPES.TYP_OPEN_DELTA Or m_PT_Header.PtConfiguration.PTType = PT_TYPES.TYP_OPEN_WYE Then
-                m_PT_Header.PtConfiguration.VectorGroup.Primary = GROUP_PRIMARY_._NONE_
-                m_PT_Header.PtConfiguration.VectorGroup.Secondary = GROUP_SECONDARY_._OPEN_
-                m_PT_Header.PtConfiguration.VectorGroup.NumberSecondary = GROUP_NUMBER_._NONE
+            ' Autotransformers are YN-a: primary YN_ and secondary fixed to
+            ' a_. The tertiary values are left unchanged.
+            If m_PT_Header.PtConfiguration.PTType = PT_TYPES.AUTOTRASFO2WIND_ Or m_PT_Header.PtConfiguration.PTType = PT_TYPES.AUTOTRASFO3WIND_ Then
+                m_PT_Header.PtConfiguration.VectorGroup.Primary = GROUP_PRIMARY_.YN_
+                m_PT_Header.PtConfiguration.VectorGroup.Secondary = GROUP_SECONDARY_.a_
+                m_PT_Header.PtConfiguration.VectorGroup.NumberSecondary = GROUP_NUMBER_._0_
             End If
 
             Combos.LoadComboGroupSecondary(cmbGroupSecondary, m_PT_Header.PtConfiguration.VectorGroup.Primary, m_PT_Header.PtConfiguration.PTType)

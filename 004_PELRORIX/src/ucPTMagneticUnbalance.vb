@@ -209,11 +209,11 @@ EXIT_SUB:
          Case structures.PT_WINDING_SIDE.HV_
             'For a delta primary there is no N
             Select Case Item.ptConfiguration.VectorGroup.Primary
-               Case STSPrint.Combos.GROUP_PRIMARY_.DELTA, STSPrint.Combos.GROUP_PRIMARY_.UNGROUNDED_STAR
+               Case STSPrint.Combos.GROUP_PRIMARY_.D_, STSPrint.Combos.GROUP_PRIMARY_.Y_
                   lblHV_N.Visible = False
                   pctHV_N.Visible = False
                   useN = False
-               Case STSPrint.Combos.GROUP_PRIMARY_.GROUNDED_STAR
+               Case STSPrint.Combos.GROUP_PRIMARY_.YN_
                   lblHV_N.Visible = True
                   pctHV_N.Visible = True
                   useN = True
@@ -223,11 +223,11 @@ EXIT_SUB:
             'For a delta secondary there is no N. Can be a single phase transformer with grounded star secondary,
             'this is the only case where N is present.
             Select Case Item.ptConfiguration.VectorGroup.Secondary
-               Case STSPrint.Combos.GROUP_SECONDARY_.DELTA, STSPrint.Combos.GROUP_SECONDARY_.UNGROUNDED_STAR, STSPrint.Combos.GROUP_SECONDARY_.ZIG_ZAG
+               Case STSPrint.Combos.GROUP_SECONDARY_.d_, STSPrint.Combos.GROUP_SECONDARY_.y_, STSPrint.Combos.GROUP_SECONDARY_.z_
                   lblHV_N.Visible = False
                   pctHV_N.Visible = False
                   useN = False
-               Case STSPrint.Combos.GROUP_SECONDARY_.GROUNDED_STAR, STSPrint.Combos.GROUP_SECONDARY_.SINGLEPHASE
+               Case STSPrint.Combos.GROUP_SECONDARY_.yn_, STSPrint.Combos.GROUP_SECONDARY_.zn_
                   lblHV_N.Visible = True
                   pctHV_N.Visible = True
                   useN = True

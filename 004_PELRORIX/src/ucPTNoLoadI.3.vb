@@ -142,7 +142,7 @@ Partial Public Class ucPTNoLoadI
         ' The vector group is stored only when the phase choice is valid; any side other than
         ' primary or secondary is written to the tertiary group.
         Item.ptConfiguration.PTPhase = cmbPTPhases.SelectedIndex
-        If Item.ptConfiguration.PTPhase <> PT_PHASES.NOTVALID Then
+        If Item.ptConfiguration.PTPhase <> PT_PHASES.NONE_ Then
             If Item.WindingSide = PT_WINDING_SIDE.HV_ Then
                 Item.ptConfiguration.VectorGroup.Primary = cmbGroup.SelectedIndex
             ElseIf Item.WindingSide = PT_WINDING_SIDE.LV_ Then

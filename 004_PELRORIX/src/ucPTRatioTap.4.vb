@@ -372,7 +372,7 @@ EX:
 
 
         ' FILL CONTROLS
-        If Item.ptConfiguration.PTPhase = structures.PT_PHASES.SINGLEPHASE Then
+        If Item.ptConfiguration.PTPhase = structures.PT_PHASES.ONE_ Then
 
             PnlVectorGroup.Visible = False
             cmbPTOnePhase.Visible = True

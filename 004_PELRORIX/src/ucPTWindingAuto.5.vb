@@ -92,7 +92,7 @@ Partial Public Class ucPTWindingAuto
             ' are stored in pairs per phase: A at 0 and 1, B at 2 and 3, C at 4 and 5. For
             ' phase C, entries 4 and 5 are copied to 0 and 1, and the ReDim below cuts the
             ' array to those two.
-            If m_DummyData.ptConfiguration.PTPhase = structures.PT_PHASES.ONE Then
+            If m_DummyData.ptConfiguration.PTPhase = structures.PT_PHASES.ONE_ Then
                 Select Case m_DummyData.ptConfiguration.PTOnePhase
                     Case structures.PT_PHASE_.PHASE_A
                         Exit Select
@@ -188,7 +188,7 @@ Partial Public Class ucPTWindingAuto
         'LoadComboPTOnePhase
         Combos.LoadComboPhases(cmbPTOnePhase)
         Combos.SetComboPhases(cmbPTOnePhase, Item.ptConfiguration.PTOnePhase)
-        cmbPTOnePhase.Enabled = False : cmbPTOnePhase.Visible = Item.ptConfiguration.PTPhase = structures.PT_PHASES.ONE
+        cmbPTOnePhase.Enabled = False : cmbPTOnePhase.Visible = Item.ptConfiguration.PTPhase = structures.PT_PHASES.ONE_
 
         'LoadComboTaps
         Combos.LoadComboTaps(cmbTap, m_DummyData.WindingSide, m_MyData.PT_Header)

@@ -602,10 +602,10 @@ Gest_Exit:
 
         Select Case m_DummyData.ptConfiguration.PTPhase
 
-            Case PT_PHASES.ThreePhase
+            Case PT_PHASES.ONE_
                 CalcResults(m_DummyData, PT_Winding_Resistance.R_AN)
                 CalcResults(m_DummyData, PT_Winding_Resistance.R_BN)
-            Case PT_PHASES.MultiPhase
+            Case PT_PHASES.THREE_
                 CalcResults(m_DummyData, PT_Winding_Resistance.R_AN)
                 CalcResults(m_DummyData, PT_Winding_Resistance.R_BN)
                 CalcResults(m_DummyData, PT_Winding_Resistance.R_CN)

@@ -20,14 +20,14 @@ Partial Public Class ucTANDeltaAuto
             ' transformer with default vector groups is assumed; otherwise the first header holds
             ' it.
             If m_MyData.PT_Header Is Nothing Then
-                m_PTConf.PTPhase = STSPrint.structures.PT_PHASES.PT_THREE_PHASE
+                m_PTConf.PTPhase = STSPrint.structures.PT_PHASES.THREE_
                 m_PTConf.PTOnePhase = STSPrint.structures.PT_PHASE_.PHASE_A
-                m_PTConf.PTType = STSPrint.structures.PT_TYPES.PTT_POWER
+                m_PTConf.PTType = STSPrint.structures.PT_TYPES.TWOWINDING_
                 m_PTConf.VectorGroup.Primary = 2
                 m_PTConf.VectorGroup.Secondary = 2
-                m_PTConf.VectorGroup.NumberSecondary = STSPrint.structures.GROUP_NUMBER_.GRNR_0
+                m_PTConf.VectorGroup.NumberSecondary = STSPrint.structures.GROUP_NUMBER_._0_
                 m_PTConf.VectorGroup.Tertiary = 2
-                m_PTConf.VectorGroup.NumberTertiary = STSPrint.structures.GROUP_NUMBER_.GRNR_0
+                m_PTConf.VectorGroup.NumberTertiary = STSPrint.structures.GROUP_NUMBER_._0_
             Else
                 ' we use prt_head[ 0] for basic information
                 m_PTConf = m_MyData.PT_Header(0).PtConfiguration

@@ -27,10 +27,10 @@ Partial Public Class ucTANDeltaAuto
         Select Case GetResultType(m_MyData)
             Case RESULT_TYPE.VOLTAGE_TRANSFORMER
                 Select Case m_DummyData.TDCapacitance
-                    Case TDCAPACITANCE.PT_C2
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                    Case TDCAPACITANCE.VT_C_
+                        m_DummyData.SingleMode = enum_TDMODES.GST_
+                        m_DummyData.FSweepMode = enum_TDMODES.GST_
+                        m_DummyData.VSweepMode = enum_TDMODES.GST_
                         ' When the header is Nothing, Cnominal and DFNominal keep whatever value
                         ' they held before. They are not cleared.
                         If (Not m_MyData.VT_Header Is Nothing) Then
@@ -40,20 +40,20 @@ Partial Public Class ucTANDeltaAuto
                 End Select
             Case RESULT_TYPE.CURRENT_TRANSFORMER
                 Select Case m_DummyData.TDCapacitance
-                    Case TDCAPACITANCE.CT_C1
+                    Case TDCAPACITANCE.CT_C1_
                         ' For this result type, C1 and C2 use different modes and read different
                         ' header fields: CN1/TD1 for C1, CN2/TD2 for C2.
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                         If (Not m_MyData.CT_Header Is Nothing) Then
                             m_DummyData.Cnominal = m_MyData.CT_Header(0).CN1
                             m_DummyData.DFNominal = m_MyData.CT_Header(0).TD1
                         End If
-                    Case TDCAPACITANCE.CT_C2
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
+                    Case TDCAPACITANCE.CT_C2_
+                        m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
                         If (Not m_MyData.CT_Header Is Nothing) Then
                             m_DummyData.Cnominal = m_MyData.CT_Header(0).CN2
                             m_DummyData.DFNominal = m_MyData.CT_Header(0).TD2
@@ -62,68 +62,68 @@ Partial Public Class ucTANDeltaAuto
             Case RESULT_TYPE.REACTOR
                 Select Case m_DummyData.TDCapacitance
                     ' Reactors get a mode only. No nominal values are read for this type.
-                    Case TDCAPACITANCE.RX
-                        m_DummyData.SingleMode = enum_TDMODES.CAPACITANCE
-                        m_DummyData.FSweepMode = enum_TDMODES.CAPACITANCE
-                        m_DummyData.VSweepMode = enum_TDMODES.CAPACITANCE
+                    Case TDCAPACITANCE.REACT_C_
+                        m_DummyData.SingleMode = enum_TDMODES.GST_G_AB_
+                        m_DummyData.FSweepMode = enum_TDMODES.GST_G_AB_
+                        m_DummyData.VSweepMode = enum_TDMODES.GST_G_AB_
                 End Select
             Case RESULT_TYPE.POWER_TRANSFORMER
                 ' The same TDCapacitance value can map to a different mode depending on the
                 ' winding type. Each PT_TYPES branch has to be edited on its own.
                 Select Case m_PTConf.PTType
-                    Case PT_TYPES.W3
+                    Case PT_TYPES.THREEWINDING_
                         Select Case m_DummyData.TDCapacitance
-                            Case TDCAPACITANCE.BUSHING_C1
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                            Case TDCAPACITANCE.PT_BUSHING_C1_
+                                m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 ' The bushing nominals are set by GetNominalValuesBushingC1 and
                                 ' GetNominalValuesBushingC2 rather than read inline from
                                 ' PT_Header.
                                 GetNominalValuesBushingC1()
-                            Case TDCAPACITANCE.BUSHING_C2
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                            Case TDCAPACITANCE.PT_BUSHING_C2_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 GetNominalValuesBushingC2()
-                            Case TDCAPACITANCE.PT_HVgnd
-                                m_DummyData.SingleMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.FSweepMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.VSweepMode = enum_TDMODES.CAPACITANCE
+                            Case TDCAPACITANCE.PT_WINDING_CH_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_AB_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVGND
                                 End If
-                            Case TDCAPACITANCE.PT_HVLV
+                            Case TDCAPACITANCE.PT_WINDING_CHL_
                                 ' Both listed test types give the same mode. Any other TDTestType
                                 ' leaves the modes unchanged, but the nominal values below are
                                 ' still copied.
                                 Select Case m_DummyData.TDTestType
-                                    Case TDTESTTYPE.UST
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                    Case TDTESTTYPE.GST
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                    Case TDTESTTYPE.PT_HV_WINDING_
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
+                                    Case TDTESTTYPE.PT_LV_WINDING_
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 End Select
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVLV
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVLV
                                 End If
-                            Case TDCAPACITANCE.PT_HVT
-                                ' Only UST and GSTGg are matched here. A GST test on this
+                            Case TDCAPACITANCE.PT_WINDING_CHT_
+                                ' Only PT_HV_WINDING_ and PT_T_WINDING_ are matched here. A PT_LV_WINDING_ test on this
                                 ' capacitance keeps its earlier modes.
                                 Select Case m_DummyData.TDTestType
-                                    Case TDTESTTYPE.UST
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_GUARD
-                                    Case TDTESTTYPE.GSTGg
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_GUARD
+                                    Case TDTESTTYPE.PT_HV_WINDING_
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_B_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_B_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_B_
+                                    Case TDTESTTYPE.PT_T_WINDING_
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_B_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_B_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_B_
                                 End Select
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVT
@@ -132,214 +132,214 @@ Partial Public Class ucTANDeltaAuto
                             ' From here down, several capacitances set modes only and read no
                             ' nominal values. The values from the previous selection stay in
                             ' m_DummyData.
-                            Case TDCAPACITANCE.PT_HVC2
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_INVERTED
-                            Case TDCAPACITANCE.PT_HVC3
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                            Case TDCAPACITANCE.PT_HVC5
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
-                            Case TDCAPACITANCE.PT_HVC4
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                            Case TDCAPACITANCE.PT_LVT1
-                                ' For this capacitance the mode depends on the test type: GST
-                                ' gives AUTO_GUARD and GSTGg gives AUTO_PREEXCITATION.
+                            Case TDCAPACITANCE.PT_WINDING_CH_CHL_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_B_
+                            Case TDCAPACITANCE.PT_WINDING_CH_CHT_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
+                            Case TDCAPACITANCE.PT_WINDING_CH_CHL_CHT_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
+                            Case TDCAPACITANCE.PT_WINDING_CHL_CHT_
+                                m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
+                            Case TDCAPACITANCE.PT_WINDING_CLT_
+                                ' For this capacitance the mode depends on the test type: PT_LV_WINDING_
+                                ' gives UST_B_ and PT_T_WINDING_ gives UST_A_.
                                 Select Case m_DummyData.TDTestType
-                                    Case TDTESTTYPE.GST
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_GUARD
-                                    Case TDTESTTYPE.GSTGg
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                    Case TDTESTTYPE.PT_LV_WINDING_
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_B_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_B_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_B_
+                                    Case TDTESTTYPE.PT_T_WINDING_
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 End Select
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNLVT
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNLVT
                                 End If
-                            Case TDCAPACITANCE.PT_LVC1
-                                m_DummyData.SingleMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.FSweepMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.VSweepMode = enum_TDMODES.CAPACITANCE
+                            Case TDCAPACITANCE.PT_WINDING_CL_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_AB_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNLVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNLVGND
                                 End If
-                            Case TDCAPACITANCE.PT_LVC2
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_INVERTED
-                            Case TDCAPACITANCE.PT_LVC3
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                            Case TDCAPACITANCE.PT_LVC5
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
-                            Case TDCAPACITANCE.PT_LVC4
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                            Case TDCAPACITANCE.PT_TC1
-                                m_DummyData.SingleMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.FSweepMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.VSweepMode = enum_TDMODES.CAPACITANCE
+                            Case TDCAPACITANCE.PT_WINDING_CL_CHL_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_B_
+                            Case TDCAPACITANCE.PT_WINDING_CL_CLT_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
+                            Case TDCAPACITANCE.PT_WINDING_CL_CHL_CLT_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
+                            Case TDCAPACITANCE.PT_WINDING_CHL_CLT_
+                                m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
+                            Case TDCAPACITANCE.PT_WINDING_CT_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_AB_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNTGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNTGND
                                 End If
-                            Case TDCAPACITANCE.PT_TC3
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_INVERTED
-                            Case TDCAPACITANCE.PT_TC2
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                            Case TDCAPACITANCE.PT_TC4
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                            Case TDCAPACITANCE.PT_TC5
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                            Case TDCAPACITANCE.PT_WINDING_CT_CLT_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_B_
+                            Case TDCAPACITANCE.PT_WINDING_CT_CHT_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
+                            Case TDCAPACITANCE.PT_WINDING_CHT_CLT_
+                                m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
+                            Case TDCAPACITANCE.PT_WINDING_CT_CHT_CLT_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                         End Select
-                    Case PT_TYPES.W2
+                    Case PT_TYPES.TWOWINDING_
                         Select Case m_DummyData.TDCapacitance
-                            Case TDCAPACITANCE.BUSHING_C1
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                            Case TDCAPACITANCE.PT_BUSHING_C1_
+                                m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 GetNominalValuesBushingC1()
-                            Case TDCAPACITANCE.BUSHING_C2
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                            Case TDCAPACITANCE.PT_BUSHING_C2_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 GetNominalValuesBushingC2()
-                            ' For this winding type, PT_HVgnd uses AUTO_C2_BUSHING. The
-                            ' three-winding branch above uses CAPACITANCE for the same
+                            ' For this winding type, PT_WINDING_CH_ uses GST_G_A_. The
+                            ' three-winding branch above uses GST_G_AB_ for the same
                             ' capacitance.
-                            Case TDCAPACITANCE.PT_HVgnd
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                            Case TDCAPACITANCE.PT_WINDING_CH_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVGND
                                 End If
-                            Case TDCAPACITANCE.PT_HVLV
+                            Case TDCAPACITANCE.PT_WINDING_CHL_
                                 Select Case m_DummyData.TDTestType
-                                    Case TDTESTTYPE.UST
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                    Case TDTESTTYPE.GST
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                    Case TDTESTTYPE.PT_HV_WINDING_
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
+                                    Case TDTESTTYPE.PT_LV_WINDING_
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 End Select
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVLV
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVLV
                                 End If
-                            Case TDCAPACITANCE.PT_HVC2
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
-                            Case TDCAPACITANCE.PT_LVC1
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                            Case TDCAPACITANCE.PT_WINDING_CH_CHL_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
+                            Case TDCAPACITANCE.PT_WINDING_CL_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNLVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNLVGND
                                 End If
-                            Case TDCAPACITANCE.PT_LVC2
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                            Case TDCAPACITANCE.PT_WINDING_CL_CHL_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                         End Select
-                    ' This table covers the W2_AUTO winding type. Only the capacitances listed
+                    ' This table covers the AUTOTRASFO3WIND_ winding type. Only the capacitances listed
                     ' here receive defaults for it.
-                    Case PT_TYPES.W2_AUTO
+                    Case PT_TYPES.AUTOTRASFO3WIND_
                         Select Case m_DummyData.TDCapacitance
-                            Case TDCAPACITANCE.BUSHING_C1
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                            Case TDCAPACITANCE.PT_BUSHING_C1_
+                                m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 GetNominalValuesBushingC1()
-                            Case TDCAPACITANCE.BUSHING_C2
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                            Case TDCAPACITANCE.PT_BUSHING_C2_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 GetNominalValuesBushingC2()
-                            Case TDCAPACITANCE.PT_HVgnd
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                            Case TDCAPACITANCE.PT_WINDING_CH_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVGND
                                 End If
-                            Case TDCAPACITANCE.PT_HVT
+                            Case TDCAPACITANCE.PT_WINDING_CHT_
                                 Select Case m_DummyData.TDTestType
-                                    Case TDTESTTYPE.UST
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                    Case TDTESTTYPE.GSTGg
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                    Case TDTESTTYPE.PT_HV_WINDING_
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
+                                    Case TDTESTTYPE.PT_T_WINDING_
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 End Select
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVT
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVT
                                 End If
-                            Case TDCAPACITANCE.PT_HVC3
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
-                            Case TDCAPACITANCE.PT_TC1
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                            Case TDCAPACITANCE.PT_WINDING_CH_CHT_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
+                            Case TDCAPACITANCE.PT_WINDING_CT_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNTGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNTGND
                                 End If
-                            Case TDCAPACITANCE.PT_TC2
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                            Case TDCAPACITANCE.PT_WINDING_CT_CHT_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                         End Select
-                    ' For the W1 winding type, only the bushings and PT_HVgnd are matched.
-                    Case PT_TYPES.W1
+                    ' For the AUTOTRASFO2WIND_ winding type, only the bushings and PT_WINDING_CH_ are matched.
+                    Case PT_TYPES.AUTOTRASFO2WIND_
                         Select Case m_DummyData.TDCapacitance
-                            Case TDCAPACITANCE.BUSHING_C1
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                            Case TDCAPACITANCE.PT_BUSHING_C1_
+                                m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 GetNominalValuesBushingC1()
-                            Case TDCAPACITANCE.BUSHING_C2
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                            Case TDCAPACITANCE.PT_BUSHING_C2_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 GetNominalValuesBushingC2()
-                            Case TDCAPACITANCE.PT_HVgnd
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                            Case TDCAPACITANCE.PT_WINDING_CH_
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVGND
@@ -350,18 +350,18 @@ Partial Public Class ucTANDeltaAuto
                 Select Case m_DummyData.TDCapacitance
                     ' A and B use different modes and read separate nominal fields: CNA/TDNA and
                     ' CNB/TDNB.
-                    Case TDCAPACITANCE.CB_A
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                    Case TDCAPACITANCE.CB_A_
+                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                         If (Not m_MyData.CB_Header Is Nothing) Then
                             m_DummyData.Cnominal = m_MyData.CB_Header(0).CNA
                             m_DummyData.DFNominal = m_MyData.CB_Header(0).TDNA
                         End If
-                    Case TDCAPACITANCE.CB_B
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
+                    Case TDCAPACITANCE.CB_B_
+                        m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
                         If (Not m_MyData.CB_Header Is Nothing) Then
                             m_DummyData.Cnominal = m_MyData.CB_Header(0).CNB
                             m_DummyData.DFNominal = m_MyData.CB_Header(0).TDNB
@@ -371,14 +371,14 @@ Partial Public Class ucTANDeltaAuto
             ' nominal values.
             Case Else
                 Select Case m_DummyData.TDCapacitance
-                    Case TDCAPACITANCE.CT_C1
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                    Case TDCAPACITANCE.CT_C2
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
+                    Case TDCAPACITANCE.CT_C1_
+                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
+                    Case TDCAPACITANCE.CT_C2_
+                        m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
                 End Select
         End Select
         ' This jump skips the handler on a normal exit. Both paths end at ExitLine so that the

@@ -82,7 +82,7 @@ Partial Public Class ucTANDeltaAuto
                     m_DummyData.DFNominal = m_MyData.VT_Header(0).Td1
                 Case MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER
                     ' A capacitance other than C1 or C2 leaves the default nominals in place.
-                    If m_DummyData.TDCapacitance = STSPrint.structures.TDCAPACITANCE.C1 Then
+                    If m_DummyData.TDCapacitance = STSPrint.structures.TDCAPACITANCE.CT_C1_ Then
                         m_DummyData.Cnominal = m_MyData.CT_Header(0).Cn1
                         m_DummyData.DFNominal = m_MyData.CT_Header(0).Td1
                         Utilities.SetTextBoxValue(txtCnominal, m_DummyData.Cnominal, "F", True)
@@ -93,7 +93,7 @@ Partial Public Class ucTANDeltaAuto
                         Else
                             Utilities.SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
                         End If
-                    ElseIf m_DummyData.TDCapacitance = STSPrint.structures.TDCAPACITANCE.C2 Then
+                    ElseIf m_DummyData.TDCapacitance = STSPrint.structures.TDCAPACITANCE.CT_C2_ Then
                         m_DummyData.Cnominal = m_MyData.CT_Header(0).Cn2
                         m_DummyData.DFNominal = m_MyData.CT_Header(0).Td2
                         Utilities.SetTextBoxValue(txtCnominal, m_DummyData.Cnominal, "F", True)

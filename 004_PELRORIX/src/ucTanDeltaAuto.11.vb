@@ -162,9 +162,9 @@ error_2:
                 If m_DummyData.TDTestType = STSPrint.structures.TDTESTTYPE.TANDTEST_BUSHING Then
                     strFilename = "CT - TD"
                     Select Case m_DummyData.TDCapacitance
-                        Case STSPrint.structures.TDCAPACITANCE.C1
+                        Case STSPrint.structures.TDCAPACITANCE.CT_C1_
                             strFilename &= " bushing C1"
-                        Case STSPrint.structures.TDCAPACITANCE.C2
+                        Case STSPrint.structures.TDCAPACITANCE.CT_C2_
                             strFilename &= " C2"
 
                     End Select
@@ -175,13 +175,13 @@ error_2:
                 strFilename = "TD - PT"
                 ' An unknown power transformer type leaves without opening any dialog.
                 Select Case m_PTConf.PTType
-                    Case STSPrint.structures.PT_TYPES.PT2WIND
+                    Case STSPrint.structures.PT_TYPES.TWOWINDING_
                         strFilename &= " 2 windings"
-                    Case STSPrint.structures.PT_TYPES.PT3WIND
+                    Case STSPrint.structures.PT_TYPES.THREEWINDING_
                         strFilename &= " 3 windings"
-                    Case STSPrint.structures.PT_TYPES.PTAUTO
+                    Case STSPrint.structures.PT_TYPES.AUTOTRASFO2WIND_
                         strFilename &= " auto"
-                    Case STSPrint.structures.PT_TYPES.PTAUTOTERT
+                    Case STSPrint.structures.PT_TYPES.AUTOTRASFO3WIND_
                         strFilename &= " auto with tert"
                     Case Else
                         Exit Sub
