@@ -1438,7 +1438,7 @@ Partial Public Class FrmMain
                             .TestV = 100
                             .TestFrequency = 50
                             .TapChanger.STCS = False
-                            .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.PT_TAP
+                            .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.MANUAL_
                             .TapChanger.StartTap = 0
                             .TapChanger.StopTap = 1
                             .TapChanger.BothDirections = False

@@ -185,14 +185,14 @@ EXIT_SUB:
       Utilities.SetTextBoxValue(txtTestVoltage, Item.TestV, "V", True)
       Utilities.SetTextBoxValue(txtTestFrequency, Item.TestFrequency, "Hz", True)
 
-      ' Test 1, 2 and 3 map to CHANGEDASSIGN, FIXVRESULT and FIXIRESULT. Measure 1 and 2 reuse the
+      ' Test 1, 2 and 3 map to FIRST_, SECOND_ and THIRD_. Measure 1 and 2 reuse the
       ' first two members of the same enum.
-      radioTest1.Checked = IIf(Item.TestType = PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN, True, False)
-      radioTest2.Checked = IIf(Item.TestType = PTMAGNETICUNBALANCE_TYPE.FIXVRESULT, True, False)
-      radioTest3.Checked = IIf(Item.TestType = PTMAGNETICUNBALANCE_TYPE.FIXIRESULT, True, False)
+      radioTest1.Checked = IIf(Item.TestType = PTMAGNETICUNBALANCE_TYPE.FIRST_, True, False)
+      radioTest2.Checked = IIf(Item.TestType = PTMAGNETICUNBALANCE_TYPE.SECOND_, True, False)
+      radioTest3.Checked = IIf(Item.TestType = PTMAGNETICUNBALANCE_TYPE.THIRD_, True, False)
 
-      radioMeasure1.Checked = IIf(Item.MeasureType = PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN, True, False)
-      radioMeasure2.Checked = IIf(Item.MeasureType = PTMAGNETICUNBALANCE_TYPE.FIXVRESULT, True, False)
+      radioMeasure1.Checked = IIf(Item.MeasureType = PTMAGNETICUNBALANCE_TYPE.FIRST_, True, False)
+      radioMeasure2.Checked = IIf(Item.MeasureType = PTMAGNETICUNBALANCE_TYPE.SECOND_, True, False)
 
       PrepareForm(Item)
 
@@ -241,44 +241,44 @@ EXIT_SUB:
       ' aligned to the Left of the R, S or T terminal picture.
       If useN Then
          Select Case Item.TestType
-            Case PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN
+            Case PTMAGNETICUNBALANCE_TYPE.FIRST_
                'Test 1
                picGen.Left = pctHV_R.Left
                picGen.Image = My.Resources.UnbalanceGen3
                Select Case Item.MeasureType
-                  Case PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN
+                  Case PTMAGNETICUNBALANCE_TYPE.FIRST_
                      'measure 1
                      picMeas.Left = pctHV_S.Left
                      picMeas.Image = My.Resources.UnbalanceMeas2
-                  Case PTMAGNETICUNBALANCE_TYPE.FIXVRESULT
+                  Case PTMAGNETICUNBALANCE_TYPE.SECOND_
                      'measure 2
                      picMeas.Left = pctHV_T.Left
                      picMeas.Image = My.Resources.UnbalanceMeas1
                End Select
-            Case PTMAGNETICUNBALANCE_TYPE.FIXVRESULT
+            Case PTMAGNETICUNBALANCE_TYPE.SECOND_
                'Test 2
                picGen.Left = pctHV_S.Left
                picGen.Image = My.Resources.UnbalanceGen2
                Select Case Item.MeasureType
-                  Case PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN
+                  Case PTMAGNETICUNBALANCE_TYPE.FIRST_
                      'measure 1
                      picMeas.Left = pctHV_R.Left
                      picMeas.Image = My.Resources.UnbalanceMeas3
-                  Case PTMAGNETICUNBALANCE_TYPE.FIXVRESULT
+                  Case PTMAGNETICUNBALANCE_TYPE.SECOND_
                      'measure 2
                      picMeas.Left = pctHV_T.Left
                      picMeas.Image = My.Resources.UnbalanceMeas1
                End Select
-            Case PTMAGNETICUNBALANCE_TYPE.FIXIRESULT
+            Case PTMAGNETICUNBALANCE_TYPE.THIRD_
                'Test 3
                picGen.Left = pctHV_T.Left
                picGen.Image = My.Resources.UnbalanceGen1
                Select Case Item.MeasureType
-                  Case PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN
+                  Case PTMAGNETICUNBALANCE_TYPE.FIRST_
                      'measure 1
                      picMeas.Left = pctHV_R.Left
                      picMeas.Image = My.Resources.UnbalanceMeas3
-                  Case PTMAGNETICUNBALANCE_TYPE.FIXVRESULT
+                  Case PTMAGNETICUNBALANCE_TYPE.SECOND_
                      'measure 2
                      picMeas.Left = pctHV_S.Left
                      picMeas.Image = My.Resources.UnbalanceMeas2
@@ -289,44 +289,44 @@ EXIT_SUB:
       Else
          'N is not present
          Select Case Item.TestType
-            Case PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN
+            Case PTMAGNETICUNBALANCE_TYPE.FIRST_
                'Test 1
                picGen.Left = pctHV_R.Left
                picGen.Image = My.Resources.UnbalanceGen1
                Select Case Item.MeasureType
-                  Case PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN
+                  Case PTMAGNETICUNBALANCE_TYPE.FIRST_
                      'measure 1
                      picMeas.Left = pctHV_S.Left
                      picMeas.Image = My.Resources.UnbalanceMeas1
-                  Case PTMAGNETICUNBALANCE_TYPE.FIXVRESULT
+                  Case PTMAGNETICUNBALANCE_TYPE.SECOND_
                      'measure 2
                      picMeas.Left = pctHV_R.Left
                      picMeas.Image = My.Resources.UnbalanceMeas2
                End Select
-            Case PTMAGNETICUNBALANCE_TYPE.FIXVRESULT
+            Case PTMAGNETICUNBALANCE_TYPE.SECOND_
                'Test 2
                picGen.Left = pctHV_S.Left
                picGen.Image = My.Resources.UnbalanceGen1
                Select Case Item.MeasureType
-                  Case PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN
+                  Case PTMAGNETICUNBALANCE_TYPE.FIRST_
                      'measure 1
                      picMeas.Left = pctHV_R.Left
                      picMeas.Image = My.Resources.UnbalanceMeas1
-                  Case PTMAGNETICUNBALANCE_TYPE.FIXVRESULT
+                  Case PTMAGNETICUNBALANCE_TYPE.SECOND_
                      'measure 2
                      picMeas.Left = pctHV_R.Left
                      picMeas.Image = My.Resources.UnbalanceMeas2
                End Select
-            Case PTMAGNETICUNBALANCE_TYPE.FIXIRESULT
+            Case PTMAGNETICUNBALANCE_TYPE.THIRD_
                'Test 3
                picGen.Left = pctHV_R.Left
                picGen.Image = My.Resources.UnbalanceGen2
                Select Case Item.MeasureType
-                  Case PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN
+                  Case PTMAGNETICUNBALANCE_TYPE.FIRST_
                      'measure 1
                      picMeas.Left = pctHV_R.Left
                      picMeas.Image = My.Resources.UnbalanceMeas1
-                  Case PTMAGNETICUNBALANCE_TYPE.FIXVRESULT
+                  Case PTMAGNETICUNBALANCE_TYPE.SECOND_
                      'measure 2
                      picMeas.Left = pctHV_S.Left
                      picMeas.Image = My.Resources.UnbalanceMeas1
@@ -1010,9 +1010,9 @@ EXIT_SUB:
    Private Sub radioMeasure1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radioMeasure1.CheckedChanged, radioMeasure2.CheckedChanged
       Try
          If radioMeasure1.Checked Then
-            m_DummyData.MeasureType = PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN
+            m_DummyData.MeasureType = PTMAGNETICUNBALANCE_TYPE.FIRST_
          ElseIf radioMeasure2.Checked Then
-            m_DummyData.MeasureType = PTMAGNETICUNBALANCE_TYPE.FIXVRESULT
+            m_DummyData.MeasureType = PTMAGNETICUNBALANCE_TYPE.SECOND_
          End If
          UpdateUI(m_DummyData)
       Catch ex As Exception
@@ -1023,11 +1023,11 @@ EXIT_SUB:
    Private Sub radioTest1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radioTest1.CheckedChanged, radioTest2.CheckedChanged, radioTest3.CheckedChanged
       Try
          If radioTest1.Checked Then
-            m_DummyData.TestType = PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN
+            m_DummyData.TestType = PTMAGNETICUNBALANCE_TYPE.FIRST_
          ElseIf radioTest2.Checked Then
-            m_DummyData.TestType = PTMAGNETICUNBALANCE_TYPE.FIXVRESULT
+            m_DummyData.TestType = PTMAGNETICUNBALANCE_TYPE.SECOND_
          ElseIf radioTest3.Checked Then
-            m_DummyData.TestType = PTMAGNETICUNBALANCE_TYPE.FIXIRESULT
+            m_DummyData.TestType = PTMAGNETICUNBALANCE_TYPE.THIRD_
          End If
          UpdateUI(m_DummyData)
       Catch ex As Exception
@@ -1111,7 +1111,7 @@ EXIT_SUB:
 		Dim strFile As String = "PT - Vector Group - "
 
 		' Test 1 has its own help picture. Tests 2 and 3 both show the Test 2 picture.
-		If m_DummyData.TestType = PTMAGNETICUNBALANCE_TYPE.CHANGEDASSIGN Then
+		If m_DummyData.TestType = PTMAGNETICUNBALANCE_TYPE.FIRST_ Then
 			strFile &= "Test 1"
 		Else
 			strFile &= "Test 2"

@@ -413,7 +413,7 @@ Err:  nGestError = GestError(False) : Select Case nGestError
             ' In caso di STSC prendi il tap di avvio. N.B. Test A049
             Try
                 If m_DummyData.TapChanger.STCS Then
-                    If m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.DRIVE_TAPS Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.RUNTESTTAPS Then
+                    If m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.DETC_ Then
                         m_DummyData.Tap = m_DummyData.TapChanger.StartTap
                     End If
                 End If

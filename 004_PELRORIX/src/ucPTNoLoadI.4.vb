@@ -437,9 +437,9 @@ ExitFunc:
         m_DummyData.TapChanger.StartTap = cmbSTCSStartTap.SelectedIndex + 1
         m_DummyData.TapChanger.StopTap = cmbSTCSStopTap.SelectedIndex + 1
 
-        ' Tap lists are rebuilt only for REFLECT_PLUS_ or AUTO_ with STCS on. A saved tap is
+        ' Tap lists are rebuilt only for DETC_ or OLTC_ with STCS on. A saved tap is
         ' selected again only if it lies in 1..Count, otherwise the combo keeps its default.
-        If m_DummyData.TapChanger.STCS = True And (m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.REFLECT_PLUS_ Or m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.AUTO_) Then
+        If m_DummyData.TapChanger.STCS = True And (m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.DETC_ Or m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.OLTC_) Then
             Combos.LoadComboSTCSTaps(Me.cmbSTCSActualTap, m_DummyData.TapChanger.AutoTap, m_MyData.PT_Header)
             If m_DummyData.TapChanger.ActualTap > 0 And m_DummyData.TapChanger.ActualTap <= cmbSTCSActualTap.Items.Count Then
                 cmbSTCSActualTap.SelectedIndex = m_DummyData.TapChanger.ActualTap - 1

@@ -284,7 +284,7 @@ ExitProc:
         Try
             With Item
                 '---------------------
-                If .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.NO_ Then
+                If .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.NONE_ Then
                     lblSTCSActualTap.Visible = False
                     cmbSTCSActualTap.Visible = False
                     lblSTCSPulse.Visible = False

@@ -24,7 +24,7 @@ Partial Public Class ucPTRatioTap
         ' The tap lists depend on the stepping direction, so they are reloaded only for Up or Down
         ' with STCS on. A stored tap is reselected only if it still falls within the new list.
         ' Otherwise the reloaded combo keeps its own selection.
-        If m_DummyData.TapChanger.STCS And (m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.Up Or m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.Down) Then
+        If m_DummyData.TapChanger.STCS And (m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.DETC_) Then
             Combos.LoadComboSTCSTaps(cmbSTCSActualTap, m_DummyData.TapChanger.AutoTap, m_MyData.PT_Header)
 
             If m_DummyData.TapChanger.ActualTap > 0 And m_DummyData.TapChanger.ActualTap <= cmbSTCSActualTap.Items.Count Then

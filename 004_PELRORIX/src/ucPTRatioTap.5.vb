@@ -351,11 +351,11 @@ Partial Public Class ucPTRatioTap
 
             Try
                 ' With STCS on, the two auto modes replace the tap of one winding with StartTap.
-                ' AUTO_ACTUAL_DOWNUP follows the OLTC side and AUTO_DOWNUP follows the DETC side.
+                ' OLTC_ follows the OLTC side and DETC_ follows the DETC side.
                 ' Other AutoTap values keep the combo taps.
                 If (m_DummyData.TapChanger.STCS = True) Then
                     'Autotap DOWN/UP, i must set the actual tap to the start tap
-                    If (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.AUTO_ACTUAL_DOWNUP) Then
+                    If (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.OLTC_) Then
                         'Set the actual tap the start tap
                         If (m_MyData.PT_Header(0).OLTCside = PT_WINDING_SIDE.HV_) Then
                             m_DummyData.TapPrimary = m_DummyData.TapChanger.StartTap
@@ -367,7 +367,7 @@ Partial Public Class ucPTRatioTap
                     End If
 
                     'Autotap DOWN/UP, i must set the actual tap to the start tap
-                    If (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.AUTO_DOWNUP) Then
+                    If (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.DETC_) Then
                         'Set the actual tap the start tap
                         If (m_MyData.PT_Header(0).DETCside = PT_WINDING_SIDE.HV_) Then
                             m_DummyData.TapPrimary = m_DummyData.TapChanger.StartTap

@@ -106,7 +106,7 @@ Partial Public Class ucPTShortZ
             If m_DummyData.Measures IsNot Nothing Then
                 For C = 0 To m_DummyData.Measures.Length - 1
 
-                    If m_DummyData.GraphA AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.A Then
+                    If m_DummyData.GraphA AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_A_ Then
                         ' X and Y grow together, one slot per matching measure, so each frequency
                         ' keeps its Y value at the same index. An array stays Nothing when no
                         ' measure matches, and the series step below relies on that to skip the
@@ -137,7 +137,7 @@ Partial Public Class ucPTShortZ
 
                     End If
 
-                    If m_DummyData.GraphB AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.B Then
+                    If m_DummyData.GraphB AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_B_ Then
                         ReDim Preserve XValuesB(UboundArray(XValuesB, 0) + 1)
                         ReDim Preserve YValuesB(UboundArray(YValuesB, 0) + 1)
 
@@ -163,7 +163,7 @@ Partial Public Class ucPTShortZ
                     End If
 
 
-                    If m_DummyData.GraphC AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.C Then
+                    If m_DummyData.GraphC AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_C_ Then
                         ReDim Preserve XValuesC(UboundArray(XValuesC, 0) + 1)
                         ReDim Preserve YValuesC(UboundArray(YValuesC, 0) + 1)
 
@@ -189,7 +189,7 @@ Partial Public Class ucPTShortZ
 
                     End If
 
-                    If m_DummyData.GraphAB AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.AandB Then
+                    If m_DummyData.GraphAB AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_A_ Then
                         ReDim Preserve XValuesAandB(UboundArray(XValuesAandB, 0) + 1)
                         ReDim Preserve YValuesAandB(UboundArray(YValuesAandB, 0) + 1)
 
@@ -214,7 +214,7 @@ Partial Public Class ucPTShortZ
 
                     End If
 
-                    If m_DummyData.GraphBC AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.BandC Then
+                    If m_DummyData.GraphBC AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_B_ Then
                         ReDim Preserve XValuesBandC(UboundArray(XValuesBandC, 0) + 1)
                         ReDim Preserve YValuesBandC(UboundArray(YValuesBandC, 0) + 1)
 
@@ -240,7 +240,7 @@ Partial Public Class ucPTShortZ
 
                     End If
 
-                    If m_DummyData.GraphCA AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.CandA Then
+                    If m_DummyData.GraphCA AndAlso m_DummyData.Measures(C).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_C_ Then
                         ReDim Preserve XValuesCandA(UboundArray(XValuesCandA, 0) + 1)
                         ReDim Preserve YValuesCandA(UboundArray(YValuesCandA, 0) + 1)
 

@@ -53,27 +53,27 @@ Partial Public Class ucPTShortZ
 
                     Select Case .meastype
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_A
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_A_
                             Zkcalc_fcap = m_DummyData.Measures(i).Zkcalc
                             WLcalc_fcap = m_DummyData.Measures(i).WattLoss
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_B
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_B_
                             Zkcalc_fcab = m_DummyData.Measures(i).Zkcalc
                             WLcalc_fcab = m_DummyData.Measures(i).WattLoss
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_C
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_C_
                             Zkcalc_fcac = m_DummyData.Measures(i).Zkcalc
                             WLcalc_fcac = m_DummyData.Measures(i).WattLoss
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_A
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_A_
                             Zkcalc_Flap = m_DummyData.Measures(i).Zkcalc
                             WLcalc_Flap = m_DummyData.Measures(i).WattLoss
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_B
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_B_
                             Zkcalc_Flab = m_DummyData.Measures(i).Zkcalc
                             WLcalc_Flab = m_DummyData.Measures(i).WattLoss
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_C
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_C_
                             Zkcalc_flac = m_DummyData.Measures(i).Zkcalc
                             WLcalc_flac = m_DummyData.Measures(i).WattLoss
 
@@ -177,7 +177,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_A_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_A
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_A_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu1ph
@@ -238,7 +238,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_B_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_B
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_B_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu1ph
@@ -288,7 +288,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_C_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_C
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_C_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu1ph
@@ -348,7 +348,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_A_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_A
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_A_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu3ph
@@ -386,7 +386,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_B_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_B
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_B_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu3ph
@@ -425,7 +425,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_C_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_C
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_C_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu3ph
@@ -805,10 +805,10 @@ Errp:
         ' selection. The value is 1-based.
         m_DummyData.TapChanger.ActualTap = cmbSTCSActualTap.SelectedIndex + 1
 
-        If m_DummyData.TapChanger.STCS = True And (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.PHASE Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.PRIMARY_SECONDARY) Then
+        If m_DummyData.TapChanger.STCS = True And (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.DETC_) Then
 
-            ' The tap list depends on AutoTap, so it is rebuilt only for PHASE and
-            ' PRIMARY_SECONDARY with STCS on.
+            ' The tap list depends on AutoTap, so it is rebuilt only for OLTC_ and
+            ' DETC_ with STCS on.
             Combos.LoadComboSTCSTaps(cmbSTCSActualTap, m_DummyData.TapChanger.AutoTap, m_MyData.PT_Header)
 
             ' The previous tap is restored only if it still fits the reloaded list. Otherwise the

@@ -15,7 +15,7 @@ Partial Public Class ucPTShortZ
     Private Sub SetSTCSOptionsVisibility(ByRef Item As structures.struct_PT_SHORTZ)
         Try
 
-            If Item.TapChanger.AutoTap = PT_TAPTYPE.FIXED_TAP Then
+            If Item.TapChanger.AutoTap = PT_TAPTYPE.NONE_ Then
                 lblSTCSActualTap.Visible = False
                 cmbSTCSActualTap.Visible = False
 

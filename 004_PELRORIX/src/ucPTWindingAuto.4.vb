@@ -74,8 +74,8 @@ GestError:
 
 #Region "SET OPTIONS VISIBILITY"
     Private Sub SetSTCSOptionsVisibility(ByRef Item As STSPrint.structures.struct_PT_WINDINGAUTO)
-        ' With Tap_Nothing every stepping option is hidden, including Skip OLTC.
-        If Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_Nothing Then
+        ' With NONE_ every stepping option is hidden, including Skip OLTC.
+        If Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.NONE_ Then
             lblBothDirections.Visible = False
             lblSTCSActualTap.Visible = False
             cmbSTCSActualTap.Visible = False
@@ -99,9 +99,9 @@ GestError:
             cmbSTCSStopTap.Visible = True
 
             'If the source of test comes from the OLTC we have to disable the Skip OLTC option.
-            lblSkipOLTC.Visible = Not Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_TapChanger
+            lblSkipOLTC.Visible = Not Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.OLTC_
             ' Skip OLTC is hidden when the test source is the tap changer itself.
-            chkSkipOLTC.Visible = Not Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_TapChanger
+            chkSkipOLTC.Visible = Not Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.OLTC_
 
             If Item.TapChanger.BothDirections Then
                 ' Image 2 marks stepping in both directions and image 0 one direction.
@@ -415,7 +415,7 @@ GestError:
 
         ' The tap combos are reloaded only when STCS is on and the source is the tap changer or
         ' the auxiliary. A stored tap is reselected only when it lies in 1..Items.Count.
-        If m_DummyData.TapChanger.STCS And (m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_TapChanger Or m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_Auxiliary) Then
+        If m_DummyData.TapChanger.STCS And (m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.DETC_) Then
             Combos.LoadComboSTCSTaps(cmbSTCSActualTap, m_DummyData.TapChanger.AutoTap, m_MyData.PT_Header)
             If m_DummyData.TapChanger.ActualTap > 0 And m_DummyData.TapChanger.ActualTap <= cmbSTCSActualTap.Items.Count Then
                 cmbSTCSActualTap.SelectedIndex = m_DummyData.TapChanger.ActualTap - 1
@@ -432,7 +432,7 @@ GestError:
             End If
 
             'If the source of test comes from the OLTC we have to disable the Skip OLTC option.
-            If m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_TapChanger Or m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_Nothing Then
+            If m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.NONE_ Then
                 lblSkipOLTC.Visible = False
                 chkSkipOLTC.Visible = False
             Else

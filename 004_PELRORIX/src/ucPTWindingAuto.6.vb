@@ -265,10 +265,10 @@ Gest_Exit:
             End If
 
             Try
-                ' Only STC_UP and STC_DOWN start from StartTap; any exception falls back to the
+                ' Only OLTC_ and DETC_ start from StartTap; any exception falls back to the
                 ' tap selected in the combo.
                 If (m_DummyData.TapChanger.STCS) AndAlso _
-                (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.STC_UP Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.STC_DOWN) Then     ' just for pt and ct
+                (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.DETC_) Then     ' just for pt and ct
                     m_DummyData.Tap = m_DummyData.TapChanger.StartTap
                 End If
             Catch ex As Exception

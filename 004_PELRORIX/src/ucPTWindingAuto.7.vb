@@ -267,18 +267,18 @@ Exit_Renamed:
 
         Dim points As New List(Of DataPoint)
 
-        If (item.TestDir = PTWINDING_DIRECTION_.UNDEF) Or (item.TestDir = PTWINDING_DIRECTION_.STATIC) Then
+        If (item.TestDir = PTWINDING_DIRECTION_.NONE_) Or (item.TestDir = PTWINDING_DIRECTION_.NONEDOWN_) Then
             Return points
         End If
 
-        ' The Down graph skips UPPER measures and the Up graph skips LOWER ones. Missing or empty
+        ' The Down graph skips UP_ measures and the Up graph skips DOWN_ ones. Missing or empty
         ' current data yields no points.
-        If ((graphType = OLTCGraphTypes.Down) And (item.TestDir = PTWINDING_DIRECTION_.UPPER)) _
+        If ((graphType = OLTCGraphTypes.Down) And (item.TestDir = PTWINDING_DIRECTION_.UP_)) _
             Or (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then
             Return points
         End If
 
-        If ((graphType = OLTCGraphTypes.Up) And (item.TestDir = PTWINDING_DIRECTION_.LOWER)) _
+        If ((graphType = OLTCGraphTypes.Up) And (item.TestDir = PTWINDING_DIRECTION_.DOWN_)) _
             Or (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then
             Return points
         End If

@@ -138,9 +138,9 @@ Partial Public Class ucPTWindingAuto
                         'forward reverse
                         Dim sDirection As String = String.Empty
                         Select Case m_DummyData.Measures(n).TestDir
-                            Case PTWINDING_DIRECTION_.PTWINDING_DIRECTION_2
+                            Case PTWINDING_DIRECTION_.DOWN_
                                 sDirection = MDMessages.ReportMessages(759)
-                            Case PTWINDING_DIRECTION_.PTWINDING_DIRECTION_1
+                            Case PTWINDING_DIRECTION_.UP_
                                 sDirection = MDMessages.ReportMessages(760)
                         End Select
 

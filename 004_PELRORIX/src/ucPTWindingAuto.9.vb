@@ -29,18 +29,18 @@ Partial Public Class ucPTWindingAuto
         item.DeltaT3 = -1
         item.DeltaTTotal = -1
 
-        ' Insertion-tap measures never get timing values.
-        If (item.TestDir = structures.PTWINDING_DIRECTION_.PREVIOUS_INSERTION_TAP) Or (item.TestDir = structures.PTWINDING_DIRECTION_.FINAL_INSERTION_TAP) Then Exit Sub
+        ' Measures without a direction (NONE_, NONEDOWN_) never get timing values.
+        If (item.TestDir = structures.PTWINDING_DIRECTION_.NONE_) Or (item.TestDir = structures.PTWINDING_DIRECTION_.NONEDOWN_) Then Exit Sub
 
         'filter data selection
-        If ((graphType = structures.PTWINDING_DIRECTION_.PREVIOUS_INSERTION_TAP) And (item.TestDir = structures.PTWINDING_DIRECTION_.POSITIVE_)) Or _
+        If ((graphType = structures.PTWINDING_DIRECTION_.DOWN_) And (item.TestDir = structures.PTWINDING_DIRECTION_.UP_)) Or _
            (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then
-            ' The previous-insertion-tap graph ignores positive measures, and the positive graph
-            ' ignores negative ones below. A missing or empty current wave skips the measure in
+            ' The Down graph ignores UP_ measures, and the Up graph
+            ' ignores DOWN_ ones below. A missing or empty current wave skips the measure in
             ' either case.
             Exit Sub
         End If
-        If ((graphType = structures.PTWINDING_DIRECTION_.POSITIVE_) And (item.TestDir = structures.PTWINDING_DIRECTION_.NEGATIVE_)) Or _
+        If ((graphType = structures.PTWINDING_DIRECTION_.UP_) And (item.TestDir = structures.PTWINDING_DIRECTION_.DOWN_)) Or _
            (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then
             Exit Sub
         End If
@@ -156,7 +156,7 @@ Partial Public Class ucPTWindingAuto
         '''''''''''''''''''''''''''''
         'calculate the time shift with the step 3
         Select Case graphType
-            Case structures.PTWINDING_DIRECTION_.NEGATIVE_
+            Case structures.PTWINDING_DIRECTION_.DOWN_
                 ' A -1 in any slot means the markers were never set, so all four are recomputed
                 ' from the curve. Stored markers are indexes into serieCorrente and must lie
                 ' between 0 and its count minus 1.
@@ -187,7 +187,7 @@ Partial Public Class ucPTWindingAuto
                 ' equals DeltaT1 + DeltaT2 + DeltaT3. Example: markers 0, 2, 3, 1 at X 10, 20, 35,
                 ' 50 give 10, 15, 15 and a total of 40.
                 item.DeltaTTotal = serieCorrente(item.TimingShiftingMarkerDown(1)).X - serieCorrente(item.TimingShiftingMarkerDown(0)).X
-            Case structures.PTWINDING_DIRECTION_.POSITIVE_
+            Case structures.PTWINDING_DIRECTION_.UP_
                 If item.TimingShiftingMarkerUp.Any(Function(x) x = -1) Then
                     'ricalcola gli indici di esempio in caso di nuove misure
                     ResetMarker(item.TimingShiftingMarkerUp, serieCorrente)
@@ -441,15 +441,15 @@ Exit_Function:
         For Each item In m_DummyData.Measures
             ' This repeats the direction and empty-wave filter of DecompressData, so markers go
             ' only to the measures whose curves carry them.
-            If (item.TestDir = structures.PTWINDING_DIRECTION_.PREVIOUS_INSERTION_TAP) Or (item.TestDir = structures.PTWINDING_DIRECTION_.FINAL_INSERTION_TAP) Then Continue For
+            If (item.TestDir = structures.PTWINDING_DIRECTION_.NONE_) Or (item.TestDir = structures.PTWINDING_DIRECTION_.NONEDOWN_) Then Continue For
 
             'filter data selection
 
-            If (graphType = MDDatabase.OLTCGraphTypes.Down And item.TestDir = PTWINDING_DIRECTION_.POSITIVE_) Or _
+            If (graphType = MDDatabase.OLTCGraphTypes.Down And item.TestDir = PTWINDING_DIRECTION_.UP_) Or _
                (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then
                 Continue For
             End If
-            If (graphType = MDDatabase.OLTCGraphTypes.Up And item.TestDir = PTWINDING_DIRECTION_.NEGATIVE_) Or _
+            If (graphType = MDDatabase.OLTCGraphTypes.Up And item.TestDir = PTWINDING_DIRECTION_.DOWN_) Or _
                (IsNothing(item.WaveCurrentValues) OrElse item.WaveCurrentValues.Length = 0) Then
                 Continue For
             End If

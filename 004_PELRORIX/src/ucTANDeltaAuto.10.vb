@@ -27,11 +27,11 @@ Partial Class ucTANDeltaAuto
             ' If the naming setting matches none of these cases, the column 2 title stays an empty
             ' string.
             Select Case m_MyData.SwInfo.SW_PFNaming
-                Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_DSP
+                Case STSPrint.CommonEnums.SWINFO_PF_NAMING.TANDELTA
                     pfNamingStr = ReportMessages(825)
-                Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_SKDF
+                Case STSPrint.CommonEnums.SWINFO_PF_NAMING.DF
                     pfNamingStr = ReportMessages(848)
-                Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_US
+                Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PF
                     pfNamingStr = ReportMessages(849)
             End Select
 
@@ -55,10 +55,10 @@ Partial Class ucTANDeltaAuto
             ' US and DSP naming share the same pair of titles here, unlike the column 2 title
             ' above, where each naming has its own text.
             Select Case m_MyData.SwInfo.SW_PFNaming
-                Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_US, STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_DSP
+                Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PF, STSPrint.CommonEnums.SWINFO_PF_NAMING.TANDELTA
                     tdIstr = ReportMessages(833)
                     tdIIstr = ReportMessages(834)
-                Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_SKDF
+                Case STSPrint.CommonEnums.SWINFO_PF_NAMING.DF
                     tdIstr = ReportMessages(850)
                     tdIIstr = ReportMessages(851)
             End Select
@@ -161,16 +161,16 @@ exit_:
                 ' Column 5 holds CosPhi for US naming and Td otherwise. It is scaled by pf_value,
                 ' while column 6 below is written unscaled.
                 Select Case m_MyData.SwInfo.SW_PFNaming
-                    Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_US
+                    Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PF
                         SetSheetCell(sheet, row, 5, CDbl(m_DummyData.Tests(testIdx).TestDetails(k).CosPhi * pf_value), True, Me.detailDataEsp)
-                    Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_SKDF, STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_DSP
+                    Case STSPrint.CommonEnums.SWINFO_PF_NAMING.DF, STSPrint.CommonEnums.SWINFO_PF_NAMING.TANDELTA
                         SetSheetCell(sheet, row, 5, CDbl(m_DummyData.Tests(testIdx).TestDetails(k).Td * pf_value), True, Me.detailDataEsp)
                 End Select
 
                 Select Case m_MyData.SwInfo.SW_PFNaming
-                    Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_US
+                    Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PF
                         SetSheetCell(sheet, row, 6, m_DummyData.Tests(testIdx).TestDetails(k).CosPhiCalc, True, Me.detailDataEsp)
-                    Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_SKDF, STSPrint.CommonEnums.SWINFO_PF_NAMING.PFN_DSP
+                    Case STSPrint.CommonEnums.SWINFO_PF_NAMING.DF, STSPrint.CommonEnums.SWINFO_PF_NAMING.TANDELTA
                         SetSheetCell(sheet, row, 6, m_DummyData.Tests(testIdx).TestDetails(k).TdCalc, True, Me.detailDataEsp)
                 End Select
 

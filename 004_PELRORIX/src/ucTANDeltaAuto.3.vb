@@ -348,21 +348,21 @@ finalize:
 
                 'Dissipation Factor
                 Select Case m_MyData.SwInfo.SW_PFNaming
-                    Case CommonEnums.SWINFO_PF_NAMING.CosPhi
+                    Case CommonEnums.SWINFO_PF_NAMING.PF
                         rowX.Item("colTDTDTd") = Utilities.FormatValue(TDTest.TestDetails(nCount).CosPhi * nDissPF, " ", 4, True)
-                    Case CommonEnums.SWINFO_PF_NAMING.Tan_Delta
+                    Case CommonEnums.SWINFO_PF_NAMING.TANDELTA
                         rowX.Item("colTDTDTd") = Utilities.FormatValue(TDTest.TestDetails(nCount).Td * nDissPF, " ", 4, True)
-                    Case CommonEnums.SWINFO_PF_NAMING.Cicle_Factor
+                    Case CommonEnums.SWINFO_PF_NAMING.DF
                         rowX.Item("colTDTDTd") = Utilities.FormatValue(TDTest.TestDetails(nCount).Td * nDissPF, " ", 4, True)
                 End Select
 
                 'Dissipation Factor calc
                 Select Case m_MyData.SwInfo.SW_PFNaming
-                    Case CommonEnums.SWINFO_PF_NAMING.CosPhi
+                    Case CommonEnums.SWINFO_PF_NAMING.PF
                         rowX.Item("colTDTDTdCalc") = Utilities.FormatValue(TDTest.TestDetails(nCount).CosPhiCalc * nDissPF, " ", 4, True)
-                    Case CommonEnums.SWINFO_PF_NAMING.Tan_Delta
+                    Case CommonEnums.SWINFO_PF_NAMING.TANDELTA
                         rowX.Item("colTDTDTdCalc") = Utilities.FormatValue(TDTest.TestDetails(nCount).TdCalc * nDissPF, " ", 4, True)
-                    Case CommonEnums.SWINFO_PF_NAMING.Cicle_Factor
+                    Case CommonEnums.SWINFO_PF_NAMING.DF
                         rowX.Item("colTDTDTdCalc") = Utilities.FormatValue(TDTest.TestDetails(nCount).TdCalc * nDissPF, " ", 4, True)
                 End Select
 
@@ -436,11 +436,11 @@ finalize:
             .Columns("colTDTDCosPhiCalc").Visible = bUseCapCompensation
 
             ' Under CosPhi naming the Td pair is hidden, because the CosPhi columns already show
-            ' the same CosPhi value. With Tan_Delta naming and no compensation, Td and CosPhi are
+            ' the same CosPhi value. With TANDELTA naming and no compensation, Td and CosPhi are
             ' visible and both Calc columns are hidden.
-            .Columns("colTDTDTd").Visible = (m_MyData.SwInfo.SW_PFNaming <> CommonEnums.SWINFO_PF_NAMING.CosPhi _
+            .Columns("colTDTDTd").Visible = (m_MyData.SwInfo.SW_PFNaming <> CommonEnums.SWINFO_PF_NAMING.PF _
                                              And Not bUseCapCompensation)
-            .Columns("colTDTDTdCalc").Visible = (m_MyData.SwInfo.SW_PFNaming <> CommonEnums.SWINFO_PF_NAMING.CosPhi _
+            .Columns("colTDTDTdCalc").Visible = (m_MyData.SwInfo.SW_PFNaming <> CommonEnums.SWINFO_PF_NAMING.PF _
                                              And bUseCapCompensation)
 
             .DataSource = dttableX

@@ -150,7 +150,7 @@ Partial Public Class ucTANDeltaAuto
                 Select Case m_MyData.SwInfo.SW_PFNaming
                     Case CommonEnums.SWINFO_PF_NAMING.PF
                         SetSheetCell(sheet, row, 10, m_DummyData.Tests(testIdx).TestDetails(i).CosPhi * pf, True, detailDataEsp)
-                    Case CommonEnums.SWINFO_PF_NAMING.DF, CommonEnums.SWINFO_PF_NAMING.TDELTA
+                    Case CommonEnums.SWINFO_PF_NAMING.DF, CommonEnums.SWINFO_PF_NAMING.TANDELTA
                         SetSheetCell(sheet, row, 10, m_DummyData.Tests(testIdx).TestDetails(i).Td * pf, True, detailDataEsp)
                 End Select
                 Select Case m_MyData.SwInfo.SW_PFNaming
@@ -158,7 +158,7 @@ Partial Public Class ucTANDeltaAuto
                         ' The calculated value in column 11 is written without the pf scale,
                         ' unlike columns 10, 12 and 13.
                         SetSheetCell(sheet, row, 11, m_DummyData.Tests(testIdx).TestDetails(i).CosPhiCalc, True, detailDataEsp)
-                    Case CommonEnums.SWINFO_PF_NAMING.DF, CommonEnums.SWINFO_PF_NAMING.TDELTA
+                    Case CommonEnums.SWINFO_PF_NAMING.DF, CommonEnums.SWINFO_PF_NAMING.TANDELTA
                         SetSheetCell(sheet, row, 11, m_DummyData.Tests(testIdx).TestDetails(i).TdCalc, True, detailDataEsp)
                 End Select
                 ' Columns 12 and 13 always hold the power factor, whatever naming is chosen.

@@ -38,13 +38,13 @@ Partial Public Class ucTANDeltaAuto
         ' Any other naming value leaves this text empty, so the header shows only the unit suffix
         ' or nothing.
         Select Case m_MyData.SwInfo.SW_PFNaming
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.COS
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.TANDELTA
                 strOrgText = ReportMessages(825)
 
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.NONE
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PF
                 strOrgText = ReportMessages(849)
 
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.SIN
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.DF
                 strOrgText = ReportMessages(848)
 
         End Select
@@ -84,11 +84,11 @@ Partial Public Class ucTANDeltaAuto
         Select Case m_MyData.SwInfo.SW_PFNaming
             ' COS and NONE share the detail labels, although the nominal header above gives them
             ' different texts.
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.COS, STSPrint.CommonEnums.SWINFO_PF_NAMING.NONE
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.TANDELTA, STSPrint.CommonEnums.SWINFO_PF_NAMING.PF
                 DLabel = ReportMessages(833)
                 RDLabel = ReportMessages(834)
 
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.SIN
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.DF
                 DLabel = ReportMessages(850)
                 RDLabel = ReportMessages(851)
 

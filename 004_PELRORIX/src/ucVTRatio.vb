@@ -242,21 +242,21 @@ Exit_Proc:
         Try
             NumNom = 0
             DenNom = 0
-            ' Phase_Neutral values are divided by √3 and Open_Delta secondaries by 3 before the
+            ' LN_ values are divided by √3 and OD_ secondaries by 3 before the
             ' ratio is taken. With 11000 V Line over 110 V Line the ratio is 100. When both sides
-            ' are Phase_Neutral the √3 cancels and the ratio is also 100.
+            ' are LN_ the √3 cancels and the ratio is also 100.
             Select Case m_DummyData.NomVPrimType
-                Case CommonEnums.NOMINAL_VOLTAGE.Phase_Neutral
+                Case CommonEnums.NOMINAL_VOLTAGE.LN_
                     NumNom = m_DummyData.NomVPrimary / Math.Sqrt(3)
-                Case CommonEnums.NOMINAL_VOLTAGE.Line
+                Case CommonEnums.NOMINAL_VOLTAGE.LL_
                     NumNom = m_DummyData.NomVPrimary
             End Select
             Select Case m_DummyData.NomVSecType
-                Case CommonEnums.NOMINAL_VOLTAGE.Phase_Neutral
+                Case CommonEnums.NOMINAL_VOLTAGE.LN_
                     DenNom = m_DummyData.NomVSecondary / Math.Sqrt(3)
-                Case CommonEnums.NOMINAL_VOLTAGE.Line
+                Case CommonEnums.NOMINAL_VOLTAGE.LL_
                     DenNom = m_DummyData.NomVSecondary
-                Case CommonEnums.NOMINAL_VOLTAGE.Open_Delta
+                Case CommonEnums.NOMINAL_VOLTAGE.OD_
                     DenNom = m_DummyData.NomVSecondary / 3
             End Select
 
@@ -554,17 +554,17 @@ Exit_Proc:
             ' If the primary type matches neither case, this term stays 0 and the corrected
             ' secondary comes out as 0.
             Select Case m_DummyData.NomVPrimType
-                Case CommonEnums.NOMINAL_VOLTAGE.Phase_Neutral
+                Case CommonEnums.NOMINAL_VOLTAGE.LN_
                     MeasPrimaryLineRMS = m_DummyData.NomVPrimary / Math.Sqrt(3)
-                Case CommonEnums.NOMINAL_VOLTAGE.Line
+                Case CommonEnums.NOMINAL_VOLTAGE.LL_
                     MeasPrimaryLineRMS = m_DummyData.NomVPrimary
             End Select
             Select Case m_DummyData.NomVSecType
-                Case CommonEnums.NOMINAL_VOLTAGE.Phase_Neutral
+                Case CommonEnums.NOMINAL_VOLTAGE.LN_
                     MeasSecondaryLineRMS = m_DummyData.MeasVSecondary * Math.Sqrt(3)
-                Case CommonEnums.NOMINAL_VOLTAGE.Line
+                Case CommonEnums.NOMINAL_VOLTAGE.LL_
                     MeasSecondaryLineRMS = m_DummyData.MeasVSecondary
-                Case CommonEnums.NOMINAL_VOLTAGE.Open_Delta
+                Case CommonEnums.NOMINAL_VOLTAGE.OD_
                     MeasSecondaryLineRMS = m_DummyData.MeasVSecondary * 3
             End Select
 

@@ -243,11 +243,11 @@ Gest_Error:
             Dim NomVSec As Double = 0
 
             Select Case m_DummyData.NomVPrimType
-                Case NOMINAL_VOLTAGE.V_PHASE
+                Case NOMINAL_VOLTAGE.LN_
                     ' A phase value is the line value divided by √3. Example: 20000 V gives about
                     ' 11547 V.
                     NomVPrim = m_DummyData.NomVPrimary / Math.Sqrt(3)
-                Case NOMINAL_VOLTAGE.V_CONCATENATE
+                Case NOMINAL_VOLTAGE.LL_
                     NomVPrim = m_DummyData.NomVPrimary
             End Select
 
@@ -526,9 +526,9 @@ Gest_Error:
             Dim NomVSec As Double = 0
 
             Select Case m_DummyData.NomVPrimType
-                Case NOMINAL_VOLTAGE.V_PHASE
+                Case NOMINAL_VOLTAGE.LN_
                     NomVPrim = m_DummyData.NomVPrimary / Math.Sqrt(3)
-                Case NOMINAL_VOLTAGE.V_CONCATENATE
+                Case NOMINAL_VOLTAGE.LL_
                     NomVPrim = m_DummyData.NomVPrimary
             End Select
 
