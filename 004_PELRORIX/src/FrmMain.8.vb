@@ -127,7 +127,7 @@ Partial Public Class FrmMain
                 If Random > 3 Then Random = 3
                 TD(I).Tests(J).Evaluation.execution = Random
                 TD(I).Tests(J).TDType = TD(I).TDTestType
-                TD(I).Tests(J).TDCap = structures.TDCAPACITANCE.Cp
+                TD(I).Tests(J).TDCap = structures.TDCAPACITANCE.CUSTOM_
                 ' 0 selects the single test, 1 the voltage sweep and 2 the frequency sweep.
                 Random = Int((3 * Rnd()) + 0)
                 If Random < 0 Then Random = 0

@@ -132,9 +132,9 @@ exit_:
             For k = m_DummyData.Tests(testIdx).TestDetails.GetLowerBound(0) To m_DummyData.Tests(testIdx).TestDetails.GetUpperBound(0)
                 ' Only frequency sweeps fill column 0; for other sweep types it stays empty.
                 Select Case m_DummyData.Tests(testIdx).Sweep
-                    Case STSPrint.structures.TDTESTSWEEP.FREQ_INV
+                    Case STSPrint.structures.TDTESTSWEEP.FREQUENCY_
                         SetSheetCell(sheet, row, 0, m_DummyData.Tests(testIdx).TestDetails(k).Frequency, True, detailData)
-                    Case STSPrint.structures.TDTESTSWEEP.FREQ_TD
+                    Case STSPrint.structures.TDTESTSWEEP.FREQUENCY_
                         SetSheetCell(sheet, row, 0, m_DummyData.Tests(testIdx).TestDetails(k).Frequency, True, detailData)
                 End Select
 

@@ -114,13 +114,13 @@ Partial Public Class ucTANDeltaAuto
                                                    IIf(m_DummyData.Tests(nCount).Number = 1, m_DummyData.Tests(nCount).Number & " inductor", m_DummyData.Tests(nCount).Number & " inductors"))
 
                     'Voltage/Frequency
-                    If m_DummyData.Tests(nCount).Sweep = TDTESTSWEEP.SWEEP_BOTH Then
+                    If m_DummyData.Tests(nCount).Sweep = TDTESTSWEEP.NONE_ Then
                         rowX.Item("colTDTHVoltage") = Utilities.FormatValue(m_DummyData.Tests(nCount).Voltage, " ", 1, True)
                         rowX.Item("colTDTHFrequency") = Utilities.FormatValue(m_DummyData.Tests(nCount).Frequency, " ", 1, True)
-                    ElseIf m_DummyData.Tests(nCount).Sweep = TDTESTSWEEP.SWEEP_VOLTAGE Then
+                    ElseIf m_DummyData.Tests(nCount).Sweep = TDTESTSWEEP.VOLTAGE_ Then
                         rowX.Item("colTDTHVoltage") = "-"
                         rowX.Item("colTDTHFrequency") = Utilities.FormatValue(m_DummyData.Tests(nCount).Frequency, " ", 1, True)
-                    ElseIf m_DummyData.Tests(nCount).Sweep = TDTESTSWEEP.SWEEP_FREQUENCY Then
+                    ElseIf m_DummyData.Tests(nCount).Sweep = TDTESTSWEEP.FREQUENCY_ Then
                         rowX.Item("colTDTHVoltage") = Utilities.FormatValue(m_DummyData.Tests(nCount).Voltage, " ", 1, True)
                         rowX.Item("colTDTHFrequency") = "-"
                     End If
@@ -307,7 +307,7 @@ finalize:
         End If
 
 
-        bIsVoltageReturn = (TDTest.Sweep = TDTESTSWEEP.SWEEP_BOTH) ' fatto così serve il test con tensione variabile!
+        bIsVoltageReturn = (TDTest.Sweep = TDTESTSWEEP.NONE_) ' fatto così serve il test con tensione variabile!
         bUseCapCompensation = TDTest.UseCompensation
 
 
@@ -451,7 +451,7 @@ finalize:
         PrepareChartTanDelta(chartCapacitance)
         PrepareChartTanDelta(chartTANDelta)
 
-        ' Charts are drawn only when the sweep is not SWEEP_BOTH. For SWEEP_BOTH they are prepared
+        ' Charts are drawn only when the sweep is not NONE_. For NONE_ they are prepared
         ' and then emptied.
         If Not bIsVoltageReturn Then
             'Redrawing the graphs
@@ -491,44 +491,44 @@ finalError:
             Exit Sub
         End If
         Select Case m_DummyData.TDTestType
-            Case TDTESTTYPE.BUSHING_1PU_HV_B
-                ' BUSHING_1PU_HV_B uses slot 3 and BUSHING_1PU_HV_G uses slot 0, so slot order
+            Case TDTESTTYPE.PT_HV_BUSHING_N_
+                ' PT_HV_BUSHING_N_ uses slot 3 and PT_HV_BUSHING_R_ uses slot 0, so slot order
                 ' does not follow the order of the cases.
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(3)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(3)
-            Case TDTESTTYPE.BUSHING_1PU_HV_G
+            Case TDTESTTYPE.PT_HV_BUSHING_R_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(0)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(0)
-            Case TDTESTTYPE.BUSHING_1PU_HV_N
+            Case TDTESTTYPE.PT_HV_BUSHING_S_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(1)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(1)
-            Case TDTESTTYPE.BUSHING_1PU_HV_U
+            Case TDTESTTYPE.PT_HV_BUSHING_T_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(2)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(2)
-            Case TDTESTTYPE.BUSHING_1PU_HV_tip
+            Case TDTESTTYPE.PT_LV_BUSHING_N_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(7)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(7)
-            Case TDTESTTYPE.BUSHING_2PU_HV_B
+            Case TDTESTTYPE.PT_LV_BUSHING_R_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(4)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(4)
-            Case TDTESTTYPE.BUSHING_2PU_HV_G
+            Case TDTESTTYPE.PT_LV_BUSHING_S_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(5)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(5)
-            Case TDTESTTYPE.BUSHING_2PU_HV_N
+            Case TDTESTTYPE.PT_LV_BUSHING_T_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(6)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(6)
-            Case TDTESTTYPE.SINUSOIDAL_SHUNT
-                ' SINUSOIDAL_SHUNT uses slot 11, after SERIES at 8 and the DISSIPATION_FACTOR pair
-                ' at 9 and 10.
+            Case TDTESTTYPE.PT_T_BUSHING_N_
+                ' PT_T_BUSHING_N_ uses slot 11, after the T bushings R, S and T
+                ' at 8, 9 and 10.
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(11)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(11)
-            Case TDTESTTYPE.SINUSOIDAL_SERIES
+            Case TDTESTTYPE.PT_T_BUSHING_R_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(8)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(8)
-            Case TDTESTTYPE.DISSIPATION_FACTOR_SERIES
+            Case TDTESTTYPE.PT_T_BUSHING_S_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(9)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(9)
-            Case TDTESTTYPE.DISSIPATION_FACTOR_SHUNT
+            Case TDTESTTYPE.PT_T_BUSHING_T_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(10)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(10)
         End Select
@@ -541,40 +541,40 @@ finalError:
             Exit Sub
         End If
         Select Case m_DummyData.TDTestType
-            Case TDTESTTYPE.BUSHING_1PU_HV_B
+            Case TDTESTTYPE.PT_HV_BUSHING_N_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(3)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(3)
-            Case TDTESTTYPE.BUSHING_1PU_HV_G
+            Case TDTESTTYPE.PT_HV_BUSHING_R_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(0)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(0)
-            Case TDTESTTYPE.BUSHING_1PU_HV_N
+            Case TDTESTTYPE.PT_HV_BUSHING_S_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(1)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(1)
-            Case TDTESTTYPE.BUSHING_1PU_HV_U
+            Case TDTESTTYPE.PT_HV_BUSHING_T_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(2)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(2)
-            Case TDTESTTYPE.BUSHING_1PU_HV_tip
+            Case TDTESTTYPE.PT_LV_BUSHING_N_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(7)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(7)
-            Case TDTESTTYPE.BUSHING_2PU_HV_B
+            Case TDTESTTYPE.PT_LV_BUSHING_R_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(4)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(4)
-            Case TDTESTTYPE.BUSHING_2PU_HV_G
+            Case TDTESTTYPE.PT_LV_BUSHING_S_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(5)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(5)
-            Case TDTESTTYPE.BUSHING_2PU_HV_N
+            Case TDTESTTYPE.PT_LV_BUSHING_T_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(6)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(6)
-            Case TDTESTTYPE.SINUSOIDAL_SHUNT
+            Case TDTESTTYPE.PT_T_BUSHING_N_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(11)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(11)
-            Case TDTESTTYPE.SINUSOIDAL_SERIES
+            Case TDTESTTYPE.PT_T_BUSHING_R_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(8)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(8)
-            Case TDTESTTYPE.DISSIPATION_FACTOR_SERIES
+            Case TDTESTTYPE.PT_T_BUSHING_S_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(9)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(9)
-            Case TDTESTTYPE.DISSIPATION_FACTOR_SHUNT
+            Case TDTESTTYPE.PT_T_BUSHING_T_
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC2n(10)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd2n(10)
         End Select

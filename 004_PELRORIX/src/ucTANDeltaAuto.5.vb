@@ -341,7 +341,7 @@ ExitSub:
                     Dim maxvRated As Double = 0
                     Dim maxvUsed As Double = m_DummyData.FSweepVoltage
 
-                    .Sweep = TDTESTSWEEP.FRECUENCY_
+                    .Sweep = TDTESTSWEEP.FREQUENCY_
                     .Mode = m_DummyData.FSweepMode
                     .Voltage = m_DummyData.FSweepVoltage
                     .Frequency = -1
@@ -404,7 +404,7 @@ ExitSub:
         Try
             Dim temp As Double = m_DummyData.AmbientCondition.OilT
             Select Case m_DummyData.TDCapacitance
-                Case TDCAPACITANCE.PT_AMBIENT_
+                Case TDCAPACITANCE.PT_BUSHING_HOTCOLLAR_
                     temp = m_DummyData.AmbientCondition.AmbientT
                 Case Else
                     temp = m_DummyData.AmbientCondition.OilT
@@ -602,10 +602,10 @@ ExitSub:
                     m_DummyData.Cnominal = m_MyData.VT_Header(0).Cn1
                     m_DummyData.DFNominal = m_MyData.VT_Header(0).Td1
                 Case MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER
-                    If m_DummyData.TDCapacitance = TDCAPACITANCE.S_C1_ Then
+                    If m_DummyData.TDCapacitance = TDCAPACITANCE.CT_C1_ Then
                         m_DummyData.Cnominal = m_MyData.CT_Header(0).Cn1
                         m_DummyData.DFNominal = m_MyData.CT_Header(0).Td1
-                    ElseIf m_DummyData.TDCapacitance = TDCAPACITANCE.S_C2_ Then
+                    ElseIf m_DummyData.TDCapacitance = TDCAPACITANCE.CT_C2_ Then
                         m_DummyData.Cnominal = m_MyData.CT_Header(0).Cn2
                         m_DummyData.DFNominal = m_MyData.CT_Header(0).Td2
                     End If

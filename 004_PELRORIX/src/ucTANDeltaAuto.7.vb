@@ -104,10 +104,10 @@ Partial Public Class ucTANDeltaAuto
                         End If
                     End If
                 Case MD_STSPRO.RESULT_TYPE.CIRCUIT_BREAKER
-                    If m_DummyData.TDCapacitance = STSPrint.structures.TDCAPACITANCE.CA Then
+                    If m_DummyData.TDCapacitance = STSPrint.structures.TDCAPACITANCE.CB_A_ Then
                         m_DummyData.Cnominal = m_MyData.CB_Header(0).CnA
                         m_DummyData.DFNominal = m_MyData.CB_Header(0).TdnA
-                    ElseIf m_DummyData.TDCapacitance = STSPrint.structures.TDCAPACITANCE.CB Then
+                    ElseIf m_DummyData.TDCapacitance = STSPrint.structures.TDCAPACITANCE.CB_B_ Then
                         m_DummyData.Cnominal = m_MyData.CB_Header(0).CnB
                         m_DummyData.DFNominal = m_MyData.CB_Header(0).TdnB
                     End If

@@ -299,8 +299,8 @@ Partial Public Class ucTANDeltaAuto
             MessageBox.Show(Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
-        ' A power transformer with 10 kV capacitance needs the user to confirm before starting.
-        If (resultType = MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER And m_DummyData.TDCapacitance = STSPrint.structures.TDCAPACITANCE.CAPACITANCE_10_KV) Then
+        ' A power transformer bushing C2 test needs the user to confirm before starting.
+        If (resultType = MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER And m_DummyData.TDCapacitance = STSPrint.structures.TDCAPACITANCE.PT_BUSHING_C2_) Then
             Dim rta As DialogResult
             rta = MessageBox.Show(Messages(475), "PADS", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
             If (rta = DialogResult.Cancel) Then
@@ -474,11 +474,11 @@ RutError:
                 puntero = CInt(sheetNames.Item(sheetName))
 
                 Select Case m_DummyData.Tests(TestIndex).Sweep
-                    Case structures.TDTESTSWEEP.SINGLE
+                    Case structures.TDTESTSWEEP.NONE_
                         WriteSingle(m_DummyData.Tests(TestIndex), workbook, sheet, puntero, TestIndex)
-                    Case structures.TDTESTSWEEP.FROM_TO
+                    Case structures.TDTESTSWEEP.VOLTAGE_
                         WriteSweep(m_DummyData.Tests(TestIndex), workbook, sheet, puntero, TestIndex, puntRow, punteroColumna)
-                    Case structures.TDTESTSWEEP.TIME_SWEEP
+                    Case structures.TDTESTSWEEP.FREQUENCY_
                         WriteSweep(m_DummyData.Tests(TestIndex), workbook, sheet, puntero, TestIndex, puntRow, punteroColumna)
                 End Select
                 ' The position left by the writer is saved, so the next test on this sheet starts

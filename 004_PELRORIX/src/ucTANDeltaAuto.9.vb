@@ -24,45 +24,45 @@ Partial Public Class ucTANDeltaAuto
     ''' </summary>
     Private Function FormatSheetName(test As structures.struct_TDTestsAuto) As String
         Dim TestDescription As String = String.Empty
-        ' An unrecognised sweep gets the same description as DEGAUSS.
+        ' An unrecognised sweep gets the same description as NONE_.
         Select Case test.Sweep
-            Case structures.TDTESTSWEEP.DEGAUSS : TestDescription = MDMessages.ReportMessages(820)
-            Case structures.TDTESTSWEEP.INSULATION : TestDescription = MDMessages.ReportMessages(821)
-            Case structures.TDTESTSWEEP.POLARISATION : TestDescription = MDMessages.ReportMessages(822)
+            Case structures.TDTESTSWEEP.NONE_ : TestDescription = MDMessages.ReportMessages(820)
+            Case structures.TDTESTSWEEP.VOLTAGE_ : TestDescription = MDMessages.ReportMessages(821)
+            Case structures.TDTESTSWEEP.FREQUENCY_ : TestDescription = MDMessages.ReportMessages(822)
             Case Else
                 TestDescription = MDMessages.ReportMessages(820)
         End Select
         Dim TDTestType As String = String.Empty
         Select Case test.TDType
-            Case structures.TDTESTTYPE.TDM_AC : TDTestType = MDMessages.Combos(111)
-            Case structures.TDTESTTYPE.TDM_DC : TDTestType = MDMessages.Combos(112)
-            Case structures.TDTESTTYPE.AUTO : TDTestType = MDMessages.Combos(199)
-            Case structures.TDTESTTYPE.CVCcalib : TDTestType = MDMessages.Combos(114)
-            Case structures.TDTESTTYPE.TDM_AC_C_HV : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.HV_) & " " & MDMessages.Messages(312)
-            Case structures.TDTESTTYPE.TDM_AC_C_LV : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.LV_) & " " & MDMessages.Messages(312)
-            Case structures.TDTESTTYPE.TDM_AC_C_T : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.T_) & " " & MDMessages.Messages(312)
+            Case structures.TDTESTTYPE.CUSTOM_ : TDTestType = MDMessages.Combos(111)
+            Case structures.TDTESTTYPE.CT_ : TDTestType = MDMessages.Combos(112)
+            Case structures.TDTESTTYPE.CB_ : TDTestType = MDMessages.Combos(199)
+            Case structures.TDTESTTYPE.VT_ : TDTestType = MDMessages.Combos(114)
+            Case structures.TDTESTTYPE.PT_HV_WINDING_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.HV_) & " " & MDMessages.Messages(312)
+            Case structures.TDTESTTYPE.PT_LV_WINDING_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.LV_) & " " & MDMessages.Messages(312)
+            Case structures.TDTESTTYPE.PT_T_WINDING_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.T_) & " " & MDMessages.Messages(312)
             ' Phase suffixes use PhaseNotation index 0, 1 and 2 for primary, secondary and
             ' tertiary. LV and T cases below lowercase it and append "1" or "2".
-            Case structures.TDTESTTYPE.TDM_AC_PRIMARY : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.HV_) & " " & MDMessages.Messages(313) & " " & Resources.PhaseNotation(0)
-            Case structures.TDTESTTYPE.TDM_AC_SECONDARY : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.HV_) & " " & MDMessages.Messages(313) & " " & Resources.PhaseNotation(1)
-            Case structures.TDTESTTYPE.TDM_AC_TERTIARY : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.HV_) & " " & MDMessages.Messages(313) & " " & Resources.PhaseNotation(2)
-            Case structures.TDTESTTYPE.TDM_AC_NEUTRAL : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.HV_) & " " & MDMessages.Messages(313) & " N"
-            Case structures.TDTESTTYPE.TDM_AC_C_X_N_HV_PRIM : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.LV_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(0)) & "1"
-            Case structures.TDTESTTYPE.TDM_AC_C_X_N_HV_SEC : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.LV_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(1)) & "1"
-            Case structures.TDTESTTYPE.TDM_AC_C_X_N_HV_TERT : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.LV_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(2)) & "1"
-            Case structures.TDTESTTYPE.TDM_AC_C_X_N_HV_NEUTRAL : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.LV_) & " " & MDMessages.Messages(313) & " n1"
-            Case structures.TDTESTTYPE.TDM_AC_C_X_N_LV_PRIM : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.T_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(0)) & "2"
-            Case structures.TDTESTTYPE.TDM_AC_C_X_N_LV_SEC : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.T_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(1)) & "2"
-            Case structures.TDTESTTYPE.TDM_AC_C_X_N_LV_TERT : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.T_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(2)) & "2"
-            Case structures.TDTESTTYPE.TDM_AC_C_X_N_LV_NEUTRAL : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.T_) & " " & MDMessages.Messages(313) & " n2"
-            Case structures.TDTESTTYPE.CVCcalib_nh : TDTestType = MDMessages.Combos(148)
-            Case structures.TDTESTTYPE.CVCcalib_nl : TDTestType = MDMessages.Combos(149)
-            Case structures.TDTESTTYPE.CVCcalib_nt : TDTestType = MDMessages.Combos(150)
-            Case structures.TDTESTTYPE.CVCcalib_Chem : TDTestType = MDMessages.Combos(243)
-            Case structures.TDTESTTYPE.CVCcalib_MLL : TDTestType = MDMessages.Combos(244)
-            Case structures.TDTESTTYPE.CVCcalib_XLPE : TDTestType = MDMessages.Combos(245)
-            Case structures.TDTESTTYPE.CVCcalib_HVHR : TDTestType = MDMessages.Combos(90)
-            ' An unrecognised type gets the same text as TDM_AC.
+            Case structures.TDTESTTYPE.PT_HV_BUSHING_R_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.HV_) & " " & MDMessages.Messages(313) & " " & Resources.PhaseNotation(0)
+            Case structures.TDTESTTYPE.PT_HV_BUSHING_S_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.HV_) & " " & MDMessages.Messages(313) & " " & Resources.PhaseNotation(1)
+            Case structures.TDTESTTYPE.PT_HV_BUSHING_T_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.HV_) & " " & MDMessages.Messages(313) & " " & Resources.PhaseNotation(2)
+            Case structures.TDTESTTYPE.PT_HV_BUSHING_N_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.HV_) & " " & MDMessages.Messages(313) & " N"
+            Case structures.TDTESTTYPE.PT_LV_BUSHING_R_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.LV_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(0)) & "1"
+            Case structures.TDTESTTYPE.PT_LV_BUSHING_S_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.LV_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(1)) & "1"
+            Case structures.TDTESTTYPE.PT_LV_BUSHING_T_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.LV_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(2)) & "1"
+            Case structures.TDTESTTYPE.PT_LV_BUSHING_N_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.LV_) & " " & MDMessages.Messages(313) & " n1"
+            Case structures.TDTESTTYPE.PT_T_BUSHING_R_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.T_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(0)) & "2"
+            Case structures.TDTESTTYPE.PT_T_BUSHING_S_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.T_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(1)) & "2"
+            Case structures.TDTESTTYPE.PT_T_BUSHING_T_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.T_) & " " & MDMessages.Messages(313) & " " & LCase(Resources.PhaseNotation(2)) & "2"
+            Case structures.TDTESTTYPE.PT_T_BUSHING_N_ : TDTestType = GetTDWindingDesc(structures.enum_TDWINDING.T_) & " " & MDMessages.Messages(313) & " n2"
+            Case structures.TDTESTTYPE.REACTOR_A_ : TDTestType = MDMessages.Combos(148)
+            Case structures.TDTESTTYPE.REACTOR_B_ : TDTestType = MDMessages.Combos(149)
+            Case structures.TDTESTTYPE.REACTOR_C_ : TDTestType = MDMessages.Combos(150)
+            Case structures.TDTESTTYPE.REACTOR_AB_ : TDTestType = MDMessages.Combos(243)
+            Case structures.TDTESTTYPE.REACTOR_BC_ : TDTestType = MDMessages.Combos(244)
+            Case structures.TDTESTTYPE.REACTOR_CA_ : TDTestType = MDMessages.Combos(245)
+            Case structures.TDTESTTYPE.PT_OIL_ : TDTestType = MDMessages.Combos(90)
+            ' An unrecognised type gets the same text as CUSTOM_.
             Case Else : TDTestType = MDMessages.Combos(111)
         End Select
         ' The result has the form "description (type)".

@@ -21,10 +21,10 @@ Partial Public Class ucTANDeltaAuto
         ' raised before use, so the first sweep of a kind is numbered 1. Any other sweep kind is
         ' titled 1 and leaves both counters unchanged.
         Select Case m_DummyData.Tests(testIdx).Sweep
-            Case STSPrint.structures.TDTESTSWEEP.FrequencySweep
+            Case STSPrint.structures.TDTESTSWEEP.FREQUENCY_
                 freqSweepNumber += 1
                 number = freqSweepNumber
-            Case STSPrint.structures.TDTESTSWEEP.VoltageSweep
+            Case STSPrint.structures.TDTESTSWEEP.VOLTAGE_
                 voltageSweepNumber += 1
                 number = voltageSweepNumber
         End Select
@@ -159,7 +159,7 @@ error_2:
                 strFilename = "VT - TD C"
 
             Case MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER
-                If m_DummyData.TDTestType = STSPrint.structures.TDTESTTYPE.TANDTEST_BUSHING Then
+                If m_DummyData.TDTestType = STSPrint.structures.TDTESTTYPE.CT_ Then
                     strFilename = "CT - TD"
                     Select Case m_DummyData.TDCapacitance
                         Case STSPrint.structures.TDCAPACITANCE.CT_C1_
@@ -188,47 +188,47 @@ error_2:
                 End Select
 
                 Select Case m_DummyData.TDTestType
-                    Case STSPrint.structures.TDTESTTYPE.TANDTEST_2WIND_GST
+                    Case STSPrint.structures.TDTESTTYPE.PT_HV_WINDING_
                         ' The capacitance suffix is added only when a capacitance is set.
                         ' Otherwise the name stays e.g. "TD - PT 2 windings.jpg".
                         If m_DummyData.TDCapacitance <> 0 Then
                             strFilename &= " CH"
                         End If
-                    Case STSPrint.structures.TDTESTTYPE.TANDTEST_2WIND_DST
+                    Case STSPrint.structures.TDTESTTYPE.PT_LV_WINDING_
                         If m_DummyData.TDCapacitance <> 0 Then
                             strFilename &= " CL"
                         End If
-                    Case STSPrint.structures.TDTESTTYPE.TANDTEST_2WIND_UST
+                    Case STSPrint.structures.TDTESTTYPE.PT_T_WINDING_
                         If m_DummyData.TDCapacitance <> 0 Then
                             strFilename &= " CT"
                         End If
 
-                    Case STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HL, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HLT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_LT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_TO_HL, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_TO_HLT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_TO_HT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_TO_LT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HL_HT_LT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HL_LT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HT_LT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HL_HT
+                    Case STSPrint.structures.TDTESTTYPE.PT_HV_BUSHING_R_, _
+                        STSPrint.structures.TDTESTTYPE.PT_HV_BUSHING_S_, _
+                        STSPrint.structures.TDTESTTYPE.PT_HV_BUSHING_T_, _
+                        STSPrint.structures.TDTESTTYPE.PT_HV_BUSHING_N_, _
+                        STSPrint.structures.TDTESTTYPE.PT_LV_BUSHING_R_, _
+                        STSPrint.structures.TDTESTTYPE.PT_LV_BUSHING_S_, _
+                        STSPrint.structures.TDTESTTYPE.PT_LV_BUSHING_T_, _
+                        STSPrint.structures.TDTESTTYPE.PT_LV_BUSHING_N_, _
+                        STSPrint.structures.TDTESTTYPE.PT_T_BUSHING_R_, _
+                        STSPrint.structures.TDTESTTYPE.PT_T_BUSHING_S_, _
+                        STSPrint.structures.TDTESTTYPE.PT_T_BUSHING_T_, _
+                        STSPrint.structures.TDTESTTYPE.PT_T_BUSHING_N_
 
                         ' Three-winding tests restart the name, so the winding suffix from above
                         ' is dropped. For example, PC1 gives "TD - PT bushing C1.jpg".
                         strFilename = "TD - PT"
                         Select Case m_DummyData.TDCapacitance
-                            Case STSPrint.structures.TDCAPACITANCE.PC1
+                            Case STSPrint.structures.TDCAPACITANCE.PT_BUSHING_C1_
                                 strFilename &= " bushing C1"
-                            Case STSPrint.structures.TDCAPACITANCE.PC2
+                            Case STSPrint.structures.TDCAPACITANCE.PT_BUSHING_C2_
                                 strFilename &= " bushing C2"
-                            Case STSPrint.structures.TDCAPACITANCE.PCH
+                            Case STSPrint.structures.TDCAPACITANCE.PT_BUSHING_HOTCOLLAR_
                                 strFilename &= " bushing HOT COLLAR"
                         End Select
 
-                    Case STSPrint.structures.TDTESTTYPE.TANDTEST_OIL
+                    Case STSPrint.structures.TDTESTTYPE.PT_OIL_
                         strFilename = "TD - PT"
                         strFilename &= " oil"
 

@@ -448,18 +448,18 @@ GestError:
             ' measured voltage and angle come from m_DummyData as last saved. Any other
             ' NomVsecType value leaves ResBurden unchanged.
             Select Case m_DummyData.NomVsecType
-                Case CommonEnums.NOMINAL_VOLTAGE.DIRECT
+                Case CommonEnums.NOMINAL_VOLTAGE.LL_
                     ' Burden is the nominal voltage squared over the measured impedance V/I.
                     ' Example: nominal 110 V, measured 110 V at 0.1 A gives 1100 Ω and 110² / 1100
                     ' = 11 VA. With MeasISecondary at 0 the Double division yields Infinity, so
                     ' burden becomes 0 (or NaN if the voltage is also 0), and no exception reaches
                     ' the Catch.
                     m_DummyData.ResBurden = (Math.Pow(m_DummyData.NomVSecondary, 2)) / (m_DummyData.MeasVSecondary / m_DummyData.MeasISecondary)
-                Case CommonEnums.NOMINAL_VOLTAGE.SIMPLE
+                Case CommonEnums.NOMINAL_VOLTAGE.LN_
                     ' The nominal is divided by √3 before squaring. Example: 110 / √3 ≈ 63.5 V,
                     ' 63.5² ≈ 4033, and 4033 / 1100 Ω ≈ 3.67 VA.
                     m_DummyData.ResBurden = (Math.Pow(m_DummyData.NomVSecondary / (Math.Sqrt(3)), 2)) / (m_DummyData.MeasVSecondary / m_DummyData.MeasISecondary)
-                Case CommonEnums.NOMINAL_VOLTAGE.PHASE_TO_PHASE
+                Case CommonEnums.NOMINAL_VOLTAGE.OD_
                     ' The nominal is divided by 3 before squaring. Example: 110 / 3 ≈ 36.7 V,
                     ' 36.7² ≈ 1344, and 1344 / 1100 Ω ≈ 1.22 VA.
                     m_DummyData.ResBurden = (Math.Pow(m_DummyData.NomVSecondary / 3, 2)) / (m_DummyData.MeasVSecondary / m_DummyData.MeasISecondary)
