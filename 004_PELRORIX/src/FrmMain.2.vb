@@ -91,7 +91,7 @@ Partial Public Class FrmMain
                     cultureName = "ru-RU"
                 Case CommonEnums.LANGUAGES.CHINESE
                     cultureName = "zh-CN"
-                Case CommonEnums.LANGUAGES.CHINESE_HK
+                Case CommonEnums.LANGUAGES.CHINESETRAD
                     cultureName = "zh-HK"
                 Case CommonEnums.LANGUAGES.PORTUGUESE
                     cultureName = "pr-PR"

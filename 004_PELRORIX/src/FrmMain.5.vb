@@ -87,7 +87,7 @@ Partial Public Class FrmMain
                             ' preferences changes what every new record is pre-filled with.
                             .Substation = g_EnvironmentPref.HeaderSubstation
                             .Feeder = g_EnvironmentPref.HeaderFeeder
-                            .Phase = structures.CT_PHASE_.L1
+                            .Phase = structures.CT_PHASE_.PHASE_A
                             .Location = g_EnvironmentPref.HeaderLocation
                             .Operator_ = g_EnvironmentPref.HeaderOperator
                             .Manufacturer = g_EnvironmentPref.HeaderManufacturer
@@ -161,7 +161,7 @@ Partial Public Class FrmMain
                             .Substation = g_EnvironmentPref.HeaderSubstation
                             .Feeder = g_EnvironmentPref.HeaderFeeder
                             ' The VT phase uses the CT phase enum.
-                            .Phase = structures.CT_PHASE_.L1
+                            .Phase = structures.CT_PHASE_.PHASE_A
                             .Location = g_EnvironmentPref.HeaderLocation
                             .Operator_ = g_EnvironmentPref.HeaderOperator
                             .Manufacturer = g_EnvironmentPref.HeaderManufacturer
@@ -330,7 +330,7 @@ Partial Public Class FrmMain
                         With tmpMyDatabase.CB_Header(0)
                             .Substation = g_EnvironmentPref.HeaderSubstation
                             .Feeder = g_EnvironmentPref.HeaderFeeder
-                            .Phase = structures.CT_PHASE_.L1
+                            .Phase = structures.CT_PHASE_.PHASE_A
                             .Location = g_EnvironmentPref.HeaderLocation
                             .Operator_ = g_EnvironmentPref.HeaderOperator
                             .Manufacturer = g_EnvironmentPref.HeaderManufacturer
@@ -393,7 +393,7 @@ Partial Public Class FrmMain
                 tmpMyDatabase.HwInfo.HW_ExtBUX = g_EnvironmentPref.HW_BUXOption
 
                 ' Fixed to EU rather than read from preferences.
-                tmpMyDatabase.SwInfo.SW_DateFormat = CommonEnums.SWINFO_DATE_AND_TIME_FORMAT.EU
+                tmpMyDatabase.SwInfo.SW_DateFormat = CommonEnums.SWINFO_DATE_AND_TIME_FORMAT.DAY_MONTH_YEAR
                 tmpMyDatabase.SwInfo.SW_DateTime = TimeNow
                 ' Fixed value, not read from preferences. DB_Version and FileHeader.FileVersion
                 ' both follow RSLT_DB_VER.

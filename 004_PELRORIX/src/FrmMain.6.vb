@@ -107,7 +107,7 @@ Partial Public Class FrmMain
                 With result_db.CT_Header(0)
                     .Substation = "MILANO"
                     .Feeder = "RHO"
-                    .Phase = CT_PHASE_.CT_3PHASE
+                    .Phase = CT_PHASE_.PHASE_A
                     .Location = "NEW YORK"
                     .Operator_ = "JOHN DOE"
                     .Manufacturer = "SIEMENS"
@@ -120,22 +120,22 @@ Partial Public Class FrmMain
                     b = Int(4 * Rnd()) + 0
                     Select Case b
                         Case 1
-                            .Standard = CT_EXT_STANDARD.AIE
-                            .CTType = CT_TYPE.Analog
+                            .Standard = CT_EXT_STANDARD.ANSI30_
+                            .CTType = CT_TYPE.MEASURING_
                             .Class_ = 2
                         Case 2
-                            .Standard = CT_EXT_STANDARD.AIE
-                            .CTType = CT_TYPE.Analog_Extended
+                            .Standard = CT_EXT_STANDARD.ANSI30_
+                            .CTType = CT_TYPE.PROTECTION_
                             .Class_ = 1
 
                         Case 3
-                            .Standard = CT_EXT_STANDARD.IEC
-                            .CTType = CT_TYPE.Analog
+                            .Standard = CT_EXT_STANDARD.IEC_BS_
+                            .CTType = CT_TYPE.MEASURING_
                             .Class_ = 3
 
                         Case Else
-                            .Standard = CT_EXT_STANDARD.IEC
-                            .CTType = CT_TYPE.Analog_Extended
+                            .Standard = CT_EXT_STANDARD.IEC_BS_
+                            .CTType = CT_TYPE.PROTECTION_
                             .Class_ = 13
 
                     End Select
@@ -273,7 +273,7 @@ Partial Public Class FrmMain
                             .MeasCurrentClamp.Enabled = True
                             .MeasCurrentClamp.Primary = 10
                             .MeasCurrentClamp.Secondary = 1
-                            .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC
+                            .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC_3V_
 
                             ' b is 1 or 2, so MeasIManualInput is True about half the time.
                             b = Int(2 * Rnd()) + 1
@@ -296,16 +296,16 @@ Partial Public Class FrmMain
 
                             ' Resets validity data
                             .ResultValidity.Ratio.Validity = VALIDITY_.VALID_
-                            .ResultValidity.Ratio.PassFail = PASSFAIL_.NOT_EVALUATED
+                            .ResultValidity.Ratio.PassFail = PASSFAIL_.UNDETERMINED_
 
                             .ResultValidity.Polarity.Validity = VALIDITY_.VALID_
-                            .ResultValidity.Polarity.PassFail = PASSFAIL_.NOT_EVALUATED
+                            .ResultValidity.Polarity.PassFail = PASSFAIL_.UNDETERMINED_
 
                             .ResultValidity.Burden.Validity = VALIDITY_.VALID_
-                            .ResultValidity.Burden.PassFail = PASSFAIL_.NOT_EVALUATED
+                            .ResultValidity.Burden.PassFail = PASSFAIL_.UNDETERMINED_
 
                             .ResultValidity.PowerFactor.Validity = VALIDITY_.VALID_
-                            .ResultValidity.PowerFactor.PassFail = PASSFAIL_.NOT_EVALUATED
+                            .ResultValidity.PowerFactor.PassFail = PASSFAIL_.UNDETERMINED_
 
                         End With
                     Next
@@ -375,9 +375,9 @@ Partial Public Class FrmMain
                             ' Even indexes use the internal source and odd indexes the external
                             ' one, alternating down the list.
                             If i Mod 2 = 0 Then
-                                .ExternalV = EXTERNAL_V.Internal
+                                .ExternalV = EXTERNAL_V.V_300V_
                             Else
-                                .ExternalV = EXTERNAL_V.External
+                                .ExternalV = EXTERNAL_V.V_3V_
                             End If
                             ' In VB, / is floating division, so i / 10 adds 0.1 to the exponent
                             ' per test: 8.607 for i = 0 and about 23.40 for i = 10.
@@ -434,13 +434,13 @@ Partial Public Class FrmMain
                             .Tap = i + 1                            ' Tap
 
                             .AutomaticTest = False
-                            .TestMode = CTEXC_TEST_MODE.Residual_Flux_Test
-                            .GraphMode = CTEXC_CURVE_MODE.Automatic
-                            .TableMode = CTEXC_CURVE_MODE.Automatic
+                            .TestMode = CTEXC_TEST_MODE.TEST_CHART_
+                            .GraphMode = CTEXC_CURVE_MODE.CURVE_CHART_
+                            .TableMode = CTEXC_CURVE_MODE.CURVE_CHART_
                             .DrawAll = False
                             .NomIKnee = 25 + (2 * (i))
                             .NomVKnee = 270
-                            .NomMethod = CT_EXT_STANDARD.AIE
+                            .NomMethod = CT_EXT_STANDARD.ANSI30_
                             .TestVoltage = 250
                             .TestFrequency = 50
                             .TestVmax = 250
@@ -507,10 +507,10 @@ Partial Public Class FrmMain
                             .ResErr100 = True
 
                             ' Resets validity data
-                            .ResultValidity.KneeVoltage.PassFail = PASSFAIL_.NOT_EVALUATED
+                            .ResultValidity.KneeVoltage.PassFail = PASSFAIL_.UNDETERMINED_
                             .ResultValidity.KneeVoltage.Validity = VALIDITY_.VALID_
 
-                            .ResultValidity.KneeCurrent.PassFail = PASSFAIL_.NOT_EVALUATED
+                            .ResultValidity.KneeCurrent.PassFail = PASSFAIL_.UNDETERMINED_
                             .ResultValidity.KneeCurrent.Validity = VALIDITY_.VALID_
 
                         End With
@@ -785,7 +785,7 @@ Partial Public Class FrmMain
                             .ResVSecErrorPer100 = 0.7623
 
                             .ResPolarity = CommonEnums.POLARITY_.OK_
-                            .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL
+                            .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL_
                             .ResultValidity.Polarity.Validity = VALIDITY_.VALID_
 
                             ' Updates result Test Plan
@@ -841,7 +841,7 @@ Partial Public Class FrmMain
                         .ResErrorPer100 = 15
                         .ResPolarity = CommonEnums.POLARITY_.KO_
 
-                        .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL
+                        .ResultValidity.Polarity.PassFail = PASSFAIL_.FAIL_
                         .ResultValidity.Polarity.Validity = VALIDITY_.VALID_
 
                     End With
@@ -996,7 +996,7 @@ Partial Public Class FrmMain
                             With result_db.VT_Ratio(i - 1)
                                 ' Assigns mstyle Item (Subitem)
                                 .OrdinalKey = iPrevIndex + (i - 1)
-                                .RatioType = RATIO_TYPE.RATIO
+                                .RatioType = RATIO_TYPE.RATIOV_
                                 b = Int(1 * Rnd()) + 0
                                 .Evaluation.evaluated = b
 
@@ -1075,7 +1075,7 @@ Partial Public Class FrmMain
                             With result_db.VT_RatioElec(i - 1)
                                 ' Assigns mstyle Item (Subitem)
                                 .OrdinalKey = iPrevIndex + (i - 1)
-                                .RatioType = RATIO_TYPE.RATIOE
+                                .RatioType = RATIO_TYPE.RATIOELECTRONIC_
 
                                 b = Int(1 * Rnd()) + 0
                                 .Evaluation.evaluated = b
@@ -1188,7 +1188,7 @@ Partial Public Class FrmMain
                                     .MeasCurrentClamp.Enabled = False
                                     .MeasCurrentClamp.Primary = 1
                                     .MeasCurrentClamp.Secondary = 1
-                                    .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC
+                                    .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC_3V_
                                 End If
                                 .MeasIManualInput = False
                                 ' The burden is 0.15 for the first test, 1.15 for the second, and
@@ -1428,7 +1428,7 @@ Partial Public Class FrmMain
                             ' 3.
                             .TapSecondary = 1 + i
                             .TapTertiary = 1
-                            .RatioType = PT_RATIOTYPE.Ratio
+                            .RatioType = PT_RATIOTYPE.HV_LV_
                             .ptConfiguration = result_db.PT_Header(0).PtConfiguration
                             ' 1.70212765957447 is 400000 / 235000, the primary voltage over the
                             ' secondary voltage set in the header. Each further test divides it by
@@ -1442,7 +1442,7 @@ Partial Public Class FrmMain
                             .TapChanger.StartTap = 0
                             .TapChanger.StopTap = 1
                             .TapChanger.BothDirections = False
-                            .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.APT_A
+                            .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.NONE_
                             .TapChanger.Phase = PT_PHASE_.PHASE_A
                         End With
                     Next
@@ -1543,8 +1543,8 @@ Partial Public Class FrmMain
                             .TestSettings.SyncV1AC = False
                             .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.MANMEASURE_IDROP
                             .TestSettings.TriggerThreshold = 0.3
-                            .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.DEFAULT_QUAD
-                            .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.BINARY_OP
+                            .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.NORM_OPEN_
+                            .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.DRY_
                             .TestSettings.Frequency = 50
                             .TestSettings.TriggerTime = 0.231
 
@@ -1638,7 +1638,7 @@ Partial Public Class FrmMain
                             .ResMeasuredRes = Math.Exp(b)
                             .ResMeasuredRes100 = 111114.32858953279
 
-                            .ResultValidity.Resistance.PassFail = PASSFAIL_.NOT_EVALUATED
+                            .ResultValidity.Resistance.PassFail = PASSFAIL_.UNDETERMINED_
                             .ResultValidity.Resistance.Validity = VALIDITY_.VALID_
 
                         End With
@@ -1681,8 +1681,8 @@ Partial Public Class FrmMain
                     .TestSettings.SyncV1AC = False
                     .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.MANMEASURE_IDROP
                     .TestSettings.TriggerThreshold = 0.3
-                    .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.DEFAULT_QUAD
-                    .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.BINARY_OP
+                    .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.NORM_OPEN_
+                    .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.DRY_
                     .TestSettings.Frequency = 50
                     .TestSettings.TriggerTime = 0.231
 
@@ -1734,7 +1734,7 @@ Partial Public Class FrmMain
             result_db.HwInfo.HW_ExtSTCS = IniMngr.g_EnvironmentPref.HW_STCSOption
             result_db.HwInfo.HW_ExtBUX = IniMngr.g_EnvironmentPref.HW_BUXOption
 
-            result_db.SwInfo.SW_DateFormat = CommonEnums.SWINFO_DATE_AND_TIME_FORMAT.DD_MM_YYYY_nn_mm_ss
+            result_db.SwInfo.SW_DateFormat = CommonEnums.SWINFO_DATE_AND_TIME_FORMAT.DAY_MONTH_YEAR
             ' Uses the same dt as FileDate, so both record one moment.
             result_db.SwInfo.SW_DateTime = dt
             result_db.SwInfo.SW_Version = 111

@@ -114,7 +114,7 @@ Partial Public Class FrmMain
             Random = Int((2 * Rnd()) + 0)
             TD(I).AmbientCondition.BushingType = Random
 
-            TD(I).GraphMode = structures.TD_CURVE_MODE.VOLTAGE_STEP_MULTI
+            TD(I).GraphMode = structures.TD_CURVE_MODE.CURVE_CHART_
             TD(I).GraphYAxis = 0
 
             Random = Int((10 * Rnd()) + 1)

@@ -361,10 +361,10 @@ ExitProc:
 
             With CType(sender, ucVTHeader)
 
-                ' IIf returns Object, hence the CType. bFlag is False only for a single-phase
+                ' IIf returns Object, hence the CType. bFlag is False only for an IEC61850_9_
                 ' transformer. In that case the IEC9 ratio button is shown and the other ratio
                 ' and test buttons are disabled. Any other type gives the reverse.
-                bFlag = CType(IIf(.PT_VT_HEADER.TrasfoType = enum_TRASFOTYPE.SINGLE_PHASE_TRANSFORMER, False, True), Boolean)
+                bFlag = CType(IIf(.PT_VT_HEADER.TrasfoType = enum_TRASFOTYPE.IEC61850_9_, False, True), Boolean)
                 ' btnManualMeasure is set by both the VT and the CT branch, so the last header
                 ' handled wins. At load the CT header is handled first, so when both exist the
                 ' VT value stays.
@@ -387,7 +387,7 @@ ExitProc:
 
             With CType(sender, ucCTHeader)
 
-                bFlag = CType(IIf(.PT_CT_HEADER.TrasfoType = enum_TRASFOTYPE.SINGLE_PHASE_TRANSFORMER, False, True), Boolean)
+                bFlag = CType(IIf(.PT_CT_HEADER.TrasfoType = enum_TRASFOTYPE.IEC61850_9_, False, True), Boolean)
                 btnRatioI.Enabled = bFlag
                 btnRatioI.Visible = bFlag
                 btnRatioIEC9.Enabled = Not bFlag

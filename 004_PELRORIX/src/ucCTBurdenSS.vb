@@ -219,9 +219,9 @@ ExitProc:
         Dim sNumber As String = String.Empty
 
         Select Case Me.m_DummyData.ExternalV
-            Case EXTERNAL_V.EXTERNAL_3V
+            Case EXTERNAL_V.V_300V_
                 sNumber = "300"
-            Case EXTERNAL_V.EXTERNAL_300V
+            Case EXTERNAL_V.V_3V_
                 sNumber = "3"
         End Select
 

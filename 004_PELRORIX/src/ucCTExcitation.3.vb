@@ -256,9 +256,9 @@ Partial Public Class ucCTExcitation
 
         ' GraphMode is left unchanged when neither tab is selected.
         If Me.tbcTestMode.SelectedTab Is tbpTableMode Then
-            Item.GraphMode = CommonEnums.CTEXC_CURVE_MODE.MODE_TABLE
+            Item.GraphMode = CommonEnums.CTEXC_CURVE_MODE.CURVE_TABLE_
         ElseIf Me.tbcTestMode.SelectedTab Is tbcGraphMode Then
-            Item.GraphMode = CommonEnums.CTEXC_CURVE_MODE.MODE_GRAPH
+            Item.GraphMode = CommonEnums.CTEXC_CURVE_MODE.CURVE_CHART_
         End If
 
         Dim sTest As New structures.struct_CT_RESKNEE

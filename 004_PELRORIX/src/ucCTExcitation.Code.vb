@@ -662,7 +662,7 @@ EXIT_LABEL:
         If CType(sender, TabControl).SelectedTab Is tbpTableMode Then
             m_DummyData.TestMode = RenriZa.CommonEnums.CTEXC_TEST_MODE.TEST_TABLE_
         Else
-            m_DummyData.TestMode = RenriZa.CommonEnums.CTEXC_TEST_MODE.TEST_GRAPH_
+            m_DummyData.TestMode = RenriZa.CommonEnums.CTEXC_TEST_MODE.TEST_CHART_
         End If
 
         Dim nIdx As Integer

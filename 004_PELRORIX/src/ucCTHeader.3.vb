@@ -156,7 +156,7 @@ SetUserControlLayoutXt:
             .Standard = Combos.GetOutputStandard(cmbStandard.SelectedIndex)
             .CTType = Combos.GetOutputCTType(cmbType.SelectedIndex)
 
-            If .CTType = structures.CT_TYPE.MEASURING Then
+            If .CTType = structures.CT_TYPE.MEASURING_ Then
                 .Class_ = Combos.GetOutputMeasuringClasses(cmbClass.SelectedIndex, .Standard)
             Else
                 .Class_ = Combos.GetOutputProtectionClasses(cmbClass.SelectedIndex, .Standard)
@@ -191,8 +191,8 @@ SetUserControlLayoutXt:
             .Tolerances.ChkDF = chkDF.Checked
             .Tolerances.TolDF = txtTolDF.PT_TxtValue
 
-            ' Any state other than optConventional being checked is saved as NOT_CONVENTIONAL.
-            .TrasfoType = IIf(optConventional.Checked, structures.enum_TRASFOTYPE.CONVENTIONAL, structures.enum_TRASFOTYPE.NOT_CONVENTIONAL)
+            ' Any state other than optConventional being checked is saved as IEC61850_9_.
+            .TrasfoType = IIf(optConventional.Checked, structures.enum_TRASFOTYPE.TRADITIONAL_, structures.enum_TRASFOTYPE.IEC61850_9_)
             .IEC9PrimaryCurrent = txtIEC9PrimaryCurrent.PT_TxtValue
 
             .NominalIEC61850_9.MACAddressSender = txtMACSender.Text
@@ -266,7 +266,7 @@ DisplayXmlDataXt:
 
             ' The class list and the factor label depend on CTType and Standard, so those two must
             ' already be set.
-            If .CTType = structures.CT_TYPE.MEASURING Then
+            If .CTType = structures.CT_TYPE.MEASURING_ Then
                 Combos.LoadComboMeasuringClasses(cmbClass, .Standard)
                 Combos.SetComboMeasuringClasses(cmbClass, .Standard, .Class_)
                 lblFactor.Text = MDMessages.Messages(545)
@@ -311,8 +311,8 @@ DisplayXmlDataXt:
             chkDF.Checked = .Tolerances.ChkDF
             Utilities.SetTextBoxValue(txtTolDF, .Tolerances.TolDF, GetTDToleranceUOM(m_MyData.SwInfo.SW_PFValue), True)
 
-            ' Any value other than NOT_CONVENTIONAL is shown as conventional.
-            If .TrasfoType = structures.enum_TRASFOTYPE.NOT_CONVENTIONAL Then
+            ' Any value other than IEC61850_9_ is shown as conventional.
+            If .TrasfoType = structures.enum_TRASFOTYPE.IEC61850_9_ Then
                 optNotConventional.Checked = True
             Else
                 optConventional.Checked = True

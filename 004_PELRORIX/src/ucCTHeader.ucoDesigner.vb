@@ -154,7 +154,7 @@ EXIT_Function:
         If sender Is cmbStandard Then
             m_CT_Header.Standard = Combos.GetOutputStandard(cmbStandard.SelectedIndex)
 
-            If m_CT_Header.CTType = STSPrint.structures.CT_TYPE.Measuring Then
+            If m_CT_Header.CTType = STSPrint.structures.CT_TYPE.MEASURING_ Then
                 Call Combos.LoadComboMeasuringClasses(cmbClass, m_CT_Header.Standard)
             Else
                 Call Combos.LoadComboProtectionClasses(cmbClass, m_CT_Header.Standard)
@@ -162,7 +162,7 @@ EXIT_Function:
 
         ElseIf sender Is cmbType Then
             m_CT_Header.CTType = Combos.GetOutputCTType(cmbType.SelectedIndex)
-            If m_CT_Header.CTType = STSPrint.structures.CT_TYPE.Measuring Then
+            If m_CT_Header.CTType = STSPrint.structures.CT_TYPE.MEASURING_ Then
                 Call Combos.LoadComboMeasuringClasses(cmbClass, m_CT_Header.Standard)
                 lblFactor.Text = MDMessages.Messages(545)
             Else

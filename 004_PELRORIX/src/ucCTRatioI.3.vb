@@ -248,7 +248,7 @@ ExitProc:
             m_DummyData.MeasCurrentClamp.Output = cmbMeasCurrentClampInput.SelectedIndex
             ' A clamp with current output has its secondary in amperes, otherwise in volts;
             ' UpdateUI applies the same rule.
-            If m_DummyData.MeasCurrentClamp.Output = CLAMP_OUTPUT.CLAMP_OUT_YES Then
+            If m_DummyData.MeasCurrentClamp.Output = CLAMP_OUTPUT.ACDC_10A_ Then
                 txtMeasCurrentClampSecondary.PT_TxtUnitsText = "A"
             Else
                 txtMeasCurrentClampSecondary.PT_TxtUnitsText = "V"
@@ -318,10 +318,10 @@ ExitProc:
             Exit Sub
         End If
 
-        If m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_YES Then
-            m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_NO
+        If m_DummyData.TestFeedback = BUX_FEEDBACK.V_10V_ Then
+            m_DummyData.TestFeedback = BUX_FEEDBACK.V_3V_
         Else
-            m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_YES
+            m_DummyData.TestFeedback = BUX_FEEDBACK.V_10V_
         End If
         ' Current control values are written back before UpdateUI refills every control from
         ' m_DummyData, so unsaved edits are kept.
@@ -430,7 +430,7 @@ ExitProc:
             lblBUXVoltageSelector.Visible = False
         End If
 
-        If m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_YES Then
+        If m_DummyData.TestFeedback = BUX_FEEDBACK.V_10V_ Then
             ' Image 0 shows feedback on, image 1 feedback off.
             lblBUXVoltageSelector.ImageIndex = 0
         Else
@@ -491,7 +491,7 @@ ExitProc:
         SetComboClampOutput(cmbMeasCurrentClampInput, Item.MeasCurrentClamp.Output)
         SetTextBoxValue(txtMeasCurrentClampPrimary, Item.MeasCurrentClamp.Primary, "A", True)
         SetTextBoxValue(txtMeasCurrentClampSecondary, Item.MeasCurrentClamp.Secondary, "A", True)
-        If m_DummyData.MeasCurrentClamp.Output = CLAMP_OUTPUT.CLAMP_OUT_YES Then
+        If m_DummyData.MeasCurrentClamp.Output = CLAMP_OUTPUT.ACDC_10A_ Then
             txtMeasCurrentClampSecondary.PT_TxtUnitsText = "A"
         Else
             txtMeasCurrentClampSecondary.PT_TxtUnitsText = "V"

@@ -179,7 +179,7 @@ Partial Public Class ucCTRatioI
             ' Burden measurement together with an enabled clamp is accepted only for the 10A clamp
             ' output. If an exception is raised here, it is reported and True is still returned.
             If m_DummyData.ResMeasureBurden = True And
-               m_DummyData.MeasCurrentClamp.Output <> CLAMP_OUTPUT._10A And
+               m_DummyData.MeasCurrentClamp.Output <> CLAMP_OUTPUT.ACDC_10A_ And
                m_DummyData.MeasCurrentClamp.Enabled = True Then
                 MessageBox.Show(g_fMain.Translations.GetString("messageBox(7)", "") & Environment.NewLine &
                                 g_fMain.Translations.GetString("messageBox(8)", ""),
@@ -521,13 +521,13 @@ Partial Public Class ucCTRatioI
             ' An unlisted clamp output adds nothing after "_ current clamp ".
             Select Case m_DummyData.MeasCurrentClamp.Output
 
-                Case CLAMP_OUTPUT._3V
+                Case CLAMP_OUTPUT.AC_3V_
 
                     sHelpFileName &= "3V "
-                Case CLAMP_OUTPUT._10A
+                Case CLAMP_OUTPUT.ACDC_10A_
 
                     sHelpFileName &= "10A "
-                Case CLAMP_OUTPUT._300V
+                Case CLAMP_OUTPUT.AC_300V_
 
                     sHelpFileName &= "300V "
             End Select
@@ -542,7 +542,7 @@ Partial Public Class ucCTRatioI
            m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_Phase1 Then
             sHelpFileName &= " BUX "
             ' Any feedback other than 3V maps to the 10V image.
-            If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK._3V Then
+            If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_3V_ Then
                 sHelpFileName &= "3V"
             Else
                 sHelpFileName &= "10V"

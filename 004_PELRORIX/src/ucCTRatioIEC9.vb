@@ -321,10 +321,10 @@ Endsub:
     Private Sub lblBUXVoltageSelector_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblBUXVoltageSelector.Click
         If Not m_IsLoaded Then Exit Sub
 
-        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.VOLTAGE Then
-            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.CURRENT
+        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_10V_ Then
+            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_3V_
         Else
-            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.VOLTAGE
+            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_10V_
         End If
 
         ' SaveValues does not touch TestFeedback, so the toggle survives reading the controls
@@ -444,8 +444,8 @@ MngError:
         Else
             lblBUXVoltageSelector.Visible = False
         End If
-        ' Image 0 marks VOLTAGE feedback and image 1 marks any other value.
-        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.VOLTAGE Then
+        ' Image 0 marks V_10V_ feedback and image 1 marks any other value.
+        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_10V_ Then
             lblBUXVoltageSelector.ImageIndex = 0
         Else
             lblBUXVoltageSelector.ImageIndex = 1

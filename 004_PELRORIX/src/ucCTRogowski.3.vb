@@ -429,9 +429,9 @@ EXIT_LABEL:
             .ResPolarity = GetPolarityValue(txtResPolarity.Text)
             ' The first tab means automatic test points. Any other tab means a manual test.
             If tabMeasures.SelectedIndex = 0 Then
-                .MeasType = CTROGOWSKI_MEASTYPE.AUTO_TEST_POINT
+                .MeasType = CTROGOWSKI_MEASTYPE.SINGLE_
             Else
-                .MeasType = CTROGOWSKI_MEASTYPE.MANUAL_TEST
+                .MeasType = CTROGOWSKI_MEASTYPE.STABILITY_
             End If
             ' Range, current and frequency are copied to every Rogowski test that is not deleted,
             ' and to the defaults, so all of them and any new test share one source setting.

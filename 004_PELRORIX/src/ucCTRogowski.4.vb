@@ -166,11 +166,11 @@ Partial Public Class ucCTRogowski
 
         m_DummyData.OrdinalKey = OrdKey
 
-        ' A HighLight response marks a reading to store. For OUTPUT_MEASURE it is stored only when
+        ' A HighLight response marks a reading to store. For SINGLE_ it is stored only when
         ' the evaluation is EXECUTED_; otherwise only m_IsLoaded is set again and the controls are
         ' not refilled.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.OUTPUT_MEASURE Then
+            If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.SINGLE_ Then
                 If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                     FillControlValues()
 
@@ -214,11 +214,11 @@ Partial Public Class ucCTRogowski
                 txtMeasVSecondary.Enabled = False
             End If
 
-            If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.OUTPUT_MEASURE Then
+            If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.SINGLE_ Then
                 cmbTestRange.Enabled = enable
                 txtTestFrequency.Enabled = enable
                 txtTestI.Enabled = enable
-            ElseIf m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.AC_CURRENT_MEASURE Then
+            ElseIf m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.STABILITY_ Then
                 If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                     cmbTestRange.Enabled = False
                     txtTestFrequency.Enabled = False
@@ -256,7 +256,7 @@ Partial Public Class ucCTRogowski
         End If
 
         'Handle legacy data with forced automatic test
-        If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.AC_CURRENT_MEASURE And Not m_DummyData.AutomaticTest Then
+        If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.STABILITY_ And Not m_DummyData.AutomaticTest Then
             m_DummyData.AutomaticTest = True
             FillControlValues()
         End If

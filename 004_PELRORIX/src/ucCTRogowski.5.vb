@@ -11,10 +11,10 @@ Partial Public Class ucCTRogowski
 
         ' Tab 0 is manual measurement.
         If tabMeasures.SelectedIndex = 0 Then
-            m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.STANDARD
+            m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.SINGLE_
         Else
             m_DummyData.AutomaticTest = True
-            m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.POLARITY
+            m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.STABILITY_
         End If
 
         FillControlValues()

@@ -829,7 +829,7 @@ On Error GoTo ERR_btnHelp_Click
                 strFileName = "Earth Resistance 500V.jpg"
             Case RANGE_OUTPUTS.OUT_GG_SR_300V_10KVA
                 ' For the 300V range the wiring image also depends on the selected input.
-                If m_DummyData.Input300V = GGEARTH_300VINPUT.DIRECT Then
+                If m_DummyData.Input300V = GGEARTH_300VINPUT.DIRECT_ Then
                     strFileName = "Earth Resistance STLG direct.jpg"
                 Else
                     strFileName = "Earth Resistance STLG via STLG.jpg"

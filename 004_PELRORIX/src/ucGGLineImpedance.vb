@@ -358,26 +358,26 @@ removeSub:
         'Section measure values
         For iMeasure = m_DummyData.Measures.GetLowerBound(0) To m_DummyData.Measures.GetUpperBound(0)
             Select Case m_DummyData.Measures(iMeasure).meastype
-                Case LINEIMPEDANCE_MEASTYPE.LINEIMPEDANCE_M_TM
+                Case LINEIMPEDANCE_MEASTYPE.PHASE_AB_
                     ' Measures go to fixed rows: row 8 is the first data row (settings fill rows
                     ' 0-4, row 5 is blank, row 6 holds the section title, row 7 the column
                     ' headers). Each type gets two rows, numbered 1 and 2, so TM uses rows 8-9,
                     ' TMP 10-11, MH1H2 12-13 and MH1H2P 14-15.
                     rowIndex = 8 + m_DummyData.Measures(iMeasure).number - 1
-                Case LINEIMPEDANCE_MEASTYPE.LINEIMPEDANCE_M_TMP
+                Case LINEIMPEDANCE_MEASTYPE.PHASE_BC_
                     rowIndex = 10 + m_DummyData.Measures(iMeasure).number - 1
-                Case LINEIMPEDANCE_MEASTYPE.LINEIMPEDANCE_M_MH1H2
+                Case LINEIMPEDANCE_MEASTYPE.PHASE_CA_
                     rowIndex = 12 + m_DummyData.Measures(iMeasure).number - 1
-                Case LINEIMPEDANCE_MEASTYPE.LINEIMPEDANCE_M_MH1H2P
+                Case LINEIMPEDANCE_MEASTYPE.PHASE_ABC_ON
                     rowIndex = 14 + m_DummyData.Measures(iMeasure).number - 1
-                Case LINEIMPEDANCE_MEASTYPE.LINEIMPEDANCE_M_MIH1H2
+                Case LINEIMPEDANCE_MEASTYPE.PHASE_ABC_OFF_
                     If m_DummyData.ParallelOn = False Then
                         Continue For
                     End If
                     ' Parallel measures use rows 16-19 and are skipped when ParallelOn is off,
                     ' which leaves those rows empty.
                     rowIndex = 16 + m_DummyData.Measures(iMeasure).number - 1
-                Case LINEIMPEDANCE_MEASTYPE.LINEIMPEDANCE_M_MIH1H2P
+                Case LINEIMPEDANCE_MEASTYPE.PHASE_ABC_GND_
                     If m_DummyData.ParallelOn = False Then
                         Continue For
                     End If

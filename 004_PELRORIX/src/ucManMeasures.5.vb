@@ -246,10 +246,10 @@ Partial Public Class ucManMeasures
 
         ' SaveValues runs before UpdateUI so edits still in the controls are kept when UpdateUI
         ' reloads every combo from m_DummyData.
-        If (m_DummyData.TestSettings.TestFeedback = BUX_FEEDBACK.V1) Then
-            m_DummyData.TestSettings.TestFeedback = BUX_FEEDBACK.VBUX
+        If (m_DummyData.TestSettings.TestFeedback = BUX_FEEDBACK.V_10V_) Then
+            m_DummyData.TestSettings.TestFeedback = BUX_FEEDBACK.V_3V_
         Else
-            m_DummyData.TestSettings.TestFeedback = BUX_FEEDBACK.V1
+            m_DummyData.TestSettings.TestFeedback = BUX_FEEDBACK.V_10V_
         End If
         SaveValues(m_DummyData)
         UpdateUI(m_DummyData)
@@ -346,7 +346,7 @@ Partial Public Class ucManMeasures
             lblBUXVoltageSelector.Visible = False
         End If
 
-        If (m_DummyData.TestSettings.TestFeedback = BUX_FEEDBACK.V1) Then
+        If (m_DummyData.TestSettings.TestFeedback = BUX_FEEDBACK.V_10V_) Then
             lblBUXVoltageSelector.ImageIndex = 0
         Else
             lblBUXVoltageSelector.ImageIndex = 1

@@ -484,7 +484,7 @@ ExitFunc:
             cmbSTCSStopTap.Visible = True
         End If
 
-        If Item.TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.SINGLEPHASE_ Then
+        If Item.TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.NONE_ Then
             cmbSTCSPhase.Visible = False
         Else
             cmbSTCSPhase.Visible = True

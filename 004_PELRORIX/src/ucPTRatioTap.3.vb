@@ -304,7 +304,7 @@ ExitProc:
                     cmbSTCSStopTap.Visible = True
                 End If
                 '-----------
-                If .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.ONE Then
+                If .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.NONE_ Then
                     cmbSTCSPhase.Visible = False
                 Else
                     cmbSTCSPhase.Visible = True

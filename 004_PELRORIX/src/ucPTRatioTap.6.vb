@@ -349,15 +349,15 @@ Partial Public Class ucPTRatioTap
 				Dim sheetTitle As String = MD_STSPRO.GetPTRatioTypeDesc(.RatioType).ToUpper
 				Dim sheetTitle2 As String = String.Empty
 				Select Case .RatioType
-					Case PT_RATIOTYPE.PT_RATIOTYPE_VECTOR
+					Case PT_RATIOTYPE.HV_LV_
 						sheetTitle2 = String.Format("{0}-{1}-{2}", MD_STSPRO.GetGroupPrimaryDesc(.ptConfiguration.VectorGroup.Primary), MD_STSPRO.GetGroupPrimaryDesc(.ptConfiguration.VectorGroup.Secondary), .ptConfiguration.VectorGroup.NumberSecondary.ToString.Replace("_", String.Empty))
-					Case PT_RATIOTYPE.PT_RATIOTYPE_THIRD_WINDING
+					Case PT_RATIOTYPE.HV_T_
 						sheetTitle2 = String.Format("{0}-{1}-{2}", MD_STSPRO.GetGroupTertiaryDesc(.ptConfiguration.VectorGroup.Primary, .ptConfiguration.VectorGroup.Tertiary), MD_STSPRO.GetGroupPrimaryDesc(.ptConfiguration.VectorGroup.Secondary), .ptConfiguration.VectorGroup.NumberSecondary.ToString.Replace("_", String.Empty))
 				End Select
 				sheetTitle2 = sheetTitle2.ToUpper
 
 				Dim Sheet As ISheet = Nothing
-				If .RatioType = PT_RATIOTYPE.PT_RATIOTYPE_VECTOR Then
+				If .RatioType = PT_RATIOTYPE.HV_LV_ Then
 					Sheet = wb.GetSheetAt(0)
 					currentRow = currentRowSheet1
 					If Not isFirstSheetCreated Then
@@ -454,7 +454,7 @@ Partial Public Class ucPTRatioTap
 				currentRow += 1
 skipped:
 
-				If .RatioType = PT_RATIOTYPE.PT_RATIOTYPE_VECTOR Then
+				If .RatioType = PT_RATIOTYPE.HV_LV_ Then
 					currentRowSheet1 = currentRow
 				Else
 					currentRowSheet2 = currentRow

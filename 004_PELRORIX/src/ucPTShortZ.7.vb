@@ -17,9 +17,9 @@ Partial Public Class ucPTShortZ
 
         'MeasuerInput
         If chkMeasureInput.Checked Then
-            Item.MeasureInput = CommonEnums.EXTERNAL_V.V_EXTERNAL
+            Item.MeasureInput = CommonEnums.EXTERNAL_V.V_3V_
         Else
-            Item.MeasureInput = CommonEnums.EXTERNAL_V.V_INTERNAL
+            Item.MeasureInput = CommonEnums.EXTERNAL_V.V_300V_
         End If
 
         'Output

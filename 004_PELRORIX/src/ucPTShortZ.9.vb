@@ -30,7 +30,7 @@ Partial Public Class ucPTShortZ
             End If
 
             ' Independent of the tap check above.
-            If Item.TapChanger.AutoPhase = PT_TAPPHASE.FIXED_TAP Then
+            If Item.TapChanger.AutoPhase = PT_TAPPHASE.NONE_ Then
                 cmbSTCSPhase.Visible = False
             Else
                 cmbSTCSPhase.Visible = True

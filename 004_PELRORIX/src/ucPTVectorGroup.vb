@@ -115,7 +115,7 @@ Exit_:
         ' A non-empty OrdinalKey means the tap is already in the test plan, so its W1 record is
         ' loaded. Otherwise the defaults are used.
         If PlanTest.OrdinalKey.Length > 0 Then
-            m_DummyData = DirectCast(DirectCast(m_MyData.GetTestMulti1(PlanTest, STSPrint.structures.PTVECTORGROUP_WINDING.W1, bResult), STSPrint.structures.struct_PT_VECTORGROUP).Clone, STSPrint.structures.struct_PT_VECTORGROUP)
+            m_DummyData = DirectCast(DirectCast(m_MyData.GetTestMulti1(PlanTest, STSPrint.structures.PTVECTORGROUP_WINDING.HV_LV_, bResult), STSPrint.structures.struct_PT_VECTORGROUP).Clone, STSPrint.structures.struct_PT_VECTORGROUP)
         Else
             m_DummyData = DirectCast(defaults.def_PTVECTORGROUP.Clone, STSPrint.structures.struct_PT_VECTORGROUP)
         End If
@@ -151,9 +151,9 @@ Exit_:
         Dim bResult As Boolean
         ' Index 0 selects winding W1. Any other index selects W2.
         If cmbRatioType.SelectedIndex = 0 Then
-            m_DummyData = DirectCast(DirectCast(m_MyData.GetTestMulti1(PlanTest, STSPrint.structures.PTVECTORGROUP_WINDING.W1, bResult), STSPrint.structures.struct_PT_VECTORGROUP).Clone, STSPrint.structures.struct_PT_VECTORGROUP)
+            m_DummyData = DirectCast(DirectCast(m_MyData.GetTestMulti1(PlanTest, STSPrint.structures.PTVECTORGROUP_WINDING.HV_LV_, bResult), STSPrint.structures.struct_PT_VECTORGROUP).Clone, STSPrint.structures.struct_PT_VECTORGROUP)
         Else
-            m_DummyData = DirectCast(DirectCast(m_MyData.GetTestMulti1(PlanTest, STSPrint.structures.PTVECTORGROUP_WINDING.W2, bResult), STSPrint.structures.struct_PT_VECTORGROUP).Clone, STSPrint.structures.struct_PT_VECTORGROUP)
+            m_DummyData = DirectCast(DirectCast(m_MyData.GetTestMulti1(PlanTest, STSPrint.structures.PTVECTORGROUP_WINDING.HV_T_, bResult), STSPrint.structures.struct_PT_VECTORGROUP).Clone, STSPrint.structures.struct_PT_VECTORGROUP)
         End If
         UpdateUI(m_DummyData)
     End Sub
@@ -210,10 +210,10 @@ Exit_:
         SetLblExecuted(Me.lblExecuted1, Item.Evaluation.execution)
         SetLblExecuted(Me.lblExecuted2, Item.Evaluation2.execution)
 
-        Me.radioTest1.Checked = CBool(IIf(Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.TEST_1, True, False))
-        Me.radioTest2.Checked = CBool(IIf(Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.TEST_2, True, False))
+        Me.radioTest1.Checked = CBool(IIf(Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.FIRST_, True, False))
+        Me.radioTest2.Checked = CBool(IIf(Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.SECOND_, True, False))
 
-        If Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.TEST_2 Then
+        If Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.SECOND_ Then
             PictureBox7.Visible = True
         Else
             PictureBox7.Visible = False
@@ -258,18 +258,18 @@ Exit_:
         Item.Evaluation2.execution = CType(CInt(GetLblExecuted(Me.lblExecuted2)), STSPrint.structures.EXECUTION_)
 
         If radioTest1.Checked Then
-            Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.TEST_1
+            Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.FIRST_
         Else
-            Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.TEST_2
+            Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.SECOND_
         End If
 
         ' The stored TestType follows PictureBox7's visibility, which UpdateUI shows only for
-        ' TEST_2. This overwrites the value just taken from the radio buttons, so the saved type
+        ' SECOND_. This overwrites the value just taken from the radio buttons, so the saved type
         ' is whatever was last passed to UpdateUI.
         If Me.PictureBox7.Visible Then
-            Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.TEST_2
+            Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.SECOND_
         Else
-            Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.TEST_1
+            Item.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.FIRST_
         End If
 
         Item.MeasGenVRS1 = Me.txtVRS1.PT_TxtValue
@@ -642,9 +642,9 @@ Exit_:
     Private Sub radioTest1_Click(sender As Object, e As System.EventArgs) Handles radioTest1.CheckedChanged, radioTest2.CheckedChanged
         Try
             If (radioTest1.Checked) Then
-                m_DummyData.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.TEST_1
+                m_DummyData.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.FIRST_
             Else
-                m_DummyData.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.TEST_2
+                m_DummyData.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.SECOND_
             End If
             UpdateUI(m_DummyData)
         Catch ex As Exception
@@ -672,7 +672,7 @@ Exit_:
         ' The help image name depends on the test type, for example "PT - Vector Group - Test
         ' 2.jpg".
         Dim Filename As String = "PT - Vector Group - "
-        If m_DummyData.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.TEST_1 Then
+        If m_DummyData.TestType = STSPrint.structures.PTVECTORGROUP_TYPE.FIRST_ Then
             Filename = Filename + "Test 1"
         Else
             Filename = Filename + "Test 2"

@@ -112,7 +112,7 @@ GestError:
         End If
 
         'SET THE PHASE VISIBILITY.   
-        If Item.TapChanger.AutoPhase = STSPrint.CommonEnums.PT_TAPPHASE.Tap_MOD Then
+        If Item.TapChanger.AutoPhase = STSPrint.CommonEnums.PT_TAPPHASE.NONE_ Then
             cmbSTCSPhase.Visible = False
         Else
             cmbSTCSPhase.Visible = True

@@ -350,11 +350,11 @@ exit_proc:
         Combos.SetComboIndexStepAndTouchStandard(cmbStandard, Item.Standard)
         ' A mode outside these three leaves the radio buttons as they were.
         Select Case Item.GenerationMode
-            Case enum_STEPANDTOUCH_GENMODE.Genmode_Manual
+            Case enum_STEPANDTOUCH_GENMODE.MANUAL_
                 rdbGenManual.Checked = True
-            Case enum_STEPANDTOUCH_GENMODE.Genmode_SinusoidManual
+            Case enum_STEPANDTOUCH_GENMODE.MANUAL_SINUSOID_
                 rdbGenManSinusoid.Checked = True
-            Case enum_STEPANDTOUCH_GENMODE.Genmode_Auto
+            Case enum_STEPANDTOUCH_GENMODE.AUTO_IN300V_
                 rdbGenAuto.Checked = True
         End Select
         Combos.LoadComboStepAndTouchTestRange(cmbTestRange)
@@ -439,7 +439,7 @@ exit_proc:
         myFile = "Step and Touch - STLG"
         ' The file is picked from the loaded data, not the radio buttons. Manual mode opens "Step
         ' and Touch - STLG mains sync.jpg" and every other mode opens "Step and Touch - STLG.jpg".
-        If m_DummyData.GenerationMode = enum_STEPANDTOUCH_GENMODE.Genmode_Manual Then
+        If m_DummyData.GenerationMode = enum_STEPANDTOUCH_GENMODE.MANUAL_ Then
             myFile = myFile & " mains sync"
         End If
         myFile = myFile & ".jpg"

@@ -455,8 +455,8 @@ finalize:
         ' and then emptied.
         If Not bIsVoltageReturn Then
             'Redrawing the graphs
-            RedrawGraphTanDelta(chartCapacitance, TDTest.Clone, enum_TDGRAPH_YAXIS.Capacitance, m_MyData.SwInfo)
-            RedrawGraphTanDelta(chartTANDelta, TDTest.Clone, enum_TDGRAPH_YAXIS.DissipationFactor, m_MyData.SwInfo)
+            RedrawGraphTanDelta(chartCapacitance, TDTest.Clone, enum_TDGRAPH_YAXIS.CAPACITANCE_, m_MyData.SwInfo)
+            RedrawGraphTanDelta(chartTANDelta, TDTest.Clone, enum_TDGRAPH_YAXIS.TANDELTA_, m_MyData.SwInfo)
         Else
             'Clearing the graphs
             ClearGraph(chartCapacitance)

@@ -63,7 +63,7 @@ ExitSub:
         Dim dwChartHeight As Integer
         Dim dwChartWidth As Integer
 
-        If TDGraphDef = enum_TDGRAPH_YAXIS.TDGRAPH_CAPACITANCE_ Then
+        If TDGraphDef = enum_TDGRAPH_YAXIS.CAPACITANCE_ Then
             dwChartWidth = chartCapacitance.Width
             dwChartHeight = chartCapacitance.Height
         Else
@@ -409,7 +409,7 @@ ExitSub:
                 Case Else
                     temp = m_DummyData.AmbientCondition.OilT
             End Select
-            If m_MyData.SwInfo.SW_TemperatureIn = SWINFO_TEMPERATURE.FAHRENHEIT_OR_CELSIUS_ Then
+            If m_MyData.SwInfo.SW_TemperatureIn = SWINFO_TEMPERATURE.FAHRENHEIT Then
                 'I need to work in Celsius, to compare with my compensations table
                 temp = GetTempInC(temp)
             End If

@@ -176,9 +176,9 @@ ErrorHandler:
                 ' The chart is picked by its Name text, so renaming either chart stops its export
                 ' with no error.
                 If CType(cms, CustomChart.CustomChart).Name = "chartCapacitance" Then
-                    ExportBMP(STSPrint.structures.enum_TDGRAPH_YAXIS.CAPACITANCE)
+                    ExportBMP(STSPrint.structures.enum_TDGRAPH_YAXIS.CAPACITANCE_)
                 ElseIf CType(cms, CustomChart.CustomChart).Name = "chartTANDelta" Then
-                    ExportBMP(STSPrint.structures.enum_TDGRAPH_YAXIS.TANDELTA)
+                    ExportBMP(STSPrint.structures.enum_TDGRAPH_YAXIS.TANDELTA_)
                 End If
             End If
         End If

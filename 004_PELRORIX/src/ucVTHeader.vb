@@ -174,7 +174,7 @@ EndProc:
 
         ' Setting an option fires its CheckedChanged handler, which switches the visible groups
         ' and raises EventUserChangedTransformType.
-        If m_VT_Header.TrasfoType = structures.enum_TRASFOTYPE.NOTCONVENTIONAL Then
+        If m_VT_Header.TrasfoType = structures.enum_TRASFOTYPE.IEC61850_9_ Then
             optNotConventional.Checked = True
         Else
             optConventional.Checked = True
@@ -246,7 +246,7 @@ EndProc:
         m_VT_Header.Tolerances.TolCapacitance = txtTolCapacitance.PT_TxtValue
         m_VT_Header.Tolerances.ChkDF = chkDF.Checked
         m_VT_Header.Tolerances.TolDF = txtTolDF.PT_TxtValue
-        m_VT_Header.TrasfoType = IIf(optConventional.Checked, structures.enum_TRASFOTYPE.CONVENTIONAL, structures.enum_TRASFOTYPE.NOTCONVENTIONAL)
+        m_VT_Header.TrasfoType = IIf(optConventional.Checked, structures.enum_TRASFOTYPE.TRADITIONAL_, structures.enum_TRASFOTYPE.IEC61850_9_)
         m_VT_Header.NominalIEC61850_9.MACAddressSender = txtMACSender.Text
         m_VT_Header.NominalIEC61850_9.MACAddressDestination = txtMACDestination.Text
         ' Number and Stream both come from the stream number box. Empty or non-numeric text gives

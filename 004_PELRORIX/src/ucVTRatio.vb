@@ -352,9 +352,9 @@ Gest_Err:
             m_DummyData.NomVRatio = m_DummyData.NomVPrimary / m_DummyData.NomVSecondary
         End If
         If PT_Electronic Then
-            m_DummyData.RatioType = CommonEnums.RATIO_TYPE.ELECTRONIC
+            m_DummyData.RatioType = CommonEnums.RATIO_TYPE.RATIOELECTRONIC_
         Else
-            m_DummyData.RatioType = CommonEnums.RATIO_TYPE.EXTERNAL_TRANSFORMERS
+            m_DummyData.RatioType = CommonEnums.RATIO_TYPE.RATIOV_
         End If
         m_DummyData.AutomaticTest = True
         Call FillControlValues()
