@@ -45,9 +45,9 @@ Partial Public Class FrmMain
                   Exit Sub
                End If
 
-               ' A file with no external range output (NONE_) is accepted whatever is configured.
+               ' A file with no external range output (OFF_) is accepted whatever is configured.
                ' Otherwise its HW_ExtBUXType must match the configured one.
-               If (myDatabase.HwInfo.HW_ExtBUXType <> STSPrint.CommonEnums.RANGE_OUTPUTS.NONE_) And (myDatabase.HwInfo.HW_ExtBUXType <> IniMngr.g_EnvironmentPref.HW_ExtBUXType) Then
+               If (myDatabase.HwInfo.HW_ExtBUXType <> STSPrint.CommonEnums.RANGE_OUTPUTS.OFF_) And (myDatabase.HwInfo.HW_ExtBUXType <> IniMngr.g_EnvironmentPref.HW_ExtBUXType) Then
                   messageErrorCheckToolset = String.Format(MDMessages.Messages(527), Environment.NewLine, _
                                  MD_STSPRO.GetRangeOutputDesc(IniMngr.g_EnvironmentPref.HW_ExtBUXType, structures.MODULE_ID.PT_MANUAL_MEASURE, 1), _
                                  MD_STSPRO.GetRangeOutputDesc(myDatabase.HwInfo.HW_ExtBUXType, structures.MODULE_ID.PT_MANUAL_MEASURE, 1))

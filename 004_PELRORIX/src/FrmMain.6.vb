@@ -1538,7 +1538,7 @@ Partial Public Class FrmMain
                             .OrdinalKey = iPrevIndex + i
 
                             ' Result data part
-                            .TestSettings.Output = CommonEnums.RANGE_OUTPUTS.PMU_3_UR
+                            .TestSettings.Output = CommonEnums.RANGE_OUTPUTS.AC_3A_
                             .TestSettings.OutputValue = 200
                             .TestSettings.SyncV1AC = False
                             .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.MANMEASURE_IDROP
@@ -1619,12 +1619,12 @@ Partial Public Class FrmMain
                             'options part
                             If (i Mod 2) <> 0 Then
                                 .Evaluation.evaluated = structures.EVALUATED_.OK_
-                                .TestRange = CommonEnums.RANGE_OUTPUTS.RESISTANCE_500_mOHMS
-                                .InputRange = CommonEnums.RANGE_INPUTS.RESISTANCE_500_mOHMS
+                                .TestRange = CommonEnums.RANGE_OUTPUTS.DC_2WIRE
+                                .InputRange = CommonEnums.RANGE_INPUTS.DC_10V_
                             Else
                                 .Evaluation.evaluated = structures.EVALUATED_.KO_
-                                .TestRange = CommonEnums.RANGE_OUTPUTS.PMU_3_IR
-                                .InputRange = CommonEnums.RANGE_INPUTS.PMU_3_IR
+                                .TestRange = CommonEnums.RANGE_OUTPUTS.DC_400A_
+                                .InputRange = CommonEnums.RANGE_INPUTS.AC_V2_3V_
                             End If
 
                             'Result data part
@@ -1676,7 +1676,7 @@ Partial Public Class FrmMain
                     .OrdinalKey = 1
 
                     'define the settings
-                    .TestSettings.Output = CommonEnums.RANGE_OUTPUTS.PMU_3_UR
+                    .TestSettings.Output = CommonEnums.RANGE_OUTPUTS.AC_3A_
                     .TestSettings.OutputValue = 200
                     .TestSettings.SyncV1AC = False
                     .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.MANMEASURE_IDROP

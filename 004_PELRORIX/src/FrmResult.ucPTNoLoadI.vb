@@ -375,16 +375,16 @@ Err_:
 
         'Set max test voltage output depend of output range selected
         Select Case m_DummyData.OutputRange
-            Case CommonEnums.RANGE_OUTPUTS.AC_700V_
+            Case CommonEnums.RANGE_OUTPUTS.AC_500V_
                 maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_500V_, m_DummyData.TestFrequency, False)
 
-            Case CommonEnums.RANGE_OUTPUTS.AC_1500V_
+            Case CommonEnums.RANGE_OUTPUTS.AC_1kV_
                 maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_1kV_, m_DummyData.TestFrequency, False)
 
-            Case CommonEnums.RANGE_OUTPUTS.AC_2500V_
+            Case CommonEnums.RANGE_OUTPUTS.AC_2kV_
                 maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_2kV_, m_DummyData.TestFrequency, False)
 
-            Case CommonEnums.RANGE_OUTPUTS.TD_20KV_
+            Case CommonEnums.RANGE_OUTPUTS.TD_12KV_
                 maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.TD_12KV_, m_DummyData.TestFrequency, False)
         End Select
 
@@ -403,16 +403,16 @@ Err_:
 
         'Set max test voltage output depend of output range selected
         Select Case m_DummyData.OutputRange
-            Case CommonEnums.RANGE_OUTPUTS.AC_700V_
+            Case CommonEnums.RANGE_OUTPUTS.AC_500V_
                 maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_500V_, m_DummyData.TestFrequency, False)
 
-            Case CommonEnums.RANGE_OUTPUTS.AC_1500V_
+            Case CommonEnums.RANGE_OUTPUTS.AC_1kV_
                 maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_1kV_, m_DummyData.TestFrequency, False)
 
-            Case CommonEnums.RANGE_OUTPUTS.AC_2500V_
+            Case CommonEnums.RANGE_OUTPUTS.AC_2kV_
                 maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_2kV_, m_DummyData.TestFrequency, False)
 
-            Case CommonEnums.RANGE_OUTPUTS.TD_20KV_
+            Case CommonEnums.RANGE_OUTPUTS.TD_12KV_
                 maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.TD_12KV_, m_DummyData.TestFrequency, False)
         End Select
 

@@ -371,8 +371,8 @@ LeaveSubTag:
 
         m_DummyData.Range = Combos.GetOutputHIGHIAC(CType(sender, ComboBox).SelectedIndex, m_ModuleID, m_MyData)
 
-        ' The LOW_2 range hides the amplitude box.
-        If m_DummyData.Range = STSPrint.CommonEnums.RANGE_OUTPUTS.LOW_2 Then
+        ' The AC_3A_ range hides the amplitude box.
+        If m_DummyData.Range = STSPrint.CommonEnums.RANGE_OUTPUTS.AC_3A_ Then
             txtTestCurrent.Visible = False
         Else
             txtTestCurrent.Visible = True

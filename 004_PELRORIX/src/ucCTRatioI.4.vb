@@ -463,12 +463,12 @@ Partial Public Class ucCTRatioI
 
             ' Only the six 100A/50A ranges may start on an EKAM_. The same list selects the BUX
             ' help image, so keep both in step.
-            If m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_10 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase2 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase1 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_Phase2 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_Phase1 Then
+            If m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_2000A_ And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_3000A_ And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_5000A_ And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_5000A_2 And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_5000A_4 And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_7000A_ Then
                 MessageBox.Show(Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
@@ -507,7 +507,7 @@ Partial Public Class ucCTRatioI
         Dim frmPS As FrmHelpImage
 
         ' The file name is built piece by piece and must match the image exactly, spaces included.
-        ' For example, burden with a 10A clamp on range _100A_50A with 3V feedback gives "CT -
+        ' For example, burden with a 10A clamp on range EXT_2000A_ with 3V feedback gives "CT -
         ' Ratio and Burden _ current clamp 10A (Current Mode) BUX 3V.jpg".
         If m_DummyData.ResMeasureBurden Then
             sHelpFileName = "CT - Ratio and Burden "
@@ -534,12 +534,12 @@ Partial Public Class ucCTRatioI
         End If
         sHelpFileName &= "(Current Mode)"
 
-        If m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_10 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase2 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase1 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_Phase2 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_Phase1 Then
+        If m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_2000A_ Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_3000A_ Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_5000A_ Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_5000A_2 Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_5000A_4 Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_7000A_ Then
             sHelpFileName &= " BUX "
             ' Any feedback other than 3V maps to the 10V image.
             If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_3V_ Then

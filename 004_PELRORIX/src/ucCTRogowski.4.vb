@@ -326,12 +326,12 @@ err_:
         On Error GoTo err_
 
         ' The BUX voltage selector label is shown only for these six output ranges.
-        If (m_DummyData.TestRange = RANGE_OUTPUTS.T7P5V) Or _
-           (m_DummyData.TestRange = RANGE_OUTPUTS.T3P75V) Or _
-           (m_DummyData.TestRange = RANGE_OUTPUTS.T10P6V) Or _
-           (m_DummyData.TestRange = RANGE_OUTPUTS.T0P5A) Or _
-           (m_DummyData.TestRange = RANGE_OUTPUTS.T1A) Or _
-           (m_DummyData.TestRange = RANGE_OUTPUTS.T1P414A) Then
+        If (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_2000A_) Or _
+           (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_3000A_) Or _
+           (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_5000A_) Or _
+           (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_5000A_2) Or _
+           (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_5000A_4) Or _
+           (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_7000A_) Then
 
             lblBUXVoltageSelector.Visible = True
         Else

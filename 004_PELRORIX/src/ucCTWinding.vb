@@ -212,33 +212,33 @@ ExitProcedure:
     End Sub
 
     ''' <summary>
-    ''' Limits are derived from TestI and the output and input ranges. Example: OUT20A at 2 A gives
-    ''' min 0.2/1000/2 = 0.0001 Ω and max 5/2 = 2.5 Ω. OUT4A at 2 A with input TWO gives min 0.0025
+    ''' Limits are derived from TestI and the output and input ranges. Example: DC_400A_ at 2 A gives
+    ''' min 0.2/1000/2 = 0.0001 Ω and max 5/2 = 2.5 Ω. DC_6A_ at 2 A with input AC_V1_300V_ gives min 0.0025
     ''' Ω and max 17.5 Ω. An unlisted range or input range leaves the previous values in place.
     ''' </summary>
     Private Sub CalcMinMaxRes()
         If m_DummyData.TestI <> 0 Then
             Select Case m_DummyData.TestRange
-                Case STSPrint.CommonEnums.RANGE_OUTPUTS.OUT20A
+                Case STSPrint.CommonEnums.RANGE_OUTPUTS.DC_400A_
                     m_DummyData.TestMinRes = 0.2 / 1000 / m_DummyData.TestI
                     m_DummyData.TestMaxRes = 5 / m_DummyData.TestI
 
-                Case STSPrint.CommonEnums.RANGE_OUTPUTS.OUT4A
+                Case STSPrint.CommonEnums.RANGE_OUTPUTS.DC_6A_
                     m_DummyData.TestMinRes = 0.005 / m_DummyData.TestI
                     Select Case m_DummyData.InputRange
-                        Case STSPrint.CommonEnums.RANGE_INPUTS.TWO
+                        Case STSPrint.CommonEnums.RANGE_INPUTS.AC_V1_300V_
                             m_DummyData.TestMaxRes = 35 / m_DummyData.TestI
-                        Case STSPrint.CommonEnums.RANGE_INPUTS.SIX
+                        Case STSPrint.CommonEnums.RANGE_INPUTS.DC_10V_
                             m_DummyData.TestMaxRes = 7 / m_DummyData.TestI
                     End Select
 
 
-                Case STSPrint.CommonEnums.RANGE_OUTPUTS.OUT80A
+                Case STSPrint.CommonEnums.RANGE_OUTPUTS.DC_100A_
                     m_DummyData.TestMinRes = 0.005 / m_DummyData.TestI
                     Select Case m_DummyData.InputRange
-                        Case STSPrint.CommonEnums.RANGE_INPUTS.TWO
+                        Case STSPrint.CommonEnums.RANGE_INPUTS.AC_V1_300V_
                             m_DummyData.TestMaxRes = 25 / m_DummyData.TestI
-                        Case STSPrint.CommonEnums.RANGE_INPUTS.SIX
+                        Case STSPrint.CommonEnums.RANGE_INPUTS.DC_10V_
                             m_DummyData.TestMaxRes = 7 / m_DummyData.TestI
                     End Select
             End Select
@@ -440,7 +440,7 @@ ExitProcedure:
 
             cmbTaps.SelectedIndex = m_LastSelectedTap - 1
         End If
-        If Item.InputRange = STSPrint.CommonEnums.RANGE_INPUTS.SIX Then
+        If Item.InputRange = STSPrint.CommonEnums.RANGE_INPUTS.DC_10V_ Then
             rbVoltage10.Checked = True
         Else
             rbVoltage300.Checked = True
@@ -547,9 +547,9 @@ ExitProcedure:
         ' The 300V button maps to input range TWO and 10V to SIX, the reverse of the mapping in
         ' UpdateUI and btnHelp_Click.
         If rbVoltage300.Checked Then
-            Item.InputRange = STSPrint.CommonEnums.RANGE_INPUTS.TWO
+            Item.InputRange = STSPrint.CommonEnums.RANGE_INPUTS.AC_V1_300V_
         Else
-            Item.InputRange = STSPrint.CommonEnums.RANGE_INPUTS.SIX
+            Item.InputRange = STSPrint.CommonEnums.RANGE_INPUTS.DC_10V_
         End If
 
         ' TestRange and TestI are copied to every winding test not yet executed, and to the
@@ -674,7 +674,7 @@ ExitProcedure:
         Dim frm As FrmHelpImage
         Dim strVolt As String = String.Empty
         ' Input range SIX selects the 10V help image; any other value selects the 300V one.
-        If m_DummyData.InputRange = STSPrint.CommonEnums.RANGE_INPUTS.SIX Then
+        If m_DummyData.InputRange = STSPrint.CommonEnums.RANGE_INPUTS.DC_10V_ Then
             strVolt = "10V"
         Else
             strVolt = "300V"

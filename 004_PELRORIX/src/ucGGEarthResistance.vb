@@ -578,15 +578,15 @@ EXT_EventSelectedIndexChanged_chkStepCompensation:
         ' Only the 500V range shows the voltage box and only the 300V range shows the input
         ' selector. The other two ranges change neither and keep whatever the previous range set.
         Select Case Item.TestRange
-            Case RANGE_OUTPUTS.OUT_GG_SR_280V_190V_10A,
-                RANGE_OUTPUTS.OUT_GG_SR_140V_70V_50A
-            Case RANGE_OUTPUTS.OUT_GG_SR_500V_12KVA
+            Case RANGE_OUTPUTS.AC_70V_,
+                RANGE_OUTPUTS.AC_140V_
+            Case RANGE_OUTPUTS.AC_500V_
 
                 lblMaxVoltage.Visible = True
                 txtMaxVoltage.Visible = True
                 lblInput.Visible = False
                 cmbInput.Visible = False
-            Case RANGE_OUTPUTS.OUT_GG_SR_300V_10KVA
+            Case RANGE_OUTPUTS.EXT_3000A_
                 lblMaxVoltage.Visible = False
                 txtMaxVoltage.Visible = False
                 lblInput.Visible = True
@@ -822,12 +822,12 @@ On Error GoTo ERR_btnHelp_Click
         strFileName = String.Empty
 
         Select Case m_DummyData.TestRange
-            Case RANGE_OUTPUTS.OUT_GG_SR_280V_190V_10A
-            Case RANGE_OUTPUTS.OUT_GG_SR_140V_70V_50A
+            Case RANGE_OUTPUTS.AC_70V_
+            Case RANGE_OUTPUTS.AC_140V_
                 strFileName = "Earth Resistance 140V 70V.jpg"
-            Case RANGE_OUTPUTS.OUT_GG_SR_500V_12KVA
+            Case RANGE_OUTPUTS.AC_500V_
                 strFileName = "Earth Resistance 500V.jpg"
-            Case RANGE_OUTPUTS.OUT_GG_SR_300V_10KVA
+            Case RANGE_OUTPUTS.EXT_3000A_
                 ' For the 300V range the wiring image also depends on the selected input.
                 If m_DummyData.Input300V = GGEARTH_300VINPUT.DIRECT_ Then
                     strFileName = "Earth Resistance STLG direct.jpg"

@@ -333,12 +333,12 @@ Partial Public Class ucManMeasures
     Private Sub SetBUXSelectorVisibility()
         ' The BUX selector is shown only for these outputs. Its image index is 0 for V1 and 1 for
         ' any other feedback.
-        If (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.osi) Or _
-           (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.osv) Or _
-           (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.amp) Or _
-           (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.vdc) Or _
-           (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.FA) Or _
-           (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.NONE) Then
+        If (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.EXT_2000A_) Or _
+           (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.EXT_3000A_) Or _
+           (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.EXT_5000A_) Or _
+           (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.EXT_5000A_2) Or _
+           (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.EXT_5000A_4) Or _
+           (m_DummyData.TestSettings.Output = RANGE_OUTPUTS.EXT_7000A_) Then
 
 
             lblBUXVoltageSelector.Visible = True

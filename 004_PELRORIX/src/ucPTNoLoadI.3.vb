@@ -40,7 +40,7 @@ Partial Public Class ucPTNoLoadI
         Combos.SetComboTrasfoNumPhases(cmbPTPhases, Item.ptConfiguration.PTPhase)
 
         ' FREQ
-        If Item.OutputRange = RANGE_OUTPUTS.Pulse Then
+        If Item.OutputRange = RANGE_OUTPUTS.TD_12KV_ Then
             ' The TD mode controls are shown only for the Pulse output range.
             lblTDMode.Visible = True
             cmbTDMode.Visible = True

@@ -670,11 +670,11 @@ Partial Public Class ucPTShortZ
         ' Ranges not listed leave sRange empty, and the name then carries no range text.
         Select Case m_DummyData.TestRange
 
-            Case RANGE_OUTPUTS.AC_MED_VOAUX, RANGE_OUTPUTS.AC_LOW_VOAUX
+            Case RANGE_OUTPUTS.AC_140V_, RANGE_OUTPUTS.AC_70V_
 
                 sRange = "140_70V"
 
-            Case RANGE_OUTPUTS.AC_LOW_VHVLV
+            Case RANGE_OUTPUTS.AC_500V_
 
                 sRange = "500V"
 
@@ -725,7 +725,7 @@ Partial Public Class ucPTShortZ
 
         End Select
 
-        ' Example: per-phase, range AC_LOW_VHVLV, type LV_HV gives "PT - Short Z <group> per phase
+        ' Example: per-phase, range AC_500V_, type LV_HV gives "PT - Short Z <group> per phase
         ' 500V LV HV.jpg" before ConstructImageFilename.
         nomeImmagine = g_fMain.ConstructImageFilename(String.Format("PT - Short Z {0} {1} {2}{3}.jpg", sGroup, sRelType, sRange, sType))
         nomeimmaginestcs = String.Empty

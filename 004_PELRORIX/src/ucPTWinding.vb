@@ -217,36 +217,36 @@ GestError:
     ''' <remarks></remarks>
     Private Sub CalcMinMaxRes()
 
-        ' Limits are a fixed voltage bound divided by the test current. For example, CT_LO_6A on
-        ' the 10V input at 2 A gives min 0.005/2 = 0.0025 Ω and max 7/2 = 3.5 Ω. CT_HI_400A at 100
+        ' Limits are a fixed voltage bound divided by the test current. For example, DC_6A_ on
+        ' the 10V input at 2 A gives min 0.005/2 = 0.0025 Ω and max 7/2 = 3.5 Ω. DC_400A_ at 100
         ' A gives 0.000002 Ω to 0.05 Ω. Any other range or input range leaves the previous limits
         ' as they were.
         If (m_DummyData.TestI <> 0) Then
             Select Case m_DummyData.TestRange
-                Case RANGE_OUTPUTS.CT_HI_400A
+                Case RANGE_OUTPUTS.DC_400A_
 
                     m_DummyData.TestMinRes = 0.0002 / m_DummyData.TestI
                     m_DummyData.TestMaxRes = 5.0 / m_DummyData.TestI
 
-                Case RANGE_OUTPUTS.CT_LO_6A
+                Case RANGE_OUTPUTS.DC_6A_
 
                     m_DummyData.TestMinRes = 0.005 / m_DummyData.TestI
 
                     Select Case m_DummyData.InputRange
-                        Case CommonEnums.RANGE_INPUTS.RANGE_300V
+                        Case CommonEnums.RANGE_INPUTS.AC_V1_300V_
                             m_DummyData.TestMaxRes = 35.0 / m_DummyData.TestI
-                        Case CommonEnums.RANGE_INPUTS.RANGE_10V
+                        Case CommonEnums.RANGE_INPUTS.DC_10V_
                             m_DummyData.TestMaxRes = 7.0 / m_DummyData.TestI
 
                     End Select
 
-                Case RANGE_OUTPUTS.PT_EU_2A_900VA
+                Case RANGE_OUTPUTS.DC_100A_
                     m_DummyData.TestMinRes = 0.005 / m_DummyData.TestI
 
                     Select Case m_DummyData.InputRange
-                        Case CommonEnums.RANGE_INPUTS.RANGE_300V
+                        Case CommonEnums.RANGE_INPUTS.AC_V1_300V_
                             m_DummyData.TestMaxRes = 25.0 / m_DummyData.TestI
-                        Case CommonEnums.RANGE_INPUTS.RANGE_10V
+                        Case CommonEnums.RANGE_INPUTS.DC_10V_
                             m_DummyData.TestMaxRes = 7.0 / m_DummyData.TestI
 
                     End Select
@@ -497,7 +497,7 @@ GestError:
 
 
         'Input range
-        If Item.InputRange = CommonEnums.RANGE_INPUTS.RANGE_10V Then
+        If Item.InputRange = CommonEnums.RANGE_INPUTS.DC_10V_ Then
             rbVoltage10.Checked = True
         Else
             rbVoltage300.Checked = True
@@ -634,9 +634,9 @@ GestError:
 
         'Input Range
         If rbVoltage300.Checked Then
-            Item.InputRange = CommonEnums.RANGE_INPUTS.RANGE_300V
+            Item.InputRange = CommonEnums.RANGE_INPUTS.AC_V1_300V_
         Else
-            Item.InputRange = CommonEnums.RANGE_INPUTS.RANGE_10V
+            Item.InputRange = CommonEnums.RANGE_INPUTS.DC_10V_
         End If
 
     End Sub
@@ -1142,9 +1142,9 @@ GestError:
         Dim myRes As String = ""
 
         Select Case m_DummyData.TestRange
-            Case RANGE_OUTPUTS.CT_LO_6A
+            Case RANGE_OUTPUTS.DC_6A_
                 myRes = "6A"
-            Case RANGE_OUTPUTS.CT_HI_400A
+            Case RANGE_OUTPUTS.DC_400A_
 
                 myRes = "400 A"
         End Select
@@ -1155,9 +1155,9 @@ GestError:
     Private Function GetInputRangeSuffix() As String
         Dim myRes As String = String.Empty
 
-        If m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.RANGE_10V Then
+        If m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.DC_10V_ Then
             myRes = "10V"
-        ElseIf m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.RANGE_300V Then
+        ElseIf m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.AC_V1_300V_ Then
             myRes = "300V"
         End If
 

@@ -232,27 +232,27 @@ GestError:
         'Calculte the dimension of the test.
         If m_DummyData.TestI <> 0 Then
             Select Case m_DummyData.TestRange
-                Case CommonEnums.RANGE_OUTPUTS.Range_5A
+                Case CommonEnums.RANGE_OUTPUTS.DC_400A_
                     m_DummyData.TestMinRes = 0.0002 / m_DummyData.TestI
                     m_DummyData.TestMaxRes = 5 / m_DummyData.TestI
 
-                Case CommonEnums.RANGE_OUTPUTS.Range_10A
+                Case CommonEnums.RANGE_OUTPUTS.DC_6A_
                     m_DummyData.TestMinRes = 0.005 / m_DummyData.TestI
                     ' When InputRange matches neither case, TestMaxRes keeps its previous value
                     ' while TestMinRes is still recalculated.
                     Select Case m_DummyData.InputRange
-                        Case CommonEnums.RANGE_INPUTS.Range_35Vrms
+                        Case CommonEnums.RANGE_INPUTS.AC_V1_300V_
                             m_DummyData.TestMaxRes = 35 / m_DummyData.TestI
-                        Case CommonEnums.RANGE_INPUTS.Range_7Vrms
+                        Case CommonEnums.RANGE_INPUTS.DC_10V_
                             m_DummyData.TestMaxRes = 7 / m_DummyData.TestI
                     End Select
 
-                Case CommonEnums.RANGE_OUTPUTS.Range_30A
+                Case CommonEnums.RANGE_OUTPUTS.DC_100A_
                     m_DummyData.TestMinRes = 0.005 / m_DummyData.TestI
                     Select Case m_DummyData.InputRange
-                        Case CommonEnums.RANGE_INPUTS.Range_35Vrms
+                        Case CommonEnums.RANGE_INPUTS.AC_V1_300V_
                             m_DummyData.TestMaxRes = 25 / m_DummyData.TestI
-                        Case CommonEnums.RANGE_INPUTS.Range_7Vrms
+                        Case CommonEnums.RANGE_INPUTS.DC_10V_
                             m_DummyData.TestMaxRes = 7 / m_DummyData.TestI
                     End Select
             End Select

@@ -203,7 +203,7 @@ Partial Public Class ucPTWindingAuto
         'txtNomResistance
         SetTextBoxValue(txtNomResistance, Item.NomResistance, "Ω", True)
 
-        If Item.InputRange = CommonEnums.RANGE_INPUTS._10V Then
+        If Item.InputRange = CommonEnums.RANGE_INPUTS.DC_10V_ Then
             rbVoltage10.Checked = True
         Else
             rbVoltage300.Checked = True
@@ -392,10 +392,10 @@ Partial Public Class ucPTWindingAuto
 
         ' If neither voltage radio is checked, InputRange keeps its previous value.
         If rbVoltage10.Checked Then
-            Item.InputRange = CommonEnums.RANGE_INPUTS._10V
+            Item.InputRange = CommonEnums.RANGE_INPUTS.DC_10V_
 
         ElseIf rbVoltage300.Checked Then
-            Item.InputRange = CommonEnums.RANGE_INPUTS._400V_HV
+            Item.InputRange = CommonEnums.RANGE_INPUTS.AC_V1_300V_
         End If
 
         'Combos.GetOutputHIGHIAC

@@ -318,8 +318,8 @@ Exit_Renamed:
         Select Case m_DummyData.TestRange
 
             'Waveform Measurement
-            Case RANGE_OUTPUTS.RANGE_35_5A,
-                 RANGE_OUTPUTS.RANGE_53_2A
+            Case RANGE_OUTPUTS.DC_6A_,
+                 RANGE_OUTPUTS.DC_400A_
                 For i As Integer = 0 To (maxIndex - 1)
                     arrVoltageInA(i) = arrVoltage(i) / 1000000
                     arrCurrentInA(i) = Math.Abs(arrCurrent(i)) / 1000000
@@ -329,7 +329,7 @@ Exit_Renamed:
                 Next
 
             'Waveform Factor Test
-            Case RANGE_OUTPUTS.FACTOR_TEST
+            Case RANGE_OUTPUTS.DC_100A_
                 For i As Integer = 0 To (maxIndex - 1)
                     arrVoltageInA(i) = arrVoltage(i) / 1000000
                     arrCurrentInA(i) = Math.Abs(arrCurrent(i)) / 1000000

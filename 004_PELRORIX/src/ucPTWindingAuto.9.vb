@@ -94,7 +94,7 @@ Partial Public Class ucPTWindingAuto
         c = 0
         ' Only the listed ranges fill voltsFFT and currFFT; any other range leaves them at zero.
         Select Case m_DummyData.TestRange
-            Case CommonEnums.RANGE_OUTPUTS.CURRENT_1A_RANGE, CommonEnums.RANGE_OUTPUTS.CURRENT_6A_RANGE
+            Case CommonEnums.RANGE_OUTPUTS.DC_6A_, CommonEnums.RANGE_OUTPUTS.DC_400A_
                 For n = 0 To nn - 1
                     voltsFFT(n) = voltage(n) / 1000000
                     currFFT(n) = Math.Abs(current(n)) / 1000000
@@ -102,7 +102,7 @@ Partial Public Class ucPTWindingAuto
                     ' raw 50 becomes 0.00005 and is raised to 0.0001.
                     If currFFT(n) < 0.0001 Then currFFT(n) = 0.0001
                 Next
-            Case CommonEnums.RANGE_OUTPUTS.CURRENT_20A_RANGE
+            Case CommonEnums.RANGE_OUTPUTS.DC_100A_
                 For n = 0 To nn - 1
                     voltsFFT(n) = voltage(n) / 1000000
                     currFFT(n) = Math.Abs(current(n)) / 1000000
@@ -270,7 +270,7 @@ Partial Public Class ucPTWindingAuto
         Dim ImgPath As String = "PT - Winding Resistance"
         ' Ranges other than 1A and 6A use one booster image with no side or group, e.g. "PT -
         ' Winding Resistance booster 20A - 10V.jpg".
-        If (m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.CURRENT_1A_RANGE) And (m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.CURRENT_6A_RANGE) Then
+        If (m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.DC_6A_) And (m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.DC_400A_) Then
             ImgPath &= " booster 20A"
 
             ImgPath &= GetInputRangeSuffix()
@@ -356,8 +356,8 @@ Exit_Function:
         Dim retVal As String = ""
 
         Select Case m_DummyData.TestRange
-            Case CommonEnums.RANGE_OUTPUTS.CURRENT_1A_RANGE : retVal = " - 6A"
-            Case CommonEnums.RANGE_OUTPUTS.CURRENT_6A_RANGE : retVal = " - 400A"
+            Case CommonEnums.RANGE_OUTPUTS.DC_6A_ : retVal = " - 6A"
+            Case CommonEnums.RANGE_OUTPUTS.DC_400A_ : retVal = " - 400A"
             Case Else
                 retVal = " booster 20A"
         End Select
@@ -368,9 +368,9 @@ Exit_Function:
     Private Function GetInputRangeSuffix() As String
         Dim retVal As String = String.Empty
         ' Any other input range adds no suffix.
-        If m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.RANGE_10_VOLTS Then
+        If m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.DC_10V_ Then
             retVal = " - 10V"
-        ElseIf m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.RANGE_300_VOLTS Then
+        ElseIf m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.AC_V1_300V_ Then
             retVal = " - 300V"
         End If
         Return retVal

@@ -151,10 +151,10 @@ l_exit:
             If m_DummyData.TestI <> 0 Then
 
                 Select Case m_DummyData.TestRange
-                    Case CommonEnums.RANGE_OUTPUTS.DC_1WIRE_6A
+                    Case CommonEnums.RANGE_OUTPUTS.DC_6A_
                         m_DummyData.TestMinRes = 0.005 / m_DummyData.TestI
                         m_DummyData.TestMaxRes = 65 / m_DummyData.TestI
-                    Case CommonEnums.RANGE_OUTPUTS.DC_1WIRE_400A
+                    Case CommonEnums.RANGE_OUTPUTS.DC_400A_
                         m_DummyData.TestMinRes = 0.0002 / m_DummyData.TestI
                         m_DummyData.TestMaxRes = 5 / m_DummyData.TestI
                     Case CommonEnums.RANGE_OUTPUTS.DC_2WIRE
@@ -841,9 +841,9 @@ l_exit:
         End Select
 
         Select Case m_DummyData.TestRange
-            Case STSPrint.CommonEnums.RANGE_OUTPUTS.DC_1WIRE_6A
+            Case STSPrint.CommonEnums.RANGE_OUTPUTS.DC_6A_
                 ImageName = ImageName & "6A _ " & InputRange
-            Case STSPrint.CommonEnums.RANGE_OUTPUTS.DC_1WIRE_400A
+            Case STSPrint.CommonEnums.RANGE_OUTPUTS.DC_400A_
                 ImageName = ImageName & "400A _ " & InputRange
             Case STSPrint.CommonEnums.RANGE_OUTPUTS.DC_2WIRE
                 ImageName = ImageName & "2wire"

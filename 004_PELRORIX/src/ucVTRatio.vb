@@ -620,9 +620,9 @@ Exit_Proc:
 
             TempMaxI = 0
             Select Case m_DummyData.TestRange
-                Case CommonEnums.RANGE_OUTPUTS.AC_500V_RES_AND_2000V_RATIO
+                Case CommonEnums.RANGE_OUTPUTS.AC_1kV_
                     TempMaxI = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_1kV_, m_DummyData.TestFrequency, False)
-                Case CommonEnums.RANGE_OUTPUTS.AC_250V_RES_AND_1000V_RATIO
+                Case CommonEnums.RANGE_OUTPUTS.AC_500V_
                     TempMaxI = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_500V_, m_DummyData.TestFrequency, False)
                 Case Else
                     TempMaxI = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_2kV_, m_DummyData.TestFrequency, False)
