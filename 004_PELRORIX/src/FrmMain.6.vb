@@ -1541,18 +1541,18 @@ Partial Public Class FrmMain
                             .TestSettings.Output = CommonEnums.RANGE_OUTPUTS.AC_3A_
                             .TestSettings.OutputValue = 200
                             .TestSettings.SyncV1AC = False
-                            .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.MANMEASURE_IDROP
+                            .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.BINARY_
                             .TestSettings.TriggerThreshold = 0.3
                             .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.NORM_OPEN_
                             .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.DRY_
                             .TestSettings.Frequency = 50
                             .TestSettings.TriggerTime = 0.231
 
-                            .Meas1 = CommonEnums.MANMEASURE_MEASURE.IDROP
-                            .Meas2 = CommonEnums.MANMEASURE_MEASURE.RES_VOLTAGE
+                            .Meas1 = CommonEnums.MANMEASURE_MEASURE.INIAC_
+                            .Meas2 = CommonEnums.MANMEASURE_MEASURE.INVAC_
 
-                            .Calc1 = CommonEnums.MANMEASURE_CALC.NONE
-                            .Calc2 = CommonEnums.MANMEASURE_CALC.NONE
+                            .Calc1 = CommonEnums.MANMEASURE_CALC.OFF_
+                            .Calc2 = CommonEnums.MANMEASURE_CALC.OFF_
 
                             Dim numMeasures As Integer
                             ' numMeasures is 1 to 10.
@@ -1679,7 +1679,7 @@ Partial Public Class FrmMain
                     .TestSettings.Output = CommonEnums.RANGE_OUTPUTS.AC_3A_
                     .TestSettings.OutputValue = 200
                     .TestSettings.SyncV1AC = False
-                    .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.MANMEASURE_IDROP
+                    .TestSettings.Trigger = CommonEnums.MANMEASURE_TRIGGER.BINARY_
                     .TestSettings.TriggerThreshold = 0.3
                     .TestSettings.BinaryStatus = CommonEnums.BINARY_STATUS.NORM_OPEN_
                     .TestSettings.BinaryType = CommonEnums.BINARY_TYPE.DRY_
@@ -1687,12 +1687,12 @@ Partial Public Class FrmMain
                     .TestSettings.TriggerTime = 0.231
 
                     'define measures type
-                    .Meas1 = CommonEnums.MANMEASURE_MEASURE.IDROP
-                    .Meas2 = CommonEnums.MANMEASURE_MEASURE.RES_VOLTAGE
+                    .Meas1 = CommonEnums.MANMEASURE_MEASURE.INIAC_
+                    .Meas2 = CommonEnums.MANMEASURE_MEASURE.INVAC_
 
                     'define calculations type
-                    .Calc1 = CommonEnums.MANMEASURE_CALC.NONE
-                    .Calc2 = CommonEnums.MANMEASURE_CALC.NONE
+                    .Calc1 = CommonEnums.MANMEASURE_CALC.OFF_
+                    .Calc2 = CommonEnums.MANMEASURE_CALC.OFF_
 
                     'define measures values / phases
                     ReDim .Measures(4)

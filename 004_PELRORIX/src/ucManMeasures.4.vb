@@ -353,16 +353,16 @@ Partial Public Class ucManMeasures
         ' OFF_ keep their stored values.
         If Combos.GetOutputMeasureCalc(m_DummyData.Meas1, m_DummyData.Meas2, Me.cmbCalc1.SelectedIndex()) <> CommonEnums.MANMEASURE_CALC.OFF_ Then
             res = ExecuteCalc(rownr, m_DummyData.Calc1, m_DummyData.Measures(rownr).Meas1, m_DummyData.Measures(rownr).Meas2)
-            ' Both trigger branches store the result the same way. With calc VALUE the stored
+            ' Both trigger branches store the result the same way. With calc TRIGGER_ the stored
             ' value is never overwritten.
             Select Case m_DummyData.Measures(rownr).TestSettings.Trigger
                 Case Is = CommonEnums.MANMEASURE_TRIGGER.OFF_
-                    If m_DummyData.Calc1 <> CommonEnums.MANMEASURE_CALC.VALUE Then
+                    If m_DummyData.Calc1 <> CommonEnums.MANMEASURE_CALC.TRIGGER_ Then
                         m_DummyData.Measures(rownr).Calc1.value = res.value
                         m_DummyData.Measures(rownr).Calc1.phase = res.phase
                     End If
                 Case Else
-                    If m_DummyData.Calc1 <> CommonEnums.MANMEASURE_CALC.VALUE Then
+                    If m_DummyData.Calc1 <> CommonEnums.MANMEASURE_CALC.TRIGGER_ Then
                         m_DummyData.Measures(rownr).Calc1.value = res.value
                         m_DummyData.Measures(rownr).Calc1.phase = res.phase
                     End If
@@ -374,12 +374,12 @@ Partial Public Class ucManMeasures
             res = ExecuteCalc(rownr, m_DummyData.Calc2, m_DummyData.Measures(rownr).Meas1, m_DummyData.Measures(rownr).Meas2)
             Select Case m_DummyData.Measures(rownr).TestSettings.Trigger
                 Case Is = CommonEnums.MANMEASURE_TRIGGER.OFF_
-                    If m_DummyData.Calc2 <> CommonEnums.MANMEASURE_CALC.VALUE Then
+                    If m_DummyData.Calc2 <> CommonEnums.MANMEASURE_CALC.TRIGGER_ Then
                         m_DummyData.Measures(rownr).Calc2.value = res.value
                         m_DummyData.Measures(rownr).Calc2.phase = res.phase
                     End If
                 Case Else
-                    If m_DummyData.Calc2 <> CommonEnums.MANMEASURE_CALC.VALUE Then
+                    If m_DummyData.Calc2 <> CommonEnums.MANMEASURE_CALC.TRIGGER_ Then
                         m_DummyData.Measures(rownr).Calc2.value = res.value
                         m_DummyData.Measures(rownr).Calc2.phase = res.phase
                     End If

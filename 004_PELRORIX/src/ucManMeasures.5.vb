@@ -127,10 +127,10 @@ Partial Public Class ucManMeasures
                 ' these types Meas2 is divided by Meas1; for all others Meas1 is divided by Meas2.
                 Select Case m_DummyData.Meas1
 
-                    Case MANMEASURE_MEASURE.MEAS_LS, _
-                                MANMEASURE_MEASURE.MEAS_CS, _
-                                 MANMEASURE_MEASURE.MEAS_QS, _
-                                 MANMEASURE_MEASURE.MEAS_ZS
+                    Case MANMEASURE_MEASURE.INIAC_, _
+                                MANMEASURE_MEASURE.INIDC_, _
+                                 MANMEASURE_MEASURE.OUTIAC_, _
+                                 MANMEASURE_MEASURE.OUTIDC_
 
                         ' A zero divisor gives 0∠0 instead of an error.
                         If m_DummyData.Measures(rownr).Meas1.value <> 0 Then
@@ -161,10 +161,10 @@ Partial Public Class ucManMeasures
                 Fi = 0
                 Select Case m_DummyData.Meas1
 
-                    Case MANMEASURE_MEASURE.MEAS_LS, _
-                                MANMEASURE_MEASURE.MEAS_CS, _
-                                 MANMEASURE_MEASURE.MEAS_QS, _
-                                 MANMEASURE_MEASURE.MEAS_ZS
+                    Case MANMEASURE_MEASURE.INIAC_, _
+                                MANMEASURE_MEASURE.INIDC_, _
+                                 MANMEASURE_MEASURE.OUTIAC_, _
+                                 MANMEASURE_MEASURE.OUTIDC_
                         If m_DummyData.Measures(rownr).Meas1.value <> 0 Then
                             Z = m_DummyData.Measures(rownr).Meas2.value / m_DummyData.Measures(rownr).Meas1.value
                             Fi = CastTo180(m_DummyData.Measures(rownr).Meas2.phase - m_DummyData.Measures(rownr).Meas1.phase)
@@ -208,8 +208,8 @@ Partial Public Class ucManMeasures
                 Select Case m_DummyData.Meas1
                     ' With Is or Ib as Meas1, Meas2 is divided by Meas1; otherwise the order is
                     ' reversed. A zero divisor gives 0.
-                    Case MANMEASURE_MEASURE.MEAS_Is, _
-                           MANMEASURE_MEASURE.MEAS_Ib
+                    Case MANMEASURE_MEASURE.INIAC_, _
+                           MANMEASURE_MEASURE.OUTIAC_
                         If m_DummyData.Measures(rownr).Meas1.value <> 0 Then
                             rc_cmplx.value = m_DummyData.Measures(rownr).Meas2.value / m_DummyData.Measures(rownr).Meas1.value
                         Else
@@ -414,15 +414,15 @@ Partial Public Class ucManMeasures
             Case 0
                 Item.TestSettings.Trigger = MANMEASURE_TRIGGER.OFF_
             Case 1
-                Item.TestSettings.Trigger = MANMEASURE_TRIGGER.POSALL_
+                Item.TestSettings.Trigger = MANMEASURE_TRIGGER.BINARY_
             Case 2
-                Item.TestSettings.Trigger = MANMEASURE_TRIGGER.POSRANGE_
+                Item.TestSettings.Trigger = MANMEASURE_TRIGGER.SEL10A_MORETHAN_
             Case 3
-                Item.TestSettings.Trigger = MANMEASURE_TRIGGER.POSVAL_
+                Item.TestSettings.Trigger = MANMEASURE_TRIGGER.SEL10A_LESSTHAN_
             Case 4
-                Item.TestSettings.Trigger = MANMEASURE_TRIGGER.NAME0_
+                Item.TestSettings.Trigger = MANMEASURE_TRIGGER.SEL10V_MORETHAN_
             Case 5
-                Item.TestSettings.Trigger = MANMEASURE_TRIGGER.NAME1_
+                Item.TestSettings.Trigger = MANMEASURE_TRIGGER.SEL10V_LESSTHAN_
         End Select
 
         ' The index is cast straight to the enum, so the combo item order must match the enum
@@ -437,15 +437,15 @@ Partial Public Class ucManMeasures
             Case 0
                 Item.TestSettings.TriggerStart = MANMEASURE_TRIGGER.OFF_
             Case 1
-                Item.TestSettings.TriggerStart = MANMEASURE_TRIGGER.POSALL_
+                Item.TestSettings.TriggerStart = MANMEASURE_TRIGGER.BINARY_
             Case 2
-                Item.TestSettings.TriggerStart = MANMEASURE_TRIGGER.POSRANGE_
+                Item.TestSettings.TriggerStart = MANMEASURE_TRIGGER.SEL10A_MORETHAN_
             Case 3
-                Item.TestSettings.TriggerStart = MANMEASURE_TRIGGER.POSVAL_
+                Item.TestSettings.TriggerStart = MANMEASURE_TRIGGER.SEL10A_LESSTHAN_
             Case 4
-                Item.TestSettings.TriggerStart = MANMEASURE_TRIGGER.NAME0_
+                Item.TestSettings.TriggerStart = MANMEASURE_TRIGGER.SEL10V_MORETHAN_
             Case 5
-                Item.TestSettings.TriggerStart = MANMEASURE_TRIGGER.NAME1_
+                Item.TestSettings.TriggerStart = MANMEASURE_TRIGGER.SEL10V_LESSTHAN_
         End Select
 
         Item.TestSettings.BinaryTypeStart = CType((cmbStartBinType).SelectedIndex, BINARY_TYPE)

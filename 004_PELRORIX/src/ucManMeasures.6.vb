@@ -55,8 +55,8 @@ Partial Public Class ucManMeasures
                                 Else
                                     btnStop.Enabled = False
                                 End If
-                                ' Keeping values by hand applies only to the manual trigger.
-                                If m_DummyData.TestSettings.Trigger = MANMEASURE_TRIGGER.MANU Then
+                                ' Keeping values by hand applies only with no trigger (OFF_).
+                                If m_DummyData.TestSettings.Trigger = MANMEASURE_TRIGGER.OFF_ Then
                                     btnKeepValues.Enabled = True
                                 Else
                                     btnKeepValues.Enabled = False
