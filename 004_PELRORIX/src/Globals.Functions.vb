@@ -138,8 +138,8 @@ Partial Public Class FrmMain
         ' instrumentModel starts from the configured model and is later compared with the model
         ' the device reports.
         instrumentModel = IniMngr.g_EnvironmentPref.HW_STSModel
-        isTDConnected = CommonEnums.VERSION.None
-        tdDiagnosticError = CommonEnums.TD_DIAGNOSTIC_ERROR.Nessuno
+        isTDConnected = 0
+        tdDiagnosticError = 0
         _isLoaded = False
         m_Protocol = New ClientManager()
         _cbGuid = ""
@@ -226,8 +226,8 @@ Partial Public Class FrmMain
             isBaseLicenseValid = False
             isPTTanDeltaLicenseValid = False
             instrumentModel = IniMngr.g_EnvironmentPref.HW_STSModel
-            g_fMain.isTDConnected = CommonEnums.VERSION.None
-            g_fMain.tdDiagnosticError = CommonEnums.TD_DIAGNOSTIC_ERROR.Nessuno
+            g_fMain.isTDConnected = 0
+            g_fMain.tdDiagnosticError = 0
         End If
 
         If enable Then

@@ -380,7 +380,7 @@ MngError:
             ' reported through ManageInternalError. Only DONE data is saved.
             m_DummyData = CType(Data.Clone, structures.struct_CT_IEC9)
             FillControlValues()
-            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 Save()
             End If
         Catch ex As Exception
@@ -457,7 +457,7 @@ MngError:
         ' until the end of this method.
         m_IsLoaded = False
 
-        If Item.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
+        If Item.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
 
             btnClear.Visible = True
             btnEvaluate.Visible = True
@@ -537,7 +537,7 @@ MngError:
             ' silently.
             For iTemp As Integer = m_MyData.CT_RatioI.GetLowerBound(0) To m_MyData.CT_RatioI.GetUpperBound(0)
                 With m_MyData.CT_RatioI(iTemp)
-                    If .Evaluation.execution <> CommonEnums.TEST_EXECUTION.DONE Then
+                    If .Evaluation.execution <> structures.EXECUTION_.EXECUTED_ Then
                         .TestRange = Item.TestRange
                         .TestI = Item.TestI
                         .TestFrequency = Item.TestFrequency
@@ -849,7 +849,7 @@ Endsub:
         ' Results are stored only on a HighLight response for a DONE test. On the first completion
         ' without a tap, the tap is added (which also saves); otherwise the existing tap is saved.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
 
                 FillControlValues()
                 If PlanTest.OrdinalKey.Length = 0 Then
@@ -870,7 +870,7 @@ Endsub:
         Try
             ' A DONE test is always locked regardless of the argument, so its results cannot be
             ' edited until they are cleared.
-            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
 
                 enable = False
 
@@ -889,7 +889,7 @@ Endsub:
             txtMeasIPrimary.Enabled = enable
             txtMeasISecondaryAngle.Enabled = enable
             gboResults.Enabled = enable
-            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
 
                 btnClear.Visible = True
                 btnEvaluate.Visible = True

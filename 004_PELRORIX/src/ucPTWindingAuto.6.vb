@@ -381,7 +381,7 @@ Gest_Exit:
             With m_MyData.PT_WindingAuto(i)
                 If .Measures IsNot Nothing Then
                     For j As Integer = .Measures.GetLowerBound(0) To .Measures.GetUpperBound(0)
-                        If .Measures(j).Evaluate.execution = ParseExecution.NON_TESTED Then
+                        If .Measures(j).Evaluate.execution = structures.EXECUTION_.EXECUTING_ Then
                             m_LastSelectedTap = .Tap
                             m_LastSelectedWindingSide = .WindingSide
                             m_DummyData = m_MyData.PT_WindingAuto(i).Clone
@@ -391,7 +391,7 @@ Gest_Exit:
                             ' scroll also the measuares as well
                             Dim rowIndex As Object
                             For rowIndex = 0 To m_DummyData.Measures.Length - 1
-                                If m_DummyData.Measures(rowIndex).Evaluate.execution = ParseExecution.NON_TESTED Then
+                                If m_DummyData.Measures(rowIndex).Evaluate.execution = structures.EXECUTION_.EXECUTING_ Then
                                     Exit For
                                 End If
                             Next
@@ -490,7 +490,7 @@ Gest_Exit:
         Try
             For nMeasure As Integer = 0 To m_DummyData.Measures.GetUpperBound(0)
 
-                If m_DummyData.Measures(nMeasure).Evaluate.execution = ParseExecution.VOID Then
+                If m_DummyData.Measures(nMeasure).Evaluate.execution = structures.EXECUTION_.EXECUTED_ Then
                     Return True
                 End If
             Next
@@ -513,7 +513,7 @@ Gest_Exit:
                 If griMeasures.Rows.Count > 0 Then
                     If Not (griMeasures.CurrentCell Is Nothing) Then
                         If griMeasures.CurrentCell.RowIndex >= 0 Then
-                            If m_DummyData.Measures(griMeasures.CurrentCell.RowIndex).Evaluate.execution = ParseExecution.VOID Then
+                            If m_DummyData.Measures(griMeasures.CurrentCell.RowIndex).Evaluate.execution = structures.EXECUTION_.EXECUTED_ Then
                                 btnEvaluate.Visible = True
                                 btnClear.Visible = True
                                 Exit Sub
@@ -603,15 +603,15 @@ Gest_Exit:
         Select Case m_DummyData.ptConfiguration.PTPhase
 
             Case PT_PHASES.ONE_
-                CalcResults(m_DummyData, PT_Winding_Resistance.R_AN)
-                CalcResults(m_DummyData, PT_Winding_Resistance.R_BN)
+                CalcResults(m_DummyData, PT_PHASE_.PHASE_A)
+                CalcResults(m_DummyData, PT_PHASE_.PHASE_B)
             Case PT_PHASES.THREE_
-                CalcResults(m_DummyData, PT_Winding_Resistance.R_AN)
-                CalcResults(m_DummyData, PT_Winding_Resistance.R_BN)
-                CalcResults(m_DummyData, PT_Winding_Resistance.R_CN)
-                CalcResults(m_DummyData, PT_Winding_Resistance.R_UV)
-                CalcResults(m_DummyData, PT_Winding_Resistance.R_VW)
-                CalcResults(m_DummyData, PT_Winding_Resistance.R_WU)
+                CalcResults(m_DummyData, PT_PHASE_.PHASE_A)
+                CalcResults(m_DummyData, PT_PHASE_.PHASE_B)
+                CalcResults(m_DummyData, PT_PHASE_.PHASE_C)
+                CalcResults(m_DummyData, PT_PHASE_.PHASE_AB)
+                CalcResults(m_DummyData, PT_PHASE_.PHASE_BC)
+                CalcResults(m_DummyData, PT_PHASE_.PHASE_CA)
 
         End Select
         FillControlValues()
