@@ -46,7 +46,7 @@ Partial Public Class FrmMain
                     If Random < 4 Then Random = 4
                     If Random > 19 Then Random = 19
                     TD(I).TDTestType = Random
-                    TD(I).TDCapacitance = structures.TDCAPACITANCE.PT_WINDING_CH_
+                    TD(I).TDCapacitance = structures.TDCAPACITANCE.CUSTOM_
                 Case RESULT_TYPE.CIRCUIT_BREAKER
                     TD(I).TDTestType = structures.TDTESTTYPE.CB_
                     Random = Int((2 * Rnd()) + 1)

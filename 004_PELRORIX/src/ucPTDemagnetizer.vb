@@ -201,7 +201,7 @@ Exit_Renamed:
         gcNomProc.Remove(gcNomProc.Count)
     End Sub
     ''' <summary>
-    ''' If no winding or phase radio button is checked, the values fall back to T_ and L3_.
+    ''' If no winding or phase radio button is checked, the values fall back to T_ and PHASE_C.
     ''' </summary>
     Private Sub SaveValues(ByRef Item As structures.struct_PT_DEMAGNETIZER)
         If radioHV.Checked Then

@@ -125,9 +125,9 @@ ExitProc:
         If sender Is cmbPTPhases Then
             m_PT_Header.PtConfiguration.PTPhase = Combos.GetOutputTrasfoNumPhases(selIndex)
 
-            ' With no phase selected (NONE_), the vector group goes back to D_, d_ and 0, so no group from the
+            ' With a single phase, the vector group goes back to D_, d_ and 0, so no group from the
             ' previous phase count remains.
-            If m_PT_Header.PtConfiguration.PTPhase = PT_PHASES.NONE_ Then
+            If m_PT_Header.PtConfiguration.PTPhase = PT_PHASES.ONE_ Then
                 m_PT_Header.PtConfiguration.VectorGroup.Primary = GROUP_PRIMARY_.D_
                 m_PT_Header.PtConfiguration.VectorGroup.Secondary = GROUP_SECONDARY_.d_
                 m_PT_Header.PtConfiguration.VectorGroup.NumberSecondary = GROUP_NUMBER_._0_

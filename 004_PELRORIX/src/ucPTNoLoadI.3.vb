@@ -139,10 +139,10 @@ Partial Public Class ucPTNoLoadI
         ' WINDING SIDE
         Item.WindingSide = Combos.GetOutputWindingSide(cmbWindingSide.SelectedIndex)
 
-        ' The vector group is stored only when the phase choice is valid; any side other than
+        ' The vector group is stored only for three phases; any side other than
         ' primary or secondary is written to the tertiary group.
         Item.ptConfiguration.PTPhase = cmbPTPhases.SelectedIndex
-        If Item.ptConfiguration.PTPhase <> PT_PHASES.NONE_ Then
+        If Item.ptConfiguration.PTPhase <> PT_PHASES.ONE_ Then
             If Item.WindingSide = PT_WINDING_SIDE.HV_ Then
                 Item.ptConfiguration.VectorGroup.Primary = cmbGroup.SelectedIndex
             ElseIf Item.WindingSide = PT_WINDING_SIDE.LV_ Then

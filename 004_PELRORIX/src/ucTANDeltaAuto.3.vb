@@ -518,8 +518,8 @@ finalError:
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(6)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(6)
             Case TDTESTTYPE.PT_T_BUSHING_N_
-                ' PT_T_BUSHING_N_ uses slot 11, after the T bushings R, S and T
-                ' at 8, 9 and 10.
+                ' PT_T_BUSHING_N_ uses slot 11, after PT_T_BUSHING_R_ at 8 and the S_/T_ pair
+                ' at 9 and 10.
                 m_DummyData.Cnominal = m_MyData.PT_Header(0).BushC1n(11)
                 m_DummyData.DFNominal = m_MyData.PT_Header(0).BushTd1n(11)
             Case TDTESTTYPE.PT_T_BUSHING_R_
