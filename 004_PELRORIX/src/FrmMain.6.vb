@@ -273,7 +273,7 @@ Partial Public Class FrmMain
                             .MeasCurrentClamp.Enabled = True
                             .MeasCurrentClamp.Primary = 10
                             .MeasCurrentClamp.Secondary = 1
-                            .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC_300V_
+                            .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC_3V_
 
                             ' b is 1 or 2, so MeasIManualInput is True about half the time.
                             b = Int(2 * Rnd()) + 1
@@ -1188,7 +1188,7 @@ Partial Public Class FrmMain
                                     .MeasCurrentClamp.Enabled = False
                                     .MeasCurrentClamp.Primary = 1
                                     .MeasCurrentClamp.Secondary = 1
-                                    .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC_300V_
+                                    .MeasCurrentClamp.Output = CLAMP_OUTPUT.AC_3V_
                                 End If
                                 .MeasIManualInput = False
                                 ' The burden is 0.15 for the first test, 1.15 for the second, and

@@ -82,11 +82,11 @@ Partial Public Class FrmMain
             ' 2.0.
             TD(I).k = Math.Log10(Random)
 
-            TD(I).SingleMode = structures.enum_TDMODES.ADDICTIVE
+            TD(I).SingleMode = structures.enum_TDMODES.CALIB_
             TD(I).SingleFrequency = 50.0
             TD(I).SingleVoltage = 220.0
 
-            TD(I).VSweepMode = structures.enum_TDMODES.ADDICTIVE
+            TD(I).VSweepMode = structures.enum_TDMODES.CALIB_
             TD(I).VSweepFrequency = TD(I).SingleFrequency
             ' 5 to 14 steps at 230, 240, 250 and so on. For example, 5 steps run from 230 to 270.
             Random = Int((10 * Rnd()) + 5)
@@ -96,7 +96,7 @@ Partial Public Class FrmMain
                 TD(I).VSweepVoltage(J).Voltage = 220 + ((J + 1) * 10)
             Next
 
-            TD(I).FSweepMode = structures.enum_TDMODES.ADDICTIVE
+            TD(I).FSweepMode = structures.enum_TDMODES.CALIB_
             TD(I).FSweepVoltage = TD(I).SingleVoltage
             ' 5 to 14 steps at 55, 60, 65 and so on, all at FSweepVoltage (220).
             Random = Int((10 * Rnd()) + 5)

@@ -55,7 +55,7 @@ Partial Public Class ucManMeasures
                                 Else
                                     btnStop.Enabled = False
                                 End If
-                                ' Keeping values by hand applies only to the manual trigger.
+                                ' Keeping values by hand applies only with no trigger (OFF_).
                                 If m_DummyData.TestSettings.Trigger = MANMEASURE_TRIGGER.OFF_ Then
                                     btnKeepValues.Enabled = True
                                 Else

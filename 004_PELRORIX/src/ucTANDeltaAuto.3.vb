@@ -436,7 +436,7 @@ finalize:
             .Columns("colTDTDCosPhiCalc").Visible = bUseCapCompensation
 
             ' Under CosPhi naming the Td pair is hidden, because the CosPhi columns already show
-            ' the same CosPhi value. With Tan_Delta naming and no compensation, Td and CosPhi are
+            ' the same CosPhi value. With TANDELTA naming and no compensation, Td and CosPhi are
             ' visible and both Calc columns are hidden.
             .Columns("colTDTDTd").Visible = (m_MyData.SwInfo.SW_PFNaming <> CommonEnums.SWINFO_PF_NAMING.PF _
                                              And Not bUseCapCompensation)

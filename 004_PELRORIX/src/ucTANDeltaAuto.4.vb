@@ -28,9 +28,9 @@ Partial Public Class ucTANDeltaAuto
             Case RESULT_TYPE.VOLTAGE_TRANSFORMER
                 Select Case m_DummyData.TDCapacitance
                     Case TDCAPACITANCE.VT_C_
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                        m_DummyData.SingleMode = enum_TDMODES.GST_
+                        m_DummyData.FSweepMode = enum_TDMODES.GST_
+                        m_DummyData.VSweepMode = enum_TDMODES.GST_
                         ' When the header is Nothing, Cnominal and DFNominal keep whatever value
                         ' they held before. They are not cleared.
                         If (Not m_MyData.VT_Header Is Nothing) Then
@@ -43,17 +43,17 @@ Partial Public Class ucTANDeltaAuto
                     Case TDCAPACITANCE.CT_C1_
                         ' For this result type, C1 and C2 use different modes and read different
                         ' header fields: CN1/TD1 for C1, CN2/TD2 for C2.
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                         If (Not m_MyData.CT_Header Is Nothing) Then
                             m_DummyData.Cnominal = m_MyData.CT_Header(0).CN1
                             m_DummyData.DFNominal = m_MyData.CT_Header(0).TD1
                         End If
                     Case TDCAPACITANCE.CT_C2_
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
+                        m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
                         If (Not m_MyData.CT_Header Is Nothing) Then
                             m_DummyData.Cnominal = m_MyData.CT_Header(0).CN2
                             m_DummyData.DFNominal = m_MyData.CT_Header(0).TD2
@@ -63,9 +63,9 @@ Partial Public Class ucTANDeltaAuto
                 Select Case m_DummyData.TDCapacitance
                     ' Reactors get a mode only. No nominal values are read for this type.
                     Case TDCAPACITANCE.REACT_C_
-                        m_DummyData.SingleMode = enum_TDMODES.CAPACITANCE
-                        m_DummyData.FSweepMode = enum_TDMODES.CAPACITANCE
-                        m_DummyData.VSweepMode = enum_TDMODES.CAPACITANCE
+                        m_DummyData.SingleMode = enum_TDMODES.GST_G_AB_
+                        m_DummyData.FSweepMode = enum_TDMODES.GST_G_AB_
+                        m_DummyData.VSweepMode = enum_TDMODES.GST_G_AB_
                 End Select
             Case RESULT_TYPE.POWER_TRANSFORMER
                 ' The same TDCapacitance value can map to a different mode depending on the
@@ -74,22 +74,22 @@ Partial Public Class ucTANDeltaAuto
                     Case PT_TYPES.THREEWINDING_
                         Select Case m_DummyData.TDCapacitance
                             Case TDCAPACITANCE.PT_BUSHING_C1_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 ' The bushing nominals are set by GetNominalValuesBushingC1 and
                                 ' GetNominalValuesBushingC2 rather than read inline from
                                 ' PT_Header.
                                 GetNominalValuesBushingC1()
                             Case TDCAPACITANCE.PT_BUSHING_C2_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 GetNominalValuesBushingC2()
                             Case TDCAPACITANCE.PT_WINDING_CH_
-                                m_DummyData.SingleMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.FSweepMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.VSweepMode = enum_TDMODES.CAPACITANCE
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_AB_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVGND
@@ -100,30 +100,30 @@ Partial Public Class ucTANDeltaAuto
                                 ' still copied.
                                 Select Case m_DummyData.TDTestType
                                     Case TDTESTTYPE.PT_HV_WINDING_
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                     Case TDTESTTYPE.PT_LV_WINDING_
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 End Select
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVLV
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVLV
                                 End If
                             Case TDCAPACITANCE.PT_WINDING_CHT_
-                                ' Only PT_HV_WINDING_ and PT_T_WINDING_ are matched here. Any other
-                                ' test type on this capacitance keeps its earlier modes.
+                                ' Only PT_HV_WINDING_ and PT_T_WINDING_ are matched here. A PT_LV_WINDING_ test on this
+                                ' capacitance keeps its earlier modes.
                                 Select Case m_DummyData.TDTestType
                                     Case TDTESTTYPE.PT_HV_WINDING_
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_GUARD
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_B_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_B_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_B_
                                     Case TDTESTTYPE.PT_T_WINDING_
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_GUARD
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_B_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_B_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_B_
                                 End Select
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVT
@@ -133,106 +133,106 @@ Partial Public Class ucTANDeltaAuto
                             ' nominal values. The values from the previous selection stay in
                             ' m_DummyData.
                             Case TDCAPACITANCE.PT_WINDING_CH_CHL_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_INVERTED
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_B_
                             Case TDCAPACITANCE.PT_WINDING_CH_CHT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                             Case TDCAPACITANCE.PT_WINDING_CH_CHL_CHT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                             Case TDCAPACITANCE.PT_WINDING_CHL_CHT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
+                                m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
                             Case TDCAPACITANCE.PT_WINDING_CLT_
-                                ' For this capacitance the mode depends on the test type: GST
-                                ' gives AUTO_GUARD and GSTGg gives AUTO_PREEXCITATION.
+                                ' For this capacitance the mode depends on the test type: PT_LV_WINDING_
+                                ' gives UST_B_ and PT_T_WINDING_ gives UST_A_.
                                 Select Case m_DummyData.TDTestType
                                     Case TDTESTTYPE.PT_LV_WINDING_
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_GUARD
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_GUARD
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_B_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_B_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_B_
                                     Case TDTESTTYPE.PT_T_WINDING_
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 End Select
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNLVT
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNLVT
                                 End If
                             Case TDCAPACITANCE.PT_WINDING_CL_
-                                m_DummyData.SingleMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.FSweepMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.VSweepMode = enum_TDMODES.CAPACITANCE
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_AB_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNLVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNLVGND
                                 End If
                             Case TDCAPACITANCE.PT_WINDING_CL_CHL_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_INVERTED
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_B_
                             Case TDCAPACITANCE.PT_WINDING_CL_CLT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                             Case TDCAPACITANCE.PT_WINDING_CL_CHL_CLT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                             Case TDCAPACITANCE.PT_WINDING_CHL_CLT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
+                                m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
                             Case TDCAPACITANCE.PT_WINDING_CT_
-                                m_DummyData.SingleMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.FSweepMode = enum_TDMODES.CAPACITANCE
-                                m_DummyData.VSweepMode = enum_TDMODES.CAPACITANCE
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_AB_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNTGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNTGND
                                 End If
                             Case TDCAPACITANCE.PT_WINDING_CT_CLT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_INVERTED
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_INVERTED
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_B_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_B_
                             Case TDCAPACITANCE.PT_WINDING_CT_CHT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                             Case TDCAPACITANCE.PT_WINDING_CHT_CLT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
+                                m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
                             Case TDCAPACITANCE.PT_WINDING_CT_CHT_CLT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                         End Select
                     Case PT_TYPES.TWOWINDING_
                         Select Case m_DummyData.TDCapacitance
                             Case TDCAPACITANCE.PT_BUSHING_C1_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 GetNominalValuesBushingC1()
                             Case TDCAPACITANCE.PT_BUSHING_C2_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 GetNominalValuesBushingC2()
-                            ' For this winding type, PT_HVgnd uses AUTO_C2_BUSHING. The
-                            ' three-winding branch above uses CAPACITANCE for the same
+                            ' For this winding type, PT_WINDING_CH_ uses GST_G_A_. The
+                            ' three-winding branch above uses GST_G_AB_ for the same
                             ' capacitance.
                             Case TDCAPACITANCE.PT_WINDING_CH_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVGND
@@ -240,53 +240,53 @@ Partial Public Class ucTANDeltaAuto
                             Case TDCAPACITANCE.PT_WINDING_CHL_
                                 Select Case m_DummyData.TDTestType
                                     Case TDTESTTYPE.PT_HV_WINDING_
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                     Case TDTESTTYPE.PT_LV_WINDING_
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 End Select
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVLV
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVLV
                                 End If
                             Case TDCAPACITANCE.PT_WINDING_CH_CHL_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                             Case TDCAPACITANCE.PT_WINDING_CL_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNLVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNLVGND
                                 End If
                             Case TDCAPACITANCE.PT_WINDING_CL_CHL_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                         End Select
                     ' This table covers the AUTOTRASFO3WIND_ winding type. Only the capacitances listed
                     ' here receive defaults for it.
                     Case PT_TYPES.AUTOTRASFO3WIND_
                         Select Case m_DummyData.TDCapacitance
                             Case TDCAPACITANCE.PT_BUSHING_C1_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 GetNominalValuesBushingC1()
                             Case TDCAPACITANCE.PT_BUSHING_C2_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 GetNominalValuesBushingC2()
                             Case TDCAPACITANCE.PT_WINDING_CH_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVGND
@@ -294,52 +294,52 @@ Partial Public Class ucTANDeltaAuto
                             Case TDCAPACITANCE.PT_WINDING_CHT_
                                 Select Case m_DummyData.TDTestType
                                     Case TDTESTTYPE.PT_HV_WINDING_
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                     Case TDTESTTYPE.PT_T_WINDING_
-                                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 End Select
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVT
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVT
                                 End If
                             Case TDCAPACITANCE.PT_WINDING_CH_CHT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                             Case TDCAPACITANCE.PT_WINDING_CT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNTGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNTGND
                                 End If
                             Case TDCAPACITANCE.PT_WINDING_CT_CHT_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                         End Select
                     ' For the AUTOTRASFO2WIND_ winding type, only the bushings and PT_WINDING_CH_ are matched.
                     Case PT_TYPES.AUTOTRASFO2WIND_
                         Select Case m_DummyData.TDCapacitance
                             Case TDCAPACITANCE.PT_BUSHING_C1_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                                m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                                 GetNominalValuesBushingC1()
                             Case TDCAPACITANCE.PT_BUSHING_C2_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO_C2_BUSHING
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO_C2_BUSHING
+                                m_DummyData.SingleMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_G_A_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_G_A_
                                 GetNominalValuesBushingC2()
                             Case TDCAPACITANCE.PT_WINDING_CH_
-                                m_DummyData.SingleMode = enum_TDMODES.AUTO
-                                m_DummyData.FSweepMode = enum_TDMODES.AUTO
-                                m_DummyData.VSweepMode = enum_TDMODES.AUTO
+                                m_DummyData.SingleMode = enum_TDMODES.GST_
+                                m_DummyData.FSweepMode = enum_TDMODES.GST_
+                                m_DummyData.VSweepMode = enum_TDMODES.GST_
                                 If (Not m_MyData.PT_Header Is Nothing) Then
                                     m_DummyData.Cnominal = m_MyData.PT_Header(0).CNHVGND
                                     m_DummyData.DFNominal = m_MyData.PT_Header(0).TDNHVGND
@@ -351,17 +351,17 @@ Partial Public Class ucTANDeltaAuto
                     ' A and B use different modes and read separate nominal fields: CNA/TDNA and
                     ' CNB/TDNB.
                     Case TDCAPACITANCE.CB_A_
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                         If (Not m_MyData.CB_Header Is Nothing) Then
                             m_DummyData.Cnominal = m_MyData.CB_Header(0).CNA
                             m_DummyData.DFNominal = m_MyData.CB_Header(0).TDNA
                         End If
                     Case TDCAPACITANCE.CB_B_
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
+                        m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
                         If (Not m_MyData.CB_Header Is Nothing) Then
                             m_DummyData.Cnominal = m_MyData.CB_Header(0).CNB
                             m_DummyData.DFNominal = m_MyData.CB_Header(0).TDNB
@@ -372,13 +372,13 @@ Partial Public Class ucTANDeltaAuto
             Case Else
                 Select Case m_DummyData.TDCapacitance
                     Case TDCAPACITANCE.CT_C1_
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_PREEXCITATION
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_PREEXCITATION
+                        m_DummyData.SingleMode = enum_TDMODES.UST_A_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_A_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_A_
                     Case TDCAPACITANCE.CT_C2_
-                        m_DummyData.SingleMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.FSweepMode = enum_TDMODES.AUTO_ADAPTIVE
-                        m_DummyData.VSweepMode = enum_TDMODES.AUTO_ADAPTIVE
+                        m_DummyData.SingleMode = enum_TDMODES.UST_AB_
+                        m_DummyData.FSweepMode = enum_TDMODES.UST_AB_
+                        m_DummyData.VSweepMode = enum_TDMODES.UST_AB_
                 End Select
         End Select
         ' This jump skips the handler on a normal exit. Both paths end at ExitLine so that the

@@ -404,7 +404,7 @@ ExitSub:
         Try
             Dim temp As Double = m_DummyData.AmbientCondition.OilT
             Select Case m_DummyData.TDCapacitance
-                Case TDCAPACITANCE.PT_OIL_
+                Case TDCAPACITANCE.PT_BUSHING_HOTCOLLAR_
                     temp = m_DummyData.AmbientCondition.AmbientT
                 Case Else
                     temp = m_DummyData.AmbientCondition.OilT

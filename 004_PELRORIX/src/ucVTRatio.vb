@@ -242,9 +242,9 @@ Exit_Proc:
         Try
             NumNom = 0
             DenNom = 0
-            ' Phase_Neutral values are divided by √3 and Open_Delta secondaries by 3 before the
+            ' LN_ values are divided by √3 and OD_ secondaries by 3 before the
             ' ratio is taken. With 11000 V Line over 110 V Line the ratio is 100. When both sides
-            ' are Phase_Neutral the √3 cancels and the ratio is also 100.
+            ' are LN_ the √3 cancels and the ratio is also 100.
             Select Case m_DummyData.NomVPrimType
                 Case CommonEnums.NOMINAL_VOLTAGE.LN_
                     NumNom = m_DummyData.NomVPrimary / Math.Sqrt(3)
