@@ -219,9 +219,9 @@ ExitProc:
         Dim sNumber As String = String.Empty
 
         Select Case Me.m_DummyData.ExternalV
-            Case EXTERNAL_V.EXTERNAL_3V
+            Case EXTERNAL_V.V_300V_
                 sNumber = "300"
-            Case EXTERNAL_V.EXTERNAL_300V
+            Case EXTERNAL_V.V_3V_
                 sNumber = "3"
         End Select
 
@@ -394,7 +394,7 @@ CatchException:
         '
         Try
             For i = m_MyData.CT_BurdenSS.GetLowerBound(0) To m_MyData.CT_BurdenSS.GetUpperBound(0)
-                With (m_MyData.CT_BurdenSS(i))
+                With m_MyData.CT_BurdenSS(i)
                     ' Test settings are copied to every burden entry whose execution is not 2, so
                     ' entries at 2 keep the settings they ran with. The same value is what
                     ' UpdateData saves on.

@@ -318,10 +318,10 @@ ExitProc:
             Exit Sub
         End If
 
-        If m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_YES Then
-            m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_NO
+        If m_DummyData.TestFeedback = BUX_FEEDBACK.V_10V_ Then
+            m_DummyData.TestFeedback = BUX_FEEDBACK.V_3V_
         Else
-            m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_YES
+            m_DummyData.TestFeedback = BUX_FEEDBACK.V_10V_
         End If
         ' Current control values are written back before UpdateUI refills every control from
         ' m_DummyData, so unsaved edits are kept.
@@ -430,8 +430,8 @@ ExitProc:
             lblBUXVoltageSelector.Visible = False
         End If
 
-        If m_DummyData.TestFeedback = BUX_FEEDBACK.BUX_FEEDBACK_YES Then
-            ' Image 0 shows feedback on, image 1 feedback off.
+        If m_DummyData.TestFeedback = BUX_FEEDBACK.V_10V_ Then
+            ' Image 0 shows V_10V_ feedback, image 1 V_3V_.
             lblBUXVoltageSelector.ImageIndex = 0
         Else
             lblBUXVoltageSelector.ImageIndex = 1

@@ -166,11 +166,11 @@ Partial Public Class ucCTRogowski
 
         m_DummyData.OrdinalKey = OrdKey
 
-        ' A HighLight response marks a reading to store. For OUTPUT_MEASURE it is stored only when
+        ' A HighLight response marks a reading to store. For SINGLE_ it is stored only when
         ' the evaluation is EXECUTED_; otherwise only m_IsLoaded is set again and the controls are
         ' not refilled.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.OUTPUT_MEASURE Then
+            If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.SINGLE_ Then
                 If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                     FillControlValues()
 
@@ -214,11 +214,11 @@ Partial Public Class ucCTRogowski
                 txtMeasVSecondary.Enabled = False
             End If
 
-            If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.OUTPUT_MEASURE Then
+            If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.SINGLE_ Then
                 cmbTestRange.Enabled = enable
                 txtTestFrequency.Enabled = enable
                 txtTestI.Enabled = enable
-            ElseIf m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.AC_CURRENT_MEASURE Then
+            ElseIf m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.STABILITY_ Then
                 If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                     cmbTestRange.Enabled = False
                     txtTestFrequency.Enabled = False
@@ -256,7 +256,7 @@ Partial Public Class ucCTRogowski
         End If
 
         'Handle legacy data with forced automatic test
-        If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.AC_CURRENT_MEASURE And Not m_DummyData.AutomaticTest Then
+        If m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.STABILITY_ And Not m_DummyData.AutomaticTest Then
             m_DummyData.AutomaticTest = True
             FillControlValues()
         End If
@@ -326,12 +326,12 @@ err_:
         On Error GoTo err_
 
         ' The BUX voltage selector label is shown only for these six output ranges.
-        If (m_DummyData.TestRange = RANGE_OUTPUTS.T7P5V) Or _
-           (m_DummyData.TestRange = RANGE_OUTPUTS.T3P75V) Or _
-           (m_DummyData.TestRange = RANGE_OUTPUTS.T10P6V) Or _
-           (m_DummyData.TestRange = RANGE_OUTPUTS.T0P5A) Or _
-           (m_DummyData.TestRange = RANGE_OUTPUTS.T1A) Or _
-           (m_DummyData.TestRange = RANGE_OUTPUTS.T1P414A) Then
+        If (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_3000A_) Or _
+           (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_2000A_) Or _
+           (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_5000A_) Or _
+           (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_7000A_) Or _
+           (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_5000A_2) Or _
+           (m_DummyData.TestRange = RANGE_OUTPUTS.EXT_5000A_4) Then
 
             lblBUXVoltageSelector.Visible = True
         Else

@@ -284,7 +284,7 @@ ExitProc:
         Try
             With Item
                 '---------------------
-                If .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.NO_ Then
+                If .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.NONE_ Then
                     lblSTCSActualTap.Visible = False
                     cmbSTCSActualTap.Visible = False
                     lblSTCSPulse.Visible = False
@@ -304,12 +304,12 @@ ExitProc:
                     cmbSTCSStopTap.Visible = True
                 End If
                 '-----------
-                If .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.ONE Then
+                If .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.NONE_ Then
                     cmbSTCSPhase.Visible = False
                 Else
                     cmbSTCSPhase.Visible = True
                     ' The phase combo is reloaded and reselected on each call when the tap changer
-                    ' is not single phase.
+                    ' has an AutoPhase other than NONE_.
                     Call Combos.LoadComboSTCSPhases(cmbSTCSPhase)
                     Call Combos.SetComboSTCSPhases(cmbSTCSPhase, .TapChanger.Phase)
                 End If
