@@ -299,7 +299,7 @@ cleanUp:
             ' Changing language closes every MDI child. If the user answers No, nothing changes,
             ' including the menu check marks.
             If MdiChildren.Length <> 0 Then
-                If MessageBox.Show(GetString("messageBox(28)", ""), GetString("messageBoxWarningCaption", ""),
+                If MessageBox.Show(Translations.GetString("messageBox(28)", ""), Translations.GetString("messageBoxWarningCaption", ""),
                     MessageBoxButtons.YesNo, MessageBoxIcon.Question) = vbNo Then Return
 
                 ' This flag suppresses the per-child close prompt while all children are closed at
@@ -409,7 +409,7 @@ cleanUp:
             ' The path is stored before loading, so it names the resource file currently in use.
             _resourcesFilename = resxFilename
             LoadTranslations(resxFilename)
-            TranslateControls(Me.Name, Me)
+            Translations.TranslateControls(Me.Name, Me)
 
         Catch ex As Exception
             g_fMain.ManageInternalError(ex)
@@ -485,7 +485,7 @@ cleanUp:
     Private Sub EventFormClosing_FrmMain(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
 
         ' Every close asks for confirmation, including Exit from the menu.
-        If MessageBox.Show(GetString("messageBox(25)", ""), "PADS", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = vbNo Then
+        If MessageBox.Show(Translations.GetString("messageBox(25)", ""), "PADS", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = vbNo Then
             m_FormIsClosing = False
             e.Cancel = True
             Exit Sub

@@ -88,7 +88,7 @@ GestError:
 
         ' Answering No keeps the operation running. Any other answer clears the flag. The text
         ' shown is PT_AbortMsg, which is empty if it was never set.
-        If MessageBox.Show(MsgBoxText, appName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = MsgBoxResult.[No] Then
+        If MessageBox.Show(MsgBoxText, "PADS", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = MsgBoxResult.[No] Then
         Else
             m_OperationInProgr = False
         End If

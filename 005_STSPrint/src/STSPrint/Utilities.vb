@@ -34,7 +34,7 @@ Public Module Utilities
   Public Const ERR_CANCEL As Integer = 3
   '------------------------------------------------------
 
-  Public Function GestError(ByVal bNotIgnore As Boolean) As Integer
+  Public Function GestError(Optional ByVal bNotIgnore As Boolean = False) As Integer
     Const MsgTitle As String = "PADS"
     Dim mypath As String
 
@@ -536,7 +536,7 @@ Public Module Utilities
   End Function
 
   Public Sub SetTextBoxValue(ByRef MyTextbox As Ext_Textbox,
-                             ByVal MyValue As Double, ByVal MyUOM As String,
+                             ByVal MyValue As Double, Optional ByVal MyUOM As String = "",
                              Optional ByVal ApplyMultiplier As Boolean = True)
 
     Dim newMult As MULTIPLIER_
