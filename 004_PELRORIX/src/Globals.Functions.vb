@@ -240,7 +240,7 @@ Partial Public Class FrmMain
             ' The model from the preferences is compared with the model the device reports. On a
             ' mismatch the user is warned and TCConnect is called.
             If Not g_fMain.instrumentModel = TCPProtocol.Device.HWInfo.HW_Model Then
-                strInstrument = String.Format(Messages(453), Environment.NewLine, GetToolsetDesc(g_fMain.instrumentModel), GetToolsetDesc(TCPProtocol.Device.HWInfo.HW_Model))
+                strInstrument = String.Format(CStr(Messages(453)), Environment.NewLine, GetToolsetDesc(g_fMain.instrumentModel), GetToolsetDesc(TCPProtocol.Device.HWInfo.HW_Model))
 
                 MessageBox.Show(strInstrument, "PADS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 TCConnect()
