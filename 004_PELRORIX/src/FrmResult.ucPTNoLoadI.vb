@@ -128,7 +128,7 @@ Err_:
                             row("colWattLoss") = ""
                             row("colWattLossAtVRef") = ""
                             row("colReactance") = ""
-                            row("colEvaluated") = New Bitmap(Me.imgEvaluated.Images(EVALUATED_.UNDETERMINED_))
+                            row("colEvaluated") = New Bitmap(Me.imgEvaluated.Images(EVALUATION_.NOT_EVALUATED))
                         End If
                     End With
 

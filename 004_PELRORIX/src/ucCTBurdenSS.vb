@@ -394,7 +394,7 @@ CatchException:
         '
         Try
             For i = m_MyData.CT_BurdenSS.GetLowerBound(0) To m_MyData.CT_BurdenSS.GetUpperBound(0)
-                With m_MyData.CT_BurdenSS(i)
+                With (m_MyData.CT_BurdenSS(i))
                     ' Test settings are copied to every burden entry whose execution is not 2, so
                     ' entries at 2 keep the settings they ran with. The same value is what
                     ' UpdateData saves on.

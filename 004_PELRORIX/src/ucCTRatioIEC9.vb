@@ -377,10 +377,10 @@ MngError:
     Public Sub UpdateData(ByVal Data As structures.struct_CT_RATIOI)
         Try
             ' The incoming clone must be a struct_CT_IEC9, otherwise the cast throws and is
-            ' reported through ManageInternalError. Only EXECUTED_ data is saved.
+            ' reported through ManageInternalError. Only DONE data is saved.
             m_DummyData = CType(Data.Clone, structures.struct_CT_IEC9)
             FillControlValues()
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
+            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
                 Save()
             End If
         Catch ex As Exception
@@ -457,7 +457,7 @@ MngError:
         ' until the end of this method.
         m_IsLoaded = False
 
-        If Item.Evaluation.execution = EXECUTION_.EXECUTED_ Then
+        If Item.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
 
             btnClear.Visible = True
             btnEvaluate.Visible = True
@@ -531,13 +531,13 @@ MngError:
         Item.ResRatio = txtResRatio.PT_TxtValue
         Item.ResErrorPer100 = txtResErrorPer100.PT_TxtValue
         Try
-            ' Range, current and frequency are copied into every CT_RatioI test not yet EXECUTED_, and
+            ' Range, current and frequency are copied into every CT_RatioI test not yet DONE, and
             ' become the defaults for new tests. Completed tests keep the values they ran with.
             ' Any exception, including CT_RatioI being Nothing, also skips the defaults update,
             ' silently.
             For iTemp As Integer = m_MyData.CT_RatioI.GetLowerBound(0) To m_MyData.CT_RatioI.GetUpperBound(0)
                 With m_MyData.CT_RatioI(iTemp)
-                    If .Evaluation.execution <> EXECUTION_.EXECUTED_ Then
+                    If .Evaluation.execution <> CommonEnums.TEST_EXECUTION.DONE Then
                         .TestRange = Item.TestRange
                         .TestI = Item.TestI
                         .TestFrequency = Item.TestFrequency
@@ -846,10 +846,10 @@ Endsub:
         Dim l_myKey As Integer = m_DummyData.OrdinalKey
         m_DummyData = CType(Database.GetFirstTest(PlanTest.testtype), structures.struct_CT_IEC9)
         m_DummyData.OrdinalKey = l_myKey
-        ' Results are stored only on a HighLight response for an EXECUTED_ test. On the first completion
+        ' Results are stored only on a HighLight response for a DONE test. On the first completion
         ' without a tap, the tap is added (which also saves); otherwise the existing tap is saved.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
+            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
 
                 FillControlValues()
                 If PlanTest.OrdinalKey.Length = 0 Then
@@ -868,9 +868,9 @@ Endsub:
     End Sub
     Private Sub EnableBodyControl(ByVal enable As Boolean)
         Try
-            ' An EXECUTED_ test is always locked regardless of the argument, so its results cannot be
+            ' A DONE test is always locked regardless of the argument, so its results cannot be
             ' edited until they are cleared.
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
+            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
 
                 enable = False
 
@@ -889,7 +889,7 @@ Endsub:
             txtMeasIPrimary.Enabled = enable
             txtMeasISecondaryAngle.Enabled = enable
             gboResults.Enabled = enable
-            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
+            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
 
                 btnClear.Visible = True
                 btnEvaluate.Visible = True

@@ -122,10 +122,10 @@ Partial Public Class ucPTShortZ
                         lDataRow("colMLk") = Utilities.FormatValue(.Lk * 1000, String.Empty, iboDecLen, True)
 
                         ' EVALUATED
-                        If .evaluation.evaluated >= EVALUATED_.UNDETERMINED_ And .evaluation.evaluated < Me.imgEvaluated.Images.Count Then
+                        If .evaluation.evaluated >= EVALUATION_.EVALUATION_NOT And .evaluation.evaluated < Me.imgEvaluated.Images.Count Then
                             iImage = .evaluation.evaluated
                         Else
-                            iImage = EVALUATED_.UNDETERMINED_
+                            iImage = EVALUATION_.EVALUATION_NOT
                         End If
                         lDataRow("colMEvaluated") = New Bitmap(Me.imgEvaluated.Images(iImage))
 
@@ -277,10 +277,10 @@ ExitSub:
                         lDataRow("colCMDevXk100") = Utilities.FormatValue(.DevXk100, " ", 3, True)
 
                         ' EVALUATED
-                        If .evaluation.evaluated >= EVALUATED_.UNDETERMINED_ And .evaluation.evaluated < Me.imgEvaluated.Images.Count Then
+                        If .evaluation.evaluated >= EVALUATION_.EVALUATION_NOT And .evaluation.evaluated < Me.imgEvaluated.Images.Count Then
                             iImage = .evaluation.evaluated
                         Else
-                            iImage = EVALUATED_.UNDETERMINED_
+                            iImage = EVALUATION_.EVALUATION_NOT
                         End If
                         lDataRow("colCMEvaluated") = New Bitmap(Me.imgEvaluated.Images(iImage))
 

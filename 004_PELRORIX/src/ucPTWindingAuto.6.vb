@@ -9,16 +9,6 @@ Imports System.ComponentModel
 Partial Public Class ucPTWindingAuto
     Inherits UserControl
 
-    ' Index into Measures of each resistance RecalculateResults computes.
-    Private Enum PT_Winding_Resistance
-        R_AN = 0
-        R_BN
-        R_CN
-        R_UV
-        R_VW
-        R_WU
-    End Enum
-
 #Region "Private method"
 
 
@@ -385,13 +375,13 @@ Gest_Exit:
         ' find the first measure non tested
         For i As Integer = 0 To m_MyData.PT_WindingAuto.GetUpperBound(0)
 
-            ' The first test in m_MyData order with a NOT_EXECUTED_ measure becomes current, and its
-            ' first NOT_EXECUTED_ row is selected. This path returns early, so the HighLight save
+            ' The first test in m_MyData order with a NON_TESTED measure becomes current, and its
+            ' first NON_TESTED row is selected. This path returns early, so the HighLight save
             ' below is skipped.
             With m_MyData.PT_WindingAuto(i)
                 If .Measures IsNot Nothing Then
                     For j As Integer = .Measures.GetLowerBound(0) To .Measures.GetUpperBound(0)
-                        If .Measures(j).Evaluate.execution = EXECUTION_.NOT_EXECUTED_ Then
+                        If .Measures(j).Evaluate.execution = ParseExecution.NON_TESTED Then
                             m_LastSelectedTap = .Tap
                             m_LastSelectedWindingSide = .WindingSide
                             m_DummyData = m_MyData.PT_WindingAuto(i).Clone
@@ -401,7 +391,7 @@ Gest_Exit:
                             ' scroll also the measuares as well
                             Dim rowIndex As Object
                             For rowIndex = 0 To m_DummyData.Measures.Length - 1
-                                If m_DummyData.Measures(rowIndex).Evaluate.execution = EXECUTION_.NOT_EXECUTED_ Then
+                                If m_DummyData.Measures(rowIndex).Evaluate.execution = ParseExecution.NON_TESTED Then
                                     Exit For
                                 End If
                             Next
@@ -427,7 +417,7 @@ Gest_Exit:
         ' start with the meas dummy
         m_DummyData = CType(m_MyData.GetTestByKey(PlanTest, m_LastSelectedWindingSide, m_LastSelectedTap, found), struct_PT_WINDINGAUTO).Clone
 
-        ' Reached only when no measure is left NOT_EXECUTED_; the controls are refilled only if the
+        ' Reached only when no measure is left NON_TESTED; the controls are refilled only if the
         ' last selected side and tap still exist.
         If found Then
             FillControlValues()
@@ -493,14 +483,14 @@ Gest_Exit:
         StopTest()
     End Sub
     ''' <summary>
-    ''' Returns True when any measure of the current data has execution EXECUTED_; False also when an
+    ''' Returns True when any measure of the current data has execution VOID; False also when an
     ''' exception is handled.
     ''' </summary>
     Private Function IsPresentMeasureWithResult() As Boolean
         Try
             For nMeasure As Integer = 0 To m_DummyData.Measures.GetUpperBound(0)
 
-                If m_DummyData.Measures(nMeasure).Evaluate.execution = EXECUTION_.EXECUTED_ Then
+                If m_DummyData.Measures(nMeasure).Evaluate.execution = ParseExecution.VOID Then
                     Return True
                 End If
             Next
@@ -515,7 +505,7 @@ Gest_Exit:
 
     ''' <summary>
     ''' Evaluate and Clear are shown only when the device is not RUNNING and the selected measure is
-    ''' EXECUTED_. An exception leaves their visibility unchanged.
+    ''' VOID. An exception leaves their visibility unchanged.
     ''' </summary>
     Private Sub CheckEvaluateButton()
         Try
@@ -523,7 +513,7 @@ Gest_Exit:
                 If griMeasures.Rows.Count > 0 Then
                     If Not (griMeasures.CurrentCell Is Nothing) Then
                         If griMeasures.CurrentCell.RowIndex >= 0 Then
-                            If m_DummyData.Measures(griMeasures.CurrentCell.RowIndex).Evaluate.execution = EXECUTION_.EXECUTED_ Then
+                            If m_DummyData.Measures(griMeasures.CurrentCell.RowIndex).Evaluate.execution = ParseExecution.VOID Then
                                 btnEvaluate.Visible = True
                                 btnClear.Visible = True
                                 Exit Sub

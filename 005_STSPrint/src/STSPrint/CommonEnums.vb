@@ -373,13 +373,6 @@ Public Module CommonEnums
         STCS_
         BUX3000_
     End Enum
-    ' Start values of FrmMain.isTDConnected and tdDiagnosticError before the device reports them.
-    Enum VERSION
-        None = 0
-    End Enum
-    Enum TD_DIAGNOSTIC_ERROR
-        Nessuno = 0
-    End Enum
 
     ''' <summary>
     ''' NOPORT is pinned to 0, so an enum variable left at its default reads as no port.
