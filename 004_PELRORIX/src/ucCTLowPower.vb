@@ -323,7 +323,7 @@ GestError:
 
         Dim fHelp As New FrmHelpImage
 
-        fHelp.Filename = g_fMain(HELP_IMAGE_FILENAME)
+        fHelp.Filename = g_fMain.HelpImages(HELP_IMAGE_FILENAME)
         fHelp.ShowDialog()
 
 ERoutine:

@@ -552,7 +552,7 @@ Partial Public Class ucCTRatioI
         sHelpFileName &= ".jpg"
 
         frmPS = New FrmHelpImage()
-        frmPS.Filename = g_fMain(sHelpFileName)
+        frmPS.Filename = g_fMain.HelpBasePath(sHelpFileName)
         frmPS.ShowDialog()
         Exit Sub
 ErrorLabel:

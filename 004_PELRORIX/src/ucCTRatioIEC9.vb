@@ -340,7 +340,7 @@ Endsub:
         On Error GoTo MngError
 
         With New FrmHelpImage
-            .Filename = g_fMain(HELP_IMAGE_FILENAME)
+            .Filename = g_fMain.Item(HELP_IMAGE_FILENAME)
             .ShowDialog()
         End With
 

@@ -680,7 +680,7 @@ ExitProcedure:
             strVolt = "300V"
         End If
         frm = New FrmHelpImage
-        frm.Filename = MDGlobal.g_fMain(String.Format("CT - Winding Resistance {0}.jpg", strVolt))
+        frm.Filename = MDGlobal.g_fMain.HelpFolder(String.Format("CT - Winding Resistance {0}.jpg", strVolt))
         frm.ShowDialog()
 
         GoTo ExitProcedure

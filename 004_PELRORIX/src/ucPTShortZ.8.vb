@@ -726,8 +726,8 @@ Partial Public Class ucPTShortZ
         End Select
 
         ' Example: per-phase, range AC_LOW_VHVLV, type LV_HV gives "PT - Short Z <group> per phase
-        ' 500V LV HV.jpg" before g_fMain makes it a full path.
-        nomeImmagine = g_fMain(String.Format("PT - Short Z {0} {1} {2}{3}.jpg", sGroup, sRelType, sRange, sType))
+        ' 500V LV HV.jpg" before ConstructImageFilename.
+        nomeImmagine = g_fMain.ConstructImageFilename(String.Format("PT - Short Z {0} {1} {2}{3}.jpg", sGroup, sRelType, sRange, sType))
         nomeimmaginestcs = String.Empty
         nomeimmaginestcsp = String.Empty
 
@@ -736,9 +736,9 @@ Partial Public Class ucPTShortZ
         ' empty names for them.
         If m_DummyData.TapChanger.STCS Then
 
-            nomeimmaginestcs = g_fMain(String.Format("PT - Short Z STCS {0}{1}.jpg", sRange, sCategory))
+            nomeimmaginestcs = g_fMain.ConstructImageFilename(String.Format("PT - Short Z STCS {0}{1}.jpg", sRange, sCategory))
             ' The format string has only {1}, so only sCategory enters this name.
-            nomeimmaginestcsp = g_fMain(String.Format("PT - Short Z STCSP{1}.jpg", sRange, sCategory))
+            nomeimmaginestcsp = g_fMain.ConstructImageFilename(String.Format("PT - Short Z STCSP{1}.jpg", sRange, sCategory))
 
         End If
 

@@ -444,7 +444,7 @@ exit_proc:
         End If
         myFile = myFile & ".jpg"
         myForm = New FrmHelpImage
-        myForm.Filename = g_fMain(myFile)
+        myForm.Filename = g_fMain.DocFolder(myFile)
         myForm.ShowDialog()
         Exit Sub
 

@@ -255,7 +255,7 @@ error_2:
         ' test on an autotransformer.
         strFilename &= ".jpg"
         Dim newHelp As New FrmHelpImage
-        newHelp.Filename = g_fMain(strFilename)
+        newHelp.Filename = g_fMain.Item(strFilename)
         newHelp.ShowDialog()
         ' Leaves here so a normal run never enters the error handler.
         Exit Sub

@@ -174,7 +174,7 @@ GestError:
         On Error GoTo GestError
 
         Dim f As New FrmHelpImage()
-        f.Filename = MDGlobal.g_fMain(HELP_IMAGE_FILENAME)
+        f.Filename = MDGlobal.g_fMain.GetImageFullPath(HELP_IMAGE_FILENAME)
         f.ShowDialog()
 
         Exit Sub
