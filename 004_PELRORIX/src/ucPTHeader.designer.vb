@@ -315,63 +315,63 @@ Partial Class ucPTHeader
         Me.lblSubstation.Name = "lblSubstation"
         Me.lblSubstation.Text = "Substation"
         'txtSubstation
-        Me.txtSubstation.Location = New System.Drawing.Point(140, 27)
+        Me.txtSubstation.Location = New System.Drawing.Point(130, 27)
         Me.txtSubstation.Name = "txtSubstation"
-        Me.txtSubstation.Size = New System.Drawing.Size(250, 22)
+        Me.txtSubstation.Size = New System.Drawing.Size(200, 22)
         'lblFeeder
         Me.lblFeeder.AutoSize = True
         Me.lblFeeder.Location = New System.Drawing.Point(20, 64)
         Me.lblFeeder.Name = "lblFeeder"
         Me.lblFeeder.Text = "Feeder"
         'txtFeeder
-        Me.txtFeeder.Location = New System.Drawing.Point(140, 61)
+        Me.txtFeeder.Location = New System.Drawing.Point(130, 61)
         Me.txtFeeder.Name = "txtFeeder"
-        Me.txtFeeder.Size = New System.Drawing.Size(250, 22)
+        Me.txtFeeder.Size = New System.Drawing.Size(200, 22)
         'lblLocation
         Me.lblLocation.AutoSize = True
         Me.lblLocation.Location = New System.Drawing.Point(20, 98)
         Me.lblLocation.Name = "lblLocation"
         Me.lblLocation.Text = "Location"
         'txtLocation
-        Me.txtLocation.Location = New System.Drawing.Point(140, 95)
+        Me.txtLocation.Location = New System.Drawing.Point(130, 95)
         Me.txtLocation.Name = "txtLocation"
-        Me.txtLocation.Size = New System.Drawing.Size(250, 22)
+        Me.txtLocation.Size = New System.Drawing.Size(200, 22)
         'lblOperator
         Me.lblOperator.AutoSize = True
         Me.lblOperator.Location = New System.Drawing.Point(20, 132)
         Me.lblOperator.Name = "lblOperator"
         Me.lblOperator.Text = "Operator"
         'txtOperator
-        Me.txtOperator.Location = New System.Drawing.Point(140, 129)
+        Me.txtOperator.Location = New System.Drawing.Point(130, 129)
         Me.txtOperator.Name = "txtOperator"
-        Me.txtOperator.Size = New System.Drawing.Size(250, 22)
+        Me.txtOperator.Size = New System.Drawing.Size(200, 22)
         'lblManufacturer
         Me.lblManufacturer.AutoSize = True
-        Me.lblManufacturer.Location = New System.Drawing.Point(430, 30)
+        Me.lblManufacturer.Location = New System.Drawing.Point(370, 30)
         Me.lblManufacturer.Name = "lblManufacturer"
         Me.lblManufacturer.Text = "Manufacturer"
         'txtManufacturer
-        Me.txtManufacturer.Location = New System.Drawing.Point(550, 27)
+        Me.txtManufacturer.Location = New System.Drawing.Point(480, 27)
         Me.txtManufacturer.Name = "txtManufacturer"
-        Me.txtManufacturer.Size = New System.Drawing.Size(250, 22)
+        Me.txtManufacturer.Size = New System.Drawing.Size(200, 22)
         'lblModel
         Me.lblModel.AutoSize = True
-        Me.lblModel.Location = New System.Drawing.Point(430, 64)
+        Me.lblModel.Location = New System.Drawing.Point(370, 64)
         Me.lblModel.Name = "lblModel"
         Me.lblModel.Text = "Model"
         'txtModel
-        Me.txtModel.Location = New System.Drawing.Point(550, 61)
+        Me.txtModel.Location = New System.Drawing.Point(480, 61)
         Me.txtModel.Name = "txtModel"
-        Me.txtModel.Size = New System.Drawing.Size(250, 22)
+        Me.txtModel.Size = New System.Drawing.Size(200, 22)
         'lblSerialNumber
         Me.lblSerialNumber.AutoSize = True
-        Me.lblSerialNumber.Location = New System.Drawing.Point(430, 98)
+        Me.lblSerialNumber.Location = New System.Drawing.Point(370, 98)
         Me.lblSerialNumber.Name = "lblSerialNumber"
         Me.lblSerialNumber.Text = "Serial number"
         'txtSerialNumber
-        Me.txtSerialNumber.Location = New System.Drawing.Point(550, 95)
+        Me.txtSerialNumber.Location = New System.Drawing.Point(480, 95)
         Me.txtSerialNumber.Name = "txtSerialNumber"
-        Me.txtSerialNumber.Size = New System.Drawing.Size(250, 22)
+        Me.txtSerialNumber.Size = New System.Drawing.Size(200, 22)
         'tcNominals
         Me.tcNominals.Controls.Add(Me.tbpgWindings)
         Me.tcNominals.Controls.Add(Me.tbpgBushings)
@@ -429,7 +429,7 @@ Partial Class ucPTHeader
         Me.gboPhases.Controls.Add(Me.cmbPTOnePhase)
         Me.gboPhases.Location = New System.Drawing.Point(6, 6)
         Me.gboPhases.Name = "gboPhases"
-        Me.gboPhases.Size = New System.Drawing.Size(817, 52)
+        Me.gboPhases.Size = New System.Drawing.Size(720, 50)
         Me.gboPhases.TabStop = False
         Me.gboPhases.Text = "Configuration"
         'lblPhases
@@ -440,21 +440,21 @@ Partial Class ucPTHeader
         'cmbPTPhases
         Me.cmbPTPhases.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbPTPhases.FormattingEnabled = True
-        Me.cmbPTPhases.Location = New System.Drawing.Point(140, 20)
+        Me.cmbPTPhases.Location = New System.Drawing.Point(130, 18)
         Me.cmbPTPhases.Name = "cmbPTPhases"
-        Me.cmbPTPhases.Size = New System.Drawing.Size(150, 22)
+        Me.cmbPTPhases.Size = New System.Drawing.Size(120, 22)
         'cmbPTWindings
         Me.cmbPTWindings.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbPTWindings.FormattingEnabled = True
-        Me.cmbPTWindings.Location = New System.Drawing.Point(300, 20)
+        Me.cmbPTWindings.Location = New System.Drawing.Point(260, 18)
         Me.cmbPTWindings.Name = "cmbPTWindings"
-        Me.cmbPTWindings.Size = New System.Drawing.Size(220, 22)
+        Me.cmbPTWindings.Size = New System.Drawing.Size(180, 22)
         'cmbPTOnePhase
         Me.cmbPTOnePhase.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbPTOnePhase.FormattingEnabled = True
-        Me.cmbPTOnePhase.Location = New System.Drawing.Point(530, 20)
+        Me.cmbPTOnePhase.Location = New System.Drawing.Point(450, 18)
         Me.cmbPTOnePhase.Name = "cmbPTOnePhase"
-        Me.cmbPTOnePhase.Size = New System.Drawing.Size(120, 22)
+        Me.cmbPTOnePhase.Size = New System.Drawing.Size(100, 22)
         'gboRatings
         Me.gboRatings.Controls.Add(Me.lblNominalPower)
         Me.gboRatings.Controls.Add(Me.txtNominalPower)
@@ -471,113 +471,113 @@ Partial Class ucPTHeader
         Me.gboRatings.Controls.Add(Me.cmbGroupTertiary)
         Me.gboRatings.Controls.Add(Me.cmbGroupNumberTertiary)
         Me.gboRatings.Controls.Add(Me.PnlPTConfiguration)
-        Me.gboRatings.Location = New System.Drawing.Point(6, 62)
+        Me.gboRatings.Location = New System.Drawing.Point(6, 58)
         Me.gboRatings.Name = "gboRatings"
-        Me.gboRatings.Size = New System.Drawing.Size(817, 170)
+        Me.gboRatings.Size = New System.Drawing.Size(720, 166)
         Me.gboRatings.TabStop = False
         Me.gboRatings.Text = "Ratings"
         'lblNominalPower
         Me.lblNominalPower.AutoSize = True
-        Me.lblNominalPower.Location = New System.Drawing.Point(10, 26)
+        Me.lblNominalPower.Location = New System.Drawing.Point(10, 28)
         Me.lblNominalPower.Name = "lblNominalPower"
         Me.lblNominalPower.Text = "Nominal power"
         'txtNominalPower
-        Me.txtNominalPower.Location = New System.Drawing.Point(140, 20)
+        Me.txtNominalPower.Location = New System.Drawing.Point(130, 22)
         Me.txtNominalPower.Name = "txtNominalPower"
-        Me.txtNominalPower.Size = New System.Drawing.Size(120, 28)
+        Me.txtNominalPower.Size = New System.Drawing.Size(110, 28)
         Me.txtNominalPower.PT_TxtUnitsText = "VA"
         'lblPTConfVectorGroup
         Me.lblPTConfVectorGroup.AutoSize = True
-        Me.lblPTConfVectorGroup.Location = New System.Drawing.Point(300, 58)
+        Me.lblPTConfVectorGroup.Location = New System.Drawing.Point(260, 56)
         Me.lblPTConfVectorGroup.Name = "lblPTConfVectorGroup"
         Me.lblPTConfVectorGroup.Text = "Vector group"
         'lblPrimaryVoltage
         Me.lblPrimaryVoltage.AutoSize = True
-        Me.lblPrimaryVoltage.Location = New System.Drawing.Point(10, 84)
+        Me.lblPrimaryVoltage.Location = New System.Drawing.Point(10, 78)
         Me.lblPrimaryVoltage.Name = "lblPrimaryVoltage"
         Me.lblPrimaryVoltage.Text = "Primary voltage"
         'txtPrimaryVoltage
-        Me.txtPrimaryVoltage.Location = New System.Drawing.Point(140, 78)
+        Me.txtPrimaryVoltage.Location = New System.Drawing.Point(130, 72)
         Me.txtPrimaryVoltage.Name = "txtPrimaryVoltage"
-        Me.txtPrimaryVoltage.Size = New System.Drawing.Size(120, 28)
+        Me.txtPrimaryVoltage.Size = New System.Drawing.Size(110, 28)
         Me.txtPrimaryVoltage.PT_TxtUnitsText = "V"
         'cmbGroupPrimary
         Me.cmbGroupPrimary.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbGroupPrimary.FormattingEnabled = True
-        Me.cmbGroupPrimary.Location = New System.Drawing.Point(300, 81)
+        Me.cmbGroupPrimary.Location = New System.Drawing.Point(260, 75)
         Me.cmbGroupPrimary.Name = "cmbGroupPrimary"
-        Me.cmbGroupPrimary.Size = New System.Drawing.Size(150, 22)
+        Me.cmbGroupPrimary.Size = New System.Drawing.Size(110, 22)
         'lblSecondaryVoltage
         Me.lblSecondaryVoltage.AutoSize = True
-        Me.lblSecondaryVoltage.Location = New System.Drawing.Point(10, 114)
+        Me.lblSecondaryVoltage.Location = New System.Drawing.Point(10, 108)
         Me.lblSecondaryVoltage.Name = "lblSecondaryVoltage"
         Me.lblSecondaryVoltage.Text = "Secondary voltage"
         'txtSecondaryVoltage
-        Me.txtSecondaryVoltage.Location = New System.Drawing.Point(140, 108)
+        Me.txtSecondaryVoltage.Location = New System.Drawing.Point(130, 102)
         Me.txtSecondaryVoltage.Name = "txtSecondaryVoltage"
-        Me.txtSecondaryVoltage.Size = New System.Drawing.Size(120, 28)
+        Me.txtSecondaryVoltage.Size = New System.Drawing.Size(110, 28)
         Me.txtSecondaryVoltage.PT_TxtUnitsText = "V"
         'cmbGroupSecondary
         Me.cmbGroupSecondary.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbGroupSecondary.FormattingEnabled = True
-        Me.cmbGroupSecondary.Location = New System.Drawing.Point(300, 111)
+        Me.cmbGroupSecondary.Location = New System.Drawing.Point(260, 105)
         Me.cmbGroupSecondary.Name = "cmbGroupSecondary"
-        Me.cmbGroupSecondary.Size = New System.Drawing.Size(150, 22)
+        Me.cmbGroupSecondary.Size = New System.Drawing.Size(110, 22)
         'cmbGroupNumberSecondary
         Me.cmbGroupNumberSecondary.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbGroupNumberSecondary.FormattingEnabled = True
-        Me.cmbGroupNumberSecondary.Location = New System.Drawing.Point(460, 111)
+        Me.cmbGroupNumberSecondary.Location = New System.Drawing.Point(380, 105)
         Me.cmbGroupNumberSecondary.Name = "cmbGroupNumberSecondary"
-        Me.cmbGroupNumberSecondary.Size = New System.Drawing.Size(70, 22)
+        Me.cmbGroupNumberSecondary.Size = New System.Drawing.Size(60, 22)
         'lblTertiaryVoltage
         Me.lblTertiaryVoltage.AutoSize = True
-        Me.lblTertiaryVoltage.Location = New System.Drawing.Point(10, 144)
+        Me.lblTertiaryVoltage.Location = New System.Drawing.Point(10, 138)
         Me.lblTertiaryVoltage.Name = "lblTertiaryVoltage"
         Me.lblTertiaryVoltage.Text = "Tertiary voltage"
         'txtTertiaryVoltage
-        Me.txtTertiaryVoltage.Location = New System.Drawing.Point(140, 138)
+        Me.txtTertiaryVoltage.Location = New System.Drawing.Point(130, 132)
         Me.txtTertiaryVoltage.Name = "txtTertiaryVoltage"
-        Me.txtTertiaryVoltage.Size = New System.Drawing.Size(120, 28)
+        Me.txtTertiaryVoltage.Size = New System.Drawing.Size(110, 28)
         Me.txtTertiaryVoltage.PT_TxtUnitsText = "V"
         'cmbGroupTertiary
         Me.cmbGroupTertiary.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbGroupTertiary.FormattingEnabled = True
-        Me.cmbGroupTertiary.Location = New System.Drawing.Point(300, 141)
+        Me.cmbGroupTertiary.Location = New System.Drawing.Point(260, 135)
         Me.cmbGroupTertiary.Name = "cmbGroupTertiary"
-        Me.cmbGroupTertiary.Size = New System.Drawing.Size(150, 22)
+        Me.cmbGroupTertiary.Size = New System.Drawing.Size(110, 22)
         'cmbGroupNumberTertiary
         Me.cmbGroupNumberTertiary.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbGroupNumberTertiary.FormattingEnabled = True
-        Me.cmbGroupNumberTertiary.Location = New System.Drawing.Point(460, 141)
+        Me.cmbGroupNumberTertiary.Location = New System.Drawing.Point(380, 135)
         Me.cmbGroupNumberTertiary.Name = "cmbGroupNumberTertiary"
-        Me.cmbGroupNumberTertiary.Size = New System.Drawing.Size(70, 22)
+        Me.cmbGroupNumberTertiary.Size = New System.Drawing.Size(60, 22)
         'PnlPTConfiguration
         Me.PnlPTConfiguration.Controls.Add(Me.lblPTConfZeroSeq)
         Me.PnlPTConfiguration.Controls.Add(Me.txtZeroSeqPrim)
         Me.PnlPTConfiguration.Controls.Add(Me.txtZeroSeqSec)
         Me.PnlPTConfiguration.Controls.Add(Me.txtZeroSeqTer)
-        Me.PnlPTConfiguration.Location = New System.Drawing.Point(560, 54)
+        Me.PnlPTConfiguration.Location = New System.Drawing.Point(460, 52)
         Me.PnlPTConfiguration.Name = "PnlPTConfiguration"
-        Me.PnlPTConfiguration.Size = New System.Drawing.Size(250, 112)
+        Me.PnlPTConfiguration.Size = New System.Drawing.Size(250, 110)
         'lblPTConfZeroSeq
         Me.lblPTConfZeroSeq.AutoSize = True
         Me.lblPTConfZeroSeq.Location = New System.Drawing.Point(4, 4)
         Me.lblPTConfZeroSeq.Name = "lblPTConfZeroSeq"
         Me.lblPTConfZeroSeq.Text = "Zero sequence impedance"
         'txtZeroSeqPrim
-        Me.txtZeroSeqPrim.Location = New System.Drawing.Point(4, 24)
+        Me.txtZeroSeqPrim.Location = New System.Drawing.Point(4, 20)
         Me.txtZeroSeqPrim.Name = "txtZeroSeqPrim"
-        Me.txtZeroSeqPrim.Size = New System.Drawing.Size(120, 28)
+        Me.txtZeroSeqPrim.Size = New System.Drawing.Size(110, 28)
         Me.txtZeroSeqPrim.PT_TxtUnitsText = "%"
         'txtZeroSeqSec
-        Me.txtZeroSeqSec.Location = New System.Drawing.Point(4, 54)
+        Me.txtZeroSeqSec.Location = New System.Drawing.Point(4, 50)
         Me.txtZeroSeqSec.Name = "txtZeroSeqSec"
-        Me.txtZeroSeqSec.Size = New System.Drawing.Size(120, 28)
+        Me.txtZeroSeqSec.Size = New System.Drawing.Size(110, 28)
         Me.txtZeroSeqSec.PT_TxtUnitsText = "%"
         'txtZeroSeqTer
-        Me.txtZeroSeqTer.Location = New System.Drawing.Point(4, 84)
+        Me.txtZeroSeqTer.Location = New System.Drawing.Point(4, 80)
         Me.txtZeroSeqTer.Name = "txtZeroSeqTer"
-        Me.txtZeroSeqTer.Size = New System.Drawing.Size(120, 28)
+        Me.txtZeroSeqTer.Size = New System.Drawing.Size(110, 28)
         Me.txtZeroSeqTer.PT_TxtUnitsText = "%"
         'gboTanDelta
         Me.gboTanDelta.Controls.Add(Me.lblTDCn)
@@ -600,19 +600,19 @@ Partial Class ucPTHeader
         Me.gboTanDelta.Controls.Add(Me.lblCnTGnd)
         Me.gboTanDelta.Controls.Add(Me.txtCnTGnd)
         Me.gboTanDelta.Controls.Add(Me.txtTDnTGnd)
-        Me.gboTanDelta.Location = New System.Drawing.Point(6, 236)
+        Me.gboTanDelta.Location = New System.Drawing.Point(6, 228)
         Me.gboTanDelta.Name = "gboTanDelta"
-        Me.gboTanDelta.Size = New System.Drawing.Size(420, 232)
+        Me.gboTanDelta.Size = New System.Drawing.Size(380, 220)
         Me.gboTanDelta.TabStop = False
         Me.gboTanDelta.Text = "Tan delta"
         'lblTDCn
         Me.lblTDCn.AutoSize = True
-        Me.lblTDCn.Location = New System.Drawing.Point(120, 18)
+        Me.lblTDCn.Location = New System.Drawing.Point(110, 18)
         Me.lblTDCn.Name = "lblTDCn"
         Me.lblTDCn.Text = "Cn"
         'lblTDTdn
         Me.lblTDTdn.AutoSize = True
-        Me.lblTDTdn.Location = New System.Drawing.Point(260, 18)
+        Me.lblTDTdn.Location = New System.Drawing.Point(240, 18)
         Me.lblTDTdn.Name = "lblTDTdn"
         Me.lblTDTdn.Text = ""
         'lblCnHvLv
@@ -621,84 +621,84 @@ Partial Class ucPTHeader
         Me.lblCnHvLv.Name = "lblCnHvLv"
         Me.lblCnHvLv.Text = "HV - LV"
         'txtCnHvLv
-        Me.txtCnHvLv.Location = New System.Drawing.Point(120, 36)
+        Me.txtCnHvLv.Location = New System.Drawing.Point(110, 36)
         Me.txtCnHvLv.Name = "txtCnHvLv"
-        Me.txtCnHvLv.Size = New System.Drawing.Size(120, 28)
+        Me.txtCnHvLv.Size = New System.Drawing.Size(110, 28)
         Me.txtCnHvLv.PT_TxtUnitsText = "F"
         'txtTDnHvLv
-        Me.txtTDnHvLv.Location = New System.Drawing.Point(260, 36)
+        Me.txtTDnHvLv.Location = New System.Drawing.Point(240, 36)
         Me.txtTDnHvLv.Name = "txtTDnHvLv"
-        Me.txtTDnHvLv.Size = New System.Drawing.Size(120, 28)
+        Me.txtTDnHvLv.Size = New System.Drawing.Size(110, 28)
         'lblCnLvT
         Me.lblCnLvT.AutoSize = True
-        Me.lblCnLvT.Location = New System.Drawing.Point(10, 74)
+        Me.lblCnLvT.Location = New System.Drawing.Point(10, 72)
         Me.lblCnLvT.Name = "lblCnLvT"
         Me.lblCnLvT.Text = "LV - T"
         'txtCnLvT
-        Me.txtCnLvT.Location = New System.Drawing.Point(120, 68)
+        Me.txtCnLvT.Location = New System.Drawing.Point(110, 66)
         Me.txtCnLvT.Name = "txtCnLvT"
-        Me.txtCnLvT.Size = New System.Drawing.Size(120, 28)
+        Me.txtCnLvT.Size = New System.Drawing.Size(110, 28)
         Me.txtCnLvT.PT_TxtUnitsText = "F"
         'txtTDnLvT
-        Me.txtTDnLvT.Location = New System.Drawing.Point(260, 68)
+        Me.txtTDnLvT.Location = New System.Drawing.Point(240, 66)
         Me.txtTDnLvT.Name = "txtTDnLvT"
-        Me.txtTDnLvT.Size = New System.Drawing.Size(120, 28)
+        Me.txtTDnLvT.Size = New System.Drawing.Size(110, 28)
         'lblCnHvT
         Me.lblCnHvT.AutoSize = True
-        Me.lblCnHvT.Location = New System.Drawing.Point(10, 106)
+        Me.lblCnHvT.Location = New System.Drawing.Point(10, 102)
         Me.lblCnHvT.Name = "lblCnHvT"
         Me.lblCnHvT.Text = "HV - T"
         'txtCnHvT
-        Me.txtCnHvT.Location = New System.Drawing.Point(120, 100)
+        Me.txtCnHvT.Location = New System.Drawing.Point(110, 96)
         Me.txtCnHvT.Name = "txtCnHvT"
-        Me.txtCnHvT.Size = New System.Drawing.Size(120, 28)
+        Me.txtCnHvT.Size = New System.Drawing.Size(110, 28)
         Me.txtCnHvT.PT_TxtUnitsText = "F"
         'txtTDnHvT
-        Me.txtTDnHvT.Location = New System.Drawing.Point(260, 100)
+        Me.txtTDnHvT.Location = New System.Drawing.Point(240, 96)
         Me.txtTDnHvT.Name = "txtTDnHvT"
-        Me.txtTDnHvT.Size = New System.Drawing.Size(120, 28)
+        Me.txtTDnHvT.Size = New System.Drawing.Size(110, 28)
         'lblCnHvGnd
         Me.lblCnHvGnd.AutoSize = True
-        Me.lblCnHvGnd.Location = New System.Drawing.Point(10, 138)
+        Me.lblCnHvGnd.Location = New System.Drawing.Point(10, 132)
         Me.lblCnHvGnd.Name = "lblCnHvGnd"
         Me.lblCnHvGnd.Text = "HV - GND"
         'txtCnHvGnd
-        Me.txtCnHvGnd.Location = New System.Drawing.Point(120, 132)
+        Me.txtCnHvGnd.Location = New System.Drawing.Point(110, 126)
         Me.txtCnHvGnd.Name = "txtCnHvGnd"
-        Me.txtCnHvGnd.Size = New System.Drawing.Size(120, 28)
+        Me.txtCnHvGnd.Size = New System.Drawing.Size(110, 28)
         Me.txtCnHvGnd.PT_TxtUnitsText = "F"
         'txtTDnHvGnd
-        Me.txtTDnHvGnd.Location = New System.Drawing.Point(260, 132)
+        Me.txtTDnHvGnd.Location = New System.Drawing.Point(240, 126)
         Me.txtTDnHvGnd.Name = "txtTDnHvGnd"
-        Me.txtTDnHvGnd.Size = New System.Drawing.Size(120, 28)
+        Me.txtTDnHvGnd.Size = New System.Drawing.Size(110, 28)
         'lblCnLvGnd
         Me.lblCnLvGnd.AutoSize = True
-        Me.lblCnLvGnd.Location = New System.Drawing.Point(10, 170)
+        Me.lblCnLvGnd.Location = New System.Drawing.Point(10, 162)
         Me.lblCnLvGnd.Name = "lblCnLvGnd"
         Me.lblCnLvGnd.Text = "LV - GND"
         'txtCnLvGnd
-        Me.txtCnLvGnd.Location = New System.Drawing.Point(120, 164)
+        Me.txtCnLvGnd.Location = New System.Drawing.Point(110, 156)
         Me.txtCnLvGnd.Name = "txtCnLvGnd"
-        Me.txtCnLvGnd.Size = New System.Drawing.Size(120, 28)
+        Me.txtCnLvGnd.Size = New System.Drawing.Size(110, 28)
         Me.txtCnLvGnd.PT_TxtUnitsText = "F"
         'txtTDnLvGnd
-        Me.txtTDnLvGnd.Location = New System.Drawing.Point(260, 164)
+        Me.txtTDnLvGnd.Location = New System.Drawing.Point(240, 156)
         Me.txtTDnLvGnd.Name = "txtTDnLvGnd"
-        Me.txtTDnLvGnd.Size = New System.Drawing.Size(120, 28)
+        Me.txtTDnLvGnd.Size = New System.Drawing.Size(110, 28)
         'lblCnTGnd
         Me.lblCnTGnd.AutoSize = True
-        Me.lblCnTGnd.Location = New System.Drawing.Point(10, 202)
+        Me.lblCnTGnd.Location = New System.Drawing.Point(10, 192)
         Me.lblCnTGnd.Name = "lblCnTGnd"
         Me.lblCnTGnd.Text = "T - GND"
         'txtCnTGnd
-        Me.txtCnTGnd.Location = New System.Drawing.Point(120, 196)
+        Me.txtCnTGnd.Location = New System.Drawing.Point(110, 186)
         Me.txtCnTGnd.Name = "txtCnTGnd"
-        Me.txtCnTGnd.Size = New System.Drawing.Size(120, 28)
+        Me.txtCnTGnd.Size = New System.Drawing.Size(110, 28)
         Me.txtCnTGnd.PT_TxtUnitsText = "F"
         'txtTDnTGnd
-        Me.txtTDnTGnd.Location = New System.Drawing.Point(260, 196)
+        Me.txtTDnTGnd.Location = New System.Drawing.Point(240, 186)
         Me.txtTDnTGnd.Name = "txtTDnTGnd"
-        Me.txtTDnTGnd.Size = New System.Drawing.Size(120, 28)
+        Me.txtTDnTGnd.Size = New System.Drawing.Size(110, 28)
         'gboLeakageReact
         Me.gboLeakageReact.Controls.Add(Me.lblLkReac3PhEq)
         Me.gboLeakageReact.Controls.Add(Me.lblZpu3ph)
@@ -710,9 +710,9 @@ Partial Class ucPTHeader
         Me.gboLeakageReact.Controls.Add(Me.txtZpu1ph)
         Me.gboLeakageReact.Controls.Add(Me.lblWLoss1ph)
         Me.gboLeakageReact.Controls.Add(Me.txtWLoss1ph)
-        Me.gboLeakageReact.Location = New System.Drawing.Point(432, 236)
+        Me.gboLeakageReact.Location = New System.Drawing.Point(392, 228)
         Me.gboLeakageReact.Name = "gboLeakageReact"
-        Me.gboLeakageReact.Size = New System.Drawing.Size(391, 140)
+        Me.gboLeakageReact.Size = New System.Drawing.Size(334, 140)
         Me.gboLeakageReact.TabStop = False
         Me.gboLeakageReact.Text = "Short-circuit impedance"
         'lblLkReac3PhEq
@@ -726,19 +726,19 @@ Partial Class ucPTHeader
         Me.lblZpu3ph.Name = "lblZpu3ph"
         Me.lblZpu3ph.Text = "Zpu"
         'txtZpu3ph
-        Me.txtZpu3ph.Location = New System.Drawing.Point(60, 42)
+        Me.txtZpu3ph.Location = New System.Drawing.Point(50, 42)
         Me.txtZpu3ph.Name = "txtZpu3ph"
-        Me.txtZpu3ph.Size = New System.Drawing.Size(110, 28)
+        Me.txtZpu3ph.Size = New System.Drawing.Size(100, 28)
         Me.txtZpu3ph.PT_TxtUnitsText = "%"
         'lblWLoss3ph
         Me.lblWLoss3ph.AutoSize = True
-        Me.lblWLoss3ph.Location = New System.Drawing.Point(190, 48)
+        Me.lblWLoss3ph.Location = New System.Drawing.Point(160, 48)
         Me.lblWLoss3ph.Name = "lblWLoss3ph"
         Me.lblWLoss3ph.Text = "Losses"
         'txtWLoss3ph
-        Me.txtWLoss3ph.Location = New System.Drawing.Point(250, 42)
+        Me.txtWLoss3ph.Location = New System.Drawing.Point(220, 42)
         Me.txtWLoss3ph.Name = "txtWLoss3ph"
-        Me.txtWLoss3ph.Size = New System.Drawing.Size(110, 28)
+        Me.txtWLoss3ph.Size = New System.Drawing.Size(100, 28)
         Me.txtWLoss3ph.PT_TxtUnitsText = "W"
         'lblLkReacPerPhEq
         Me.lblLkReacPerPhEq.AutoSize = True
@@ -751,19 +751,19 @@ Partial Class ucPTHeader
         Me.lblZpu1ph.Name = "lblZpu1ph"
         Me.lblZpu1ph.Text = "Zpu"
         'txtZpu1ph
-        Me.txtZpu1ph.Location = New System.Drawing.Point(60, 96)
+        Me.txtZpu1ph.Location = New System.Drawing.Point(50, 96)
         Me.txtZpu1ph.Name = "txtZpu1ph"
-        Me.txtZpu1ph.Size = New System.Drawing.Size(110, 28)
+        Me.txtZpu1ph.Size = New System.Drawing.Size(100, 28)
         Me.txtZpu1ph.PT_TxtUnitsText = "%"
         'lblWLoss1ph
         Me.lblWLoss1ph.AutoSize = True
-        Me.lblWLoss1ph.Location = New System.Drawing.Point(190, 102)
+        Me.lblWLoss1ph.Location = New System.Drawing.Point(160, 102)
         Me.lblWLoss1ph.Name = "lblWLoss1ph"
         Me.lblWLoss1ph.Text = "Losses"
         'txtWLoss1ph
-        Me.txtWLoss1ph.Location = New System.Drawing.Point(250, 96)
+        Me.txtWLoss1ph.Location = New System.Drawing.Point(220, 96)
         Me.txtWLoss1ph.Name = "txtWLoss1ph"
-        Me.txtWLoss1ph.Size = New System.Drawing.Size(110, 28)
+        Me.txtWLoss1ph.Size = New System.Drawing.Size(100, 28)
         Me.txtWLoss1ph.PT_TxtUnitsText = "W"
         'gboBushings
         Me.gboBushings.Controls.Add(Me.lblBushingsSN)
@@ -851,27 +851,27 @@ Partial Class ucPTHeader
         Me.gboBushings.Text = "Bushings"
         'lblBushingsSN
         Me.lblBushingsSN.AutoSize = True
-        Me.lblBushingsSN.Location = New System.Drawing.Point(60, 20)
+        Me.lblBushingsSN.Location = New System.Drawing.Point(50, 20)
         Me.lblBushingsSN.Name = "lblBushingsSN"
         Me.lblBushingsSN.Text = "Serial number"
         'lblBushingsC1n
         Me.lblBushingsC1n.AutoSize = True
-        Me.lblBushingsC1n.Location = New System.Drawing.Point(220, 20)
+        Me.lblBushingsC1n.Location = New System.Drawing.Point(190, 20)
         Me.lblBushingsC1n.Name = "lblBushingsC1n"
         Me.lblBushingsC1n.Text = "C1n"
         'lblBushingsTd1n
         Me.lblBushingsTd1n.AutoSize = True
-        Me.lblBushingsTd1n.Location = New System.Drawing.Point(350, 20)
+        Me.lblBushingsTd1n.Location = New System.Drawing.Point(310, 20)
         Me.lblBushingsTd1n.Name = "lblBushingsTd1n"
         Me.lblBushingsTd1n.Text = ""
         'lblBushingsC2n
         Me.lblBushingsC2n.AutoSize = True
-        Me.lblBushingsC2n.Location = New System.Drawing.Point(480, 20)
+        Me.lblBushingsC2n.Location = New System.Drawing.Point(430, 20)
         Me.lblBushingsC2n.Name = "lblBushingsC2n"
         Me.lblBushingsC2n.Text = "C2n"
         'lblBushingsTd2n
         Me.lblBushingsTd2n.AutoSize = True
-        Me.lblBushingsTd2n.Location = New System.Drawing.Point(610, 20)
+        Me.lblBushingsTd2n.Location = New System.Drawing.Point(550, 20)
         Me.lblBushingsTd2n.Name = "lblBushingsTd2n"
         Me.lblBushingsTd2n.Text = ""
         'lblBush_0
@@ -880,324 +880,324 @@ Partial Class ucPTHeader
         Me.lblBush_0.Name = "lblBush_0"
         Me.lblBush_0.Text = ""
         'txtBushSN_0
-        Me.txtBushSN_0.Location = New System.Drawing.Point(60, 41)
+        Me.txtBushSN_0.Location = New System.Drawing.Point(50, 41)
         Me.txtBushSN_0.Name = "txtBushSN_0"
-        Me.txtBushSN_0.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_0.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_0
-        Me.txtBushC1n_0.Location = New System.Drawing.Point(220, 38)
+        Me.txtBushC1n_0.Location = New System.Drawing.Point(190, 38)
         Me.txtBushC1n_0.Name = "txtBushC1n_0"
-        Me.txtBushC1n_0.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_0.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_0.PT_TxtUnitsText = "F"
         'txtBushTd1n_0
-        Me.txtBushTd1n_0.Location = New System.Drawing.Point(350, 38)
+        Me.txtBushTd1n_0.Location = New System.Drawing.Point(310, 38)
         Me.txtBushTd1n_0.Name = "txtBushTd1n_0"
-        Me.txtBushTd1n_0.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_0.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_0
-        Me.txtBushC2n_0.Location = New System.Drawing.Point(480, 38)
+        Me.txtBushC2n_0.Location = New System.Drawing.Point(430, 38)
         Me.txtBushC2n_0.Name = "txtBushC2n_0"
-        Me.txtBushC2n_0.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_0.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_0.PT_TxtUnitsText = "F"
         'txtBushTd2n_0
-        Me.txtBushTd2n_0.Location = New System.Drawing.Point(610, 38)
+        Me.txtBushTd2n_0.Location = New System.Drawing.Point(550, 38)
         Me.txtBushTd2n_0.Name = "txtBushTd2n_0"
-        Me.txtBushTd2n_0.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_0.Size = New System.Drawing.Size(110, 28)
         'lblBush_1
         Me.lblBush_1.AutoSize = True
         Me.lblBush_1.Location = New System.Drawing.Point(10, 75)
         Me.lblBush_1.Name = "lblBush_1"
         Me.lblBush_1.Text = ""
         'txtBushSN_1
-        Me.txtBushSN_1.Location = New System.Drawing.Point(60, 72)
+        Me.txtBushSN_1.Location = New System.Drawing.Point(50, 72)
         Me.txtBushSN_1.Name = "txtBushSN_1"
-        Me.txtBushSN_1.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_1.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_1
-        Me.txtBushC1n_1.Location = New System.Drawing.Point(220, 69)
+        Me.txtBushC1n_1.Location = New System.Drawing.Point(190, 69)
         Me.txtBushC1n_1.Name = "txtBushC1n_1"
-        Me.txtBushC1n_1.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_1.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_1.PT_TxtUnitsText = "F"
         'txtBushTd1n_1
-        Me.txtBushTd1n_1.Location = New System.Drawing.Point(350, 69)
+        Me.txtBushTd1n_1.Location = New System.Drawing.Point(310, 69)
         Me.txtBushTd1n_1.Name = "txtBushTd1n_1"
-        Me.txtBushTd1n_1.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_1.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_1
-        Me.txtBushC2n_1.Location = New System.Drawing.Point(480, 69)
+        Me.txtBushC2n_1.Location = New System.Drawing.Point(430, 69)
         Me.txtBushC2n_1.Name = "txtBushC2n_1"
-        Me.txtBushC2n_1.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_1.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_1.PT_TxtUnitsText = "F"
         'txtBushTd2n_1
-        Me.txtBushTd2n_1.Location = New System.Drawing.Point(610, 69)
+        Me.txtBushTd2n_1.Location = New System.Drawing.Point(550, 69)
         Me.txtBushTd2n_1.Name = "txtBushTd2n_1"
-        Me.txtBushTd2n_1.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_1.Size = New System.Drawing.Size(110, 28)
         'lblBush_2
         Me.lblBush_2.AutoSize = True
         Me.lblBush_2.Location = New System.Drawing.Point(10, 106)
         Me.lblBush_2.Name = "lblBush_2"
         Me.lblBush_2.Text = ""
         'txtBushSN_2
-        Me.txtBushSN_2.Location = New System.Drawing.Point(60, 103)
+        Me.txtBushSN_2.Location = New System.Drawing.Point(50, 103)
         Me.txtBushSN_2.Name = "txtBushSN_2"
-        Me.txtBushSN_2.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_2.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_2
-        Me.txtBushC1n_2.Location = New System.Drawing.Point(220, 100)
+        Me.txtBushC1n_2.Location = New System.Drawing.Point(190, 100)
         Me.txtBushC1n_2.Name = "txtBushC1n_2"
-        Me.txtBushC1n_2.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_2.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_2.PT_TxtUnitsText = "F"
         'txtBushTd1n_2
-        Me.txtBushTd1n_2.Location = New System.Drawing.Point(350, 100)
+        Me.txtBushTd1n_2.Location = New System.Drawing.Point(310, 100)
         Me.txtBushTd1n_2.Name = "txtBushTd1n_2"
-        Me.txtBushTd1n_2.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_2.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_2
-        Me.txtBushC2n_2.Location = New System.Drawing.Point(480, 100)
+        Me.txtBushC2n_2.Location = New System.Drawing.Point(430, 100)
         Me.txtBushC2n_2.Name = "txtBushC2n_2"
-        Me.txtBushC2n_2.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_2.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_2.PT_TxtUnitsText = "F"
         'txtBushTd2n_2
-        Me.txtBushTd2n_2.Location = New System.Drawing.Point(610, 100)
+        Me.txtBushTd2n_2.Location = New System.Drawing.Point(550, 100)
         Me.txtBushTd2n_2.Name = "txtBushTd2n_2"
-        Me.txtBushTd2n_2.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_2.Size = New System.Drawing.Size(110, 28)
         'lblBush_3
         Me.lblBush_3.AutoSize = True
         Me.lblBush_3.Location = New System.Drawing.Point(10, 137)
         Me.lblBush_3.Name = "lblBush_3"
         Me.lblBush_3.Text = ""
         'txtBushSN_3
-        Me.txtBushSN_3.Location = New System.Drawing.Point(60, 134)
+        Me.txtBushSN_3.Location = New System.Drawing.Point(50, 134)
         Me.txtBushSN_3.Name = "txtBushSN_3"
-        Me.txtBushSN_3.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_3.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_3
-        Me.txtBushC1n_3.Location = New System.Drawing.Point(220, 131)
+        Me.txtBushC1n_3.Location = New System.Drawing.Point(190, 131)
         Me.txtBushC1n_3.Name = "txtBushC1n_3"
-        Me.txtBushC1n_3.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_3.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_3.PT_TxtUnitsText = "F"
         'txtBushTd1n_3
-        Me.txtBushTd1n_3.Location = New System.Drawing.Point(350, 131)
+        Me.txtBushTd1n_3.Location = New System.Drawing.Point(310, 131)
         Me.txtBushTd1n_3.Name = "txtBushTd1n_3"
-        Me.txtBushTd1n_3.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_3.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_3
-        Me.txtBushC2n_3.Location = New System.Drawing.Point(480, 131)
+        Me.txtBushC2n_3.Location = New System.Drawing.Point(430, 131)
         Me.txtBushC2n_3.Name = "txtBushC2n_3"
-        Me.txtBushC2n_3.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_3.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_3.PT_TxtUnitsText = "F"
         'txtBushTd2n_3
-        Me.txtBushTd2n_3.Location = New System.Drawing.Point(610, 131)
+        Me.txtBushTd2n_3.Location = New System.Drawing.Point(550, 131)
         Me.txtBushTd2n_3.Name = "txtBushTd2n_3"
-        Me.txtBushTd2n_3.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_3.Size = New System.Drawing.Size(110, 28)
         'lblBush_4
         Me.lblBush_4.AutoSize = True
         Me.lblBush_4.Location = New System.Drawing.Point(10, 168)
         Me.lblBush_4.Name = "lblBush_4"
         Me.lblBush_4.Text = ""
         'txtBushSN_4
-        Me.txtBushSN_4.Location = New System.Drawing.Point(60, 165)
+        Me.txtBushSN_4.Location = New System.Drawing.Point(50, 165)
         Me.txtBushSN_4.Name = "txtBushSN_4"
-        Me.txtBushSN_4.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_4.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_4
-        Me.txtBushC1n_4.Location = New System.Drawing.Point(220, 162)
+        Me.txtBushC1n_4.Location = New System.Drawing.Point(190, 162)
         Me.txtBushC1n_4.Name = "txtBushC1n_4"
-        Me.txtBushC1n_4.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_4.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_4.PT_TxtUnitsText = "F"
         'txtBushTd1n_4
-        Me.txtBushTd1n_4.Location = New System.Drawing.Point(350, 162)
+        Me.txtBushTd1n_4.Location = New System.Drawing.Point(310, 162)
         Me.txtBushTd1n_4.Name = "txtBushTd1n_4"
-        Me.txtBushTd1n_4.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_4.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_4
-        Me.txtBushC2n_4.Location = New System.Drawing.Point(480, 162)
+        Me.txtBushC2n_4.Location = New System.Drawing.Point(430, 162)
         Me.txtBushC2n_4.Name = "txtBushC2n_4"
-        Me.txtBushC2n_4.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_4.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_4.PT_TxtUnitsText = "F"
         'txtBushTd2n_4
-        Me.txtBushTd2n_4.Location = New System.Drawing.Point(610, 162)
+        Me.txtBushTd2n_4.Location = New System.Drawing.Point(550, 162)
         Me.txtBushTd2n_4.Name = "txtBushTd2n_4"
-        Me.txtBushTd2n_4.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_4.Size = New System.Drawing.Size(110, 28)
         'lblBush_5
         Me.lblBush_5.AutoSize = True
         Me.lblBush_5.Location = New System.Drawing.Point(10, 199)
         Me.lblBush_5.Name = "lblBush_5"
         Me.lblBush_5.Text = ""
         'txtBushSN_5
-        Me.txtBushSN_5.Location = New System.Drawing.Point(60, 196)
+        Me.txtBushSN_5.Location = New System.Drawing.Point(50, 196)
         Me.txtBushSN_5.Name = "txtBushSN_5"
-        Me.txtBushSN_5.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_5.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_5
-        Me.txtBushC1n_5.Location = New System.Drawing.Point(220, 193)
+        Me.txtBushC1n_5.Location = New System.Drawing.Point(190, 193)
         Me.txtBushC1n_5.Name = "txtBushC1n_5"
-        Me.txtBushC1n_5.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_5.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_5.PT_TxtUnitsText = "F"
         'txtBushTd1n_5
-        Me.txtBushTd1n_5.Location = New System.Drawing.Point(350, 193)
+        Me.txtBushTd1n_5.Location = New System.Drawing.Point(310, 193)
         Me.txtBushTd1n_5.Name = "txtBushTd1n_5"
-        Me.txtBushTd1n_5.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_5.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_5
-        Me.txtBushC2n_5.Location = New System.Drawing.Point(480, 193)
+        Me.txtBushC2n_5.Location = New System.Drawing.Point(430, 193)
         Me.txtBushC2n_5.Name = "txtBushC2n_5"
-        Me.txtBushC2n_5.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_5.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_5.PT_TxtUnitsText = "F"
         'txtBushTd2n_5
-        Me.txtBushTd2n_5.Location = New System.Drawing.Point(610, 193)
+        Me.txtBushTd2n_5.Location = New System.Drawing.Point(550, 193)
         Me.txtBushTd2n_5.Name = "txtBushTd2n_5"
-        Me.txtBushTd2n_5.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_5.Size = New System.Drawing.Size(110, 28)
         'lblBush_6
         Me.lblBush_6.AutoSize = True
         Me.lblBush_6.Location = New System.Drawing.Point(10, 230)
         Me.lblBush_6.Name = "lblBush_6"
         Me.lblBush_6.Text = ""
         'txtBushSN_6
-        Me.txtBushSN_6.Location = New System.Drawing.Point(60, 227)
+        Me.txtBushSN_6.Location = New System.Drawing.Point(50, 227)
         Me.txtBushSN_6.Name = "txtBushSN_6"
-        Me.txtBushSN_6.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_6.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_6
-        Me.txtBushC1n_6.Location = New System.Drawing.Point(220, 224)
+        Me.txtBushC1n_6.Location = New System.Drawing.Point(190, 224)
         Me.txtBushC1n_6.Name = "txtBushC1n_6"
-        Me.txtBushC1n_6.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_6.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_6.PT_TxtUnitsText = "F"
         'txtBushTd1n_6
-        Me.txtBushTd1n_6.Location = New System.Drawing.Point(350, 224)
+        Me.txtBushTd1n_6.Location = New System.Drawing.Point(310, 224)
         Me.txtBushTd1n_6.Name = "txtBushTd1n_6"
-        Me.txtBushTd1n_6.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_6.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_6
-        Me.txtBushC2n_6.Location = New System.Drawing.Point(480, 224)
+        Me.txtBushC2n_6.Location = New System.Drawing.Point(430, 224)
         Me.txtBushC2n_6.Name = "txtBushC2n_6"
-        Me.txtBushC2n_6.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_6.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_6.PT_TxtUnitsText = "F"
         'txtBushTd2n_6
-        Me.txtBushTd2n_6.Location = New System.Drawing.Point(610, 224)
+        Me.txtBushTd2n_6.Location = New System.Drawing.Point(550, 224)
         Me.txtBushTd2n_6.Name = "txtBushTd2n_6"
-        Me.txtBushTd2n_6.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_6.Size = New System.Drawing.Size(110, 28)
         'lblBush_7
         Me.lblBush_7.AutoSize = True
         Me.lblBush_7.Location = New System.Drawing.Point(10, 261)
         Me.lblBush_7.Name = "lblBush_7"
         Me.lblBush_7.Text = ""
         'txtBushSN_7
-        Me.txtBushSN_7.Location = New System.Drawing.Point(60, 258)
+        Me.txtBushSN_7.Location = New System.Drawing.Point(50, 258)
         Me.txtBushSN_7.Name = "txtBushSN_7"
-        Me.txtBushSN_7.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_7.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_7
-        Me.txtBushC1n_7.Location = New System.Drawing.Point(220, 255)
+        Me.txtBushC1n_7.Location = New System.Drawing.Point(190, 255)
         Me.txtBushC1n_7.Name = "txtBushC1n_7"
-        Me.txtBushC1n_7.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_7.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_7.PT_TxtUnitsText = "F"
         'txtBushTd1n_7
-        Me.txtBushTd1n_7.Location = New System.Drawing.Point(350, 255)
+        Me.txtBushTd1n_7.Location = New System.Drawing.Point(310, 255)
         Me.txtBushTd1n_7.Name = "txtBushTd1n_7"
-        Me.txtBushTd1n_7.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_7.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_7
-        Me.txtBushC2n_7.Location = New System.Drawing.Point(480, 255)
+        Me.txtBushC2n_7.Location = New System.Drawing.Point(430, 255)
         Me.txtBushC2n_7.Name = "txtBushC2n_7"
-        Me.txtBushC2n_7.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_7.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_7.PT_TxtUnitsText = "F"
         'txtBushTd2n_7
-        Me.txtBushTd2n_7.Location = New System.Drawing.Point(610, 255)
+        Me.txtBushTd2n_7.Location = New System.Drawing.Point(550, 255)
         Me.txtBushTd2n_7.Name = "txtBushTd2n_7"
-        Me.txtBushTd2n_7.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_7.Size = New System.Drawing.Size(110, 28)
         'lblBush_8
         Me.lblBush_8.AutoSize = True
         Me.lblBush_8.Location = New System.Drawing.Point(10, 292)
         Me.lblBush_8.Name = "lblBush_8"
         Me.lblBush_8.Text = ""
         'txtBushSN_8
-        Me.txtBushSN_8.Location = New System.Drawing.Point(60, 289)
+        Me.txtBushSN_8.Location = New System.Drawing.Point(50, 289)
         Me.txtBushSN_8.Name = "txtBushSN_8"
-        Me.txtBushSN_8.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_8.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_8
-        Me.txtBushC1n_8.Location = New System.Drawing.Point(220, 286)
+        Me.txtBushC1n_8.Location = New System.Drawing.Point(190, 286)
         Me.txtBushC1n_8.Name = "txtBushC1n_8"
-        Me.txtBushC1n_8.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_8.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_8.PT_TxtUnitsText = "F"
         'txtBushTd1n_8
-        Me.txtBushTd1n_8.Location = New System.Drawing.Point(350, 286)
+        Me.txtBushTd1n_8.Location = New System.Drawing.Point(310, 286)
         Me.txtBushTd1n_8.Name = "txtBushTd1n_8"
-        Me.txtBushTd1n_8.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_8.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_8
-        Me.txtBushC2n_8.Location = New System.Drawing.Point(480, 286)
+        Me.txtBushC2n_8.Location = New System.Drawing.Point(430, 286)
         Me.txtBushC2n_8.Name = "txtBushC2n_8"
-        Me.txtBushC2n_8.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_8.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_8.PT_TxtUnitsText = "F"
         'txtBushTd2n_8
-        Me.txtBushTd2n_8.Location = New System.Drawing.Point(610, 286)
+        Me.txtBushTd2n_8.Location = New System.Drawing.Point(550, 286)
         Me.txtBushTd2n_8.Name = "txtBushTd2n_8"
-        Me.txtBushTd2n_8.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_8.Size = New System.Drawing.Size(110, 28)
         'lblBush_9
         Me.lblBush_9.AutoSize = True
         Me.lblBush_9.Location = New System.Drawing.Point(10, 323)
         Me.lblBush_9.Name = "lblBush_9"
         Me.lblBush_9.Text = ""
         'txtBushSN_9
-        Me.txtBushSN_9.Location = New System.Drawing.Point(60, 320)
+        Me.txtBushSN_9.Location = New System.Drawing.Point(50, 320)
         Me.txtBushSN_9.Name = "txtBushSN_9"
-        Me.txtBushSN_9.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_9.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_9
-        Me.txtBushC1n_9.Location = New System.Drawing.Point(220, 317)
+        Me.txtBushC1n_9.Location = New System.Drawing.Point(190, 317)
         Me.txtBushC1n_9.Name = "txtBushC1n_9"
-        Me.txtBushC1n_9.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_9.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_9.PT_TxtUnitsText = "F"
         'txtBushTd1n_9
-        Me.txtBushTd1n_9.Location = New System.Drawing.Point(350, 317)
+        Me.txtBushTd1n_9.Location = New System.Drawing.Point(310, 317)
         Me.txtBushTd1n_9.Name = "txtBushTd1n_9"
-        Me.txtBushTd1n_9.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_9.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_9
-        Me.txtBushC2n_9.Location = New System.Drawing.Point(480, 317)
+        Me.txtBushC2n_9.Location = New System.Drawing.Point(430, 317)
         Me.txtBushC2n_9.Name = "txtBushC2n_9"
-        Me.txtBushC2n_9.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_9.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_9.PT_TxtUnitsText = "F"
         'txtBushTd2n_9
-        Me.txtBushTd2n_9.Location = New System.Drawing.Point(610, 317)
+        Me.txtBushTd2n_9.Location = New System.Drawing.Point(550, 317)
         Me.txtBushTd2n_9.Name = "txtBushTd2n_9"
-        Me.txtBushTd2n_9.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_9.Size = New System.Drawing.Size(110, 28)
         'lblBush_10
         Me.lblBush_10.AutoSize = True
         Me.lblBush_10.Location = New System.Drawing.Point(10, 354)
         Me.lblBush_10.Name = "lblBush_10"
         Me.lblBush_10.Text = ""
         'txtBushSN_10
-        Me.txtBushSN_10.Location = New System.Drawing.Point(60, 351)
+        Me.txtBushSN_10.Location = New System.Drawing.Point(50, 351)
         Me.txtBushSN_10.Name = "txtBushSN_10"
-        Me.txtBushSN_10.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_10.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_10
-        Me.txtBushC1n_10.Location = New System.Drawing.Point(220, 348)
+        Me.txtBushC1n_10.Location = New System.Drawing.Point(190, 348)
         Me.txtBushC1n_10.Name = "txtBushC1n_10"
-        Me.txtBushC1n_10.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_10.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_10.PT_TxtUnitsText = "F"
         'txtBushTd1n_10
-        Me.txtBushTd1n_10.Location = New System.Drawing.Point(350, 348)
+        Me.txtBushTd1n_10.Location = New System.Drawing.Point(310, 348)
         Me.txtBushTd1n_10.Name = "txtBushTd1n_10"
-        Me.txtBushTd1n_10.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_10.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_10
-        Me.txtBushC2n_10.Location = New System.Drawing.Point(480, 348)
+        Me.txtBushC2n_10.Location = New System.Drawing.Point(430, 348)
         Me.txtBushC2n_10.Name = "txtBushC2n_10"
-        Me.txtBushC2n_10.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_10.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_10.PT_TxtUnitsText = "F"
         'txtBushTd2n_10
-        Me.txtBushTd2n_10.Location = New System.Drawing.Point(610, 348)
+        Me.txtBushTd2n_10.Location = New System.Drawing.Point(550, 348)
         Me.txtBushTd2n_10.Name = "txtBushTd2n_10"
-        Me.txtBushTd2n_10.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_10.Size = New System.Drawing.Size(110, 28)
         'lblBush_11
         Me.lblBush_11.AutoSize = True
         Me.lblBush_11.Location = New System.Drawing.Point(10, 385)
         Me.lblBush_11.Name = "lblBush_11"
         Me.lblBush_11.Text = ""
         'txtBushSN_11
-        Me.txtBushSN_11.Location = New System.Drawing.Point(60, 382)
+        Me.txtBushSN_11.Location = New System.Drawing.Point(50, 382)
         Me.txtBushSN_11.Name = "txtBushSN_11"
-        Me.txtBushSN_11.Size = New System.Drawing.Size(150, 22)
+        Me.txtBushSN_11.Size = New System.Drawing.Size(130, 22)
         'txtBushC1n_11
-        Me.txtBushC1n_11.Location = New System.Drawing.Point(220, 379)
+        Me.txtBushC1n_11.Location = New System.Drawing.Point(190, 379)
         Me.txtBushC1n_11.Name = "txtBushC1n_11"
-        Me.txtBushC1n_11.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC1n_11.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC1n_11.PT_TxtUnitsText = "F"
         'txtBushTd1n_11
-        Me.txtBushTd1n_11.Location = New System.Drawing.Point(350, 379)
+        Me.txtBushTd1n_11.Location = New System.Drawing.Point(310, 379)
         Me.txtBushTd1n_11.Name = "txtBushTd1n_11"
-        Me.txtBushTd1n_11.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd1n_11.Size = New System.Drawing.Size(110, 28)
         'txtBushC2n_11
-        Me.txtBushC2n_11.Location = New System.Drawing.Point(480, 379)
+        Me.txtBushC2n_11.Location = New System.Drawing.Point(430, 379)
         Me.txtBushC2n_11.Name = "txtBushC2n_11"
-        Me.txtBushC2n_11.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushC2n_11.Size = New System.Drawing.Size(110, 28)
         Me.txtBushC2n_11.PT_TxtUnitsText = "F"
         'txtBushTd2n_11
-        Me.txtBushTd2n_11.Location = New System.Drawing.Point(610, 379)
+        Me.txtBushTd2n_11.Location = New System.Drawing.Point(550, 379)
         Me.txtBushTd2n_11.Name = "txtBushTd2n_11"
-        Me.txtBushTd2n_11.Size = New System.Drawing.Size(120, 28)
+        Me.txtBushTd2n_11.Size = New System.Drawing.Size(110, 28)
         'gboOLTC
         Me.gboOLTC.Controls.Add(Me.chkOLTCPresent)
         Me.gboOLTC.Controls.Add(Me.pnlOLTC)
@@ -1226,7 +1226,7 @@ Partial Class ucPTHeader
         Me.pnlOLTC.Controls.Add(Me.griOLTCTaps)
         Me.pnlOLTC.Location = New System.Drawing.Point(10, 46)
         Me.pnlOLTC.Name = "pnlOLTC"
-        Me.pnlOLTC.Size = New System.Drawing.Size(800, 430)
+        Me.pnlOLTC.Size = New System.Drawing.Size(720, 400)
         'lblOLTCSN
         Me.lblOLTCSN.AutoSize = True
         Me.lblOLTCSN.Location = New System.Drawing.Point(0, 6)
@@ -1262,7 +1262,7 @@ Partial Class ucPTHeader
         'txtOLTCSwitchTime
         Me.txtOLTCSwitchTime.Location = New System.Drawing.Point(460, 0)
         Me.txtOLTCSwitchTime.Name = "txtOLTCSwitchTime"
-        Me.txtOLTCSwitchTime.Size = New System.Drawing.Size(120, 28)
+        Me.txtOLTCSwitchTime.Size = New System.Drawing.Size(110, 28)
         Me.txtOLTCSwitchTime.PT_TxtUnitsText = "s"
         'pnlOptOLTC
         Me.pnlOptOLTC.Controls.Add(Me.rdOptOLTCHV)
@@ -1303,7 +1303,7 @@ Partial Class ucPTHeader
         Me.griOLTCTaps.ContextMenuStrip = Me.ctxMenuTapsOLTC
         Me.griOLTCTaps.Location = New System.Drawing.Point(0, 100)
         Me.griOLTCTaps.Name = "griOLTCTaps"
-        Me.griOLTCTaps.Size = New System.Drawing.Size(620, 320)
+        Me.griOLTCTaps.Size = New System.Drawing.Size(620, 290)
         Me.griOLTCTaps.RowHeadersVisible = False
         'colOLTCNumber
         Me.colOLTCNumber.Name = "colOLTCNumber"
@@ -1348,7 +1348,7 @@ Partial Class ucPTHeader
         Me.pnlDETC.Controls.Add(Me.griDETCTaps)
         Me.pnlDETC.Location = New System.Drawing.Point(10, 46)
         Me.pnlDETC.Name = "pnlDETC"
-        Me.pnlDETC.Size = New System.Drawing.Size(800, 430)
+        Me.pnlDETC.Size = New System.Drawing.Size(720, 400)
         'lblDETCSN
         Me.lblDETCSN.AutoSize = True
         Me.lblDETCSN.Location = New System.Drawing.Point(0, 6)
@@ -1384,7 +1384,7 @@ Partial Class ucPTHeader
         'txtDETCSwitchTime
         Me.txtDETCSwitchTime.Location = New System.Drawing.Point(460, 0)
         Me.txtDETCSwitchTime.Name = "txtDETCSwitchTime"
-        Me.txtDETCSwitchTime.Size = New System.Drawing.Size(120, 28)
+        Me.txtDETCSwitchTime.Size = New System.Drawing.Size(110, 28)
         Me.txtDETCSwitchTime.PT_TxtUnitsText = "s"
         'pnlOptDETC
         Me.pnlOptDETC.Controls.Add(Me.rdOptDETCHV)
@@ -1425,7 +1425,7 @@ Partial Class ucPTHeader
         Me.griDETCTaps.ContextMenuStrip = Me.ctxMenuTapsDETC
         Me.griDETCTaps.Location = New System.Drawing.Point(0, 100)
         Me.griDETCTaps.Name = "griDETCTaps"
-        Me.griDETCTaps.Size = New System.Drawing.Size(620, 320)
+        Me.griDETCTaps.Size = New System.Drawing.Size(620, 290)
         Me.griDETCTaps.RowHeadersVisible = False
         'colDETCNumber
         Me.colDETCNumber.Name = "colDETCNumber"
