@@ -172,7 +172,7 @@ Endsub:
         tmrEndCapture.Stop()
         ' The designer's 8000 ms is replaced by the global acquisition time. The timer is stopped
         ' first, so the new interval applies from the next Start.
-        tmrEndCapture.Interval = g_StreamAcquisitionTime
+        tmrEndCapture.Interval = My.Settings.StreamAcquisitionTime
         m_IsLoaded = True
 
         GoTo Endsub

@@ -182,7 +182,7 @@ On Error GoTo Gest_Error
 
         tmrEndCapture.Stop()
         ' This replaces the designer interval of 8000 ms with the configured acquisition time.
-        tmrEndCapture.Interval = g_StreamAcquisitionTime
+        tmrEndCapture.Interval = My.Settings.StreamAcquisitionTime
 
         m_IsLoaded = True
 Gest_Exit:
