@@ -35,7 +35,7 @@ Partial Public Class ucCTHeader
 
         dgvAvailableStreams.DataSource = Nothing
 
-        Dim strFilePath As String = IO.Path.Combine("C:\xtest\PADS\IEC9", "Streams.csv")
+        Dim strFilePath As String = IO.Path.Combine(Constants.IEC9_FOLDER, "Streams.csv")
 
         ' sostituito con dll
 
@@ -97,11 +97,10 @@ Fine:
         Me.dllIdOperation = 0
         Me.prgStreamSearch.Visible = False
         Dim SampleIndex As Integer = 0
-        Dim strFilePath As String = IO.Path.Combine("C:\xtest\PADS\IEC9", "Streams.csv")
+        Dim strFilePath As String = IO.Path.Combine(Constants.IEC9_FOLDER, "Streams.csv")
 
         Dim fs As StreamReader = New StreamReader(strFilePath)
 
-        Try
             StrAppo = fs.ReadLine
             ' A string compared to Nothing is also equal to "", so reading stops at end of file or
             ' at the first empty line.
@@ -129,10 +128,7 @@ Fine:
                 StrAppo = fs.ReadLine
                 SampleIndex += 1
             Loop
-        Finally
             If fs IsNot Nothing Then CType(fs, IDisposable).Dispose()
-
-        End Try
 
         LoadStreams(m_CT_Header.CapturedIEC61850_9)
 
