@@ -8,8 +8,8 @@ Option Compare Text
 Public Module ProtocolEnums
 
     ''' <summary>
-    ''' Byte 0 of a frame's DATA. ProtocolDeviceToPC reads bytes 0 to 3 of a reply before
-    ''' destuffing, so no group, command or reply code may be 2 (STX): a stuffing EOT would follow it.
+    ''' Byte 0 of a frame's DATA. ClientManager reads a reply's leading bytes before destuffing,
+    ''' so no group, command or reply code may be 2 (STX): a stuffing EOT would follow it.
     ''' </summary>
     Public Enum CommandGroup As Byte
         RemoteControl = &H10
