@@ -321,10 +321,10 @@ Endsub:
     Private Sub lblBUXVoltageSelector_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblBUXVoltageSelector.Click
         If Not m_IsLoaded Then Exit Sub
 
-        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.VOLTAGE Then
-            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.CURRENT
+        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_10V_ Then
+            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_3V_
         Else
-            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.VOLTAGE
+            m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_10V_
         End If
 
         ' SaveValues does not touch TestFeedback, so the toggle survives reading the controls
@@ -340,7 +340,7 @@ Endsub:
         On Error GoTo MngError
 
         With New FrmHelpImage
-            .Filename = g_fMain.Item(HELP_IMAGE_FILENAME)
+            .Filename = g_fMain.GetHelpImageFullPath(HELP_IMAGE_FILENAME)
             .ShowDialog()
         End With
 
@@ -380,7 +380,7 @@ MngError:
             ' reported through ManageInternalError. Only DONE data is saved.
             m_DummyData = CType(Data.Clone, structures.struct_CT_IEC9)
             FillControlValues()
-            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
                 Save()
             End If
         Catch ex As Exception
@@ -444,8 +444,8 @@ MngError:
         Else
             lblBUXVoltageSelector.Visible = False
         End If
-        ' Image 0 marks VOLTAGE feedback and image 1 marks any other value.
-        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.VOLTAGE Then
+        ' Image 0 marks V_10V_ feedback and image 1 marks any other value.
+        If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_10V_ Then
             lblBUXVoltageSelector.ImageIndex = 0
         Else
             lblBUXVoltageSelector.ImageIndex = 1
@@ -457,7 +457,7 @@ MngError:
         ' until the end of this method.
         m_IsLoaded = False
 
-        If Item.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
+        If Item.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
 
             btnClear.Visible = True
             btnEvaluate.Visible = True
@@ -537,7 +537,7 @@ MngError:
             ' silently.
             For iTemp As Integer = m_MyData.CT_RatioI.GetLowerBound(0) To m_MyData.CT_RatioI.GetUpperBound(0)
                 With m_MyData.CT_RatioI(iTemp)
-                    If .Evaluation.execution <> CommonEnums.TEST_EXECUTION.DONE Then
+                    If .Evaluation.execution <> structures.EXECUTION_.EXECUTED_ Then
                         .TestRange = Item.TestRange
                         .TestI = Item.TestI
                         .TestFrequency = Item.TestFrequency
@@ -670,16 +670,16 @@ Endsub:
 
             m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
             m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
-            m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEFINED
+            m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
 
             ' The comparison is strict, so an angle exactly equal to TolPolarity counts as
-            ' REVERSE. With a 30° tolerance, -12° is DIRECT and 170° is REVERSE.
+            ' KO_. With a 30° tolerance, -12° is OK_ and 170° is KO_.
             If _
                 Math.Abs(m_DummyData.MeasISecondaryAngle) <
                 m_MyData.CT_Header(0).Tolerances.TolPolarity Then
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.DIRECT
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
             Else
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.REVERSE
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.KO_
             End If
 
             txtResPolarity.Text = GetPolarityDesc(m_DummyData.ResPolarity)
@@ -849,7 +849,7 @@ Endsub:
         ' Results are stored only on a HighLight response for a DONE test. On the first completion
         ' without a tap, the tap is added (which also saves); otherwise the existing tap is saved.
         If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
-            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
 
                 FillControlValues()
                 If PlanTest.OrdinalKey.Length = 0 Then
@@ -870,7 +870,7 @@ Endsub:
         Try
             ' A DONE test is always locked regardless of the argument, so its results cannot be
             ' edited until they are cleared.
-            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
 
                 enable = False
 
@@ -889,7 +889,7 @@ Endsub:
             txtMeasIPrimary.Enabled = enable
             txtMeasISecondaryAngle.Enabled = enable
             gboResults.Enabled = enable
-            If m_DummyData.Evaluation.execution = CommonEnums.TEST_EXECUTION.DONE Then
+            If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
 
                 btnClear.Visible = True
                 btnEvaluate.Visible = True

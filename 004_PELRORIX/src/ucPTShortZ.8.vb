@@ -53,27 +53,27 @@ Partial Public Class ucPTShortZ
 
                     Select Case .meastype
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_A
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_A_
                             Zkcalc_fcap = m_DummyData.Measures(i).Zkcalc
                             WLcalc_fcap = m_DummyData.Measures(i).WattLoss
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_B
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_B_
                             Zkcalc_fcab = m_DummyData.Measures(i).Zkcalc
                             WLcalc_fcab = m_DummyData.Measures(i).WattLoss
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_C
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_C_
                             Zkcalc_fcac = m_DummyData.Measures(i).Zkcalc
                             WLcalc_fcac = m_DummyData.Measures(i).WattLoss
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_A
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_A_
                             Zkcalc_Flap = m_DummyData.Measures(i).Zkcalc
                             WLcalc_Flap = m_DummyData.Measures(i).WattLoss
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_B
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_B_
                             Zkcalc_Flab = m_DummyData.Measures(i).Zkcalc
                             WLcalc_Flab = m_DummyData.Measures(i).WattLoss
 
-                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_C
+                        Case STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_C_
                             Zkcalc_flac = m_DummyData.Measures(i).Zkcalc
                             WLcalc_flac = m_DummyData.Measures(i).WattLoss
 
@@ -177,7 +177,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_A_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_A
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_A_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu1ph
@@ -238,7 +238,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_B_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_B
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_B_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu1ph
@@ -288,7 +288,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_C_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_PER_PHASE_C
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.PERPHASE_C_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu1ph
@@ -348,7 +348,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_A_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_A
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_A_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu3ph
@@ -386,7 +386,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_B_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_B
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_B_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu3ph
@@ -425,7 +425,7 @@ Partial Public Class ucPTShortZ
             x = CheckAndCreateCalcMeasure(CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_C_)
 
             m_DummyData.CalcMeasures(x).number = 1
-            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.ZK100_THREEPHASE_C
+            m_DummyData.CalcMeasures(x).meastype = STSPrint.CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_C_
 
             ' Short circuit impedance at nominal power measured and expressed in %
             m_DummyData.CalcMeasures(x).ZkNom100 = m_MyData.PT_Header(0).Zpu3ph
@@ -670,11 +670,11 @@ Partial Public Class ucPTShortZ
         ' Ranges not listed leave sRange empty, and the name then carries no range text.
         Select Case m_DummyData.TestRange
 
-            Case RANGE_OUTPUTS.AC_MED_VOAUX, RANGE_OUTPUTS.AC_LOW_VOAUX
+            Case RANGE_OUTPUTS.AC_140V_, RANGE_OUTPUTS.AC_70V_
 
                 sRange = "140_70V"
 
-            Case RANGE_OUTPUTS.AC_LOW_VHVLV
+            Case RANGE_OUTPUTS.AC_500V_
 
                 sRange = "500V"
 
@@ -725,9 +725,9 @@ Partial Public Class ucPTShortZ
 
         End Select
 
-        ' Example: per-phase, range AC_LOW_VHVLV, type LV_HV gives "PT - Short Z <group> per phase
-        ' 500V LV HV.jpg" before ConstructImageFilename.
-        nomeImmagine = g_fMain.ConstructImageFilename(String.Format("PT - Short Z {0} {1} {2}{3}.jpg", sGroup, sRelType, sRange, sType))
+        ' Example: per-phase, range AC_500V_, type LV_HV gives "PT - Short Z <group> per phase
+        ' 500V LV HV.jpg" before GetHelpImageFullPath.
+        nomeImmagine = g_fMain.GetHelpImageFullPath(String.Format("PT - Short Z {0} {1} {2}{3}.jpg", sGroup, sRelType, sRange, sType))
         nomeimmaginestcs = String.Empty
         nomeimmaginestcsp = String.Empty
 
@@ -736,9 +736,9 @@ Partial Public Class ucPTShortZ
         ' empty names for them.
         If m_DummyData.TapChanger.STCS Then
 
-            nomeimmaginestcs = g_fMain.ConstructImageFilename(String.Format("PT - Short Z STCS {0}{1}.jpg", sRange, sCategory))
+            nomeimmaginestcs = g_fMain.GetHelpImageFullPath(String.Format("PT - Short Z STCS {0}{1}.jpg", sRange, sCategory))
             ' The format string has only {1}, so only sCategory enters this name.
-            nomeimmaginestcsp = g_fMain.ConstructImageFilename(String.Format("PT - Short Z STCSP{1}.jpg", sRange, sCategory))
+            nomeimmaginestcsp = g_fMain.GetHelpImageFullPath(String.Format("PT - Short Z STCSP{1}.jpg", sRange, sCategory))
 
         End If
 
@@ -805,10 +805,10 @@ Errp:
         ' selection. The value is 1-based.
         m_DummyData.TapChanger.ActualTap = cmbSTCSActualTap.SelectedIndex + 1
 
-        If m_DummyData.TapChanger.STCS = True And (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.PHASE Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.PRIMARY_SECONDARY) Then
+        If m_DummyData.TapChanger.STCS = True And (m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = PT_TAPTYPE.DETC_) Then
 
-            ' The tap list depends on AutoTap, so it is rebuilt only for PHASE and
-            ' PRIMARY_SECONDARY with STCS on.
+            ' The tap list depends on AutoTap, so it is rebuilt only for OLTC_ and
+            ' DETC_ with STCS on.
             Combos.LoadComboSTCSTaps(cmbSTCSActualTap, m_DummyData.TapChanger.AutoTap, m_MyData.PT_Header)
 
             ' The previous tap is restored only if it still fits the reloaded list. Otherwise the
