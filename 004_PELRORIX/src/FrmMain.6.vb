@@ -568,7 +568,7 @@ Partial Public Class FrmMain
                             .MeasVoltageDC = 73.15
 
                             .TempCompensation = True
-                            .Material = PT_MATERIAL_.COPPER
+                            .Material = PT_MATERIAL_.CU_
                             .TempType = TEMP_TYPE.Measure
                             .TempAmbientTemp = 25
                             .TempReferenceTemp = 40
@@ -736,7 +736,7 @@ Partial Public Class FrmMain
                             ReDim Preserve result_db.CT_TestPlan(nItems)
                             result_db.CT_TestPlan(nItems).rowid = nItems
                             result_db.CT_TestPlan(nItems).OrdinalKey = mstyleMap
-                            result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CT_POLARITY
+                            result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CT_POLARITY_BY_IMPULSES
                         End If
                     Next i
                     ' Updates the previous index value
@@ -761,8 +761,8 @@ Partial Public Class FrmMain
                         ' Adds Rogowski Ratio Tests
                         With result_db.CT_Rogowski(i - 1)
                             .OrdinalKey = iPrevIndex + (i - 1)
-                            .Evaluation.evaluated = EVALUATED_.evaluated
-                            .Evaluation.execution = EXECUTION_.TESTED_NO_SAVED
+                            .Evaluation.evaluated = EVALUATED_.OK_
+                            .Evaluation.execution = EXECUTION_.EXECUTED_
 
                             .NomIPrimary = 800
                             .NomVSecondary = 220
@@ -822,8 +822,8 @@ Partial Public Class FrmMain
                     ' Adds Demo Data
                     With result_db.CT_LowPower(0)
 
-                        .Evaluation.evaluated = EVALUATED_.evaluated
-                        .Evaluation.execution = EXECUTION_.TESTED_NO_SAVED
+                        .Evaluation.evaluated = EVALUATED_.OK_
+                        .Evaluation.execution = EXECUTION_.EXECUTED_
                         .AutomaticTest = False
                         .NomIPrimary = 200
                         .NomVSecondary = 5
@@ -868,7 +868,7 @@ Partial Public Class FrmMain
                             ReDim Preserve result_db.CT_TestPlan(nItems)
                             result_db.CT_TestPlan(nItems).rowid = nItems
                             result_db.CT_TestPlan(nItems).OrdinalKey = mstyleMap
-                            result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.MANUAL_MEASURES
+                            result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CT_MANUAL_MEASURE
                         End If
                     Next i
                     'update the previous index value
@@ -890,7 +890,7 @@ Partial Public Class FrmMain
                         result_db.CT_TAN_DELTAAUTO(i).OrdinalKey = iPrevIndex + i
                     Next
                     result_db.CT_TestPlan(nItems).OrdinalKey = mstyleMap
-                    result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CT_TANDELTA
+                    result_db.CT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CT_TANGENT_DELTAAUTO
 
                     'update previous index
                     iPrevIndex = iPrevIndex + NrRes
@@ -964,7 +964,7 @@ Partial Public Class FrmMain
                                 ReDim Preserve result_db.VT_TestPlan(nItems)
                                 result_db.VT_TestPlan(nItems).rowid = nItems
                                 result_db.VT_TestPlan(nItems).OrdinalKey = mstyleMap
-                                result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_MANUAL_MEASURES
+                                result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_MANUAL_MEASURE
                             End If
                         Next i
                         'update the previous index value
@@ -1223,7 +1223,7 @@ Partial Public Class FrmMain
                                 ReDim Preserve result_db.VT_TestPlan(nItems)
                                 result_db.VT_TestPlan(nItems).rowid = nItems
                                 result_db.VT_TestPlan(nItems).OrdinalKey = mstyleMap
-                                result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_POLARITY
+                                result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_POLARITY_BY_IMPULSES
                             End If
                         Next i
                         ' Updates the previous index value
@@ -1243,7 +1243,7 @@ Partial Public Class FrmMain
                             result_db.VT_TAN_DELTAAUTO(i).OrdinalKey = iPrevIndex + i
                         Next
                         result_db.VT_TestPlan(nItems).OrdinalKey = mstyleMap
-                        result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_TANDELTA
+                        result_db.VT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.VT_TANGENT_DELTAAUTO
                         'update previous index
                         iPrevIndex = iPrevIndex + NrRes
                     End If
@@ -1465,7 +1465,7 @@ Partial Public Class FrmMain
                         result_db.PT_TAN_DELTAAUTO(i).OrdinalKey = iPrevIndex + i
                     Next
                     result_db.PT_TestPlan(nItems).OrdinalKey = mstyleMap
-                    result_db.PT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.PT_TANDELTA
+                    result_db.PT_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.PT_TANGENT_DELTAAUTO
                     'update previous index
                     iPrevIndex = iPrevIndex + NrRes
                 End If
@@ -1527,7 +1527,7 @@ Partial Public Class FrmMain
                     Next i
 
                     result_db.CB_TestPlan(nItems).OrdinalKey = mstyleMap
-                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_MANUAL_MEASURES
+                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_MANUAL_MEASURE
 
                     ' c) Adds Demo Data
                     For i = 0 To NrRes - 1
@@ -1607,7 +1607,7 @@ Partial Public Class FrmMain
                         mstyleMap(i) = iPrevIndex + i
                     Next i
                     result_db.CB_TestPlan(nItems).OrdinalKey = mstyleMap
-                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_DYNAMIC_RESISTANCE
+                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_RESISTANCE
 
                     ' c) Adds Demo Data
                     For i = 0 To NrRes - 1
@@ -1618,11 +1618,11 @@ Partial Public Class FrmMain
 
                             'options part
                             If (i Mod 2) <> 0 Then
-                                .Evaluation.evaluated = CommonEnums.EVALUATED_.CONTINUOS
+                                .Evaluation.evaluated = structures.EVALUATED_.OK_
                                 .TestRange = CommonEnums.RANGE_OUTPUTS.RESISTANCE_500_mOHMS
                                 .InputRange = CommonEnums.RANGE_INPUTS.RESISTANCE_500_mOHMS
                             Else
-                                .Evaluation.evaluated = CommonEnums.EVALUATED_.PRECEDING
+                                .Evaluation.evaluated = structures.EVALUATED_.KO_
                                 .TestRange = CommonEnums.RANGE_OUTPUTS.PMU_3_IR
                                 .InputRange = CommonEnums.RANGE_INPUTS.PMU_3_IR
                             End If
@@ -1661,7 +1661,7 @@ Partial Public Class FrmMain
                         result_db.CB_TAN_DELTAAUTO(i).OrdinalKey = iPrevIndex + i
                     Next
                     result_db.CB_TestPlan(nItems).OrdinalKey = mstyleMap
-                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_TANDELTA
+                    result_db.CB_TestPlan(nItems).testtype = STSPrint.structures.MODULE_ID.CB_TANGENT_DELTAAUTO
                     'update previous index
                     iPrevIndex = iPrevIndex + NrRes
                 End If

@@ -26,12 +26,6 @@ Public Module MDConnection
         EXCEPTION = 5
     End Enum
 
-    Public Enum CONNECTION_TYPE
-        ETHERNET
-        FTDI
-        FTP
-    End Enum
-
     Public Enum INSTRUMENT_TYPE
         STS_3000
         STS_4000
@@ -45,8 +39,6 @@ Public Module MDConnection
         C_ACK = 6
         C_NACK = 19
     End Enum
-
-    Public StopTest As Boolean
 
     'connection
     Public Structure st_Toolset
@@ -643,7 +635,7 @@ ExitPoint:
 
                 ' Image (binary) transfer type, so result bytes are not altered by ASCII
                 ' line-ending conversion.
-                FileMS = g_cFTP.FTPGetFile(FTPClient.cFTP.FTPTypeMode.FTPTypeImage, FileName, FileSize)
+                FileMS = g_cFTP.FTPGetFile(FTPClient.cFTP.FTPTypeMode.Binary, FileName, FileSize)
                 ' A Nothing stream means the download failed; returning False keeps the caller
                 ' from using FileMS.
                 If FileMS Is Nothing Then GoTo ExitPoint

@@ -764,7 +764,7 @@ Gest_Error:
         ' execution state leaves the controls untouched.
         If responceGetMeasure = ResponseValueGetMeasure.HighLight Then
             'Se i valori sono da spuntare, al primo giro salva addTap
-            If m_DummyData.Evaluation.execution = EXECUTION_.CHECKED_EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 FillControlValues()
                 If PlanTest.OrdinalKey.Length = 0 Then
                     BtnAddTap_Click(Nothing, Nothing)
@@ -783,7 +783,7 @@ Gest_Error:
         Try
             ' An executed test locks the body whatever enable says. txtMeasVSecondary is only ever
             ' disabled here.
-            If m_DummyData.Evaluation.execution = EXECUTION_.CHECKED_EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 enable = False
             Else
                 txtMeasVSecondary.Enabled = False
@@ -802,7 +802,7 @@ Gest_Error:
             gboResults.Enabled = enable
 
             ' Clear and Evaluate are shown only for an executed test.
-            If m_DummyData.Evaluation.execution = EXECUTION_.CHECKED_EXECUTED Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 btnClear.Visible = True
                 btnEvaluate.Visible = True
             Else
@@ -869,15 +869,15 @@ Gest_Error:
             tmrEndCapture.Stop()
 
             ' If cartella C:\xtest\PADS\IEC9 non esiste --> crearla
-            If Not IO.Directory.Exists("C:\xtest\PADS\IEC9") Then IO.Directory.CreateDirectory("C:\xtest\PADS\IEC9")
+            If Not IO.Directory.Exists(Constants.IEC9_FOLDER) Then IO.Directory.CreateDirectory(Constants.IEC9_FOLDER)
 
             ' path + nome file
-            Dim FilenameConfig As String = IO.Path.Combine("C:\xtest\PADS\IEC9", "Streams.csv")
+            Dim FilenameConfig As String = IO.Path.Combine(Constants.IEC9_FOLDER, "Streams.csv")
 
             ' The path is rooted, and ':' and '.' from the time string are replaced because ':'
             ' cannot appear in a Windows file name. Example: 14:05:09 gives "Packets 14_05_09".
             ' The same base name is used with ".csv" for the packets and ".log" for the log.
-            dllCapturedFileName = IO.Path.Combine("C:\xtest\PADS\IEC9", "Packets " & DateTime.Now.ToLongTimeString().Replace(":", "_").Replace(".", "_"))
+            dllCapturedFileName = IO.Path.Combine(Constants.IEC9_FOLDER, "Packets " & DateTime.Now.ToLongTimeString().Replace(":", "_").Replace(".", "_"))
 
             log.Debug("dllCapturedFileName = {0}", dllCapturedFileName)
             log.Debug("Pronto a chiamare eth_start_capture")
@@ -935,7 +935,7 @@ Gest_Error:
 
                     ' dllCapturedFileName is already rooted, so Path.Combine returns it unchanged
                     ' and this is that name plus ".csv".
-                    Dim filedata As String = IO.Path.Combine("C:\xtest\PADS\IEC9", dllCapturedFileName + ".csv")
+                    Dim filedata As String = IO.Path.Combine(Constants.IEC9_FOLDER, dllCapturedFileName + ".csv")
 
                     Using reader As IO.StreamReader = New IO.StreamReader(filedata)
                         fileContent = reader.ReadToEnd()
