@@ -61,14 +61,14 @@ Public Class PrintTests
         Dim print As New clsPrint
         print.InitializeResources(CommonEnums.SWINFO_PHASE_NOTATION.ABC_)
         print.ResourcesFilename = ""
-        print.PT_PrintNotes = "Checked by the night shift"
+        print.PT_PrintNotes = ""
         print.PT_ShowPrintExcitationPoints = True
         print.PT_PrintData = CTResult()
         Return print
     End Function
 
     <Fact>
-    Public Sub PrintData_PreviewsTheResultWithItsNotesPage()
+    Public Sub PrintData_PreviewsTheResultWithTheNotesTyped()
         ' Without one, Mono's preview stops on a "no printers" box instead of drawing pages.
         Assert.True(New PrinterSettings().IsValid, "No printer installed (see README: CUPS PDF queue)")
         Dim print = NewPrint()
@@ -78,7 +78,15 @@ Public Class PrintTests
         Dim done = RunPrint(print, Function(f)
                                        If TypeOf f Is FrmPrintSetup Then
                                            CType(f.Controls.Find("chkNotesPage", True)(0), CheckBox).Checked = True
-                                           CType(f.Controls.Find("btnPreview", True)(0), Button).PerformClick()
+                                           ' Posted: Mono does not tick a timer again inside its own tick, so the
+                                           ' notes dialog is left to later ticks.
+                                           f.BeginInvoke(Sub()
+                                                             CType(f.Controls.Find("btnModifyNotes", True)(0), Button).PerformClick()
+                                                             CType(f.Controls.Find("btnPreview", True)(0), Button).PerformClick()
+                                                         End Sub)
+                                       ElseIf TypeOf f Is FrmNotes Then
+                                           CType(f, FrmNotes).PT_Notes = "Checked by the night shift"
+                                           CType(f.Controls.Find("btnOk", True)(0), Button).PerformClick()
                                        ElseIf TypeOf f Is PrintPreviewDialog Then
                                            Dim doc = CType(f, PrintPreviewDialog).Document
                                            Dim controller As New PreviewPrintController
@@ -99,6 +107,7 @@ Public Class PrintTests
         Assert.Empty(unexpected)
         Assert.True(done)
         Assert.True(print.PT_IniMngr.PrintShowNotes)
+        Assert.Equal("Checked by the night shift", print.PT_PrintNotes)
         ' The report, then the notes on a page of their own.
         Assert.True(pages.Length >= 2, $"{pages.Length} page(s)")
         Dim first = CType(pages(0).Image, Bitmap)
