@@ -219,9 +219,9 @@ ExitProc:
         Dim sNumber As String = String.Empty
 
         Select Case Me.m_DummyData.ExternalV
-            Case EXTERNAL_V.EXTERNAL_3V
+            Case EXTERNAL_V.V_300V_
                 sNumber = "300"
-            Case EXTERNAL_V.EXTERNAL_300V
+            Case EXTERNAL_V.V_3V_
                 sNumber = "3"
         End Select
 
@@ -394,7 +394,7 @@ CatchException:
         '
         Try
             For i = m_MyData.CT_BurdenSS.GetLowerBound(0) To m_MyData.CT_BurdenSS.GetUpperBound(0)
-                With (m_MyData.CT_BurdenSS(i))
+                With m_MyData.CT_BurdenSS(i)
                     ' Test settings are copied to every burden entry whose execution is not 2, so
                     ' entries at 2 keep the settings they ran with. The same value is what
                     ' UpdateData saves on.
@@ -511,14 +511,14 @@ ExitProc:
             SetTextBoxValue(txtResBurden, m_DummyData.ResBurden, "VA", True)
 
             ' A manual reading has no measured angle, so the power factor is forced to 0 and both
-            ' results are marked MANUAL_TEST.
+            ' results are marked NOT_VALID_.
             If m_DummyData.MeasVManualInput Then
-                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.MANUAL_TEST
-                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.MANUAL_TEST
+                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResPowerFactor = 0.0
             Else
-                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.MEASURED
-                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.MEASURED
+                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.VALID_
                 ' The angle is stored in degrees and converted to radians for Cos. For example,
                 ' 60° gives a power factor of 0.5.
                 m_DummyData.ResPowerFactor = Math.Cos(m_DummyData.MeasVSecondaryAngle * Math.PI / 180)

@@ -137,7 +137,7 @@ SetUserControlLayoutXt:
 
         ' This must match the factor in FillControlValues, or each save and reload cycle rescales
         ' Td1 and Td2.
-        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE._100_PF, 100, 1)
+        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE, 100, 1)
 
         With m_CT_Header
 
@@ -156,7 +156,7 @@ SetUserControlLayoutXt:
             .Standard = Combos.GetOutputStandard(cmbStandard.SelectedIndex)
             .CTType = Combos.GetOutputCTType(cmbType.SelectedIndex)
 
-            If .CTType = structures.CT_TYPE.MEASURING Then
+            If .CTType = structures.CT_TYPE.MEASURING_ Then
                 .Class_ = Combos.GetOutputMeasuringClasses(cmbClass.SelectedIndex, .Standard)
             Else
                 .Class_ = Combos.GetOutputProtectionClasses(cmbClass.SelectedIndex, .Standard)
@@ -191,8 +191,8 @@ SetUserControlLayoutXt:
             .Tolerances.ChkDF = chkDF.Checked
             .Tolerances.TolDF = txtTolDF.PT_TxtValue
 
-            ' Any state other than optConventional being checked is saved as NOT_CONVENTIONAL.
-            .TrasfoType = IIf(optConventional.Checked, structures.enum_TRASFOTYPE.CONVENTIONAL, structures.enum_TRASFOTYPE.NOT_CONVENTIONAL)
+            ' Any state other than optConventional being checked is saved as IEC61850_9_.
+            .TrasfoType = IIf(optConventional.Checked, structures.enum_TRASFOTYPE.TRADITIONAL_, structures.enum_TRASFOTYPE.IEC61850_9_)
             .IEC9PrimaryCurrent = txtIEC9PrimaryCurrent.PT_TxtValue
 
             .NominalIEC61850_9.MACAddressSender = txtMACSender.Text
@@ -240,7 +240,7 @@ DisplayXmlDataXt:
         SetUserControlLayout()
         ChangeUserControlMessages()
 
-        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE._100_PF, 100, 1)
+        Dim TD_PF_Value As Double = If(m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE, 100, 1)
 
 
         With m_CT_Header
@@ -266,7 +266,7 @@ DisplayXmlDataXt:
 
             ' The class list and the factor label depend on CTType and Standard, so those two must
             ' already be set.
-            If .CTType = structures.CT_TYPE.MEASURING Then
+            If .CTType = structures.CT_TYPE.MEASURING_ Then
                 Combos.LoadComboMeasuringClasses(cmbClass, .Standard)
                 Combos.SetComboMeasuringClasses(cmbClass, .Standard, .Class_)
                 lblFactor.Text = MDMessages.Messages(545)
@@ -281,7 +281,7 @@ DisplayXmlDataXt:
             Utilities.SetTextBoxValue(txtFactor, .Factor, "", True)
             Utilities.SetTextBoxValue(txtPowerFactor, .PowerFactor, "", True)
             Utilities.SetTextBoxValue(txtCn1, .Cn1, "F", True)
-            ' A stored 0.005 shows as 0.5 when SW_PFValue is _100_PF. The unit text follows the
+            ' A stored 0.005 shows as 0.5 when SW_PFValue is PERCENTAGE. The unit text follows the
             ' same setting.
             Utilities.SetTextBoxValue(txtTd1, .Td1 * TD_PF_Value, GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
             Utilities.SetTextBoxValue(txtCn2, .Cn2, "F", True)
@@ -311,8 +311,8 @@ DisplayXmlDataXt:
             chkDF.Checked = .Tolerances.ChkDF
             Utilities.SetTextBoxValue(txtTolDF, .Tolerances.TolDF, GetTDToleranceUOM(m_MyData.SwInfo.SW_PFValue), True)
 
-            ' Any value other than NOT_CONVENTIONAL is shown as conventional.
-            If .TrasfoType = structures.enum_TRASFOTYPE.NOT_CONVENTIONAL Then
+            ' Any value other than IEC61850_9_ is shown as conventional.
+            If .TrasfoType = structures.enum_TRASFOTYPE.IEC61850_9_ Then
                 optNotConventional.Checked = True
             Else
                 optConventional.Checked = True

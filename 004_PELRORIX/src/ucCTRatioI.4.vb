@@ -104,23 +104,23 @@ Partial Public Class ucCTRatioI
             m_DummyData.ResCorrectedISec = m_DummyData.MeasISecondary * m_DummyData.NomIPrimary / m_DummyData.MeasIPrimary
             Utilities.SetTextBoxValue(txtResCorrectedISec, m_DummyData.ResCorrectedISec, "A", True)
             ' Hand-typed currents carry no phase angle, so ratio and polarity are flagged
-            ' NOT_VALID and polarity stays NOT_DEF.
+            ' NOT_VALID_ and polarity stays NOT_VALID_.
             If m_DummyData.MeasIManualInput = True Then
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.NOT_VALID_
 
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEF
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
             Else
-                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID
-                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID
-                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_DEF
+                m_DummyData.ResultValidity.Ratio.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResultValidity.Polarity.Validity = structures.VALIDITY_.VALID_
+                m_DummyData.ResPolarity = CommonEnums.POLARITY_.NOT_VALID_
 
                 ' Only the tolerance of CT_Header(0) is used. With a tolerance of 30, an angle of
-                ' -12 is NORMAL and an angle of 178 is REVERSE.
+                ' -12 is OK_ and an angle of 178 is KO_.
                 If Math.Abs(m_DummyData.MeasISecondaryAngle) < m_MyData.CT_Header(0).Tolerances.TolPolarity Then
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.NORMAL
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.OK_
                 Else
-                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.REVERSE
+                    m_DummyData.ResPolarity = CommonEnums.POLARITY_.KO_
                 End If
             End If
             txtResPolarity.Text = MD_STSPRO.GetPolarityDesc(m_DummyData.ResPolarity)
@@ -148,22 +148,22 @@ Partial Public Class ucCTRatioI
                 ' × (2 × 5 / 1) = 50 VA.
                 m_DummyData.ResBurden = m_DummyData.NomISecondary * (m_DummyData.ResMeasVSecondary * m_DummyData.NomISecondary / m_DummyData.MeasISecondary)
                 If m_DummyData.ResMeasVManualInput = True Then
-                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID
-                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID
+                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID_
+                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID_
                     ' A hand-typed voltage has no angle, so the power factor is zeroed and flagged
-                    ' NOT_VALID. Burden is still computed from the typed voltage.
+                    ' NOT_VALID_. Burden is still computed from the typed voltage.
                     m_DummyData.ResPowerFactor = 0
                 Else
-                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.VALID
-                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.VALID
+                    m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.VALID_
+                    m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.VALID_
                     ' The angle is in degrees and is converted to radians for Math.Cos. For
                     ' example, 60° gives a power factor of 0.5.
                     m_DummyData.ResPowerFactor = Math.Cos(m_DummyData.ResMeasVSecondaryAngle * System.Math.PI / 180)
                 End If
 
             Else
-                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID
-                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID
+                m_DummyData.ResultValidity.Burden.Validity = structures.VALIDITY_.NOT_VALID_
+                m_DummyData.ResultValidity.PowerFactor.Validity = structures.VALIDITY_.NOT_VALID_
                 m_DummyData.ResBurden = 0
                 m_DummyData.ResPowerFactor = 0
             End If
@@ -179,7 +179,7 @@ Partial Public Class ucCTRatioI
             ' Burden measurement together with an enabled clamp is accepted only for the 10A clamp
             ' output. If an exception is raised here, it is reported and True is still returned.
             If m_DummyData.ResMeasureBurden = True And
-               m_DummyData.MeasCurrentClamp.Output <> CLAMP_OUTPUT._10A And
+               m_DummyData.MeasCurrentClamp.Output <> CLAMP_OUTPUT.ACDC_10A_ And
                m_DummyData.MeasCurrentClamp.Enabled = True Then
                 MessageBox.Show(g_fMain.Translations.GetString("messageBox(7)", "") & Environment.NewLine &
                                 g_fMain.Translations.GetString("messageBox(8)", ""),
@@ -461,14 +461,14 @@ Partial Public Class ucCTRatioI
             Exit Sub
         ElseIf g_fMain.instrumentModel = CommonEnums.STSMODEL.EKAM_ = True Then
 
-            ' Only the six 100A/50A ranges may start on an EKAM_. The same list selects the BUX
+            ' Only the six EXT_ ranges may start on an EKAM_. The same list selects the BUX
             ' help image, so keep both in step.
-            If m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_10 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase2 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase1 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_Phase2 And
-                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS._100A_50A_Phase1 Then
+            If m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_3000A_ And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_2000A_ And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_5000A_ And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_7000A_ And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_5000A_2 And
+                m_DummyData.TestRange <> CommonEnums.RANGE_OUTPUTS.EXT_5000A_4 Then
                 MessageBox.Show(Messages(535), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
@@ -507,7 +507,7 @@ Partial Public Class ucCTRatioI
         Dim frmPS As FrmHelpImage
 
         ' The file name is built piece by piece and must match the image exactly, spaces included.
-        ' For example, burden with a 10A clamp on range _100A_50A with 3V feedback gives "CT -
+        ' For example, burden with a 10A clamp on range EXT_3000A_ with 3V feedback gives "CT -
         ' Ratio and Burden _ current clamp 10A (Current Mode) BUX 3V.jpg".
         If m_DummyData.ResMeasureBurden Then
             sHelpFileName = "CT - Ratio and Burden "
@@ -521,28 +521,28 @@ Partial Public Class ucCTRatioI
             ' An unlisted clamp output adds nothing after "_ current clamp ".
             Select Case m_DummyData.MeasCurrentClamp.Output
 
-                Case CLAMP_OUTPUT._3V
+                Case CLAMP_OUTPUT.AC_3V_
 
                     sHelpFileName &= "3V "
-                Case CLAMP_OUTPUT._10A
+                Case CLAMP_OUTPUT.ACDC_10A_
 
                     sHelpFileName &= "10A "
-                Case CLAMP_OUTPUT._300V
+                Case CLAMP_OUTPUT.AC_300V_
 
                     sHelpFileName &= "300V "
             End Select
         End If
         sHelpFileName &= "(Current Mode)"
 
-        If m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_10 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase2 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_10Phase1 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_Phase2 Or
-           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS._100A_50A_Phase1 Then
+        If m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_3000A_ Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_2000A_ Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_5000A_ Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_7000A_ Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_5000A_2 Or
+           m_DummyData.TestRange = CommonEnums.RANGE_OUTPUTS.EXT_5000A_4 Then
             sHelpFileName &= " BUX "
             ' Any feedback other than 3V maps to the 10V image.
-            If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK._3V Then
+            If m_DummyData.TestFeedback = CommonEnums.BUX_FEEDBACK.V_3V_ Then
                 sHelpFileName &= "3V"
             Else
                 sHelpFileName &= "10V"
@@ -552,7 +552,7 @@ Partial Public Class ucCTRatioI
         sHelpFileName &= ".jpg"
 
         frmPS = New FrmHelpImage()
-        frmPS.Filename = g_fMain.HelpBasePath(sHelpFileName)
+        frmPS.Filename = g_fMain.GetHelpImageFullPath(sHelpFileName)
         frmPS.ShowDialog()
         Exit Sub
 ErrorLabel:

@@ -216,11 +216,11 @@ ExitProc:
                         imageIdx = 0
                     End If
                     aRow("colExecution") = New Drawing.Bitmap(imgExecuted.Images(imageIdx))
-                    ' A phase other than Ph1_/Ph2_/Ph3_ leaves the cell empty.
+                    ' A phase other than PHASE_A/PHASE_B/PHASE_C leaves the cell empty.
                     Select Case .Phase
-                        Case structures.PT_PHASE_.Ph1_ : aRow("colPhase") = "A"
-                        Case structures.PT_PHASE_.Ph2_ : aRow("colPhase") = "B"
-                        Case structures.PT_PHASE_.Ph3_ : aRow("colPhase") = "C"
+                        Case structures.PT_PHASE_.PHASE_A : aRow("colPhase") = "A"
+                        Case structures.PT_PHASE_.PHASE_B : aRow("colPhase") = "B"
+                        Case structures.PT_PHASE_.PHASE_C : aRow("colPhase") = "C"
                     End Select
                     aRow("colVPrimNom") = FormatValue(.VPrimNom, " ", 1)
                     '--------------------------------------
@@ -284,7 +284,7 @@ ExitProc:
         Try
             With Item
                 '---------------------
-                If .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.NO_ Then
+                If .TapChanger.AutoTap = CommonEnums.PT_TAPTYPE.NONE_ Then
                     lblSTCSActualTap.Visible = False
                     cmbSTCSActualTap.Visible = False
                     lblSTCSPulse.Visible = False
@@ -304,12 +304,12 @@ ExitProc:
                     cmbSTCSStopTap.Visible = True
                 End If
                 '-----------
-                If .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.ONE Then
+                If .TapChanger.AutoPhase = CommonEnums.PT_TAPPHASE.NONE_ Then
                     cmbSTCSPhase.Visible = False
                 Else
                     cmbSTCSPhase.Visible = True
                     ' The phase combo is reloaded and reselected on each call when the tap changer
-                    ' is not single phase.
+                    ' has an AutoPhase other than NONE_.
                     Call Combos.LoadComboSTCSPhases(cmbSTCSPhase)
                     Call Combos.SetComboSTCSPhases(cmbSTCSPhase, .TapChanger.Phase)
                 End If

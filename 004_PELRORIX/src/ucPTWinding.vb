@@ -169,7 +169,7 @@ GestError:
 
         ' Only the limits and units text change here. Values already entered are not converted.
         ' Both units cover the same -40 to 100 °C band, which is -40 to 212 °F.
-        If m_DummyData.TempType = structures.TEMP_TYPE.CELSIUS Then
+        If m_DummyData.TempType = structures.TEMP_TYPE.CELSIUS_ Then
 
             txtTempAmbientTemp.PT_TxtMinValue = -40
             txtTempAmbientTemp.PT_TxtMaxValue = 100.0
@@ -217,36 +217,36 @@ GestError:
     ''' <remarks></remarks>
     Private Sub CalcMinMaxRes()
 
-        ' Limits are a fixed voltage bound divided by the test current. For example, CT_LO_6A on
-        ' the 10V input at 2 A gives min 0.005/2 = 0.0025 Ω and max 7/2 = 3.5 Ω. CT_HI_400A at 100
+        ' Limits are a fixed voltage bound divided by the test current. For example, DC_6A_ on
+        ' the 10V input at 2 A gives min 0.005/2 = 0.0025 Ω and max 7/2 = 3.5 Ω. DC_400A_ at 100
         ' A gives 0.000002 Ω to 0.05 Ω. Any other range or input range leaves the previous limits
         ' as they were.
         If (m_DummyData.TestI <> 0) Then
             Select Case m_DummyData.TestRange
-                Case RANGE_OUTPUTS.CT_HI_400A
+                Case RANGE_OUTPUTS.DC_400A_
 
                     m_DummyData.TestMinRes = 0.0002 / m_DummyData.TestI
                     m_DummyData.TestMaxRes = 5.0 / m_DummyData.TestI
 
-                Case RANGE_OUTPUTS.CT_LO_6A
+                Case RANGE_OUTPUTS.DC_6A_
 
                     m_DummyData.TestMinRes = 0.005 / m_DummyData.TestI
 
                     Select Case m_DummyData.InputRange
-                        Case CommonEnums.RANGE_INPUTS.RANGE_300V
+                        Case CommonEnums.RANGE_INPUTS.AC_V1_300V_
                             m_DummyData.TestMaxRes = 35.0 / m_DummyData.TestI
-                        Case CommonEnums.RANGE_INPUTS.RANGE_10V
+                        Case CommonEnums.RANGE_INPUTS.DC_10V_
                             m_DummyData.TestMaxRes = 7.0 / m_DummyData.TestI
 
                     End Select
 
-                Case RANGE_OUTPUTS.PT_EU_2A_900VA
+                Case RANGE_OUTPUTS.EXT_3000A_
                     m_DummyData.TestMinRes = 0.005 / m_DummyData.TestI
 
                     Select Case m_DummyData.InputRange
-                        Case CommonEnums.RANGE_INPUTS.RANGE_300V
+                        Case CommonEnums.RANGE_INPUTS.AC_V1_300V_
                             m_DummyData.TestMaxRes = 25.0 / m_DummyData.TestI
-                        Case CommonEnums.RANGE_INPUTS.RANGE_10V
+                        Case CommonEnums.RANGE_INPUTS.DC_10V_
                             m_DummyData.TestMaxRes = 7.0 / m_DummyData.TestI
 
                     End Select
@@ -352,9 +352,9 @@ GestError:
             If Not m_IsLoaded Then Exit Sub
 
             If Me.rdTempCelsius.Checked Then
-                m_DummyData.TempType = structures.TEMP_TYPE.CELSIUS
+                m_DummyData.TempType = structures.TEMP_TYPE.CELSIUS_
             Else
-                m_DummyData.TempType = structures.TEMP_TYPE.FAHRENHEIT
+                m_DummyData.TempType = structures.TEMP_TYPE.FAHRENHEIT_
             End If
 
             'Configures the label of the temperatures if they are in Celsius or Fahrenheits
@@ -497,7 +497,7 @@ GestError:
 
 
         'Input range
-        If Item.InputRange = CommonEnums.RANGE_INPUTS.RANGE_10V Then
+        If Item.InputRange = CommonEnums.RANGE_INPUTS.DC_10V_ Then
             rbVoltage10.Checked = True
         Else
             rbVoltage300.Checked = True
@@ -550,7 +550,7 @@ GestError:
         Call ConfigureTemperatureFields()
         ' ConfigureTemperatureFields reads m_DummyData.TempType, not Item. It must run before the
         ' temperature values are set so their unit text and ranges match.
-        If Item.TempType = structures.TEMP_TYPE.FAHRENHEIT Then
+        If Item.TempType = structures.TEMP_TYPE.FAHRENHEIT_ Then
             Me.rdTempFahrenheit.Checked = True
             Me.rdTempCelsius.Checked = False
         Else
@@ -614,9 +614,9 @@ GestError:
 
         'Read the temp unit
         If Me.rdTempFahrenheit.Checked Then
-            Item.TempType = structures.TEMP_TYPE.FAHRENHEIT
+            Item.TempType = structures.TEMP_TYPE.FAHRENHEIT_
         Else
-            Item.TempType = structures.TEMP_TYPE.CELSIUS
+            Item.TempType = structures.TEMP_TYPE.CELSIUS_
         End If
 
         'Load the values
@@ -634,9 +634,9 @@ GestError:
 
         'Input Range
         If rbVoltage300.Checked Then
-            Item.InputRange = CommonEnums.RANGE_INPUTS.RANGE_300V
+            Item.InputRange = CommonEnums.RANGE_INPUTS.AC_V1_300V_
         Else
-            Item.InputRange = CommonEnums.RANGE_INPUTS.RANGE_10V
+            Item.InputRange = CommonEnums.RANGE_INPUTS.DC_10V_
         End If
 
     End Sub
@@ -1142,9 +1142,9 @@ GestError:
         Dim myRes As String = ""
 
         Select Case m_DummyData.TestRange
-            Case RANGE_OUTPUTS.CT_LO_6A
+            Case RANGE_OUTPUTS.DC_6A_
                 myRes = "6A"
-            Case RANGE_OUTPUTS.CT_HI_400A
+            Case RANGE_OUTPUTS.DC_400A_
 
                 myRes = "400 A"
         End Select
@@ -1155,9 +1155,9 @@ GestError:
     Private Function GetInputRangeSuffix() As String
         Dim myRes As String = String.Empty
 
-        If m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.RANGE_10V Then
+        If m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.DC_10V_ Then
             myRes = "10V"
-        ElseIf m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.RANGE_300V Then
+        ElseIf m_DummyData.InputRange = CommonEnums.RANGE_INPUTS.AC_V1_300V_ Then
             myRes = "300V"
         End If
 

@@ -74,8 +74,8 @@ GestError:
 
 #Region "SET OPTIONS VISIBILITY"
     Private Sub SetSTCSOptionsVisibility(ByRef Item As STSPrint.structures.struct_PT_WINDINGAUTO)
-        ' With Tap_Nothing every stepping option is hidden, including Skip OLTC.
-        If Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_Nothing Then
+        ' With NONE_ every stepping option is hidden, including Skip OLTC.
+        If Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.NONE_ Then
             lblBothDirections.Visible = False
             lblSTCSActualTap.Visible = False
             cmbSTCSActualTap.Visible = False
@@ -99,9 +99,9 @@ GestError:
             cmbSTCSStopTap.Visible = True
 
             'If the source of test comes from the OLTC we have to disable the Skip OLTC option.
-            lblSkipOLTC.Visible = Not Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_TapChanger
+            lblSkipOLTC.Visible = Not Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.OLTC_
             ' Skip OLTC is hidden when the test source is the tap changer itself.
-            chkSkipOLTC.Visible = Not Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_TapChanger
+            chkSkipOLTC.Visible = Not Item.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.OLTC_
 
             If Item.TapChanger.BothDirections Then
                 ' Image 2 marks stepping in both directions and image 0 one direction.
@@ -112,7 +112,7 @@ GestError:
         End If
 
         'SET THE PHASE VISIBILITY.   
-        If Item.TapChanger.AutoPhase = STSPrint.CommonEnums.PT_TAPPHASE.Tap_MOD Then
+        If Item.TapChanger.AutoPhase = STSPrint.CommonEnums.PT_TAPPHASE.NONE_ Then
             cmbSTCSPhase.Visible = False
         Else
             cmbSTCSPhase.Visible = True
@@ -232,27 +232,27 @@ GestError:
         'Calculte the dimension of the test.
         If m_DummyData.TestI <> 0 Then
             Select Case m_DummyData.TestRange
-                Case CommonEnums.RANGE_OUTPUTS.Range_5A
+                Case CommonEnums.RANGE_OUTPUTS.DC_400A_
                     m_DummyData.TestMinRes = 0.0002 / m_DummyData.TestI
                     m_DummyData.TestMaxRes = 5 / m_DummyData.TestI
 
-                Case CommonEnums.RANGE_OUTPUTS.Range_10A
+                Case CommonEnums.RANGE_OUTPUTS.DC_6A_
                     m_DummyData.TestMinRes = 0.005 / m_DummyData.TestI
                     ' When InputRange matches neither case, TestMaxRes keeps its previous value
                     ' while TestMinRes is still recalculated.
                     Select Case m_DummyData.InputRange
-                        Case CommonEnums.RANGE_INPUTS.Range_35Vrms
+                        Case CommonEnums.RANGE_INPUTS.AC_V1_300V_
                             m_DummyData.TestMaxRes = 35 / m_DummyData.TestI
-                        Case CommonEnums.RANGE_INPUTS.Range_7Vrms
+                        Case CommonEnums.RANGE_INPUTS.DC_10V_
                             m_DummyData.TestMaxRes = 7 / m_DummyData.TestI
                     End Select
 
-                Case CommonEnums.RANGE_OUTPUTS.Range_30A
+                Case CommonEnums.RANGE_OUTPUTS.EXT_3000A_
                     m_DummyData.TestMinRes = 0.005 / m_DummyData.TestI
                     Select Case m_DummyData.InputRange
-                        Case CommonEnums.RANGE_INPUTS.Range_35Vrms
+                        Case CommonEnums.RANGE_INPUTS.AC_V1_300V_
                             m_DummyData.TestMaxRes = 25 / m_DummyData.TestI
-                        Case CommonEnums.RANGE_INPUTS.Range_7Vrms
+                        Case CommonEnums.RANGE_INPUTS.DC_10V_
                             m_DummyData.TestMaxRes = 7 / m_DummyData.TestI
                     End Select
             End Select
@@ -415,7 +415,7 @@ GestError:
 
         ' The tap combos are reloaded only when STCS is on and the source is the tap changer or
         ' the auxiliary. A stored tap is reselected only when it lies in 1..Items.Count.
-        If m_DummyData.TapChanger.STCS And (m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_TapChanger Or m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_Auxiliary) Then
+        If m_DummyData.TapChanger.STCS And (m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.DETC_) Then
             Combos.LoadComboSTCSTaps(cmbSTCSActualTap, m_DummyData.TapChanger.AutoTap, m_MyData.PT_Header)
             If m_DummyData.TapChanger.ActualTap > 0 And m_DummyData.TapChanger.ActualTap <= cmbSTCSActualTap.Items.Count Then
                 cmbSTCSActualTap.SelectedIndex = m_DummyData.TapChanger.ActualTap - 1
@@ -432,7 +432,7 @@ GestError:
             End If
 
             'If the source of test comes from the OLTC we have to disable the Skip OLTC option.
-            If m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_TapChanger Or m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.Tap_Nothing Then
+            If m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.OLTC_ Or m_DummyData.TapChanger.AutoTap = STSPrint.CommonEnums.PT_TAPTYPE.NONE_ Then
                 lblSkipOLTC.Visible = False
                 chkSkipOLTC.Visible = False
             Else

@@ -63,7 +63,7 @@ ExitSub:
         Dim dwChartHeight As Integer
         Dim dwChartWidth As Integer
 
-        If TDGraphDef = enum_TDGRAPH_YAXIS.TDGRAPH_CAPACITANCE_ Then
+        If TDGraphDef = enum_TDGRAPH_YAXIS.CAPACITANCE_ Then
             dwChartWidth = chartCapacitance.Width
             dwChartHeight = chartCapacitance.Height
         Else
@@ -341,7 +341,7 @@ ExitSub:
                     Dim maxvRated As Double = 0
                     Dim maxvUsed As Double = m_DummyData.FSweepVoltage
 
-                    .Sweep = TDTESTSWEEP.FRECUENCY_
+                    .Sweep = TDTESTSWEEP.FREQUENCY_
                     .Mode = m_DummyData.FSweepMode
                     .Voltage = m_DummyData.FSweepVoltage
                     .Frequency = -1
@@ -397,19 +397,19 @@ ExitSub:
     End Function
 
     ''' <summary>
-    ''' The power-transformer ambient capacitance is compensated by ambient temperature, and every
-    ''' other capacitance by oil temperature.
+    ''' The power-transformer oil sample is compensated by ambient temperature, and every other
+    ''' capacitance by oil temperature.
     ''' </summary>
     Private Sub CalculateCompensationFactor()
         Try
             Dim temp As Double = m_DummyData.AmbientCondition.OilT
             Select Case m_DummyData.TDCapacitance
-                Case TDCAPACITANCE.PT_AMBIENT_
+                Case TDCAPACITANCE.PT_BUSHING_HOTCOLLAR_
                     temp = m_DummyData.AmbientCondition.AmbientT
                 Case Else
                     temp = m_DummyData.AmbientCondition.OilT
             End Select
-            If m_MyData.SwInfo.SW_TemperatureIn = SWINFO_TEMPERATURE.FAHRENHEIT_OR_CELSIUS_ Then
+            If m_MyData.SwInfo.SW_TemperatureIn = SWINFO_TEMPERATURE.FAHRENHEIT Then
                 'I need to work in Celsius, to compare with my compensations table
                 temp = GetTempInC(temp)
             End If
@@ -602,17 +602,17 @@ ExitSub:
                     m_DummyData.Cnominal = m_MyData.VT_Header(0).Cn1
                     m_DummyData.DFNominal = m_MyData.VT_Header(0).Td1
                 Case MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER
-                    If m_DummyData.TDCapacitance = TDCAPACITANCE.S_C1_ Then
+                    If m_DummyData.TDCapacitance = TDCAPACITANCE.CT_C1_ Then
                         m_DummyData.Cnominal = m_MyData.CT_Header(0).Cn1
                         m_DummyData.DFNominal = m_MyData.CT_Header(0).Td1
-                    ElseIf m_DummyData.TDCapacitance = TDCAPACITANCE.S_C2_ Then
+                    ElseIf m_DummyData.TDCapacitance = TDCAPACITANCE.CT_C2_ Then
                         m_DummyData.Cnominal = m_MyData.CT_Header(0).Cn2
                         m_DummyData.DFNominal = m_MyData.CT_Header(0).Td2
                     End If
                     SetTextBoxValue(txtCnominal, m_DummyData.Cnominal, "F")
                     ' The dissipation factor is stored as a fraction and shown ×100 in percent
                     ' mode. For example, 0.005 is shown as 0.5.
-                    If m_MyData.SwInfo.SW_PFValue = SWINFO_PF_VALUE.SWINFO_PF_PERCENTAGE_ Then
+                    If m_MyData.SwInfo.SW_PFValue = SWINFO_PF_VALUE.PERCENTAGE Then
                         SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal * 100, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue))
                     Else
                         SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue))
@@ -626,7 +626,7 @@ ExitSub:
                         m_DummyData.DFNominal = m_MyData.CB_Header(0).TdnB
                     End If
                     SetTextBoxValue(txtCnominal, m_DummyData.Cnominal, "F")
-                    If m_MyData.SwInfo.SW_PFValue = SWINFO_PF_VALUE.SWINFO_PF_PERCENTAGE_ Then
+                    If m_MyData.SwInfo.SW_PFValue = SWINFO_PF_VALUE.PERCENTAGE Then
                         SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal * 100, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue))
                     Else
                         SetTextBoxValue(txtDFNominal, m_DummyData.DFNominal, MD_STSPRO.GetTDUOM(m_MyData.SwInfo.SW_PFValue))

@@ -21,10 +21,10 @@ Partial Public Class ucTANDeltaAuto
         ' raised before use, so the first sweep of a kind is numbered 1. Any other sweep kind is
         ' titled 1 and leaves both counters unchanged.
         Select Case m_DummyData.Tests(testIdx).Sweep
-            Case STSPrint.structures.TDTESTSWEEP.FrequencySweep
+            Case STSPrint.structures.TDTESTSWEEP.FREQUENCY_
                 freqSweepNumber += 1
                 number = freqSweepNumber
-            Case STSPrint.structures.TDTESTSWEEP.VoltageSweep
+            Case STSPrint.structures.TDTESTSWEEP.VOLTAGE_
                 voltageSweepNumber += 1
                 number = voltageSweepNumber
         End Select
@@ -38,18 +38,18 @@ Partial Public Class ucTANDeltaAuto
         ' Any other naming value leaves this text empty, so the header shows only the unit suffix
         ' or nothing.
         Select Case m_MyData.SwInfo.SW_PFNaming
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.COS
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.TANDELTA
                 strOrgText = ReportMessages(825)
 
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.NONE
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PF
                 strOrgText = ReportMessages(849)
 
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.SIN
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.DF
                 strOrgText = ReportMessages(848)
 
         End Select
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PER Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             strOrgText = String.Format("{0} [%]", strOrgText)
 
         End If
@@ -61,7 +61,7 @@ Partial Public Class ucTANDeltaAuto
         SetSheetCell(sheet, row, 0, MD_STSPRO.GetTDCapacitanceDesc(m_DummyData.Tests(testIdx).TDCap), False, headerData)
         SetSheetCell(sheet, row, 1, m_DummyData.Cnominal, True, headerData)
 
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PER Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             ' Percent mode scales the nominal factor to match the [%] label, e.g. 0.0035 is
             ' written as 0.35. The plain value uses its own style.
             SetSheetCell(sheet, row, 2, m_DummyData.DFNominal * 100, True, headerData)
@@ -84,11 +84,11 @@ Partial Public Class ucTANDeltaAuto
         Select Case m_MyData.SwInfo.SW_PFNaming
             ' COS and NONE share the detail labels, although the nominal header above gives them
             ' different texts.
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.COS, STSPrint.CommonEnums.SWINFO_PF_NAMING.NONE
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.TANDELTA, STSPrint.CommonEnums.SWINFO_PF_NAMING.PF
                 DLabel = ReportMessages(833)
                 RDLabel = ReportMessages(834)
 
-            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.SIN
+            Case STSPrint.CommonEnums.SWINFO_PF_NAMING.DF
                 DLabel = ReportMessages(850)
                 RDLabel = ReportMessages(851)
 
@@ -96,7 +96,7 @@ Partial Public Class ucTANDeltaAuto
 
         ' Columns 5 to 8 carry [%] under the same setting that scaled the nominal factor, so
         ' labels and values agree.
-        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PER Then
+        If m_MyData.SwInfo.SW_PFValue = STSPrint.CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             SetSheetCell(sheet, row, 5, DLabel & " [%]", False, detailHeader)
             SetSheetCell(sheet, row, 6, RDLabel & " [%]", False, detailHeader)
             SetSheetCell(sheet, row, 7, ReportMessages(835) & " [%]", False, detailHeader)
@@ -159,12 +159,12 @@ error_2:
                 strFilename = "VT - TD C"
 
             Case MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER
-                If m_DummyData.TDTestType = STSPrint.structures.TDTESTTYPE.TANDTEST_BUSHING Then
+                If m_DummyData.TDTestType = STSPrint.structures.TDTESTTYPE.CT_ Then
                     strFilename = "CT - TD"
                     Select Case m_DummyData.TDCapacitance
-                        Case STSPrint.structures.TDCAPACITANCE.C1
+                        Case STSPrint.structures.TDCAPACITANCE.CT_C1_
                             strFilename &= " bushing C1"
-                        Case STSPrint.structures.TDCAPACITANCE.C2
+                        Case STSPrint.structures.TDCAPACITANCE.CT_C2_
                             strFilename &= " C2"
 
                     End Select
@@ -175,60 +175,60 @@ error_2:
                 strFilename = "TD - PT"
                 ' An unknown power transformer type leaves without opening any dialog.
                 Select Case m_PTConf.PTType
-                    Case STSPrint.structures.PT_TYPES.PT2WIND
+                    Case STSPrint.structures.PT_TYPES.TWOWINDING_
                         strFilename &= " 2 windings"
-                    Case STSPrint.structures.PT_TYPES.PT3WIND
+                    Case STSPrint.structures.PT_TYPES.THREEWINDING_
                         strFilename &= " 3 windings"
-                    Case STSPrint.structures.PT_TYPES.PTAUTO
+                    Case STSPrint.structures.PT_TYPES.AUTOTRASFO2WIND_
                         strFilename &= " auto"
-                    Case STSPrint.structures.PT_TYPES.PTAUTOTERT
+                    Case STSPrint.structures.PT_TYPES.AUTOTRASFO3WIND_
                         strFilename &= " auto with tert"
                     Case Else
                         Exit Sub
                 End Select
 
                 Select Case m_DummyData.TDTestType
-                    Case STSPrint.structures.TDTESTTYPE.TANDTEST_2WIND_GST
+                    Case STSPrint.structures.TDTESTTYPE.PT_HV_WINDING_
                         ' The capacitance suffix is added only when a capacitance is set.
                         ' Otherwise the name stays e.g. "TD - PT 2 windings.jpg".
                         If m_DummyData.TDCapacitance <> 0 Then
                             strFilename &= " CH"
                         End If
-                    Case STSPrint.structures.TDTESTTYPE.TANDTEST_2WIND_DST
+                    Case STSPrint.structures.TDTESTTYPE.PT_LV_WINDING_
                         If m_DummyData.TDCapacitance <> 0 Then
                             strFilename &= " CL"
                         End If
-                    Case STSPrint.structures.TDTESTTYPE.TANDTEST_2WIND_UST
+                    Case STSPrint.structures.TDTESTTYPE.PT_T_WINDING_
                         If m_DummyData.TDCapacitance <> 0 Then
                             strFilename &= " CT"
                         End If
 
-                    Case STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HL, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HLT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_LT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_TO_HL, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_TO_HLT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_TO_HT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_TO_LT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HL_HT_LT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HL_LT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HT_LT, _
-                        STSPrint.structures.TDTESTTYPE.TANDTEST_3WIND_HL_HT
+                    Case STSPrint.structures.TDTESTTYPE.PT_HV_BUSHING_R_, _
+                        STSPrint.structures.TDTESTTYPE.PT_HV_BUSHING_S_, _
+                        STSPrint.structures.TDTESTTYPE.PT_HV_BUSHING_T_, _
+                        STSPrint.structures.TDTESTTYPE.PT_HV_BUSHING_N_, _
+                        STSPrint.structures.TDTESTTYPE.PT_LV_BUSHING_R_, _
+                        STSPrint.structures.TDTESTTYPE.PT_LV_BUSHING_S_, _
+                        STSPrint.structures.TDTESTTYPE.PT_LV_BUSHING_T_, _
+                        STSPrint.structures.TDTESTTYPE.PT_LV_BUSHING_N_, _
+                        STSPrint.structures.TDTESTTYPE.PT_T_BUSHING_R_, _
+                        STSPrint.structures.TDTESTTYPE.PT_T_BUSHING_S_, _
+                        STSPrint.structures.TDTESTTYPE.PT_T_BUSHING_T_, _
+                        STSPrint.structures.TDTESTTYPE.PT_T_BUSHING_N_
 
                         ' Three-winding tests restart the name, so the winding suffix from above
-                        ' is dropped. For example, PC1 gives "TD - PT bushing C1.jpg".
+                        ' is dropped. For example, PT_BUSHING_C1_ gives "TD - PT bushing C1.jpg".
                         strFilename = "TD - PT"
                         Select Case m_DummyData.TDCapacitance
-                            Case STSPrint.structures.TDCAPACITANCE.PC1
+                            Case STSPrint.structures.TDCAPACITANCE.PT_BUSHING_C1_
                                 strFilename &= " bushing C1"
-                            Case STSPrint.structures.TDCAPACITANCE.PC2
+                            Case STSPrint.structures.TDCAPACITANCE.PT_BUSHING_C2_
                                 strFilename &= " bushing C2"
-                            Case STSPrint.structures.TDCAPACITANCE.PCH
+                            Case STSPrint.structures.TDCAPACITANCE.PT_BUSHING_HOTCOLLAR_
                                 strFilename &= " bushing HOT COLLAR"
                         End Select
 
-                    Case STSPrint.structures.TDTESTTYPE.TANDTEST_OIL
+                    Case STSPrint.structures.TDTESTTYPE.PT_OIL_
                         strFilename = "TD - PT"
                         strFilename &= " oil"
 
@@ -255,7 +255,7 @@ error_2:
         ' test on an autotransformer.
         strFilename &= ".jpg"
         Dim newHelp As New FrmHelpImage
-        newHelp.Filename = g_fMain.Item(strFilename)
+        newHelp.Filename = g_fMain.GetHelpImageFullPath(strFilename)
         newHelp.ShowDialog()
         ' Leaves here so a normal run never enters the error handler.
         Exit Sub

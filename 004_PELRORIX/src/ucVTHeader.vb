@@ -122,7 +122,7 @@ EndProc:
         Call ChangeUserControlMessages()
         ' In percent mode Td1 is shown times 100 and divided back when saved. Example: stored
         ' 0.002 is shown as 0.2, and 0.2 / 100 = 0.002 again.
-        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERC Then
+        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             dblUIScaleFactor = 100
         Else
             dblUIScaleFactor = 1
@@ -174,7 +174,7 @@ EndProc:
 
         ' Setting an option fires its CheckedChanged handler, which switches the visible groups
         ' and raises EventUserChangedTransformType.
-        If m_VT_Header.TrasfoType = structures.enum_TRASFOTYPE.NOTCONVENTIONAL Then
+        If m_VT_Header.TrasfoType = structures.enum_TRASFOTYPE.IEC61850_9_ Then
             optNotConventional.Checked = True
         Else
             optConventional.Checked = True
@@ -203,7 +203,7 @@ EndProc:
         gcNomProc.Add("ucVTHeader:SaveControlValues")
         On Error GoTo Err_Renamed
         Dim dblUIScaleFactor As Double
-        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERC Then
+        If m_MyData.SwInfo.SW_PFValue = CommonEnums.SWINFO_PF_VALUE.PERCENTAGE Then
             dblUIScaleFactor = 100
         Else
             dblUIScaleFactor = 1
@@ -246,7 +246,7 @@ EndProc:
         m_VT_Header.Tolerances.TolCapacitance = txtTolCapacitance.PT_TxtValue
         m_VT_Header.Tolerances.ChkDF = chkDF.Checked
         m_VT_Header.Tolerances.TolDF = txtTolDF.PT_TxtValue
-        m_VT_Header.TrasfoType = IIf(optConventional.Checked, structures.enum_TRASFOTYPE.CONVENTIONAL, structures.enum_TRASFOTYPE.NOTCONVENTIONAL)
+        m_VT_Header.TrasfoType = IIf(optConventional.Checked, structures.enum_TRASFOTYPE.TRADITIONAL_, structures.enum_TRASFOTYPE.IEC61850_9_)
         m_VT_Header.NominalIEC61850_9.MACAddressSender = txtMACSender.Text
         m_VT_Header.NominalIEC61850_9.MACAddressDestination = txtMACDestination.Text
         ' Number and Stream both come from the stream number box. Empty or non-numeric text gives
