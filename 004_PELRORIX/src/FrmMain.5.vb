@@ -222,9 +222,9 @@ Partial Public Class FrmMain
                             .PtConfiguration.PrimaryVoltage = 400000.0
                             .PtConfiguration.SecondaryVoltage = 135000.0
                             .PtConfiguration.TertiaryVoltage = 10000.0
-                            .PtConfiguration.VectorGroup.Primary = Combos.GROUP_PRIMARY_.Yn
-                            .PtConfiguration.VectorGroup.Secondary = Combos.GROUP_SECONDARY_.Y
-                            .PtConfiguration.VectorGroup.Tertiary = Combos.GROUP_TERTIARY_.None
+                            .PtConfiguration.VectorGroup.Primary = Combos.GROUP_PRIMARY_.YN_
+                            .PtConfiguration.VectorGroup.Secondary = Combos.GROUP_SECONDARY_.y_
+                            .PtConfiguration.VectorGroup.Tertiary = Combos.GROUP_TERTIARY_.d_
                             .PtConfiguration.VectorGroup.NumberSecondary = 0
                             .PtConfiguration.VectorGroup.NumberTertiary = 0
                             .CnHvLv = 2.0E-10
@@ -393,7 +393,7 @@ Partial Public Class FrmMain
                 tmpMyDatabase.HwInfo.HW_ExtBUX = g_EnvironmentPref.HW_BUXOption
 
                 ' Fixed to EU rather than read from preferences.
-                tmpMyDatabase.SwInfo.SW_DateFormat = CommonEnums.SWINFO_DATE_AND_TIME_FORMAT.EU
+                tmpMyDatabase.SwInfo.SW_DateFormat = CommonEnums.SWINFO_DATE_AND_TIME_FORMAT.DAY_MONTH_YEAR
                 tmpMyDatabase.SwInfo.SW_DateTime = TimeNow
                 ' Fixed value, not read from preferences. DB_Version and FileHeader.FileVersion
                 ' both follow RSLT_DB_VER.

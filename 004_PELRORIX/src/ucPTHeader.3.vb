@@ -295,11 +295,11 @@ ErrorHandler:
                     ' Primary Bshg = Invisible --> Row = 3
                     ' ----------------------------------------------------------------------------
                     Select Case m_PT_Header.PtConfiguration.VectorGroup.Primary
-                        Case Combos.GROUP_PRIMARY_.GROUP_ONE_2_TERMINALS, Combos.GROUP_PRIMARY_.GROUP_ONE_3_TERMINALS
+                        Case Combos.GROUP_PRIMARY_.D_, Combos.GROUP_PRIMARY_.Y_
                             ' A single primary group, with two or three terminals, hides row 3.
                             ' Three groups show all four primary rows.
                             bVisible = (nRow <> 3)
-                        Case Combos.GROUP_PRIMARY_.GROUP_THREE
+                        Case Combos.GROUP_PRIMARY_.YN_
                             bVisible = True
                     End Select
 
@@ -314,11 +314,11 @@ ErrorHandler:
 
                 For nRow = 4 To 7
                     Select Case m_PT_Header.PtConfiguration.VectorGroup.Secondary
-                        Case Combos.GROUP_SECONDARY_.GROUP_ONE_2_TERMINALS, Combos.GROUP_SECONDARY_.GROUP_ONE_3_TERMINALS, Combos.GROUP_SECONDARY_.GROUP_ONE_3_TERMINALS_LINKED
+                        Case Combos.GROUP_SECONDARY_.d_, Combos.GROUP_SECONDARY_.y_, Combos.GROUP_SECONDARY_.z_
                             ' Single-group secondaries hide row 7. Two groups show rows 4 to 7,
                             ' subject to the CT rule below.
                             bVisible = (nRow <> 7)
-                        Case Combos.GROUP_SECONDARY_.GROUP_TWO, Combos.GROUP_SECONDARY_.GROUP_TWO_LINKED
+                        Case Combos.GROUP_SECONDARY_.yn_, Combos.GROUP_SECONDARY_.zn_
                             bVisible = True
                     End Select
 
@@ -345,9 +345,9 @@ ErrorHandler:
                         bVisible = False
                     Else
                         Select Case m_PT_Header.PtConfiguration.VectorGroup.Tertiary
-                            Case Combos.GROUP_TERTIARY_.GROUP_ONE_2_TERMINALS, Combos.GROUP_TERTIARY_.GROUP_ONE_3_TERMINALS, Combos.GROUP_TERTIARY_.GROUP_ONE_3_TERMINALS_LINKED
+                            Case Combos.GROUP_TERTIARY_.d_, Combos.GROUP_TERTIARY_.y_, Combos.GROUP_TERTIARY_.z_
                                 bVisible = (nRow <> 11)
-                            Case Combos.GROUP_TERTIARY_.GROUP_TWO, Combos.GROUP_TERTIARY_.GROUP_TWO_LINKED
+                            Case Combos.GROUP_TERTIARY_.yn_, Combos.GROUP_TERTIARY_.zn_
                                 bVisible = True
                         End Select
                     End If
