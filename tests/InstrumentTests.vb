@@ -5,8 +5,14 @@ Imports PELRORIX
 Imports STSPrint
 Imports STSPrint.structures
 
+' Run alone: ClientManager's window messages and cFTP's DoEvents must not meet other tests' controls.
+<CollectionDefinition("Instrument", DisableParallelization:=True)>
+Public Class InstrumentCollection
+End Class
+
 ' The program's own link code against the instrument stand-in (stubs/Instrument), started in
 ' this process on 127.0.0.1.
+<Collection("Instrument")>
 Public Class InstrumentTests
 
     ' Pumps the window messages ClientManager posts with BeginInvoke until done() holds.
