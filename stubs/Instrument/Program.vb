@@ -20,8 +20,8 @@ Public Module Program
         End If
 
         Dim root As String = If(options.ContainsKey("root"), options("root"), "InstrumentData")
-        Dim ftp As New FtpServer(root, Option_(options, "ftp-port", 21))
-        Dim device As New DeviceServer(model, options("serial"), Option_(options, "port", 2040))
+        Dim ftp As New FtpServer(root, IntOption(options, "ftp-port", 21))
+        Dim device As New DeviceServer(model, options("serial"), IntOption(options, "port", 2040))
         ftp.Start()
         device.Start()
         Console.WriteLine("Instrument {0} serial {1}: FTP 127.0.0.1:{2} ({3}), protocol 127.0.0.1:{4}",
@@ -41,7 +41,7 @@ Public Module Program
         Return False
     End Function
 
-    Private Function Option_(ByVal options As Dictionary(Of String, String), ByVal name As String, ByVal value As Integer) As Integer
+    Private Function IntOption(ByVal options As Dictionary(Of String, String), ByVal name As String, ByVal value As Integer) As Integer
         If options.ContainsKey(name) Then Return CInt(options(name))
         Return value
     End Function
