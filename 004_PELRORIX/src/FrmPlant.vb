@@ -66,7 +66,7 @@ Public Class FrmPlant
 
         If General.stbFileName IsNot String.Empty Then
             stbDirectory = System.IO.Path.GetDirectoryName(General.stbFileName)
-            stbDirectory = stbDirectory.Split("\")(stbDirectory.Split("\").Length - 1)
+            stbDirectory = Path.GetFileName(stbDirectory)
         End If
 
         If Not Directory.Exists(General.DIR_UNZIP_STB + stbName) Then

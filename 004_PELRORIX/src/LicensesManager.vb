@@ -55,7 +55,7 @@ Module LicensesManager
                 Return success
             End If
 
-            Dim dir As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly.CodeBase).Replace("file:\", String.Empty)
+            Dim dir As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly.CodeBase).Replace("file:\", String.Empty).Replace("file:", String.Empty)
             Dim filenameLicense As String = Path.Combine(dir, "Licenses.lic")
             File.Delete(filenameLicense)
             File.Copy(filenameToImport, filenameLicense)
@@ -109,7 +109,7 @@ Module LicensesManager
 
     Private Sub LoadLicenses()
         Try
-            Dim dir As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly.CodeBase).Replace("file:\", String.Empty)
+            Dim dir As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly.CodeBase).Replace("file:\", String.Empty).Replace("file:", String.Empty)
             Dim filenameLicense As String = Path.Combine(dir, "Licenses.lic")
             If Not File.Exists(filenameLicense) Then
                 Return
@@ -134,7 +134,7 @@ Module LicensesManager
 
     Private Sub SaveLicense()
         Try
-            Dim dir As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly.CodeBase).Replace("file:\", String.Empty)
+            Dim dir As String = Path.GetDirectoryName(Assembly.GetExecutingAssembly.CodeBase).Replace("file:\", String.Empty).Replace("file:", String.Empty)
             Dim filenameLicense As String = Path.Combine(dir, "Licenses.lic")
             Using sw As StreamWriter = New StreamWriter(filenameLicense)
                 For Each singleLicense In Licenses
