@@ -33,6 +33,7 @@ Public Class InstrumentTests
         IniMngr.g_EnvironmentPref.ConnTCPIPAddress = "127.0.0.1"
         Dim device As New Global.Instrument.DeviceServer(CommonEnums.STSMODEL.STS5000_, "TEST-SERIAL", 2040)
         device.Start()
+        Dim previous As FrmMain = g_fMain
         g_fMain = New FrmMain
         Dim handle As IntPtr = g_fMain.Handle
         Dim link As New ClientManager
@@ -66,6 +67,7 @@ Public Class InstrumentTests
             link.ConnectToDevice(False)
             device.Stop()
             g_fMain.Dispose()
+            g_fMain = previous
         End Try
     End Sub
 
