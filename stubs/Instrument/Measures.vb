@@ -4,7 +4,7 @@
 ' from the measures with the formulas the panels use. Tests not listed in Measure end with
 ' "Test Error: Stopped before conclusion" and no values.
 
-Public Module Measures
+Partial Public Module Measures
 
     ''' <summary>
     ''' An alert the device raises instead of running (read by GET_ALERT, as DecodeErrorMessage decodes it).
@@ -57,7 +57,8 @@ Public Module Measures
                 If Not VTRatio(db.VT_Ratio(0), h, fraction) Then Return False
                 db.VT_Ratio(0).Evaluation.execution = executed
             Case Else
-                Return False
+                ' The other tests, one file an object type (Measures.CT.vb, Measures.PT.vb, Measures.Other.vb).
+                Return MeasureCT(module_, db, fraction, executed) OrElse MeasurePT(module_, db, fraction, executed) OrElse MeasureOther(module_, db, fraction, executed)
         End Select
         Return True
     End Function
