@@ -41,6 +41,8 @@ Partial Public Class ucPTWindingAuto
     Public Sub Init(ByVal FormParent As Object)
 
         Owner = FormParent
+        ' A new plan row has no stored test yet; Start, SyncSTCS and the device callback walk the array.
+        If m_MyData.PT_WindingAuto Is Nothing Then m_MyData.PT_WindingAuto = New structures.struct_PT_WINDINGAUTO() {}
 
         ResetDummyData()
 

@@ -1,13 +1,128 @@
 ' Stand-in for the test instrument, a device that is not rebuilt: what it measures in the
-' power-transformer tests not handled in Measures.vb.
+' power-transformer tests not handled in Measures.vb. The transformer is taken to be as its
+' header says (winding resistances, nominal voltages, vector group, tap voltages).
+
+Imports System.IO.Compression
 
 Partial Public Module Measures
+
+    ''' <summary>
+    ''' The winding's time constant L/R the DC current rises with, in seconds; the measure is
+    ''' taken once the current has settled to 0.1 % (ln 1000 time constants).
+    ''' </summary>
+    Private Const WINDING_TAU As Double = 0.1
+    Private Const WAVE_SAMPLES As Integer = 400
 
     ''' <summary>
     ''' As Measure, for the power-transformer tests; False for a test it does not simulate.
     ''' </summary>
     Private Function MeasurePT(ByVal module_ As MODULE_ID, ByRef db As MDDatabase.structDatabase, ByVal fraction As Double, ByVal executed As EXECUTION_) As Boolean
+        If db.PT_Header Is Nothing OrElse db.PT_Header.Length = 0 Then Return False
+        Dim h As struct_PT_HEADER = db.PT_Header(0)
+        Select Case module_
+            Case MODULE_ID.PT_WINDING_RESISTANCE_AUTO
+                If db.PT_WindingAuto Is Nothing OrElse db.PT_WindingAuto.Length = 0 Then Return False
+                Return PTWindingAuto(db.PT_WindingAuto(0), h, fraction, executed)
+        End Select
         Return False
+    End Function
+
+    ''' <summary>
+    ''' The DC resistance of one winding of a side between the terminals a measure connects: the
+    ''' header's winding resistance (a tap's own when the tap changer on that side gives one),
+    ''' twice that between two star phases, 2/3 of it across a delta.
+    ''' </summary>
+    Private Function PTResistance(ByVal h As struct_PT_HEADER, ByVal side As PT_WINDING_SIDE, ByVal tap As Integer, ByVal phase As PT_PHASE_) As Double
+        Dim r As Double
+        Dim delta As Boolean
+        Select Case side
+            Case PT_WINDING_SIDE.HV_ : r = h.RWindHV : delta = h.PtConfiguration.VectorGroup.Primary = Combos.GROUP_PRIMARY_.D_
+            Case PT_WINDING_SIDE.LV_ : r = h.RWindLV : delta = h.PtConfiguration.VectorGroup.Secondary = Combos.GROUP_SECONDARY_.d_
+            Case Else : r = h.RWindT : delta = h.PtConfiguration.VectorGroup.Tertiary = Combos.GROUP_TERTIARY_.d_
+        End Select
+        For Each changer In {New With {.On = h.OLTCpresent, .Side = h.OLTCside, .Taps = h.OLTCtaps},
+                             New With {.On = h.DETCpresent, .Side = h.DETCside, .Taps = h.DETCtaps}}
+            If changer.On AndAlso changer.Side = side AndAlso changer.Taps IsNot Nothing Then
+                For Each t In changer.Taps
+                    If t.Number = tap AndAlso t.RWindPresent AndAlso t.RWind > 0 Then r = t.RWind
+                Next
+            End If
+        Next
+        If delta Then Return r * 2 / 3
+        If phase >= PT_PHASE_.PHASE_AB Then Return 2 * r
+        Return r
+    End Function
+
+    ''' <summary>
+    ''' A resistance brought to the reference temperature, as General.CorrectResultsWithTemperature
+    ''' does it (1 + alpha (tref - tmeas), alpha per degree Celsius).
+    ''' </summary>
+    Private Function Compensated(ByVal r As Double, ByVal material As PT_MATERIAL_, ByVal tmeas As Double, ByVal tref As Double, ByVal unit As TEMP_TYPE) As Double
+        If unit = TEMP_TYPE.FAHRENHEIT_ Then
+            tmeas = (tmeas - 32) * 5 / 9
+            tref = (tref - 32) * 5 / 9
+        End If
+        Return r * (1.0 + If(material = PT_MATERIAL_.CU_, 0.00393, 0.004) * (tref - tmeas))
+    End Function
+
+    ''' <summary>
+    ''' Samples (Int32, micro-units) as the device sends a wave: a zip archive with one entry.
+    ''' </summary>
+    Private Function ZippedWave(ByVal samples() As Integer) As Byte()
+        Dim raw(samples.Length * 4 - 1) As Byte
+        Buffer.BlockCopy(samples, 0, raw, 0, raw.Length)
+        Using stream As New MemoryStream
+            Using archive As New ZipArchive(stream, ZipArchiveMode.Create, True)
+                Using entry = archive.CreateEntry("wave").Open()
+                    entry.Write(raw, 0, raw.Length)
+                End Using
+            End Using
+            Return stream.ToArray
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Automatic winding resistance: each measure of the test (its phases) gets TestI from a DC
+    ''' source at constant voltage R·I through the winding, the current rising with WINDING_TAU;
+    ''' the waves cover twice the settling time. Results as ucPTWindingAuto computes them (Rcomp,
+    ''' ErrorR = Rcomp - Rnom); ripple and slope from the last tenth of the waves. With the tap
+    ''' changer driven (STCS) the measures carry the direction of the tap run.
+    ''' </summary>
+    Private Function PTWindingAuto(ByRef t As struct_PT_WINDINGAUTO, ByVal h As struct_PT_HEADER, ByVal fraction As Double, ByVal executed As EXECUTION_) As Boolean
+        If t.Measures Is Nothing OrElse t.TestI <= 0 Then Return False
+        Dim settle As Double = WINDING_TAU * Math.Log(1000)
+        For i As Integer = 0 To t.Measures.Length - 1
+            Dim r As Double = PTResistance(h, t.WindingSide, t.Tap, t.Measures(i).Phase)
+            If r <= 0 Then Return False
+            With t.Measures(i)
+                .Itest = t.TestI
+                .IDC = t.TestI * fraction
+                .VDC = .IDC * r
+                .Rmeas = .VDC / .IDC
+                .Rcomp = If(t.TempCompensation, Compensated(.Rmeas, t.Material, t.TempAmbientTemp, t.TempReferenceTemp, t.TempType), .Rmeas)
+                .ErrorR = .Rcomp - .Rnom
+                If .Rnom > 0 Then .Dev100 = 100 * .ErrorR / .Rnom
+                .Time = settle * fraction
+                .TestDir = If(Not t.TapChanger.STCS, PTWINDING_DIRECTION_.NONE_, If(t.TapChanger.StopTap < t.TapChanger.StartTap, PTWINDING_DIRECTION_.DOWN_, PTWINDING_DIRECTION_.UP_))
+
+                Dim v(WAVE_SAMPLES - 1), c(WAVE_SAMPLES - 1) As Integer
+                For n As Integer = 0 To WAVE_SAMPLES - 1
+                    c(n) = CInt(.IDC * (1 - Math.Exp(-2 * settle * n / WAVE_SAMPLES / WINDING_TAU)) * 1000000.0)
+                    v(n) = CInt(.VDC * 1000000.0)
+                Next
+                Dim tail As Integer = WAVE_SAMPLES \ 10
+                Dim a As Integer = WAVE_SAMPLES - tail, z As Integer = WAVE_SAMPLES - 1
+                .Ripple = 100 * (c.Skip(a).Max - c.Skip(a).Min) / c(z)
+                ' the resistance's change over the tail (V/I), in % a second
+                .Slope = 100 * (v(a) / c(a) - v(z) / c(z)) / (v(z) / c(z)) / (2 * settle * (z - a) / WAVE_SAMPLES)
+                .WaveDivisor = 2
+                .WaveCurrentValues = ZippedWave(c)
+                .WaveVoltageValues = ZippedWave(v)
+                .ResultValidity.Resistance.Validity = VALIDITY_.VALID_
+                .Evaluate.execution = executed
+            End With
+        Next
+        Return True
     End Function
 
 End Module

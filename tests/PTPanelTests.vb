@@ -1,0 +1,108 @@
+Imports System.Reflection
+Imports System.Threading
+Imports PELRORIX
+Imports STSPrint
+Imports STSPrint.structures
+
+' The power-transformer test panels run as a user runs them, against the instrument stand-in
+' (stubs/Instrument) on 127.0.0.1:2040: the main window's link (connect, remote control,
+' GET_MODEL), a new PT object from the program's defaults, the test's button in the result
+' window, then the panel's own Start handler (the Start button itself stays hidden behind the
+' licence check, which no test gets past).
+<Collection("Instrument")>
+Public Class PTPanelTests
+
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+
+    Private Shared Function Until(ByVal done As Func(Of Boolean)) As Boolean
+        Dim limit As DateTime = DateTime.Now.AddSeconds(30)
+        While Not done() AndAlso DateTime.Now < limit
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Return done()
+    End Function
+
+    Private Shared Function [Call](ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, Flags).Invoke(target, args)
+    End Function
+
+    ''' <summary>
+    ''' The instrument stand-in, the main window linked to it under remote control, and a new PT
+    ''' result window (as the New PT button makes it) with the test of moduleId added to its plan.
+    ''' </summary>
+    Private Class Bench
+        Implements IDisposable
+        Public Device As Global.Instrument.DeviceServer
+        Public Result As FrmResult
+
+        Public Sub New(ByVal moduleId As MODULE_ID)
+            ProgramStart.Start()
+            MDMessages.InitializeLanguageResources()
+            g_fMain.CloseMDIChildrenWithoutAsk = True
+            IniMngr.g_EnvironmentPref.ConnTCPIPAddress = "127.0.0.1"
+            Device = New Global.Instrument.DeviceServer(CType(IniMngr.g_EnvironmentPref.HW_STSModel, CommonEnums.STSMODEL), "TEST-SERIAL", 2040)
+            Device.Start()
+            g_fMain.TCPProtocol.ConnectToDevice(True)
+            g_fMain.TCPProtocol.RemoteControl(True)
+            Assert.True(Until(Function() g_fMain.RemoteControl AndAlso g_fMain.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE))
+
+            Dim before = g_fMain.MdiChildren.ToList()
+            [Call](g_fMain, "LoadForm", MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER)
+            Result = g_fMain.MdiChildren.OfType(Of FrmResult).Single(Function(f) Not before.Contains(f))
+            Application.DoEvents()
+            [Call](Result, "ManageButtonsClick", moduleId, MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER)
+            Application.DoEvents()
+        End Sub
+
+        Public Function Panel(ByVal name As String) As Control
+            Return Result.Controls.Find(name, True).Single()
+        End Function
+
+        ' The panel's Start handler, then window messages until the device is back at rest.
+        Public Sub Start(ByVal panel As Control)
+            [Call](panel, "btnStart_Click", panel, EventArgs.Empty)
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.RUNNING))
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.START AndAlso Not g_fMain.TCPProtocol.Device.IsRunTestPressed))
+            Application.DoEvents()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            ' Leaving the panel validates its test current, which asks before resetting results: No.
+            ProgramStart.WithDialogs(Sub() Result.Close(), Sub(d) d.Controls.OfType(Of Button).First(Function(b) b.Text = "No").PerformClick())
+            g_fMain.TCPProtocol.ConnectToDevice(False)
+            Device.Stop()
+            Until(Function() Not g_fMain.RemoteControl)
+        End Sub
+    End Class
+
+    ' The required end-to-end run: a three-phase automatic winding resistance on the HV side of
+    ' the default PT (YN, RWindHV 1 ohm): each phase winding measures 1 ohm (two measures a phase); the
+    ' result window keeps the values, and the waves (zip archives read back through the panel's
+    ' own Decompress) give R = V / I once the current has settled.
+    <Fact>
+    Public Sub WindingAutoRunsThroughClientManager()
+        Using bench As New Bench(MODULE_ID.PT_WINDING_RESISTANCE_AUTO)
+            Dim panel = bench.Panel("UcPTWindingAuto")
+            bench.Start(panel)
+
+            Dim stored = bench.Result.PT_MyDatabase.PT_WindingAuto
+            Assert.NotNull(stored)
+            Dim test = stored(0)
+            Assert.Equal(6, test.Measures.Length)
+            For Each m In test.Measures
+                Assert.Equal(EXECUTION_.EXECUTED_, m.Evaluate.execution)
+                Dim r As Double = 1.0
+                Assert.Equal(test.TestI, m.IDC, 6)
+                Assert.Equal(r, m.Rmeas, 6)
+                Assert.Equal(General.CorrectResultsWithTemperature(r, test.Material, test.TempAmbientTemp, test.TempReferenceTemp, test.TempType), m.Rcomp, 6)
+                Assert.Equal(m.Rcomp - m.Rnom, m.ErrorR, 6)
+                Dim v() As Byte = CType([Call](panel, "Decompress", m.WaveVoltageValues), Byte())
+                Dim i() As Byte = CType([Call](panel, "Decompress", m.WaveCurrentValues), Byte())
+                Dim last As Integer = v.Length - 4
+                Assert.Equal(r, BitConverter.ToInt32(v, last) / BitConverter.ToInt32(i, last), 3)
+            Next
+        End Using
+    End Sub
+
+End Class
