@@ -35,8 +35,18 @@ Public Class PTPanelTests
         Implements IDisposable
         Public Device As Global.Instrument.DeviceServer
         Public Result As FrmResult
+        ' Leaving a panel's test value validates it, which asks before resetting results: No
+        ' (then OK to any other message), as a user keeping the results answers.
+        Private ReadOnly Answer As New System.Windows.Forms.Timer With {.Interval = 200}
 
         Public Sub New(ByVal moduleId As MODULE_ID)
+            AddHandler Answer.Tick, Sub()
+                                        For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                            Dim buttons = box.Controls.OfType(Of Button)()
+                                            If buttons.Any(Function(b) b.Text = "No") Then buttons.First(Function(b) b.Text = "No").PerformClick() Else buttons.First().PerformClick()
+                                        Next
+                                    End Sub
+            Answer.Start()
             ProgramStart.Start()
             MDMessages.InitializeLanguageResources()
             g_fMain.CloseMDIChildrenWithoutAsk = True
@@ -68,8 +78,8 @@ Public Class PTPanelTests
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            ' Leaving the panel validates its test current, which asks before resetting results: No.
-            ProgramStart.WithDialogs(Sub() Result.Close(), Sub(d) d.Controls.OfType(Of Button).First(Function(b) b.Text = "No").PerformClick())
+            Result.Close()
+            Answer.Dispose()
             g_fMain.TCPProtocol.ConnectToDevice(False)
             Device.Stop()
             Until(Function() Not g_fMain.RemoteControl)
@@ -101,6 +111,34 @@ Public Class PTPanelTests
                 Dim i() As Byte = CType([Call](panel, "Decompress", m.WaveCurrentValues), Byte())
                 Dim last As Integer = v.Length - 4
                 Assert.Equal(r, BitConverter.ToInt32(v, last) / BitConverter.ToInt32(i, last), 3)
+            Next
+        End Using
+    End Sub
+
+    ' Winding resistance by hand: the default PT's HV winding (1 ohm) at the test current.
+    <Fact>
+    Public Sub WindingRunsThroughClientManager()
+        Using bench As New Bench(MODULE_ID.PT_WINDING_RESISTANCE)
+            bench.Start(bench.Panel("UcPTWinding"))
+
+            Dim test = bench.Result.PT_MyDatabase.PT_Winding(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, test.Evaluation.execution)
+            Assert.Equal(test.TestI, test.MeasCurrentDC, 6)
+            Assert.Equal(1.0, test.ResMeasuredRes, 6)
+        End Using
+    End Sub
+
+    ' Ratio per tap on the default PT: 400 kV YN over 135 kV y, every phase 400 / 135.
+    <Fact>
+    Public Sub RatioTapRunsThroughClientManager()
+        Using bench As New Bench(MODULE_ID.PT_RATIO)
+            bench.Start(bench.Panel("UcPTRatioTap"))
+
+            Dim test = bench.Result.PT_MyDatabase.PT_RatioTap(0)
+            For Each m In test.Measures
+                Assert.Equal(EXECUTION_.EXECUTED_, m.Evaluation.execution)
+                Assert.Equal(400 / 135, m.Ratio, 6)
+                Assert.Equal(100 * (m.Ratio - test.NomRatio) / test.NomRatio, m.Err100, 6)
             Next
         End Using
     End Sub

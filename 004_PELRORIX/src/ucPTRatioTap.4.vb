@@ -144,6 +144,8 @@ EX:
         ' FormParent must be a FrmResult, or the cast throws. Save and SaveOnlyCurrentChange rely
         ' on Owner being set.
         Owner = CType(FormParent, FrmResult)
+        ' A new plan row has no stored test yet; Start, SyncSTCS, SyncTap and the callback walk the array.
+        If m_MyData.PT_RatioTap Is Nothing Then m_MyData.PT_RatioTap = New struct_PT_RATIO() {}
 
         ResetDummyData()
 

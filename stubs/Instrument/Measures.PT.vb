@@ -23,6 +23,13 @@ Partial Public Module Measures
             Case MODULE_ID.PT_WINDING_RESISTANCE_AUTO
                 If db.PT_WindingAuto Is Nothing OrElse db.PT_WindingAuto.Length = 0 Then Return False
                 Return PTWindingAuto(db.PT_WindingAuto(0), h, fraction, executed)
+            Case MODULE_ID.PT_WINDING_RESISTANCE
+                If db.PT_Winding Is Nothing OrElse db.PT_Winding.Length = 0 OrElse Not PTWinding(db.PT_Winding(0), h, fraction) Then Return False
+                db.PT_Winding(0).Evaluation.execution = executed
+                Return True
+            Case MODULE_ID.PT_RATIO
+                If db.PT_RatioTap Is Nothing OrElse db.PT_RatioTap.Length = 0 Then Return False
+                Return PTRatio(db.PT_RatioTap(0), h, fraction, executed)
         End Select
         Return False
     End Function
@@ -120,6 +127,69 @@ Partial Public Module Measures
                 .WaveVoltageValues = ZippedWave(v)
                 .ResultValidity.Resistance.Validity = VALIDITY_.VALID_
                 .Evaluate.execution = executed
+            End With
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Winding resistance by hand (one winding, no side in the test): the header's HV winding
+    ''' (a tap's own resistance on a tap changer there), else the test's nominal resistance;
+    ''' TestI through it. The compensated value as General.CorrectResultsWithTemperature gives it.
+    ''' </summary>
+    Private Function PTWinding(ByRef t As struct_CT_WINDING, ByVal h As struct_PT_HEADER, ByVal fraction As Double) As Boolean
+        Dim r As Double = PTResistance(h, PT_WINDING_SIDE.HV_, t.Tap, PT_PHASE_.PHASE_A)
+        If r <= 0 Then r = t.NomResistance
+        If r <= 0 OrElse t.TestI <= 0 Then Return False
+        t.MeasCurrentDC = t.TestI * fraction
+        t.MeasVoltageDC = t.MeasCurrentDC * r
+        t.ResMeasuredRes = t.MeasVoltageDC / t.MeasCurrentDC
+        t.ResCompensatedRes = If(t.TempCompensation, Compensated(t.ResMeasuredRes, t.Material, t.TempAmbientTemp, t.TempReferenceTemp, t.TempType), t.ResMeasuredRes)
+        t.ResTime = WINDING_TAU * Math.Log(1000) * fraction
+        t.ResultValidity.Resistance.Validity = VALIDITY_.VALID_
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The voltage across one phase winding of a side at a tap: the tap changer's tap voltage on
+    ''' that side, else the header's nominal voltage; over root 3 for a three-phase star or
+    ''' zigzag winding, all of it across a delta.
+    ''' </summary>
+    Private Function PTVoltage(ByVal h As struct_PT_HEADER, ByVal side As PT_WINDING_SIDE, ByVal tap As Integer) As Double
+        Dim v As Double = If(side = PT_WINDING_SIDE.HV_, h.PtConfiguration.PrimaryVoltage, If(side = PT_WINDING_SIDE.LV_, h.PtConfiguration.SecondaryVoltage, h.PtConfiguration.TertiaryVoltage))
+        For Each changer In {New With {.On = h.OLTCpresent, .Side = h.OLTCside, .Taps = h.OLTCtaps},
+                             New With {.On = h.DETCpresent, .Side = h.DETCside, .Taps = h.DETCtaps}}
+            If changer.On AndAlso changer.Side = side AndAlso changer.Taps IsNot Nothing Then
+                For Each t In changer.Taps
+                    If t.Number = tap AndAlso t.Voltage > 0 Then v = t.Voltage
+                Next
+            End If
+        Next
+        Dim delta As Boolean = If(side = PT_WINDING_SIDE.HV_, h.PtConfiguration.VectorGroup.Primary = Combos.GROUP_PRIMARY_.D_,
+                                  If(side = PT_WINDING_SIDE.LV_, h.PtConfiguration.VectorGroup.Secondary = Combos.GROUP_SECONDARY_.d_, h.PtConfiguration.VectorGroup.Tertiary = Combos.GROUP_TERTIARY_.d_))
+        If h.PtConfiguration.PTPhase = PT_PHASES.THREE_ AndAlso Not delta Then Return v / Math.Sqrt(3)
+        Return v
+    End Function
+
+    ''' <summary>
+    ''' Ratio per tap: TestV on each HV phase winding, the other side's winding answers through
+    ''' the turns ratio of the taps tested, in phase. Results as ucPTRatioTap shows them
+    ''' (Ratio = VPrim / VSec, Err100 against the test's nominal ratio).
+    ''' </summary>
+    Private Function PTRatio(ByRef t As struct_PT_RATIO, ByVal h As struct_PT_HEADER, ByVal fraction As Double, ByVal executed As EXECUTION_) As Boolean
+        Dim primary As Double = PTVoltage(h, PT_WINDING_SIDE.HV_, t.TapPrimary)
+        Dim other As Double = If(t.RatioType = PT_RATIOTYPE.HV_T_, PTVoltage(h, PT_WINDING_SIDE.T_, t.TapTertiary), PTVoltage(h, PT_WINDING_SIDE.LV_, t.TapSecondary))
+        If t.Measures Is Nothing OrElse primary <= 0 OrElse other <= 0 OrElse t.TestV <= 0 Then Return False
+        For i As Integer = 0 To t.Measures.Length - 1
+            With t.Measures(i)
+                .VPrim = t.TestV * fraction
+                .VSec = .VPrim * other / primary
+                .FiVSec = 0
+                .Ratio = .VPrim / .VSec
+                If t.NomRatio > 0 Then .Err100 = 100 * (.Ratio - t.NomRatio) / t.NomRatio
+                .ResultValidity.Ratio.Validity = VALIDITY_.VALID_
+                .ResultValidity.Polarity.Validity = VALIDITY_.VALID_
+                .Evaluation.execution = executed
             End With
         Next
         Return True
