@@ -12,7 +12,7 @@ Imports STSPrint.structures
 <Collection("Instrument")>
 Public Class PTPanelTests
 
-    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase
 
     Private Shared Function Until(ByVal done As Func(Of Boolean)) As Boolean
         Dim limit As DateTime = DateTime.Now.AddSeconds(30)
@@ -140,6 +140,35 @@ Public Class PTPanelTests
                 Assert.Equal(400 / 135, m.Ratio, 6)
                 Assert.Equal(100 * (m.Ratio - test.NomRatio) / test.NomRatio, m.Err100, 6)
             Next
+        End Using
+    End Sub
+
+    ' Vector group of the default PT (YNy0, 400 / 135 kV): the connection and clock number read
+    ' back from the measured voltages.
+    <Fact>
+    Public Sub VectorGroupRunsThroughClientManager()
+        Using bench As New Bench(MODULE_ID.PT_VECTORGROUP)
+            bench.Start(bench.Panel("UcPTVectorGroup"))
+
+            Dim test = bench.Result.PT_MyDatabase.PT_VectorGroup(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, test.Evaluation.execution)
+            Assert.Equal(test.MeasGenVRS1 * 135 / 400, test.MeasMeasVRS1, 6)
+            Assert.Equal("YNy0", test.ResConnection)
+        End Using
+    End Sub
+
+    ' Demagnetizer on the HV winding of the default PT (1 ohm): the last reversal's current and
+    ' voltage give the winding resistance back and the HV A flag is set.
+    <Fact>
+    Public Sub DemagnetizerRunsThroughClientManager()
+        Using bench As New Bench(MODULE_ID.PT_DEMAGNETIZER)
+            bench.Start(bench.Panel("ucPTDemagnetizer"))
+
+            Dim test = bench.Result.PT_MyDatabase.PT_Demagnetizer(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, test.Evaluation.execution)
+            Assert.Equal(1.0, test.ResMeasuredRes, 6)
+            Assert.Equal(10, test.DemagnetizeSamples(0).Count)
+            Assert.True(test.ResTestExecuted(CInt(test.TestWinding) * 3 + CInt(test.TestPhase)))
         End Using
     End Sub
 

@@ -30,6 +30,15 @@ Partial Public Module Measures
             Case MODULE_ID.PT_RATIO
                 If db.PT_RatioTap Is Nothing OrElse db.PT_RatioTap.Length = 0 Then Return False
                 Return PTRatio(db.PT_RatioTap(0), h, fraction, executed)
+            Case MODULE_ID.PT_VECTORGROUP
+                If db.PT_VectorGroup Is Nothing OrElse db.PT_VectorGroup.Length = 0 OrElse Not PTVectorGroup(db.PT_VectorGroup(0), h, fraction) Then Return False
+                db.PT_VectorGroup(0).Evaluation.execution = executed
+                db.PT_VectorGroup(0).Evaluation2.execution = executed
+                Return True
+            Case MODULE_ID.PT_DEMAGNETIZER
+                If db.PT_Demagnetizer Is Nothing OrElse db.PT_Demagnetizer.Length = 0 OrElse Not PTDemagnetizer(db.PT_Demagnetizer(0), h, fraction) Then Return False
+                db.PT_Demagnetizer(0).Evaluation.execution = executed
+                Return True
         End Select
         Return False
     End Function
@@ -192,6 +201,58 @@ Partial Public Module Measures
                 .Evaluation.execution = executed
             End With
         Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Vector group: TestV between HV terminals R-S, the other side's R-S answers at the
+    ''' header's line voltage ratio, turned by the header's clock number (30 degrees an hour);
+    ''' the second measure (R-T) lies 60 degrees further. The connection and the clock number
+    ''' are read back from what was measured.
+    ''' </summary>
+    Private Function PTVectorGroup(ByRef t As struct_PT_VECTORGROUP, ByVal h As struct_PT_HEADER, ByVal fraction As Double) As Boolean
+        Dim tertiary As Boolean = t.VectorGroupType = PTVECTORGROUP_WINDING.HV_T_
+        Dim other As Double = If(tertiary, h.PtConfiguration.TertiaryVoltage, h.PtConfiguration.SecondaryVoltage)
+        If h.PtConfiguration.PrimaryVoltage <= 0 OrElse other <= 0 OrElse t.TestV <= 0 Then Return False
+        Dim g = h.PtConfiguration.VectorGroup
+        Dim clock As Integer = If(tertiary, g.NumberTertiary, g.NumberSecondary)
+        Dim ratio As Double = h.PtConfiguration.PrimaryVoltage / other
+
+        t.MeasGenVRS1 = t.TestV * fraction
+        t.MeasMeasVRS1 = t.MeasGenVRS1 / ratio
+        t.MeasMeasVRS1Fi = (clock * 30) Mod 360
+        t.MeasGenVRS2 = t.TestV * fraction
+        t.MeasMeasVRT2 = t.MeasGenVRS2 / ratio
+        t.MeasMeasVRT2Fi = (clock * 30 + 60) Mod 360
+        t.ResKa = t.MeasGenVRS1 / t.MeasMeasVRS1
+        t.ResKb = t.MeasGenVRS2 / t.MeasMeasVRT2
+        t.ResPhaseDisplacement = CInt(Math.Round(t.MeasMeasVRS1Fi / 30)) Mod 12
+        t.ResConnection = g.Primary.ToString.TrimEnd("_"c) & If(tertiary, g.Tertiary.ToString, g.Secondary.ToString).TrimEnd("_"c) & t.ResPhaseDisplacement
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Demagnetizer: TestI through the chosen winding (its header resistance), reversed and
+    ''' brought down step by step to zero; the samples of each reversal go back with the
+    ''' winding's flag set (HV A-C, LV A-C, T A-C).
+    ''' </summary>
+    Private Function PTDemagnetizer(ByRef t As struct_PT_DEMAGNETIZER, ByVal h As struct_PT_HEADER, ByVal fraction As Double) As Boolean
+        Dim r As Double = PTResistance(h, t.TestWinding, 0, t.TestPhase)
+        If r <= 0 OrElse t.TestI <= 0 Then Return False
+        Dim steps As Integer = CInt(Math.Ceiling(10 * fraction))
+        Dim current(steps - 1), voltage(steps - 1), time(steps - 1) As Double
+        For n As Integer = 0 To steps - 1
+            current(n) = t.TestI * (1 - n / 10) * If(n Mod 2 = 0, 1, -1)
+            voltage(n) = current(n) * r
+            time(n) = (n + 1) * WINDING_TAU * Math.Log(1000)
+        Next
+        t.MeasCurrentDC = Math.Abs(current(steps - 1))
+        t.MeasVoltageDC = Math.Abs(voltage(steps - 1))
+        t.ResMeasuredRes = t.MeasVoltageDC / t.MeasCurrentDC
+        t.ResTime = time(steps - 1)
+        t.DemagnetizeSamples = {New structResistances With {.CurrentMeas = current, .VoltageMeas = voltage, .TimeOfMeas = time, .Count = steps}}
+        If t.ResTestExecuted Is Nothing OrElse t.ResTestExecuted.Length < 9 Then ReDim Preserve t.ResTestExecuted(8)
+        If fraction >= 1 Then t.ResTestExecuted(CInt(t.TestWinding) * 3 + Math.Min(CInt(t.TestPhase), 2)) = True
         Return True
     End Function
 
