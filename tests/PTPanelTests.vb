@@ -172,4 +172,21 @@ Public Class PTPanelTests
         End Using
     End Sub
 
+    ' No-load current on the default PT (250 MVA, YN 400 kV / y 135 kV): the magnetizing
+    ' current follows the winding's rated current and voltage; the losses as the panel works them.
+    <Fact>
+    Public Sub NoLoadCurrentRunsThroughClientManager()
+        Using bench As New Bench(MODULE_ID.PT_NO_LOAD_CURRENT)
+            bench.Start(bench.Panel("UcPTNoLoadI"))
+
+            Dim test = bench.Result.PT_MyDatabase.PT_NoLoadI(0)
+            Dim winding As Double = If(test.WindingSide = PT_WINDING_SIDE.HV_, 400000.0, 135000.0) / Math.Sqrt(3)
+            For Each m In test.Measures
+                Assert.Equal(EXECUTION_.EXECUTED_, m.evaluation.execution)
+                Assert.Equal(250000000.0 / 3 / winding * 0.005 * m.VoutMis / winding, m.IoutMis, 9)
+                Assert.Equal(m.IoutMis * m.VoutMis * Math.Cos(m.FiIout * Math.PI / 180), m.WattLoss, 6)
+            Next
+        End Using
+    End Sub
+
 End Class

@@ -541,6 +541,8 @@ Err_:
 
         Owner = FormParent
         m_RunMode = False
+        ' A new plan row has no stored test yet; Start and the device callback walk the array.
+        If m_MyData.PT_NoLoadI Is Nothing Then m_MyData.PT_NoLoadI = New STSPrint.structures.struct_PT_NOLOADI() {}
 
         Call ResetDummyData()
 

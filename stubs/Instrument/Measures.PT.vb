@@ -14,6 +14,13 @@ Partial Public Module Measures
     Private Const WAVE_SAMPLES As Integer = 400
 
     ''' <summary>
+    ''' The core's magnetizing current at a winding's own voltage, per unit of its rated current,
+    ''' and the angle it lags the voltage by (degrees).
+    ''' </summary>
+    Private Const NOLOAD_PU As Double = 0.005
+    Private Const NOLOAD_ANGLE As Double = 80
+
+    ''' <summary>
     ''' As Measure, for the power-transformer tests; False for a test it does not simulate.
     ''' </summary>
     Private Function MeasurePT(ByVal module_ As MODULE_ID, ByRef db As MDDatabase.structDatabase, ByVal fraction As Double, ByVal executed As EXECUTION_) As Boolean
@@ -30,6 +37,9 @@ Partial Public Module Measures
             Case MODULE_ID.PT_RATIO
                 If db.PT_RatioTap Is Nothing OrElse db.PT_RatioTap.Length = 0 Then Return False
                 Return PTRatio(db.PT_RatioTap(0), h, fraction, executed)
+            Case MODULE_ID.PT_NO_LOAD_CURRENT
+                If db.PT_NoLoadI Is Nothing OrElse db.PT_NoLoadI.Length = 0 Then Return False
+                Return PTNoLoad(db.PT_NoLoadI(0), h, fraction, executed)
             Case MODULE_ID.PT_VECTORGROUP
                 If db.PT_VectorGroup Is Nothing OrElse db.PT_VectorGroup.Length = 0 OrElse Not PTVectorGroup(db.PT_VectorGroup(0), h, fraction) Then Return False
                 db.PT_VectorGroup(0).Evaluation.execution = executed
@@ -253,6 +263,37 @@ Partial Public Module Measures
         t.DemagnetizeSamples = {New structResistances With {.CurrentMeas = current, .VoltageMeas = voltage, .TimeOfMeas = time, .Count = steps}}
         If t.ResTestExecuted Is Nothing OrElse t.ResTestExecuted.Length < 9 Then ReDim Preserve t.ResTestExecuted(8)
         If fraction >= 1 Then t.ResTestExecuted(CInt(t.TestWinding) * 3 + Math.Min(CInt(t.TestPhase), 2)) = True
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' No-load current: each measure's voltage (Vout, else TestVoltage) on a phase winding of the
+    ''' side and tap tested; the magnetizing current is NOLOAD_PU of the winding's rated current
+    ''' (the header's power over its phase windings) at the winding's voltage, in proportion to
+    ''' the voltage, lagging by NOLOAD_ANGLE. Results as ucPTNoLoadI works them out
+    ''' (UpdateMeasuresWithVReference).
+    ''' </summary>
+    Private Function PTNoLoad(ByRef t As struct_PT_NOLOADI, ByVal h As struct_PT_HEADER, ByVal fraction As Double, ByVal executed As EXECUTION_) As Boolean
+        Dim winding As Double = PTVoltage(h, t.WindingSide, t.Tap)
+        Dim phases As Integer = If(h.PtConfiguration.PTPhase = PT_PHASES.THREE_, 3, 1)
+        If t.Measures Is Nothing OrElse winding <= 0 OrElse h.PtConfiguration.NominalPower <= 0 Then Return False
+        Dim rated As Double = h.PtConfiguration.NominalPower / phases / winding
+        For i As Integer = 0 To t.Measures.Length - 1
+            With t.Measures(i)
+                Dim v As Double = If(.Vout > 0, .Vout, t.TestVoltage)
+                If v <= 0 Then Return False
+                .VoutMis = v * fraction
+                .IoutMis = rated * NOLOAD_PU * .VoutMis / winding
+                .FiIout = NOLOAD_ANGLE
+                .Frequency = t.TestFrequency
+                Dim cos As Double = Math.Cos(.FiIout * Math.PI / 180)
+                .IoutAtVRef = .IoutMis * t.ReferenceV / .VoutMis
+                .WattLoss = .IoutMis * .VoutMis * cos
+                .WattLossAtVRef = .IoutAtVRef * t.ReferenceV * cos
+                .Reactance = .VoutMis / .IoutMis * Math.Sin(.FiIout * Math.PI / 180)
+                .evaluation.execution = executed
+            End With
+        Next
         Return True
     End Function
 
