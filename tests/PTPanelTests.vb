@@ -189,4 +189,25 @@ Public Class PTPanelTests
         End Using
     End Sub
 
+    ' Short-circuit impedance HV-LV on the default PT (250 MVA, 400 kV, 5 % both ways): each
+    ' measure's impedance at the nominal frequency is the header's per-cent impedance in ohms,
+    ' twice it between two lines.
+    <Fact>
+    Public Sub ShortCircuitImpedanceRunsThroughClientManager()
+        Using bench As New Bench(MODULE_ID.PT_SHORT_CIRCUIT_IMPEDANCE)
+            Dim panel = bench.Panel("UcPTShortZ")
+            ' the measures grid starts empty: Add on its context menu makes one a test frequency
+            [Call](panel, "ctxMeasuresAdd_Click", panel, EventArgs.Empty)
+            bench.Start(panel)
+
+            Dim test = bench.Result.PT_MyDatabase.PT_ShortZ(0)
+            For Each m In test.Measures
+                Assert.Equal(EXECUTION_.EXECUTED_, m.evaluation.execution)
+                Dim star As Double = 0.05 * 400000.0 ^ 2 / 250000000.0
+                Assert.Equal(If(m.meastype >= CommonEnums.PTSHORTZ_MEASTYPE.THREEPHASE_A_, 2, 1) * star, m.ZkMeas, 3)
+                Assert.Equal(m.RkMeas * m.currentmeas ^ 2, m.WattLoss, 6)
+            Next
+        End Using
+    End Sub
+
 End Class

@@ -37,6 +37,9 @@ Partial Public Module Measures
             Case MODULE_ID.PT_RATIO
                 If db.PT_RatioTap Is Nothing OrElse db.PT_RatioTap.Length = 0 Then Return False
                 Return PTRatio(db.PT_RatioTap(0), h, fraction, executed)
+            Case MODULE_ID.PT_SHORT_CIRCUIT_IMPEDANCE
+                If db.PT_ShortZ Is Nothing OrElse db.PT_ShortZ.Length = 0 Then Return False
+                Return PTShortZ(db.PT_ShortZ(0), h, fraction, executed)
             Case MODULE_ID.PT_NO_LOAD_CURRENT
                 If db.PT_NoLoadI Is Nothing OrElse db.PT_NoLoadI.Length = 0 Then Return False
                 Return PTNoLoad(db.PT_NoLoadI(0), h, fraction, executed)
@@ -291,6 +294,47 @@ Partial Public Module Measures
                 .WattLoss = .IoutMis * .VoutMis * cos
                 .WattLossAtVRef = .IoutAtVRef * t.ReferenceV * cos
                 .Reactance = .VoutMis / .IoutMis * Math.Sin(.FiIout * Math.PI / 180)
+                .evaluation.execution = executed
+            End With
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Short-circuit impedance: the energized side (HV for HV-LV and HV-T, LV otherwise) at the
+    ''' tested tap's voltage V; the header's per-cent impedance gives the star impedance
+    ''' Zpu/100 · V²/S, its load loss (kW) the resistance P · V²/S². A per-phase measure sees it
+    ''' at Zpu1ph, a three-phase one between two lines twice it at Zpu3ph; the reactance follows
+    ''' the measure's frequency. TestVoltage drives it, held to MaxCurrent. Results as
+    ''' ucPTShortZ works them out (CalcMeasure).
+    ''' </summary>
+    Private Function PTShortZ(ByRef t As struct_PT_SHORTZ, ByVal h As struct_PT_HEADER, ByVal fraction As Double, ByVal executed As EXECUTION_) As Boolean
+        Dim hv As Boolean = t.ShortZType = PTSHORTZ_TYPE.HV_LV_ OrElse t.ShortZType = PTSHORTZ_TYPE.HV_T_
+        Dim side As PT_WINDING_SIDE = If(hv, PT_WINDING_SIDE.HV_, PT_WINDING_SIDE.LV_)
+        Dim v As Double = PTVoltage(h, side, If(hv, t.TapPrimary, t.TapSecondary))
+        If h.PtConfiguration.PTPhase = PT_PHASES.THREE_ AndAlso Not (If(hv, h.PtConfiguration.VectorGroup.Primary = Combos.GROUP_PRIMARY_.D_, h.PtConfiguration.VectorGroup.Secondary = Combos.GROUP_SECONDARY_.d_)) Then v *= Math.Sqrt(3)
+        Dim s As Double = h.PtConfiguration.NominalPower
+        If t.Measures Is Nothing OrElse v <= 0 OrElse s <= 0 OrElse t.TestVoltage <= 0 Then Return False
+        For i As Integer = 0 To t.Measures.Length - 1
+            With t.Measures(i)
+                Dim three As Boolean = .meastype >= PTSHORTZ_MEASTYPE.THREEPHASE_A_
+                Dim lines As Double = If(three, 2, 1)
+                Dim z As Double = lines * If(three, h.Zpu3ph, h.Zpu1ph) / 100 * v * v / s
+                Dim r As Double = lines * If(three, h.WLoss3ph, h.WLoss1ph) * 1000 * v * v / (s * s)
+                If z <= r Then Return False
+                Dim x As Double = Math.Sqrt(z * z - r * r)
+                If .frequency > 0 AndAlso t.NominalFrequency > 0 Then x *= .frequency / t.NominalFrequency
+                z = Math.Sqrt(r * r + x * x)
+                .currentmeas = Math.Min(t.TestVoltage / z, If(t.MaxCurrent > 0, t.MaxCurrent, Double.MaxValue)) * fraction
+                .voltagemeas = .currentmeas * z
+                .FiVac = Math.Atan2(x, r) * 180 / Math.PI
+                .ZkMeas = .voltagemeas / .currentmeas
+                .RkMeas = .ZkMeas * Math.Cos(.FiVac * Math.PI / 180)
+                .Rkcalc = .RkMeas * If(t.Compensate, t.k, 1)
+                .Xk = .ZkMeas * Math.Sin(.FiVac * Math.PI / 180)
+                .Zkcalc = Math.Sqrt(.Rkcalc ^ 2 + .Xk ^ 2)
+                .WattLoss = .RkMeas * .currentmeas ^ 2
+                If .frequency > 0 Then .Lk = .Xk / (2 * Math.PI * .frequency)
                 .evaluation.execution = executed
             End With
         Next
