@@ -210,4 +210,21 @@ Public Class PTPanelTests
         End Using
     End Sub
 
+    ' Magnetic unbalance on the default three-limb PT: energizing an outer limb, the middle one
+    ' picks up two thirds; the middle one gives each outer limb half.
+    <Fact>
+    Public Sub MagneticUnbalanceRunsThroughClientManager()
+        Using bench As New Bench(MODULE_ID.PT_MAGNETICUNBALANCE)
+            bench.Start(bench.Panel("UcPTMagneticUnbalance"))
+
+            Dim test = bench.Result.PT_MyDatabase.PT_MagneticUnbalance(0)
+            Assert.NotEmpty(test.Measures)
+            For Each m In test.Measures
+                Assert.Equal(EXECUTION_.EXECUTED_, m.execution1.execution)
+                Assert.Equal(200 / 3, m.measv1unbalance, 6)
+                Assert.Equal(50, m.measv2unbalance, 6)
+            Next
+        End Using
+    End Sub
+
 End Class

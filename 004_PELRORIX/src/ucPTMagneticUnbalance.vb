@@ -89,6 +89,8 @@ EXIT_SUB:
    ''' </summary>
    Sub Init(ByVal FormParent As Object)
       Owner = FormParent
+      ' A new plan row has no stored test yet; the device callback walks the array.
+      If m_MyData.PT_MagneticUnbalance Is Nothing Then m_MyData.PT_MagneticUnbalance = New STSPrint.structures.struct_PT_MAGNETICUNBALANCE() {}
       ResetDummyData()
    End Sub
 

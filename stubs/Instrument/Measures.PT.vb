@@ -37,6 +37,9 @@ Partial Public Module Measures
             Case MODULE_ID.PT_RATIO
                 If db.PT_RatioTap Is Nothing OrElse db.PT_RatioTap.Length = 0 Then Return False
                 Return PTRatio(db.PT_RatioTap(0), h, fraction, executed)
+            Case MODULE_ID.PT_MAGNETICUNBALANCE
+                If db.PT_MagneticUnbalance Is Nothing OrElse db.PT_MagneticUnbalance.Length = 0 Then Return False
+                Return PTMagneticUnbalance(db.PT_MagneticUnbalance(0), fraction, executed)
             Case MODULE_ID.PT_SHORT_CIRCUIT_IMPEDANCE
                 If db.PT_ShortZ Is Nothing OrElse db.PT_ShortZ.Length = 0 Then Return False
                 Return PTShortZ(db.PT_ShortZ(0), h, fraction, executed)
@@ -335,6 +338,46 @@ Partial Public Module Measures
                 .Zkcalc = Math.Sqrt(.Rkcalc ^ 2 + .Xk ^ 2)
                 .WattLoss = .RkMeas * .currentmeas ^ 2
                 If .frequency > 0 Then .Lk = .Xk / (2 * Math.PI * .frequency)
+                .evaluation.execution = executed
+            End With
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The share of an energized limb's flux that passes another limb of a three-limb core, by
+    ''' the reluctance of the paths (one limb pitch to a neighbour, two to the far outer limb):
+    ''' 2/3 and 1/3 from an outer limb, 1/2 each way from the middle one.
+    ''' </summary>
+    Private Function FluxShare(ByVal energized As Integer, ByVal other As Integer) As Double
+        If energized = 1 Then Return 0.5
+        Return If(Math.Abs(energized - other) = 1, 2 / 3, 1 / 3)
+    End Function
+
+    ''' <summary>
+    ''' Magnetic unbalance: each measure energizes the tested phase (TestType: A, B, C) at its
+    ''' voltage and reads what the next phase picks up, then the other way round; each pick-up in
+    ''' per cent of the voltage applied, the unbalance their difference, also in per cent of the
+    ''' larger one.
+    ''' </summary>
+    Private Function PTMagneticUnbalance(ByRef t As struct_PT_MAGNETICUNBALANCE, ByVal fraction As Double, ByVal executed As EXECUTION_) As Boolean
+        If t.Measures Is Nothing OrElse t.Measures.Length = 0 Then Return False
+        Dim a As Integer = Math.Min(CInt(t.TestType), 2)
+        Dim b As Integer = (a + 1) Mod 3
+        For i As Integer = 0 To t.Measures.Length - 1
+            With t.Measures(i)
+                Dim v As Double = If(.testvoltage > 0, .testvoltage, t.TestV)
+                If v <= 0 Then Return False
+                .measvtest1 = v * fraction
+                .measv1 = .measvtest1 * FluxShare(a, b)
+                .measvtest2 = v * fraction
+                .measv2 = .measvtest2 * FluxShare(b, a)
+                .measv1unbalance = 100 * .measv1 / .measvtest1
+                .measv2unbalance = 100 * .measv2 / .measvtest2
+                .unbalance = Math.Abs(.measv1unbalance - .measv2unbalance)
+                .unbalance100 = 100 * .unbalance / Math.Max(.measv1unbalance, .measv2unbalance)
+                .execution1.execution = executed
+                .execution2.execution = executed
                 .evaluation.execution = executed
             End With
         Next
