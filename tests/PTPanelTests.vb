@@ -39,7 +39,9 @@ Public Class PTPanelTests
         ' (then OK to any other message), as a user keeping the results answers.
         Private ReadOnly Answer As New System.Windows.Forms.Timer With {.Interval = 200}
 
-        Public Sub New(ByVal moduleId As MODULE_ID)
+        ' header, when given, changes the new PT's header; the PT is then opened again from its
+        ' database, as a saved .sts opens.
+        Public Sub New(ByVal moduleId As MODULE_ID, Optional ByVal header As Func(Of struct_PT_HEADER, struct_PT_HEADER) = Nothing)
             AddHandler Answer.Tick, Sub()
                                         For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
                                             Dim buttons = box.Controls.OfType(Of Button)()
@@ -61,6 +63,14 @@ Public Class PTPanelTests
             [Call](g_fMain, "LoadForm", MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER)
             Result = g_fMain.MdiChildren.OfType(Of FrmResult).Single(Function(f) Not before.Contains(f))
             Application.DoEvents()
+            If header IsNot Nothing Then
+                Dim db = Result.PT_MyDatabase
+                db.PT_Header(0) = header(db.PT_Header(0))
+                Result.Close()
+                Result = New FrmResult With {.TestType = MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER, .PT_MyDatabase = db, .MdiParent = g_fMain}
+                Result.Show()
+                Application.DoEvents()
+            End If
             [Call](Result, "ManageButtonsClick", moduleId, MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER)
             Application.DoEvents()
         End Sub
@@ -112,6 +122,45 @@ Public Class PTPanelTests
                 Dim last As Integer = v.Length - 4
                 Assert.Equal(r, BitConverter.ToInt32(v, last) / BitConverter.ToInt32(i, last), 3)
             Next
+        End Using
+    End Sub
+
+    ' A PT with an on-load tap changer on HV (three taps, their own winding resistances): with
+    ' the tap changer driven from tap 1 (STCS), the first measure of each phase runs the taps up
+    ' and measures tap 1's resistance; its current wave carries the tap change, and the Up
+    ' graph's Manage times opens the timing shifting dialog with a curve a phase.
+    <Fact>
+    Public Sub WindingAutoTapChangeShowsInTheTimingShiftingDialog()
+        Dim oltc = Function(h As struct_PT_HEADER)
+                       h.OLTCpresent = True
+                       h.OLTCside = PT_WINDING_SIDE.HV_
+                       h.OLTCtaps = Enumerable.Range(1, 3).Select(Function(n) New struct_PTTAP With {.Number = n, .Name = CStr(n), .Voltage = 400000.0 + 10000 * (2 - n), .RWindPresent = True, .RWind = 1 + 0.02 * (2 - n)}).ToArray()
+                       Return h
+                   End Function
+        Using bench As New Bench(MODULE_ID.PT_WINDING_RESISTANCE_AUTO, oltc)
+            Dim panel = bench.Panel("UcPTWindingAuto")
+            CType(bench.Panel("chkSTCS"), CheckBox).Checked = True
+            Dim auto = CType(bench.Panel("cmbSTCSAutoTap"), ComboBox)
+            auto.SelectedIndex = Enumerable.Range(0, auto.Items.Count).First(Function(i) Combos.GetOutputTrasfoAutoTap(i) = CommonEnums.PT_TAPTYPE.OLTC_)
+            CType(bench.Panel("cmbSTCSStopTap"), ComboBox).SelectedIndex = 2
+            CType(bench.Panel("cmbSTCSStartTap"), ComboBox).SelectedIndex = 0
+            bench.Start(panel)
+
+            Dim stored = bench.Result.PT_MyDatabase.PT_WindingAuto.Single(Function(t) t.Tap = 1)
+            Assert.Equal(PTWINDING_DIRECTION_.UP_, stored.Measures(0).TestDir)
+            Assert.Equal(1.02, stored.Measures(0).Rmeas, 6)
+            Dim shown As frmTimingShifting = Nothing
+            Dim points As Integer = 0
+            Dim up = bench.Panel("btnManageTimesUp")
+            ProgramStart.WithDialogs(Sub() [Call](panel, "btnManageTimes_Click", up, EventArgs.Empty),
+                                     Sub(d)
+                                         shown = TryCast(d, frmTimingShifting)
+                                         If shown IsNot Nothing Then points = {shown.SeriePhaseA, shown.SeriePhaseB, shown.SeriePhaseC}.Where(Function(x) x IsNot Nothing).Sum(Function(x) x.Points.Count)
+                                         d.Close()
+                                     End Sub)
+            Assert.NotNull(shown)
+            Assert.NotNull(shown.SeriePhaseA)
+            Assert.True(points > 0)
         End Using
     End Sub
 

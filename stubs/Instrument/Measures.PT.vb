@@ -116,7 +116,7 @@ Partial Public Module Measures
     ''' <summary>
     ''' Automatic winding resistance: each measure of the test (its phases) gets TestI from a DC
     ''' source at constant voltage R·I through the winding, the current rising with WINDING_TAU;
-    ''' the waves cover twice the settling time. Results as ucPTWindingAuto computes them (Rcomp,
+    ''' the waves cover twice the settling time, with a tap change halfway when the tap changer is driven. Results as ucPTWindingAuto computes them (Rcomp,
     ''' ErrorR = Rcomp - Rnom); ripple and slope from the last tenth of the waves. With the tap
     ''' changer driven (STCS) the measures carry the direction of the tap run.
     ''' </summary>
@@ -135,11 +135,22 @@ Partial Public Module Measures
                 .ErrorR = .Rcomp - .Rnom
                 If .Rnom > 0 Then .Dev100 = 100 * .ErrorR / .Rnom
                 .Time = settle * fraction
-                .TestDir = If(Not t.TapChanger.STCS, PTWINDING_DIRECTION_.NONE_, If(t.TapChanger.StopTap < t.TapChanger.StartTap, PTWINDING_DIRECTION_.DOWN_, PTWINDING_DIRECTION_.UP_))
+                ' measures go in pairs a phase: with the tap changer driven (STCS) the first runs
+                ' the taps up, the second down when both directions are asked for
+                If t.TapChanger.STCS Then
+                    .TestDir = If(i Mod 2 = 0, PTWINDING_DIRECTION_.UP_, If(t.TapChanger.BothDirections, PTWINDING_DIRECTION_.DOWN_, PTWINDING_DIRECTION_.NONEDOWN_))
+                Else
+                    .TestDir = If(i Mod 2 = 0, PTWINDING_DIRECTION_.NONE_, PTWINDING_DIRECTION_.NONEDOWN_)
+                End If
 
+                ' a tap change (the header's switch time, ms) once the current has settled: the
+                ' current sags while the diverter passes its transition resistors
+                Dim switching As Double = If(t.TapChanger.STCS, h.OLTCSwitchTime / 1000, 0)
                 Dim v(WAVE_SAMPLES - 1), c(WAVE_SAMPLES - 1) As Integer
                 For n As Integer = 0 To WAVE_SAMPLES - 1
-                    c(n) = CInt(.IDC * (1 - Math.Exp(-2 * settle * n / WAVE_SAMPLES / WINDING_TAU)) * 1000000.0)
+                    Dim time As Double = 2 * settle * n / WAVE_SAMPLES
+                    Dim sag As Double = If(time >= settle AndAlso time < settle + switching, 0.5 * Math.Sin(Math.PI * (time - settle) / switching), 0)
+                    c(n) = CInt(.IDC * (1 - Math.Exp(-time / WINDING_TAU)) * (1 - sag) * 1000000.0)
                     v(n) = CInt(.VDC * 1000000.0)
                 Next
                 Dim tail As Integer = WAVE_SAMPLES \ 10
