@@ -164,6 +164,23 @@ Public Class PTPanelTests
         End Using
     End Sub
 
+    ' Stop while the device runs: the device ends the test before its conclusion, the measures
+    ' stay unfinished and the result window keeps no executed value.
+    <Fact>
+    Public Sub WindingAutoStopEndsTheRunWithoutResults()
+        Using bench As New Bench(MODULE_ID.PT_WINDING_RESISTANCE_AUTO)
+            Dim panel = bench.Panel("UcPTWindingAuto")
+            [Call](panel, "btnStart_Click", panel, EventArgs.Empty)
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.RUNNING))
+            [Call](panel, "btnStop_Click", panel, EventArgs.Empty)
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.START AndAlso Not g_fMain.TCPProtocol.Device.IsRunTestPressed))
+            Application.DoEvents()
+
+            Dim stored = bench.Result.PT_MyDatabase.PT_WindingAuto
+            Assert.True(stored Is Nothing OrElse stored.All(Function(t) t.Measures.All(Function(m) m.Evaluate.execution <> EXECUTION_.EXECUTED_)))
+        End Using
+    End Sub
+
     ' Winding resistance by hand: the default PT's HV winding (1 ohm) at the test current.
     <Fact>
     Public Sub WindingRunsThroughClientManager()
