@@ -112,7 +112,7 @@ Partial Class FrmPrintSetup
         Me.btnPreview.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnPreview.Location = New System.Drawing.Point(24, 222)
         Me.btnPreview.Name = "btnPreview"
-        Me.btnPreview.Size = New System.Drawing.Size(248, 24)
+        Me.btnPreview.Size = New System.Drawing.Size(248, 26)
         Me.btnPreview.TabIndex = 3
         Me.btnPreview.Text = "Print Preview"
         '
