@@ -55,7 +55,7 @@ ExitSub:
 
         On Error GoTo ErrorManager
         ' -1 means no test has been run yet, so there is nothing to export.
-        If m_CurrentTDTestsAuto Is Nothing = True Then GoTo ExitSub
+        If m_DummyData.Tests Is Nothing = True Then GoTo ExitSub
         If m_LastTDTestAutoNumber = -1 Then GoTo ExitSub
 
         Dim sfd As New SaveFileDialog()
