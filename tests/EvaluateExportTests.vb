@@ -1,0 +1,134 @@
+Imports System.IO
+Imports System.Reflection
+Imports NPOI.HSSF.UserModel
+Imports PELRORIX
+Imports STSPrint
+Imports STSPrint.structures
+
+''' <summary>
+''' Evaluate, Clear and the exports of the test panels, each opened from a result window the way a
+''' click on its test plan row opens it.
+''' </summary>
+Public Class EvaluateExportTests
+
+    ' What the program's start does before Application.Run, with the settings read from a copy.
+    Private Shared Sub StartProgram()
+        If MDGlobal.g_fMain IsNot Nothing Then Return
+        Utilities.gcNomProc = New Collection
+        Dim ini As String = Path.Combine(Path.GetTempPath(), "j3-" & Guid.NewGuid.ToString("N") & ".ini")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "STSPRO.ini"), ini)
+        IniMngr.g_IniInterface = New IniInterface With {.IniPathFile = ini}
+        IniMngr.g_IniInterface.OpenIni()
+        MDMessages.InitializeLanguageResources()
+        STSPrint.Resources.InitializeResources()
+        MDGlobal.g_fMain = New FrmMain
+        ' Result windows close without the save question, as when the main window closes them.
+        MDGlobal.g_fMain.CloseMDIChildrenWithoutAsk = True
+    End Sub
+
+    ' A CT result window, shown, with the panel of plan row 0 open.
+    Private Shared Function OpenRow(db As MDDatabase.structDatabase) As FrmResult
+        StartProgram()
+        Dim f As New FrmResult
+        f.PT_MyDatabase = db
+        f.Show()
+        Application.DoEvents()
+        GetType(FrmResult).GetMethod("ShowUC", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {0, -1, False})
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ' Runs act while a timer hands each new window to handle; windows it does not expect (error
+    ' boxes) are closed and their titles and texts returned.
+    Private Shared Function WithDialogs(act As Action, handle As Func(Of Form, Boolean)) As List(Of String)
+        Dim unexpected As New List(Of String)
+        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
+        Using timer As New Timer With {.Interval = 200}
+            AddHandler timer.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                                           If seen.Add(f) AndAlso Not handle(f) Then
+                                               unexpected.Add(f.GetType().Name & ": " & f.Text & " " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                               f.Close()
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            act()
+        End Using
+        Return unexpected
+    End Function
+
+    Private Shared Function Find(Of T As Control)(parent As Control, name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Function CTResult() As MDDatabase.structDatabase
+        Dim db As New MDDatabase.structDatabase
+        db.FileHeader.FileName = "CT"
+        Dim header As struct_CT_HEADER = CType(defaults.def_CTHEADER.Clone, struct_CT_HEADER)
+        header.Taps = {New struct_CTTAP With {.Number = 1, .Name = "S1-S2", .PrimaryCurrent = 1000}}
+        header.SecondaryCurrent = 5
+        db.CT_Header = {header}
+        Return db
+    End Function
+
+    ' A CT with one executed current-ratio test on tap 1: 1000 A / 5 A measured against 200.
+    Private Shared Function CTRatioResult() As MDDatabase.structDatabase
+        Dim db = CTResult()
+        db.AddTestPlan(MODULE_ID.CT_RATIO_POLARITY_CURRENT_MODE, MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
+        Dim ratio As struct_CT_RATIOI = CType(defaults.def_CTRATIOI.Clone, struct_CT_RATIOI)
+        ratio.NomIPrimary = 1000 : ratio.NomISecondary = 5 : ratio.NomIRatio = 200
+        ratio.MeasIPrimary = 1000 : ratio.MeasISecondary = 5.05
+        ratio.ResRatio = 198 : ratio.ResErrorPer100 = -1
+        ratio.Evaluation.execution = EXECUTION_.EXECUTED_
+        ratio.Evaluation.evaluated = EVALUATED_.OK_
+        ratio.Evaluation.automaticnote = "within 1 %"
+        Dim taps() As Integer = {}
+        db.AddTestMultiTap(db.CT_TestPlan(0), ratio, taps, 1, 1)
+        Return db
+    End Function
+
+    <Fact>
+    Public Sub Evaluate_TheUsersVerdictAndNoteAreStored()
+        Dim f = OpenRow(CTRatioResult())
+        Dim unexpected = WithDialogs(Sub() Find(Of Button)(f, "btnEvaluate").PerformClick(),
+                                     Function(d)
+                                         If Not TypeOf d Is FrmEvaluation Then Return False
+                                         Assert.Equal("within 1 %", Find(Of TextBox)(d, "txtAutomaticNotes").Text)
+                                         Find(Of RadioButton)(d, "optKO").Checked = True
+                                         Find(Of TextBox)(d, "txtUserNotes").Text = "burden too high"
+                                         Find(Of Button)(d, "btnOK").PerformClick()
+                                         Return True
+                                     End Function)
+
+        Assert.Empty(unexpected)
+        Dim ev = f.PT_MyDatabase.CT_RatioI(0).Evaluation
+        Assert.Equal(EVALUATED_.KO_, ev.evaluated)
+        Assert.Equal("burden too high", ev.usernote)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Clear_ConfirmedResetsResultsAndEvaluation()
+        Dim f = OpenRow(CTRatioResult())
+        Dim asked As Boolean
+        Dim unexpected = WithDialogs(Sub() Find(Of Button)(f, "btnClear").PerformClick(),
+                                     Function(d)
+                                         If d.GetType().Name <> "MessageBoxForm" Then Return False
+                                         asked = True
+                                         d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                         Return True
+                                     End Function)
+
+        Assert.Empty(unexpected)
+        Assert.True(asked)
+        Dim ratio = f.PT_MyDatabase.CT_RatioI(0)
+        Assert.Equal(defaults.def_CTRATIOI.ResRatio, ratio.ResRatio)
+        Assert.Equal(defaults.def_CTRATIOI.ResErrorPer100, ratio.ResErrorPer100)
+        Assert.Equal(defaults.def_CTRATIOI.Evaluation.execution, ratio.Evaluation.execution)
+        ' Measured values stay.
+        Assert.Equal(5.05, ratio.MeasISecondary)
+        f.Close()
+    End Sub
+
+End Class
