@@ -131,4 +131,31 @@ Public Class EvaluateExportTests
         f.Close()
     End Sub
 
+    ' The sampled-value ratio panel judges polarity against the header's polarity tolerance (30°
+    ' here) once the user types the sampled value: a secondary 12° off passes, 170° off fails.
+    <Theory>
+    <InlineData(12.0, CommonEnums.POLARITY_.OK_)>
+    <InlineData(170.0, CommonEnums.POLARITY_.KO_)>
+    Public Sub RatioIEC9_PolarityIsJudgedAgainstTheHeaderTolerance(angle As Double, expected As CommonEnums.POLARITY_)
+        Dim db = CTResult()
+        db.CT_Header(0).TrasfoType = enum_TRASFOTYPE.IEC61850_9_
+        db.CT_Header(0).Tolerances.TolPolarity = 30
+        db.AddTestPlan(MODULE_ID.CT_RATIO_POLARITY_IEC9, MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
+        Dim test As struct_CT_IEC9 = CType(defaults.def_CTRATIOIEC9.Clone, struct_CT_IEC9)
+        test.NomIPrimary = 1000 : test.MeasIPrimary = 1000 : test.MeasISecondaryAngle = angle
+        test.Evaluation.execution = EXECUTION_.EXECUTED_
+        db.AddTestNoTap(db.CT_TestPlan(0), test)
+        Dim f = OpenRow(db)
+
+        Dim sampled = Find(Of Ext_Controls.Ext_Textbox)(f, "txtSampledMeasure")
+        sampled.PT_TxtValue = 40
+        ' What leaving the box after typing raises.
+        GetType(Control).GetMethod("OnValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sampled, New Object() {EventArgs.Empty})
+        f.SaveBeforeSwitch()
+
+        Assert.Equal(MD_STSPRO.GetPolarityDesc(expected), Find(Of TextBox)(f, "txtResPolarity").Text)
+        Assert.Equal(expected, f.PT_MyDatabase.CT_IEC9(0).ResPolarity)
+        f.Close()
+    End Sub
+
 End Class
