@@ -62,6 +62,20 @@ Public Class EvaluateExportTests
         Return CType(parent.Controls.Find(name, True)(0), T)
     End Function
 
+    Private Shared Function PressOK(d As Form) As Boolean
+        If d.GetType().Name <> "MessageBoxForm" Then Return False
+        d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+        Return True
+    End Function
+
+    ' Mono's file dialog: the editable combo takes the name, the accept button saves.
+    Private Shared Function SaveAs(d As Form, file As String) As Boolean
+        If d.GetType().Name <> "DialogForm" Then Return False
+        d.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+        CType(d.AcceptButton, Button).PerformClick()
+        Return True
+    End Function
+
     Private Shared Function CTResult() As MDDatabase.structDatabase
         Dim db As New MDDatabase.structDatabase
         db.FileHeader.FileName = "CT"
@@ -114,10 +128,8 @@ Public Class EvaluateExportTests
         Dim asked As Boolean
         Dim unexpected = WithDialogs(Sub() Find(Of Button)(f, "btnClear").PerformClick(),
                                      Function(d)
-                                         If d.GetType().Name <> "MessageBoxForm" Then Return False
-                                         asked = True
-                                         d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-                                         Return True
+                                         asked = PressOK(d)
+                                         Return asked
                                      End Function)
 
         Assert.Empty(unexpected)
@@ -155,6 +167,34 @@ Public Class EvaluateExportTests
 
         Assert.Equal(MD_STSPRO.GetPolarityDesc(expected), Find(Of TextBox)(f, "txtResPolarity").Text)
         Assert.Equal(expected, f.PT_MyDatabase.CT_IEC9(0).ResPolarity)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RogowskiExportExcel_WritesTheNominalsAndMeasures()
+        Dim db = CTResult()
+        db.AddTestPlan(MODULE_ID.CT_ROGOWSKY_RATIO, MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
+        Dim test As struct_CT_ROGOWSKI = CType(defaults.def_CTROGOWSKI.Clone, struct_CT_ROGOWSKI)
+        test.NomIPrimary = 800 : test.NomVSecondary = 0.15
+        test.MeasIPrimary = 250.5 : test.MeasVSecondary = 0.047
+        test.Evaluation.execution = EXECUTION_.EXECUTED_
+        db.AddTestNoTap(db.CT_TestPlan(0), test)
+        Dim f = OpenRow(db)
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".xls")
+
+        Dim unexpected = WithDialogs(Sub() Find(Of Button)(f, "btnExportExcel").PerformClick(),
+                                     Function(d) SaveAs(d, file) OrElse PressOK(d))
+
+        Assert.Empty(unexpected)
+        Using stream = IO.File.OpenRead(file)
+            Dim sheet = New HSSFWorkbook(stream).GetSheetAt(0)
+            Assert.Equal(Find(Of Label)(f, "lblNomIPrimary").Text, sheet.GetRow(0).GetCell(0).StringCellValue)
+            Assert.Equal(800, sheet.GetRow(0).GetCell(1).NumericCellValue)
+            Assert.Equal(0.15, sheet.GetRow(1).GetCell(1).NumericCellValue)
+            Assert.Equal(250.5, sheet.GetRow(7).GetCell(1).NumericCellValue)
+            Assert.Equal(0.047, sheet.GetRow(8).GetCell(1).NumericCellValue)
+        End Using
+        IO.File.Delete(file)
         f.Close()
     End Sub
 
