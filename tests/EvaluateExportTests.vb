@@ -9,26 +9,17 @@ Imports STSPrint.structures
 ''' Evaluate, Clear and the exports of the test panels, each opened from a result window the way a
 ''' click on its test plan row opens it.
 ''' </summary>
+<Collection("Program")>
 Public Class EvaluateExportTests
-
-    ' What the program's start does before Application.Run, with the settings read from a copy.
-    Private Shared Sub StartProgram()
-        If MDGlobal.g_fMain IsNot Nothing Then Return
-        Utilities.gcNomProc = New Collection
-        Dim ini As String = Path.Combine(Path.GetTempPath(), "j3-" & Guid.NewGuid.ToString("N") & ".ini")
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "STSPRO.ini"), ini)
-        IniMngr.g_IniInterface = New IniInterface With {.IniPathFile = ini}
-        IniMngr.g_IniInterface.OpenIni()
-        MDMessages.InitializeLanguageResources()
-        STSPrint.Resources.InitializeResources()
-        MDGlobal.g_fMain = New FrmMain
-        ' Result windows close without the save question, as when the main window closes them.
-        MDGlobal.g_fMain.CloseMDIChildrenWithoutAsk = True
-    End Sub
 
     ' A CT result window, shown, with the panel of plan row 0 open.
     Private Shared Function OpenRow(db As MDDatabase.structDatabase) As FrmResult
-        StartProgram()
+        ProgramStart.Start()
+        ' The main window's load reads Resources/<culture>.resources beside the test host, finds
+        ' none and blanks every message text; the built-in English texts (what en-US holds) back.
+        MDMessages.InitializeLanguageResources()
+        ' Result windows close without the save question, as when the main window closes them.
+        MDGlobal.g_fMain.CloseMDIChildrenWithoutAsk = True
         Dim f As New FrmResult
         f.PT_MyDatabase = db
         f.Show()
@@ -38,24 +29,12 @@ Public Class EvaluateExportTests
         Return f
     End Function
 
-    ' Runs act while a timer hands each new window to handle; windows it does not expect (error
-    ' boxes) are closed and their titles and texts returned.
-    Private Shared Function WithDialogs(act As Action, handle As Func(Of Form, Boolean)) As List(Of String)
-        Dim unexpected As New List(Of String)
-        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
-        Using timer As New Timer With {.Interval = 200}
-            AddHandler timer.Tick, Sub()
-                                       For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                                           If seen.Add(f) AndAlso Not handle(f) Then
-                                               unexpected.Add(f.GetType().Name & ": " & f.Text & " " & String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-                                               f.Close()
-                                           End If
-                                       Next
-                                   End Sub
-            timer.Start()
-            act()
-        End Using
-        Return unexpected
+    ' The types of the windows that opened while act ran; each went to handle, and those handle
+    ' did not take (error boxes) were closed.
+    Private Shared Function WithDialogs(act As Action, handle As Func(Of Form, Boolean)) As String()
+        Return ProgramStart.WithDialogs(act, Sub(d)
+                                                 If Not handle(d) Then d.Close()
+                                             End Sub).Select(Function(d) d.GetType().Name).ToArray()
     End Function
 
     Private Shared Function Find(Of T As Control)(parent As Control, name As String) As T
@@ -105,17 +84,19 @@ Public Class EvaluateExportTests
     <Fact>
     Public Sub Evaluate_TheUsersVerdictAndNoteAreStored()
         Dim f = OpenRow(CTRatioResult())
-        Dim unexpected = WithDialogs(Sub() Find(Of Button)(f, "btnEvaluate").PerformClick(),
-                                     Function(d)
-                                         If Not TypeOf d Is FrmEvaluation Then Return False
-                                         Assert.Equal("within 1 %", Find(Of TextBox)(d, "txtAutomaticNotes").Text)
-                                         Find(Of RadioButton)(d, "optKO").Checked = True
-                                         Find(Of TextBox)(d, "txtUserNotes").Text = "burden too high"
-                                         Find(Of Button)(d, "btnOK").PerformClick()
-                                         Return True
-                                     End Function)
+        Dim shownNote As String = Nothing
+        Dim seen = WithDialogs(Sub() Find(Of Button)(f, "btnEvaluate").PerformClick(),
+                               Function(d)
+                                   If Not TypeOf d Is FrmEvaluation Then Return False
+                                   shownNote = Find(Of TextBox)(d, "txtAutomaticNotes").Text
+                                   Find(Of RadioButton)(d, "optKO").Checked = True
+                                   Find(Of TextBox)(d, "txtUserNotes").Text = "burden too high"
+                                   Find(Of Button)(d, "btnOK").PerformClick()
+                                   Return True
+                               End Function)
 
-        Assert.Empty(unexpected)
+        Assert.Equal({"FrmEvaluation"}, seen)
+        Assert.Equal("within 1 %", shownNote)
         Dim ev = f.PT_MyDatabase.CT_RatioI(0).Evaluation
         Assert.Equal(EVALUATED_.KO_, ev.evaluated)
         Assert.Equal("burden too high", ev.usernote)
@@ -125,15 +106,9 @@ Public Class EvaluateExportTests
     <Fact>
     Public Sub Clear_ConfirmedResetsResultsAndEvaluation()
         Dim f = OpenRow(CTRatioResult())
-        Dim asked As Boolean
-        Dim unexpected = WithDialogs(Sub() Find(Of Button)(f, "btnClear").PerformClick(),
-                                     Function(d)
-                                         asked = PressOK(d)
-                                         Return asked
-                                     End Function)
+        Dim seen = WithDialogs(Sub() Find(Of Button)(f, "btnClear").PerformClick(), AddressOf PressOK)
 
-        Assert.Empty(unexpected)
-        Assert.True(asked)
+        Assert.Equal({"MessageBoxForm"}, seen)
         Dim ratio = f.PT_MyDatabase.CT_RatioI(0)
         Assert.Equal(defaults.def_CTRATIOI.ResRatio, ratio.ResRatio)
         Assert.Equal(defaults.def_CTRATIOI.ResErrorPer100, ratio.ResErrorPer100)
@@ -182,10 +157,11 @@ Public Class EvaluateExportTests
         Dim f = OpenRow(db)
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".xls")
 
-        Dim unexpected = WithDialogs(Sub() Find(Of Button)(f, "btnExportExcel").PerformClick(),
-                                     Function(d) SaveAs(d, file) OrElse PressOK(d))
+        Dim seen = WithDialogs(Sub() Find(Of Button)(f, "btnExportExcel").PerformClick(),
+                               Function(d) SaveAs(d, file) OrElse PressOK(d))
 
-        Assert.Empty(unexpected)
+        ' The file dialog, then the "exported" box.
+        Assert.Equal({"DialogForm", "MessageBoxForm"}, seen)
         Using stream = IO.File.OpenRead(file)
             Dim sheet = New HSSFWorkbook(stream).GetSheetAt(0)
             Assert.Equal(Find(Of Label)(f, "lblNomIPrimary").Text, sheet.GetRow(0).GetCell(0).StringCellValue)
