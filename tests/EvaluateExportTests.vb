@@ -174,4 +174,30 @@ Public Class EvaluateExportTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub TanDeltaExportGraph_SavesTheChartOfTheSelectedTest()
+        ProgramStart.Start()
+        Dim db As New MDDatabase.structDatabase
+        ' The program's demo tan delta object (DebugMode) as the measured data.
+        Dim args As Object() = {MD_STSPRO.RESULT_TYPE.TANDELTA, Nothing}
+        GetType(FrmMain).GetMethod("DemoGenerateTanDeltaData", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MDGlobal.g_fMain, args)
+        db.TAN_DELTAAUTO = CType(args(1), struct_TANDELTAAUTO())
+        Dim f = OpenRow(db)
+        Dim chart = Find(Of CustomChart.CustomChart)(f, "chartCapacitance")
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".bmp")
+
+        ' Right click on the chart (the context-menu message a click sends), Export graph.
+        Dim at = chart.PointToScreen(New Point(10, 10))
+        GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(chart, New Object() {Message.Create(chart.Handle, &H7B, chart.Handle, New IntPtr(at.Y << 16 Or at.X))})
+        Dim seen = WithDialogs(Sub() chart.ContextMenuStrip.Items("ExportGraphToolStripMenuItem").PerformClick(),
+                               Function(d) SaveAs(d, file))
+
+        Assert.Equal({"DialogForm"}, seen)
+        Using image = Drawing.Image.FromFile(file)
+            Assert.Equal(chart.Size, image.Size)
+        End Using
+        IO.File.Delete(file)
+        f.Close()
+    End Sub
+
 End Class
