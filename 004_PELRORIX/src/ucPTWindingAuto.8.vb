@@ -51,8 +51,9 @@ Partial Public Class ucPTWindingAuto
             For j = 0 To cmbTap.Items.Count - 1
                 cmbTap.SelectedIndex = j
                 If IsNothing(m_DummyData) Then Continue For
-                ' A tap of 0 gets no sheet.
-                If m_DummyData.Tap = 0 Then
+                ' A record of another tap gets no sheet: tap 0 (no test) or, on a side without
+                ' a tap changer, the tap 1 test shown for every tap.
+                If m_DummyData.Tap <> j + 1 Then
                     Continue For
                 End If
 
