@@ -41,9 +41,11 @@ Public Class EvaluateExportTests
         Return CType(parent.Controls.Find(name, True)(0), T)
     End Function
 
-    Private Shared Function PressOK(d As Form) As Boolean
-        If d.GetType().Name <> "MessageBoxForm" Then Return False
-        d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+    ' A message box answered OK (or Yes).
+    Private Shared Function Confirm(d As Form) As Boolean
+        Dim yes = d.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "OK" OrElse b.Text = "Yes")
+        If d.GetType().Name <> "MessageBoxForm" OrElse yes Is Nothing Then Return False
+        yes.PerformClick()
         Return True
     End Function
 
@@ -106,7 +108,7 @@ Public Class EvaluateExportTests
     <Fact>
     Public Sub Clear_ConfirmedResetsResultsAndEvaluation()
         Dim f = OpenRow(CTRatioResult())
-        Dim seen = WithDialogs(Sub() Find(Of Button)(f, "btnClear").PerformClick(), AddressOf PressOK)
+        Dim seen = WithDialogs(Sub() Find(Of Button)(f, "btnClear").PerformClick(), AddressOf Confirm)
 
         Assert.Equal({"MessageBoxForm"}, seen)
         Dim ratio = f.PT_MyDatabase.CT_RatioI(0)
@@ -158,7 +160,7 @@ Public Class EvaluateExportTests
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".xls")
 
         Dim seen = WithDialogs(Sub() Find(Of Button)(f, "btnExportExcel").PerformClick(),
-                               Function(d) SaveAs(d, file) OrElse PressOK(d))
+                               Function(d) SaveAs(d, file) OrElse Confirm(d))
 
         ' The file dialog, then the "exported" box.
         Assert.Equal({"DialogForm", "MessageBoxForm"}, seen)
@@ -195,6 +197,33 @@ Public Class EvaluateExportTests
         Assert.Equal({"DialogForm"}, seen)
         Using image = Drawing.Image.FromFile(file)
             Assert.Equal(chart.Size, image.Size)
+        End Using
+        IO.File.Delete(file)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub WindingAutoExportExcel_OneSheetPerTestedTap()
+        ProgramStart.Start()
+        MDGlobal.g_fMain.CloseMDIChildrenWithoutAsk = True
+        ' A new power transformer (no tap changer), as Add New makes it, with the automatic winding
+        ' test of HV tap 1 in its plan.
+        GetType(FrmMain).GetMethod("LoadForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MDGlobal.g_fMain, New Object() {MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER})
+        Dim f = MDGlobal.g_fMain.MdiChildren.OfType(Of FrmResult).Last()
+        Find(Of Button)(f, "btnPTWindingAuto").PerformClick()
+        Dim panel = f.Controls.Find("UcPTWindingAuto", True)(0)
+        Find(Of Button)(panel, "btnAddTap").PerformClick()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".xls")
+
+        Dim seen = WithDialogs(Sub() Find(Of Button)(panel, "btnExportExcel").PerformClick(),
+                               Function(d) SaveAs(d, file) OrElse Confirm(d))
+
+        ' Export? yes; the file; exported.
+        Assert.Equal({"MessageBoxForm", "DialogForm", "MessageBoxForm"}, seen)
+        Using stream = IO.File.OpenRead(file)
+            Dim book = New HSSFWorkbook(stream)
+            Assert.Equal(1, book.NumberOfSheets)
+            Assert.EndsWith(": HV", book.GetSheetAt(0).GetRow(0).GetCell(0).StringCellValue)
         End Using
         IO.File.Delete(file)
         f.Close()
