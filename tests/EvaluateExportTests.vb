@@ -12,14 +12,18 @@ Imports STSPrint.structures
 <Collection("Program")>
 Public Class EvaluateExportTests
 
-    ' A CT result window, shown, with the panel of plan row 0 open.
-    Private Shared Function OpenRow(db As MDDatabase.structDatabase) As FrmResult
+    Private Shared Sub Start()
         ProgramStart.Start()
         ' The main window's load reads Resources/<culture>.resources beside the test host, finds
         ' none and blanks every message text; the built-in English texts (what en-US holds) back.
         MDMessages.InitializeLanguageResources()
         ' Result windows close without the save question, as when the main window closes them.
         MDGlobal.g_fMain.CloseMDIChildrenWithoutAsk = True
+    End Sub
+
+    ' A result window, shown, with the panel of plan row 0 open.
+    Private Shared Function OpenRow(db As MDDatabase.structDatabase) As FrmResult
+        Start()
         Dim f As New FrmResult
         f.PT_MyDatabase = db
         f.Show()
@@ -178,7 +182,7 @@ Public Class EvaluateExportTests
 
     <Fact>
     Public Sub TanDeltaExportGraph_SavesTheChartOfTheSelectedTest()
-        ProgramStart.Start()
+        Start()
         Dim db As New MDDatabase.structDatabase
         ' The program's demo tan delta object (DebugMode) as the measured data.
         Dim args As Object() = {MD_STSPRO.RESULT_TYPE.TANDELTA, Nothing}
@@ -204,8 +208,7 @@ Public Class EvaluateExportTests
 
     <Fact>
     Public Sub WindingAutoExportExcel_OneSheetPerTestedTap()
-        ProgramStart.Start()
-        MDGlobal.g_fMain.CloseMDIChildrenWithoutAsk = True
+        Start()
         ' A new power transformer (no tap changer), as Add New makes it, with the automatic winding
         ' test of HV tap 1 in its plan.
         GetType(FrmMain).GetMethod("LoadForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MDGlobal.g_fMain, New Object() {MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER})
