@@ -50,21 +50,21 @@ Partial Class FrmEvaluation
         '
         Me.optUndetermined.Location = New System.Drawing.Point(10, 28)
         Me.optUndetermined.Name = "optUndetermined"
-        Me.optUndetermined.Size = New System.Drawing.Size(95, 24)
+        Me.optUndetermined.Size = New System.Drawing.Size(118, 24)
         Me.optUndetermined.TabIndex = 0
         Me.optUndetermined.Text = "Undetermined"
         '
         'optOK
         '
-        Me.optOK.Location = New System.Drawing.Point(110, 28)
+        Me.optOK.Location = New System.Drawing.Point(130, 28)
         Me.optOK.Name = "optOK"
-        Me.optOK.Size = New System.Drawing.Size(75, 24)
+        Me.optOK.Size = New System.Drawing.Size(65, 24)
         Me.optOK.TabIndex = 1
         Me.optOK.Text = "OK"
         '
         'optMiddle
         '
-        Me.optMiddle.Location = New System.Drawing.Point(190, 28)
+        Me.optMiddle.Location = New System.Drawing.Point(198, 28)
         Me.optMiddle.Name = "optMiddle"
         Me.optMiddle.Size = New System.Drawing.Size(80, 24)
         Me.optMiddle.TabIndex = 2
@@ -72,9 +72,9 @@ Partial Class FrmEvaluation
         '
         'optKO
         '
-        Me.optKO.Location = New System.Drawing.Point(275, 28)
+        Me.optKO.Location = New System.Drawing.Point(282, 28)
         Me.optKO.Name = "optKO"
-        Me.optKO.Size = New System.Drawing.Size(75, 24)
+        Me.optKO.Size = New System.Drawing.Size(70, 24)
         Me.optKO.TabIndex = 3
         Me.optKO.Text = "KO"
         '
