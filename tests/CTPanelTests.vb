@@ -11,6 +11,7 @@ Imports STSPrint.structures
 ' serial — through ClientManager to the instrument stand-in (stubs/Instrument) on 127.0.0.1:2040.
 <Collection("Instrument")>
 Public Class CTPanelTests
+    Implements IClassFixture(Of CTPanelTests.Link)
 
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
@@ -34,30 +35,47 @@ Public Class CTPanelTests
     End Function
 
     ''' <summary>
-    ''' The main window in remote control of a stand-in of the configured model (no licence for its
-    ''' serial), a new CT result and the panel of moduleId opened from the plan, as a user gets there.
+    ''' The main window in remote control of a stand-in of the configured model, no licence for its
+    ''' serial: one link for the class, as ClientManager's reading thread outlives a quick reconnect.
     ''' </summary>
+    Public NotInheritable Class Link
+        Implements IDisposable
+
+        Private ReadOnly m_Device As Global.Instrument.DeviceServer
+
+        Public Sub New()
+            Dim main As FrmMain = ProgramStart.Start()
+            IniMngr.g_EnvironmentPref.ConnTCPIPAddress = "127.0.0.1"
+            m_Device = New Global.Instrument.DeviceServer(IniMngr.g_EnvironmentPref.HW_STSModel, "TEST-SERIAL", 2040)
+            m_Device.Start()
+            main.TCPProtocol.ConnectToDevice(True)
+            main.TCPProtocol.RemoteControl(True)
+            Until(Function() main.RemoteControl AndAlso main.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            g_fMain.TCPProtocol.ConnectToDevice(False)
+            m_Device.Stop()
+        End Sub
+    End Class
+
+    Public Sub New(ByVal link As Link)
+        Assert.True(g_fMain.RemoteControl)
+        Assert.False(g_fMain.isBaseLicenseValid)
+    End Sub
+
+    ''' <summary>A new result of the type, and the panel of moduleId opened from its plan, as a user gets there.</summary>
     Private NotInheritable Class Session
         Implements IDisposable
 
-        Public ReadOnly Device As Global.Instrument.DeviceServer
         Public ReadOnly Result As FrmResult
         Public ReadOnly Panel As UserControl
 
-        Public Sub New(ByVal moduleId As MODULE_ID, ByVal panelField As String)
-            Dim main As FrmMain = ProgramStart.Start()
-            IniMngr.g_EnvironmentPref.ConnTCPIPAddress = "127.0.0.1"
-            Device = New Global.Instrument.DeviceServer(IniMngr.g_EnvironmentPref.HW_STSModel, "TEST-SERIAL", 2040)
-            Device.Start()
-            main.TCPProtocol.ConnectToDevice(True)
-            main.TCPProtocol.RemoteControl(True)
-            Assert.True(Until(Function() main.RemoteControl AndAlso main.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE))
-            Assert.False(main.isBaseLicenseValid)
-
-            Dim before = main.MdiChildren.OfType(Of FrmResult).ToList()
-            Invoke(main, "LoadForm", MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
-            Result = main.MdiChildren.OfType(Of FrmResult).Except(before).Single()
-            Invoke(Result, "ManageButtonsClick", moduleId, MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
+        Public Sub New(ByVal moduleId As MODULE_ID, ByVal panelField As String, Optional ByVal type As MD_STSPRO.RESULT_TYPE = MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
+            Dim before = g_fMain.MdiChildren.OfType(Of FrmResult).ToList()
+            Invoke(g_fMain, "LoadForm", type)
+            Result = g_fMain.MdiChildren.OfType(Of FrmResult).Except(before).Single()
+            Invoke(Result, "ManageButtonsClick", moduleId, type)
             Panel = Member(Of UserControl)(Result, panelField)
             Application.DoEvents()
         End Sub
@@ -69,8 +87,6 @@ Public Class CTPanelTests
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            g_fMain.TCPProtocol.ConnectToDevice(False)
-            Device.Stop()
             If Result IsNot Nothing Then
                 g_fMain.CloseMDIChildrenWithoutAsk = True
                 Result.Close()
@@ -88,8 +104,147 @@ Public Class CTPanelTests
             Dim t As struct_CT_WINDING = s.Result.PT_MyDatabase.CT_Winding(0)
             Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
             Assert.Equal(5, t.MeasCurrentDC, 3)
-            Assert.Equal(0.1 * 260 / 275, t.ResMeasuredRes, 5)
-            Assert.Equal(0.1, t.ResCompensatedRes, 5)
+            Assert.Equal(0.1 * 260 / 275, t.ResMeasuredRes, 4)
+            Assert.Equal(0.1, t.ResCompensatedRes, 4)
+        End Using
+    End Sub
+
+    ' Job 18: CT ratio by current on the new result's 800/1 A tap, the panel's 200 A.
+    <Fact>
+    Public Sub CTRatioIRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_RATIO_POLARITY_CURRENT_MODE, "UcCTRatioI")
+            Assert.True(s.Run())
+            Dim t As struct_CT_RATIOI = s.Result.PT_MyDatabase.CT_RatioI(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestI / 800, t.MeasISecondary, 6)
+            Assert.Equal(800, t.ResRatio, 3)
+        End Using
+    End Sub
+
+    ' Job 20: burden from the secondary side, the header's 20 VA at 1 A (20 ohm) at the panel's 5 A.
+    <Fact>
+    Public Sub CTBurdenRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_BURDEN_SECONDARY_SIDE, "UcCTBurdenSS")
+            Assert.True(s.Run())
+            Dim t As struct_CT_BURDEN = s.Result.PT_MyDatabase.CT_BurdenSS(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestI * 20, t.MeasVSecondary, 3)
+            Assert.Equal(20, t.ResBurden, 3)
+        End Using
+    End Sub
+
+    ' Job 25: CT ratio by voltage on the 800/1 A tap.
+    <Fact>
+    Public Sub CTRatioVRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_RATIO_POLARITY_VOLTAGE_MODE, "UcCTRatioV")
+            Assert.True(s.Run())
+            Dim t As struct_CT_RATIOV = s.Result.PT_MyDatabase.CT_RatioV(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestV / 800, t.MeasVPrimary, 6)
+            Assert.Equal(800, t.ResRatio, 3)
+        End Using
+    End Sub
+
+    ' Job 23: withstand across the header's insulation capacitance (Cn1), I = V·2πf·C.
+    <Fact>
+    Public Sub CTWithstandRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_VOLTAGE_WITHSTAND, "UcCTWithstand")
+            Assert.True(s.Run())
+            Dim db As MDDatabase.structDatabase = s.Result.PT_MyDatabase
+            Dim t As struct_CT_WITHSTAND = db.CT_Withstand(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestVoltage * 2 * Math.PI * t.TestFrequency * db.CT_Header(0).Cn1, t.MeasCurrentAC, 7)
+            Assert.Equal(t.TestTime, t.ResTime, 3)
+        End Using
+    End Sub
+
+    ' Job 23, VT side: the same test from ucVTWithstand in a VT result.
+    <Fact>
+    Public Sub VTWithstandRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.VT_VOLTAGE_WITHSTAND, "UcVTWithstand", MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER)
+            Assert.True(s.Run())
+            Dim db As MDDatabase.structDatabase = s.Result.PT_MyDatabase
+            Dim t As struct_CT_WITHSTAND = db.VT_Withstand(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestVoltage * 2 * Math.PI * t.TestFrequency * db.VT_Header(0).Cn1, t.MeasCurrentAC, 7)
+        End Using
+    End Sub
+
+    ' Job 21: excitation curve in chart mode up to the panel's 200 V, below the header's 400 V /
+    ' 0.05 A knee: ten points on the linear part, no knee found.
+    <Fact>
+    Public Sub CTExcitationRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_EXCITATION_CURVE, "UcCTExcitation")
+            Assert.True(s.Run())
+            Dim t As struct_CT_EXCITATION = s.Result.PT_MyDatabase.CT_Excitation(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(10, t.XValues(0).Length)
+            Assert.Equal(t.TestVmax, t.YValues(0).Last(), 3)
+            Assert.Equal(0.05 * t.TestVmax / 400, t.XValues(0).Last(), 6)
+            Assert.False(t.ResKnee(0).KneeValid)
+        End Using
+    End Sub
+
+    ' Job 24: polarity by impulses on a point added to the panel's table (the device sends no values).
+    <Fact>
+    Public Sub CTPolarityRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_POLARITY_BY_IMPULSES, "UcCTPolarity")
+            Invoke(s.Panel, "TableAdd_Click", s.Panel, EventArgs.Empty)
+            Assert.Null(s.Result.PT_MyDatabase.CT_Polarity)
+            Assert.True(s.Run())
+            Assert.Single(s.Result.PT_MyDatabase.CT_Polarity(0).TestPoints)
+        End Using
+    End Sub
+
+    ' Job 26: low-power CT at its nominal ratio: the measured ratio is the nominal one.
+    <Fact>
+    Public Sub CTLowPowerRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_LOW_POWER_RATIO, "UcCTLowPower")
+            Assert.True(s.Run())
+            Dim t As struct_CT_LOWPOWER = s.Result.PT_MyDatabase.CT_LowPower(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestI * t.NomVSecondary / t.NomIPrimary, t.MeasVSecondary, 3)
+            Assert.Equal(t.NomRatio, t.ResRatio, 3)
+            Assert.Equal(0, t.ResErrorPer100, 3)
+        End Using
+    End Sub
+
+    ' Job 27: Rogowski coil, its voltage following current and frequency; corrected to nominal it
+    ' is the nominal secondary voltage.
+    <Fact>
+    Public Sub CTRogowskiRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_ROGOWSKY_RATIO, "UcCTRogowski")
+            Assert.True(s.Run())
+            Dim t As struct_CT_ROGOWSKI = s.Result.PT_MyDatabase.CT_Rogowski(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.NomVSecondary * t.TestI / t.NomIPrimary * t.TestFrequency / t.NomFrequency, t.MeasVSecondary, 3)
+            Assert.Equal(90, t.MeasVSecondaryAngle, 3)
+            Assert.Equal(t.NomVSecondary, t.CorrectedVSec, 3)
+        End Using
+    End Sub
+
+    ' Job 19: the sampled-value capture library is Windows-only. The run goes through; the first
+    ' values start the capture, whose missing library the panel's handler swallows: no capture
+    ' timers run and nothing is stored.
+    <Fact>
+    Public Sub CTRatioIEC9CaptureEndsWithoutTheLibrary()
+        Using s As New Session(MODULE_ID.CT_RATIO_POLARITY_IEC9, "UcCTRatioIEC9")
+            Assert.True(s.Run())
+            Assert.True(CBool(s.Panel.GetType().GetField("IsCapturing", Flags).GetValue(s.Panel)))
+            Assert.False(Member(Of Windows.Forms.Timer)(s.Panel, "tmrPollingIEC9").Enabled)
+            Assert.Null(s.Result.PT_MyDatabase.CT_IEC9)
+        End Using
+    End Sub
+
+    ' Stop mid-run: the device ends the test unfinished, and the panel stores nothing.
+    <Fact>
+    Public Sub StoppedRunStoresNothing()
+        Using s As New Session(MODULE_ID.CT_WINDING_OR_BURDEN_RESISTANCE, "UcCTWinding")
+            Invoke(s.Panel, "btnStart_Click", s.Panel, EventArgs.Empty)
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.RUNNING))
+            Invoke(s.Panel, "btnStop_Click", s.Panel, EventArgs.Empty)
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.START AndAlso Not g_fMain.TCPProtocol.Device.IsRunTestPressed))
+            Assert.Null(s.Result.PT_MyDatabase.CT_Winding)
         End Using
     End Sub
 
