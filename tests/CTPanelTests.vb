@@ -248,4 +248,32 @@ Public Class CTPanelTests
         End Using
     End Sub
 
+    ' Job 46: the tap dialog opened from the CT header's tap grid (double-click) edits the tap;
+    ' the knee current is typed in mA and kept in A.
+    <Fact>
+    Public Sub CTTapEditDialogEditsTheHeaderTap()
+        Dim before = g_fMain.MdiChildren.OfType(Of FrmResult).ToList()
+        Invoke(g_fMain, "LoadForm", MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
+        Dim result As FrmResult = g_fMain.MdiChildren.OfType(Of FrmResult).Except(before).Single()
+        Try
+            Dim header As ucCTHeader = result.UcCTHeader
+            Dim grid = Member(Of DataGridView)(header, "griCTTaps")
+            ' the click that enters the first row, then the double-click
+            Invoke(header, "EventRowEnter_griCTTaps", grid, New DataGridViewCellEventArgs(0, 0))
+            Dim seen = ProgramStart.WithDialogs(
+                Sub() Invoke(header, "EventMouseDoubleClick_griCTTaps", grid, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)),
+                Sub(f)
+                    Member(Of Ext_Controls.Ext_Textbox)(f, "txtCurrentKnee").PT_TxtValue = 80
+                    Member(Of Button)(f, "btnOk").PerformClick()
+                End Sub)
+            Assert.IsType(Of FrmCTTapEdit)(seen.Single())
+            Assert.Equal(0.08, header.PT_CT_HEADER.Taps(0).CurrentKnee, 6)
+            Assert.Equal(800, header.PT_CT_HEADER.Taps(0).PrimaryCurrent, 6)
+        Finally
+            g_fMain.CloseMDIChildrenWithoutAsk = True
+            result.Close()
+            g_fMain.CloseMDIChildrenWithoutAsk = False
+        End Try
+    End Sub
+
 End Class
