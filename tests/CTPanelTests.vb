@@ -248,6 +248,27 @@ Public Class CTPanelTests
         End Using
     End Sub
 
+    ' Job 28: the ALF panel has no Start; it lists the ALF rows a result holds (as the instrument
+    ' writes them) when its plan row is shown, as CreateByCurrentPlan shows it.
+    <Fact>
+    Public Sub CTALFListsTheResultsRows()
+        Using s As New Session(MODULE_ID.CT_ALF, "UcCTALF")
+            Dim db As MDDatabase.structDatabase = s.Result.PT_MyDatabase
+            Dim row As Integer = db.CT_TestPlan.Length - 1
+            db.CT_TestPlan(row).OrdinalKey = {7}
+            db.CT_ALF = {New struct_CT_ALF With {.OrdinalKey = 7, .NomALF = 20, .NomVARating = 20, .NomISecondary = 1,
+                         .AlfResults = {New struct_CT_ALF_Results With {.tapnr = 1, .tapname = "Tap 1", .burdenR = 0.8, .windingR = 0.2, .alfCalc = 25.5}}}}
+            Dim panel As ucCTALF = s.Panel
+            panel.PT_MyData = db
+            panel.PlanTestIndex = row
+            panel.Init(s.Result)
+            Dim grid = Member(Of DataGridView)(panel, "grdResults")
+            Dim cells = grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Single().Cells
+            Assert.Equal("Tap 1", cells("colTap").FormattedValue)
+            Assert.Equal(Utilities.FormatValue(25.5, "", 3, True), cells("colALF").FormattedValue)
+        End Using
+    End Sub
+
     ' Job 46: the tap dialog opened from the CT header's tap grid (double-click) edits the tap;
     ' the knee current is typed in mA and kept in A.
     <Fact>
