@@ -1,16 +1,262 @@
+Imports System.IO
+Imports System.Reflection
 Imports PELRORIX
 Imports STSPrint
+Imports ICSharpCode.SharpZipLib.Zip
 
 ''' <summary>
-''' The main window's jobs, run through FrmMain's own handlers after the program's start.
+''' The main window's jobs, run through FrmMain's own menus, buttons and dialogs after the
+''' program's start (ProgramStart), with a timer answering the dialogs as a user would.
 ''' </summary>
+<Collection("Program")>
 Public Class MainWindowTests
 
+    Private Shared ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "pelrorix-main-" & Process.GetCurrentProcess().Id)
+
+    Public Sub New()
+        ProgramStart.Start()
+        Directory.CreateDirectory(Folder)
+        ProgramStart.Ui(Sub()
+                            g_fMain.CloseMDIChildrenWithoutAsk = True
+                            For Each child In g_fMain.MdiChildren
+                                child.Close()
+                            Next
+                            g_fMain.CloseMDIChildrenWithoutAsk = False
+                        End Sub)
+    End Sub
+
+    ' A file dialog of Mono: types path into the file name box and presses Open/Save.
+    Private Shared Sub Choose(dialog As Form, path As String)
+        dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+        CType(dialog.AcceptButton, Button).PerformClick()
+    End Sub
+
+    Private Shared Function Results() As FrmResult()
+        Return g_fMain.MdiChildren.OfType(Of FrmResult).ToArray()
+    End Function
+
+    ' A new CT object through the navigation bar's Add New button; returns its window.
+    Private Shared Function AddNewCT() As FrmResult
+        g_fMain.CTAddNew.PerformClick()
+        Application.DoEvents()
+        Return Results().Last()
+    End Function
+
+    Private Shared Sub SaveAs(path As String)
+        ProgramStart.WithDialogs(Sub() g_fMain.mnuFileSaveAs.PerformClick(), Sub(f) Choose(f, path))
+    End Sub
+
     <Fact>
-    Public Sub Start_ReadsTheSettingsAndOpensTheMainWindow()
-        Dim main = ProgramStart.Start()
-        Assert.True(main.Visible)
+    Public Sub Start_ReadsTheSettingsAndOpensTheNavigationBarInTheSavedLanguage()
+        Dim state = ProgramStart.Ui(Function() New Object() {g_fMain.Visible, g_fMain.NavigationCT.Visible, g_fMain.mnuLanguagesENG.Checked, g_fMain.Translations.Filename})
+        Assert.Equal({True, True, True}, state.Take(3).Cast(Of Boolean))
+        Assert.EndsWith("en-US.resources", CStr(state(3)))
         Assert.Equal("127.0.0.1", MDConnection.Instrument.ConnProperties.IPAddress)
+        Assert.Equal(23, MDConnection.Instrument.ConnProperties.PortNumber)
+    End Sub
+
+    <Fact>
+    Public Sub NavigationButton_BringsItsObjectToTheFront()
+        Dim front = ProgramStart.Ui(Function()
+                                        Dim first = AddNewCT()
+                                        Dim second = AddNewCT()
+                                        Dim button = g_fMain.NavigationCT.ClientArea.Controls.OfType(Of Button).First(Function(b) b.Text = first.Text)
+                                        button.PerformClick()
+                                        Application.DoEvents()
+                                        Return first.Parent.Controls.GetChildIndex(first) < first.Parent.Controls.GetChildIndex(second)
+                                    End Function)
+        Assert.True(front)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAs_WritesTheActiveObject_AndSaveWritesItAgainToTheSamePath()
+        Dim file = Path.Combine(Folder, "saved.sts")
+        Dim ct = ProgramStart.Ui(Function()
+                                     Dim form = AddNewCT()
+                                     SaveAs(file)
+                                     Return form
+                                 End Function)
+        Dim db As New MDDatabase.structDatabase
+        Assert.Equal(ErrorEnums.LOAD_ERRORS.NO_ERROR, MDDatabase.LoadFromXMLFile(file, db))
+        Assert.Equal(ct.PT_MyDatabase.FileHeader.FileName, db.FileHeader.FileName)
+        Assert.Equal(file, ct.PT_FilePath)
+        Assert.False(ct.PT_UnsavedChanges)
+
+        IO.File.Delete(file)
+        ProgramStart.Ui(Sub() g_fMain.mnuFileSave.PerformClick())
+        Assert.True(IO.File.Exists(file))
+    End Sub
+
+    <Fact>
+    Public Sub OpenAndDrop_ShowTheFileReadOnly_AndABadFileGivesTheLoadError()
+        Dim file = Path.Combine(Folder, "open.sts")
+        Dim bad = Path.Combine(Folder, "bad.sts")
+        IO.File.WriteAllText(bad, "not a result")
+        Dim boxes As New List(Of Form)
+        Dim opened = ProgramStart.Ui(Function()
+                                         AddNewCT()
+                                         SaveAs(file)
+                                         Dim before = Results().Length
+                                         ProgramStart.WithDialogs(Sub() g_fMain.mnuFileOpen.PerformClick(), Sub(f) Choose(f, file))
+                                         Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
+                                         GetType(Form).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g_fMain, {drop})
+                                         Dim afterGood = Results().Skip(before).ToArray()
+                                         boxes.AddRange(ProgramStart.WithDialogs(Sub() g_fMain.mnuFileOpen.PerformClick(),
+                                                                                 Sub(f)
+                                                                                     If f.GetType().Name = "DialogForm" Then Choose(f, bad) Else f.Close()
+                                                                                 End Sub))
+                                         Return New Object() {afterGood, Results().Length - before}
+                                     End Function)
+        Dim windows = CType(opened(0), FrmResult())
+        Assert.Equal(2, windows.Length)
+        Assert.All(windows, Sub(w)
+                                Assert.Equal(file, w.PT_FilePath)
+                                Assert.True(w.PT_ReadOnly)
+                            End Sub)
+        Assert.Equal(2, CInt(opened(1)))
+        Assert.Contains(boxes, Function(f) f.GetType().Name.Contains("MessageBox"))
+    End Sub
+
+    <Fact>
+    Public Sub PlantFile_ShowsItsTree_AndDoubleClickOpensTheResultInside()
+        ' A plant file is a zip holding the tree (a structDatabaseTree as XML, named *.stb) and the
+        ' result files it names; the tree shows a name without its 21-character date suffix.
+        Dim resultName = "CT1_2026-01-02_10h10.sts"
+        Dim staging = Path.Combine(Folder, "plant")
+        Directory.CreateDirectory(staging)
+        ProgramStart.Ui(Sub()
+                            AddNewCT()
+                            SaveAs(Path.Combine(staging, resultName))
+                        End Sub)
+        Dim tree As New MDDatabase.structDatabaseTree With {.Substations = {New MDDatabase.structSubstation With {.SubstationName = "North",
+            .Lines = {New MDDatabase.structLine With {.LineName = "L1", .HeadersCT = {New MDDatabase.structHeader With {.HeaderName = "CT A",
+                .Dates = {New MDDatabase.structDate With {.DateResult = "2026-01-02", .FileNames = {resultName}}}}}}}}}}
+        Using writer As New StreamWriter(Path.Combine(staging, "plant.stb"))
+            Call New Xml.Serialization.XmlSerializer(GetType(MDDatabase.structDatabaseTree)).Serialize(writer, tree)
+        End Using
+        Dim plant = Path.Combine(Folder, "plant.stb")
+        Call New FastZip().CreateZip(plant, staging, False, "")
+        File.Copy(plant, Path.Combine(Folder, "second.stb"), True)
+
+        ' Two plant files one after the other, each chosen in File/Open, then the result
+        ' double-clicked in its tree.
+        Dim shown As New List(Of String)
+        Dim opened = ProgramStart.Ui(Function()
+                                         Dim before = Results().Length
+                                         For Each name In {"plant.stb", "second.stb"}
+                                             ProgramStart.WithDialogs(Sub() g_fMain.mnuFileOpen.PerformClick(),
+                                                 Sub(f)
+                                                     If TypeOf f Is FrmPlant Then
+                                                         Dim view = CType(f, FrmPlant).TreeSTB
+                                                         view.ExpandAll()
+                                                         Dim leaf = view.Nodes(0).Nodes(0).Nodes(0).Nodes(0).Nodes(0).Nodes(0)
+                                                         shown.Add(view.Nodes(0).Text & "|" & leaf.Text)
+                                                         GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(view, {New TreeNodeMouseClickEventArgs(leaf, MouseButtons.Left, 2, 0, 0)})
+                                                     Else
+                                                         Choose(f, Path.Combine(Folder, name))
+                                                     End If
+                                                 End Sub)
+                                         Next
+                                         Return Results().Skip(before).Select(Function(r) Path.GetFileName(Path.GetDirectoryName(r.PT_FilePath)) & "/" & Path.GetFileName(r.PT_FilePath)).ToArray()
+                                     End Function)
+        Dim node = MDMessages.Messages(542) & " North|CT1"
+        Assert.Equal({node, node}, shown)
+        Assert.Equal({"plant/" & resultName, "second/" & resultName}, opened)
+        Assert.True(ProgramStart.Ui(Function() g_fMain.btnTreeSTB.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub Settings_OkSavesTheChoicesIntoTheSettingsFile()
+        Try
+            ProgramStart.Ui(Sub() ProgramStart.WithDialogs(Sub() g_fMain.mnuToolsSettings.PerformClick(),
+                                                           Sub(f)
+                                                               Dim settings = CType(f, FrmSettings)
+                                                               settings.cmbDIAG_V_Voltage.SelectedIndex = 0
+                                                               settings.btnOk.PerformClick()
+                                                           End Sub))
+            Assert.Contains("DIAG_V_Voltage=110", File.ReadAllLines(ProgramStart.IniPath))
+        Finally
+            g_EnvironmentPref.DIAG_V_Voltage = 230
+            IniMngr.SaveIniFile()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Licences_AddedAndImportedAreKept_ButAWrongNumberPassesNoCheck()
+        Dim licences = Path.Combine(Path.GetDirectoryName(New Uri(GetType(FrmMain).Assembly.CodeBase).LocalPath), "Licenses.lic")
+        Dim import = Path.Combine(Folder, "other.lic")
+        File.WriteAllText(import, "SN9;not-a-licence" & vbCrLf)
+        Try
+            Dim rows As New List(Of String)
+            ProgramStart.Ui(Sub() ProgramStart.WithDialogs(Sub() g_fMain.mnuToolsSettings.PerformClick(),
+                                                           Sub(f)
+                                                               If TypeOf f Is FrmSettings Then
+                                                                   Dim settings = CType(f, FrmSettings)
+                                                                   settings.tbcSettings.SelectedTab = settings.tbpLicenses
+                                                                   settings.txtSN.Text = "SN1"
+                                                                   settings.txtLicenseNumber.Text = "not-a-licence"
+                                                                   settings.btnAddLicense.PerformClick()
+                                                                   rows.Add(File.ReadAllText(licences).Trim())
+                                                                   settings.btnImportLicenses.PerformClick()
+                                                                   For Each row As DataGridViewRow In settings.dgvLicenses.Rows
+                                                                       rows.Add(row.Cells(0).Value & ";" & row.Cells(1).Value)
+                                                                   Next
+                                                                   settings.Close()
+                                                               Else
+                                                                   Choose(f, import)
+                                                               End If
+                                                           End Sub))
+            Assert.Equal({"SN1;not-a-licence", "SN9;False"}, rows)
+            Assert.False(LicensesManager.IsBaseLicensePresent("SN9"))
+        Finally
+            File.Delete(licences)
+            LicensesManager.Licenses = New List(Of License)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Language_MenuLoadsThatCultureAfterClosingTheOpenObjects()
+        Dim state = ProgramStart.Ui(Function()
+                                        AddNewCT()
+                                        Dim boxes = ProgramStart.WithDialogs(Sub() g_fMain.mnuLanguagesITA.PerformClick(), Sub(f) f.DialogResult = DialogResult.Yes)
+                                        Dim result = New Object() {boxes.Count, Results().Length, g_fMain.mnuLanguagesITA.Checked, g_fMain.mnuLanguagesENG.Checked, g_fMain.Translations.Filename, g_EnvironmentPref.Language}
+                                        g_fMain.mnuLanguagesENG.PerformClick()
+                                        Return result
+                                    End Function)
+        Assert.Equal(New Object() {1, 0, True, False}, state.Take(4).ToArray())
+        Assert.Equal(Path.Combine("Resources", "it-IT.resources"), Path.Combine(Path.GetFileName(Path.GetDirectoryName(CStr(state(4)))), Path.GetFileName(CStr(state(4)))))
+        Assert.Equal(CommonEnums.LANGUAGES.ITALIAN, CType(state(5), CommonEnums.LANGUAGES))
+    End Sub
+
+    <Fact>
+    Public Sub AboutAndExit_AboutShowsItsWindow_ExitAsksAndNoKeepsTheProgram()
+        Dim seen = ProgramStart.Ui(Function()
+                                       Dim forms = ProgramStart.WithDialogs(Sub() g_fMain.mnuHelpAboutSTS.PerformClick(), Sub(f) f.Close())
+                                       forms.AddRange(ProgramStart.WithDialogs(Sub() g_fMain.mnuFileExit.PerformClick(), Sub(f) f.DialogResult = DialogResult.No))
+                                       Return forms.Select(Function(f) f.GetType().Name).ToList()
+                                   End Function)
+        Assert.Equal("FrmAbout", seen(0))
+        Assert.Contains("MessageBox", seen(1))
+        Assert.True(ProgramStart.Ui(Function() g_fMain.Visible AndAlso Not g_fMain.IsDisposed))
+    End Sub
+
+    <Fact>
+    Public Sub HelpImageAndInstrumentInfo_ShowTheImageGivenAndNoInstrumentWhenUnconnected()
+        Dim image = Path.Combine(Folder, "help.png")
+        Using bmp As New Bitmap(4, 4)
+            bmp.Save(image)
+        End Using
+        Dim state = ProgramStart.Ui(Function()
+                                        Dim help As New FrmHelpImage With {.Filename = image}
+                                        Dim info As New FrmInstrumentInfo
+                                        help.Show()
+                                        info.Show()
+                                        Dim result = New Object() {help.pctHelpImageDefault.Image IsNot Nothing, help.lblDefaultNotFound.Visible, help.tcImages.TabPages.Count, info.Controls.Find("txtInstrument", True)(0).Text}
+                                        help.Close()
+                                        info.Close()
+                                        Return result
+                                    End Function)
+        Assert.Equal(New Object() {True, False, 1, ""}, state)
     End Sub
 
 End Class

@@ -1,11 +1,13 @@
 Imports System.IO
+Imports System.Threading
 Imports PELRORIX
 Imports STSPrint
 
 ''' <summary>
-''' What MDMain.Main does before Application.Run, for tests: the settings are a temp copy of the
-''' program's STSPRO.ini (the test host's startup folder is the SDK's), the main window is shown
-''' and loaded. One program per test process: later calls return the same window.
+''' What MDMain.Main does, for tests: the settings are a temp copy of the program's STSPRO.ini (the
+''' test host's startup folder is the SDK's), then the main window runs under Application.Run on a
+''' UI thread of its own. One program per test process: later calls return the same window. Test
+''' classes that use it join the "Program" collection and run their steps through Ui.
 ''' </summary>
 Friend Module ProgramStart
 
@@ -13,7 +15,32 @@ Friend Module ProgramStart
     Friend IniPath As String
 
     Friend Function Start() As FrmMain
-        If g_fMain IsNot Nothing AndAlso Not g_fMain.IsDisposed Then Return g_fMain
+        SyncLock GetType(ProgramStart)
+            If g_fMain Is Nothing Then
+                Dim ready As New ManualResetEventSlim
+                Dim failure As Exception = Nothing
+                Dim ui As New Thread(Sub()
+                                         Try
+                                             Setup()
+                                             AddHandler g_fMain.Shown, Sub() ready.Set()
+                                         Catch ex As Exception
+                                             failure = ex
+                                             ready.Set()
+                                             Return
+                                         End Try
+                                         Application.Run(g_fMain)
+                                     End Sub)
+                ui.IsBackground = True
+                ui.SetApartmentState(ApartmentState.STA)
+                ui.Start()
+                ready.Wait()
+                If failure IsNot Nothing Then Throw failure
+            End If
+        End SyncLock
+        Return g_fMain
+    End Function
+
+    Private Sub Setup()
         Utilities.gcNomProc = New Collection
 
         Dim folder = Path.Combine(Path.GetTempPath(), "pelrorix-tests-" & Process.GetCurrentProcess().Id)
@@ -32,25 +59,45 @@ Friend Module ProgramStart
         MDMessages.InitializeLanguageResources()
         STSPrint.Resources.InitializeResources()
 
+        ' Plant files unzip into the startup folder's Templates\temp: a temp folder here instead.
+        GetType(General).GetField("DIR_UNZIP_STB").SetValue(Nothing, Path.Combine(folder, "stb") & Path.DirectorySeparatorChar)
+
         g_fMain = New FrmMain
-        g_fMain.Show()
-        Application.DoEvents()
-        Return g_fMain
+    End Sub
+
+    ''' <summary>Runs f on the program's UI thread and returns its result.</summary>
+    Friend Function Ui(Of T)(f As Func(Of T)) As T
+        Return CType(Start().Invoke(f), T)
     End Function
 
+    Friend Sub Ui(action As Action)
+        Start().Invoke(action)
+    End Sub
+
     ''' <summary>
-    ''' Runs action while a timer hands each window that opens meanwhile (dialogs, message boxes)
-    ''' to answer once; answer closes or fills it as a user would. Returns the windows seen.
+    ''' On the UI thread: runs action while a timer hands each window that opens meanwhile
+    ''' (dialogs, message boxes) to answer once; answer closes or fills it as a user would.
+    ''' Returns the windows seen; an answer that throws closes its window and fails the call.
     ''' </summary>
     Friend Function WithDialogs(action As Action, answer As Action(Of Form)) As List(Of Form)
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim seen As New List(Of Form)
-        Using timer As New Timer With {.Interval = 200}
+        Dim failure As Exception = Nothing
+        Using timer As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler timer.Tick, Sub()
                                        For Each f In Application.OpenForms.Cast(Of Form).ToList()
                                            If before.Add(f) Then
                                                seen.Add(f)
-                                               answer(f)
+                                               ' Posted, so the tick ends first: Mono fires no tick of a timer whose
+                                               ' tick is running, and the answer may open a dialog of its own.
+                                               f.BeginInvoke(Sub()
+                                                                 Try
+                                                                     answer(f)
+                                                                 Catch ex As Exception
+                                                                     If failure Is Nothing Then failure = ex
+                                                                     f.Close()
+                                                                 End Try
+                                                             End Sub)
                                            End If
                                        Next
                                    End Sub
@@ -58,7 +105,13 @@ Friend Module ProgramStart
             action()
             timer.Stop()
         End Using
+        If failure IsNot Nothing Then Throw New InvalidOperationException("Answering a dialog failed", failure)
         Return seen
     End Function
 
 End Module
+
+''' <summary>Tests that drive the one program of the test process run one at a time, alone.</summary>
+<CollectionDefinition("Program", DisableParallelization:=True)>
+Public Class ProgramCollection
+End Class

@@ -591,6 +591,8 @@ GestError:
                     LoadFileSTS(fileList)
                 End If
             End If
+        Else
+            LoadFileSTS(arrFiles)
         End If
 
         '********************
