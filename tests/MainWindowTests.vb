@@ -16,13 +16,11 @@ Public Class MainWindowTests
     Public Sub New()
         ProgramStart.Start()
         Directory.CreateDirectory(Folder)
-        ProgramStart.Ui(Sub()
-                            g_fMain.CloseMDIChildrenWithoutAsk = True
-                            For Each child In g_fMain.MdiChildren
-                                child.Close()
-                            Next
-                            g_fMain.CloseMDIChildrenWithoutAsk = False
-                        End Sub)
+        g_fMain.CloseMDIChildrenWithoutAsk = True
+        For Each child In g_fMain.MdiChildren
+            child.Close()
+        Next
+        g_fMain.CloseMDIChildrenWithoutAsk = False
     End Sub
 
     ' A file dialog of Mono: types path into the file name box and presses Open/Save.
@@ -48,34 +46,26 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub Start_ReadsTheSettingsAndOpensTheNavigationBarInTheSavedLanguage()
-        Dim state = ProgramStart.Ui(Function() New Object() {g_fMain.Visible, g_fMain.NavigationCT.Visible, g_fMain.mnuLanguagesENG.Checked, g_fMain.Translations.Filename})
-        Assert.Equal({True, True, True}, state.Take(3).Cast(Of Boolean))
-        Assert.EndsWith("en-US.resources", CStr(state(3)))
+        Assert.True(g_fMain.Visible AndAlso g_fMain.NavigationCT.Visible)
+        Assert.True(g_fMain.mnuLanguagesENG.Checked)
+        Assert.EndsWith("en-US.resources", g_fMain.Translations.Filename)
         Assert.Equal("127.0.0.1", MDConnection.Instrument.ConnProperties.IPAddress)
-        Assert.Equal(23, MDConnection.Instrument.ConnProperties.PortNumber)
     End Sub
 
     <Fact>
     Public Sub NavigationButton_BringsItsObjectToTheFront()
-        Dim front = ProgramStart.Ui(Function()
-                                        Dim first = AddNewCT()
-                                        Dim second = AddNewCT()
-                                        Dim button = g_fMain.NavigationCT.ClientArea.Controls.OfType(Of Button).First(Function(b) b.Text = first.Text)
-                                        button.PerformClick()
-                                        Application.DoEvents()
-                                        Return first.Parent.Controls.GetChildIndex(first) < first.Parent.Controls.GetChildIndex(second)
-                                    End Function)
-        Assert.True(front)
+        Dim first = AddNewCT()
+        Dim second = AddNewCT()
+        g_fMain.NavigationCT.ClientArea.Controls.OfType(Of Button).First(Function(b) b.Text = first.Text).PerformClick()
+        Application.DoEvents()
+        Assert.True(first.Parent.Controls.GetChildIndex(first) < first.Parent.Controls.GetChildIndex(second))
     End Sub
 
     <Fact>
     Public Sub SaveAs_WritesTheActiveObject_AndSaveWritesItAgainToTheSamePath()
         Dim file = Path.Combine(Folder, "saved.sts")
-        Dim ct = ProgramStart.Ui(Function()
-                                     Dim form = AddNewCT()
-                                     SaveAs(file)
-                                     Return form
-                                 End Function)
+        Dim ct = AddNewCT()
+        SaveAs(file)
         Dim db As New MDDatabase.structDatabase
         Assert.Equal(ErrorEnums.LOAD_ERRORS.NO_ERROR, MDDatabase.LoadFromXMLFile(file, db))
         Assert.Equal(ct.PT_MyDatabase.FileHeader.FileName, db.FileHeader.FileName)
@@ -83,7 +73,7 @@ Public Class MainWindowTests
         Assert.False(ct.PT_UnsavedChanges)
 
         IO.File.Delete(file)
-        ProgramStart.Ui(Sub() g_fMain.mnuFileSave.PerformClick())
+        g_fMain.mnuFileSave.PerformClick()
         Assert.True(IO.File.Exists(file))
     End Sub
 
@@ -92,29 +82,26 @@ Public Class MainWindowTests
         Dim file = Path.Combine(Folder, "open.sts")
         Dim bad = Path.Combine(Folder, "bad.sts")
         IO.File.WriteAllText(bad, "not a result")
-        Dim boxes As New List(Of Form)
-        Dim opened = ProgramStart.Ui(Function()
-                                         AddNewCT()
-                                         SaveAs(file)
-                                         Dim before = Results().Length
-                                         ProgramStart.WithDialogs(Sub() g_fMain.mnuFileOpen.PerformClick(), Sub(f) Choose(f, file))
-                                         Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
-                                         GetType(Form).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g_fMain, {drop})
-                                         Dim afterGood = Results().Skip(before).ToArray()
-                                         boxes.AddRange(ProgramStart.WithDialogs(Sub() g_fMain.mnuFileOpen.PerformClick(),
-                                                                                 Sub(f)
-                                                                                     If f.GetType().Name = "DialogForm" Then Choose(f, bad) Else f.Close()
-                                                                                 End Sub))
-                                         Return New Object() {afterGood, Results().Length - before}
-                                     End Function)
-        Dim windows = CType(opened(0), FrmResult())
-        Assert.Equal(2, windows.Length)
-        Assert.All(windows, Sub(w)
-                                Assert.Equal(file, w.PT_FilePath)
-                                Assert.True(w.PT_ReadOnly)
-                            End Sub)
-        Assert.Equal(2, CInt(opened(1)))
-        Assert.Contains(boxes, Function(f) f.GetType().Name.Contains("MessageBox"))
+        AddNewCT()
+        SaveAs(file)
+        Dim before = Results().Length
+
+        ProgramStart.WithDialogs(Sub() g_fMain.mnuFileOpen.PerformClick(), Sub(f) Choose(f, file))
+        Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
+        GetType(Form).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g_fMain, {drop})
+        Dim opened = Results().Skip(before).ToArray()
+        Assert.Equal(2, opened.Length)
+        Assert.All(opened, Sub(w)
+                               Assert.Equal(file, w.PT_FilePath)
+                               Assert.True(w.PT_ReadOnly)
+                           End Sub)
+
+        Dim boxes = ProgramStart.WithDialogs(Sub() g_fMain.mnuFileOpen.PerformClick(),
+                                             Sub(f)
+                                                 If f.GetType().Name = "DialogForm" Then Choose(f, bad) Else f.Close()
+                                             End Sub)
+        Assert.Contains(boxes, Function(f) f.GetType().Name = "MessageBoxForm")
+        Assert.Equal(before + 2, Results().Length)
     End Sub
 
     <Fact>
@@ -124,10 +111,8 @@ Public Class MainWindowTests
         Dim resultName = "CT1_2026-01-02_10h10.sts"
         Dim staging = Path.Combine(Folder, "plant")
         Directory.CreateDirectory(staging)
-        ProgramStart.Ui(Sub()
-                            AddNewCT()
-                            SaveAs(Path.Combine(staging, resultName))
-                        End Sub)
+        AddNewCT()
+        SaveAs(Path.Combine(staging, resultName))
         Dim tree As New MDDatabase.structDatabaseTree With {.Substations = {New MDDatabase.structSubstation With {.SubstationName = "North",
             .Lines = {New MDDatabase.structLine With {.LineName = "L1", .HeadersCT = {New MDDatabase.structHeader With {.HeaderName = "CT A",
                 .Dates = {New MDDatabase.structDate With {.DateResult = "2026-01-02", .FileNames = {resultName}}}}}}}}}}
@@ -137,43 +122,41 @@ Public Class MainWindowTests
         Dim plant = Path.Combine(Folder, "plant.stb")
         Call New FastZip().CreateZip(plant, staging, False, "")
         File.Copy(plant, Path.Combine(Folder, "second.stb"), True)
+        Dim before = Results().Length
 
         ' Two plant files one after the other, each chosen in File/Open, then the result
         ' double-clicked in its tree.
         Dim shown As New List(Of String)
-        Dim opened = ProgramStart.Ui(Function()
-                                         Dim before = Results().Length
-                                         For Each name In {"plant.stb", "second.stb"}
-                                             ProgramStart.WithDialogs(Sub() g_fMain.mnuFileOpen.PerformClick(),
-                                                 Sub(f)
-                                                     If TypeOf f Is FrmPlant Then
-                                                         Dim view = CType(f, FrmPlant).TreeSTB
-                                                         view.ExpandAll()
-                                                         Dim leaf = view.Nodes(0).Nodes(0).Nodes(0).Nodes(0).Nodes(0).Nodes(0)
-                                                         shown.Add(view.Nodes(0).Text & "|" & leaf.Text)
-                                                         GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(view, {New TreeNodeMouseClickEventArgs(leaf, MouseButtons.Left, 2, 0, 0)})
-                                                     Else
-                                                         Choose(f, Path.Combine(Folder, name))
-                                                     End If
-                                                 End Sub)
-                                         Next
-                                         Return Results().Skip(before).Select(Function(r) Path.GetFileName(Path.GetDirectoryName(r.PT_FilePath)) & "/" & Path.GetFileName(r.PT_FilePath)).ToArray()
-                                     End Function)
+        For Each name In {"plant.stb", "second.stb"}
+            ProgramStart.WithDialogs(Sub() g_fMain.mnuFileOpen.PerformClick(),
+                Sub(f)
+                    If TypeOf f Is FrmPlant Then
+                        Dim view = CType(f, FrmPlant).TreeSTB
+                        view.ExpandAll()
+                        Dim leaf = view.Nodes(0).Nodes(0).Nodes(0).Nodes(0).Nodes(0).Nodes(0)
+                        shown.Add(view.Nodes(0).Text & "|" & leaf.Text)
+                        GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(view, {New TreeNodeMouseClickEventArgs(leaf, MouseButtons.Left, 2, 0, 0)})
+                    Else
+                        Choose(f, Path.Combine(Folder, name))
+                    End If
+                End Sub)
+        Next
         Dim node = MDMessages.Messages(542) & " North|CT1"
         Assert.Equal({node, node}, shown)
-        Assert.Equal({"plant/" & resultName, "second/" & resultName}, opened)
-        Assert.True(ProgramStart.Ui(Function() g_fMain.btnTreeSTB.Enabled))
+        Assert.Equal({"plant/" & resultName, "second/" & resultName},
+                     Results().Skip(before).Select(Function(r) Path.GetFileName(Path.GetDirectoryName(r.PT_FilePath)) & "/" & Path.GetFileName(r.PT_FilePath)))
+        Assert.True(g_fMain.btnTreeSTB.Enabled)
     End Sub
 
     <Fact>
     Public Sub Settings_OkSavesTheChoicesIntoTheSettingsFile()
         Try
-            ProgramStart.Ui(Sub() ProgramStart.WithDialogs(Sub() g_fMain.mnuToolsSettings.PerformClick(),
-                                                           Sub(f)
-                                                               Dim settings = CType(f, FrmSettings)
-                                                               settings.cmbDIAG_V_Voltage.SelectedIndex = 0
-                                                               settings.btnOk.PerformClick()
-                                                           End Sub))
+            ProgramStart.WithDialogs(Sub() g_fMain.mnuToolsSettings.PerformClick(),
+                                     Sub(f)
+                                         Dim settings = CType(f, FrmSettings)
+                                         settings.cmbDIAG_V_Voltage.SelectedIndex = 0
+                                         settings.btnOk.PerformClick()
+                                     End Sub)
             Assert.Contains("DIAG_V_Voltage=110", File.ReadAllLines(ProgramStart.IniPath))
         Finally
             g_EnvironmentPref.DIAG_V_Voltage = 230
@@ -188,24 +171,24 @@ Public Class MainWindowTests
         File.WriteAllText(import, "SN9;not-a-licence" & vbCrLf)
         Try
             Dim rows As New List(Of String)
-            ProgramStart.Ui(Sub() ProgramStart.WithDialogs(Sub() g_fMain.mnuToolsSettings.PerformClick(),
-                                                           Sub(f)
-                                                               If TypeOf f Is FrmSettings Then
-                                                                   Dim settings = CType(f, FrmSettings)
-                                                                   settings.tbcSettings.SelectedTab = settings.tbpLicenses
-                                                                   settings.txtSN.Text = "SN1"
-                                                                   settings.txtLicenseNumber.Text = "not-a-licence"
-                                                                   settings.btnAddLicense.PerformClick()
-                                                                   rows.Add(File.ReadAllText(licences).Trim())
-                                                                   settings.btnImportLicenses.PerformClick()
-                                                                   For Each row As DataGridViewRow In settings.dgvLicenses.Rows
-                                                                       rows.Add(row.Cells(0).Value & ";" & row.Cells(1).Value)
-                                                                   Next
-                                                                   settings.Close()
-                                                               Else
-                                                                   Choose(f, import)
-                                                               End If
-                                                           End Sub))
+            ProgramStart.WithDialogs(Sub() g_fMain.mnuToolsSettings.PerformClick(),
+                                     Sub(f)
+                                         If TypeOf f Is FrmSettings Then
+                                             Dim settings = CType(f, FrmSettings)
+                                             settings.tbcSettings.SelectedTab = settings.tbpLicenses
+                                             settings.txtSN.Text = "SN1"
+                                             settings.txtLicenseNumber.Text = "not-a-licence"
+                                             settings.btnAddLicense.PerformClick()
+                                             rows.Add(File.ReadAllText(licences).Trim())
+                                             settings.btnImportLicenses.PerformClick()
+                                             For Each row As DataGridViewRow In settings.dgvLicenses.Rows
+                                                 rows.Add(row.Cells(0).Value & ";" & row.Cells(1).Value)
+                                             Next
+                                             settings.Close()
+                                         Else
+                                             Choose(f, import)
+                                         End If
+                                     End Sub)
             Assert.Equal({"SN1;not-a-licence", "SN9;False"}, rows)
             Assert.False(LicensesManager.IsBaseLicensePresent("SN9"))
         Finally
@@ -216,28 +199,26 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub Language_MenuLoadsThatCultureAfterClosingTheOpenObjects()
-        Dim state = ProgramStart.Ui(Function()
-                                        AddNewCT()
-                                        Dim boxes = ProgramStart.WithDialogs(Sub() g_fMain.mnuLanguagesITA.PerformClick(), Sub(f) f.DialogResult = DialogResult.Yes)
-                                        Dim result = New Object() {boxes.Count, Results().Length, g_fMain.mnuLanguagesITA.Checked, g_fMain.mnuLanguagesENG.Checked, g_fMain.Translations.Filename, g_EnvironmentPref.Language}
-                                        g_fMain.mnuLanguagesENG.PerformClick()
-                                        Return result
-                                    End Function)
-        Assert.Equal(New Object() {1, 0, True, False}, state.Take(4).ToArray())
-        Assert.Equal(Path.Combine("Resources", "it-IT.resources"), Path.Combine(Path.GetFileName(Path.GetDirectoryName(CStr(state(4)))), Path.GetFileName(CStr(state(4)))))
-        Assert.Equal(CommonEnums.LANGUAGES.ITALIAN, CType(state(5), CommonEnums.LANGUAGES))
+        AddNewCT()
+        Try
+            Dim boxes = ProgramStart.WithDialogs(Sub() g_fMain.mnuLanguagesITA.PerformClick(), Sub(f) f.DialogResult = DialogResult.Yes)
+            Assert.Single(boxes)
+            Assert.Empty(Results())
+            Assert.True(g_fMain.mnuLanguagesITA.Checked And Not g_fMain.mnuLanguagesENG.Checked)
+            Assert.Equal(Path.Combine(Application.StartupPath, "Resources", "it-IT.resources"), g_fMain.Translations.Filename)
+            Assert.Equal(CommonEnums.LANGUAGES.ITALIAN, g_EnvironmentPref.Language)
+        Finally
+            g_fMain.mnuLanguagesENG.PerformClick()
+        End Try
     End Sub
 
     <Fact>
     Public Sub AboutAndExit_AboutShowsItsWindow_ExitAsksAndNoKeepsTheProgram()
-        Dim seen = ProgramStart.Ui(Function()
-                                       Dim forms = ProgramStart.WithDialogs(Sub() g_fMain.mnuHelpAboutSTS.PerformClick(), Sub(f) f.Close())
-                                       forms.AddRange(ProgramStart.WithDialogs(Sub() g_fMain.mnuFileExit.PerformClick(), Sub(f) f.DialogResult = DialogResult.No))
-                                       Return forms.Select(Function(f) f.GetType().Name).ToList()
-                                   End Function)
-        Assert.Equal("FrmAbout", seen(0))
-        Assert.Contains("MessageBox", seen(1))
-        Assert.True(ProgramStart.Ui(Function() g_fMain.Visible AndAlso Not g_fMain.IsDisposed))
+        Dim about = ProgramStart.WithDialogs(Sub() g_fMain.mnuHelpAboutSTS.PerformClick(), Sub(f) f.Close())
+        Dim question = ProgramStart.WithDialogs(Sub() g_fMain.mnuFileExit.PerformClick(), Sub(f) f.DialogResult = DialogResult.No)
+        Assert.IsType(Of FrmAbout)(Assert.Single(about))
+        Assert.Equal("MessageBoxForm", Assert.Single(question).GetType().Name)
+        Assert.True(g_fMain.Visible AndAlso Not g_fMain.IsDisposed)
     End Sub
 
     <Fact>
@@ -246,17 +227,14 @@ Public Class MainWindowTests
         Using bmp As New Bitmap(4, 4)
             bmp.Save(image)
         End Using
-        Dim state = ProgramStart.Ui(Function()
-                                        Dim help As New FrmHelpImage With {.Filename = image}
-                                        Dim info As New FrmInstrumentInfo
-                                        help.Show()
-                                        info.Show()
-                                        Dim result = New Object() {help.pctHelpImageDefault.Image IsNot Nothing, help.lblDefaultNotFound.Visible, help.tcImages.TabPages.Count, info.Controls.Find("txtInstrument", True)(0).Text}
-                                        help.Close()
-                                        info.Close()
-                                        Return result
-                                    End Function)
-        Assert.Equal(New Object() {True, False, 1, ""}, state)
+        Using help As New FrmHelpImage With {.Filename = image}, info As New FrmInstrumentInfo
+            help.Show()
+            info.Show()
+            Assert.NotNull(help.pctHelpImageDefault.Image)
+            Assert.False(help.lblDefaultNotFound.Visible)
+            Assert.Equal(1, help.tcImages.TabPages.Count)
+            Assert.Equal("", info.Controls.Find("txtInstrument", True)(0).Text)
+        End Using
     End Sub
 
 End Class

@@ -1,13 +1,12 @@
 Imports System.IO
-Imports System.Threading
 Imports PELRORIX
 Imports STSPrint
 
 ''' <summary>
-''' What MDMain.Main does, for tests: the settings are a temp copy of the program's STSPRO.ini (the
-''' test host's startup folder is the SDK's), then the main window runs under Application.Run on a
-''' UI thread of its own. One program per test process: later calls return the same window. Test
-''' classes that use it join the "Program" collection and run their steps through Ui.
+''' What MDMain.Main does before Application.Run, for tests: the settings are a temp copy of the
+''' program's STSPRO.ini (the test host's startup folder is the SDK's), the main window is shown
+''' and loaded. One program per test process: later calls return the same window. Test classes
+''' that use it join the "Program" collection, which runs alone, on one thread.
 ''' </summary>
 Friend Module ProgramStart
 
@@ -15,28 +14,11 @@ Friend Module ProgramStart
     Friend IniPath As String
 
     Friend Function Start() As FrmMain
-        SyncLock GetType(ProgramStart)
-            If g_fMain Is Nothing Then
-                Dim ready As New ManualResetEventSlim
-                Dim failure As Exception = Nothing
-                Dim ui As New Thread(Sub()
-                                         Try
-                                             Setup()
-                                             AddHandler g_fMain.Shown, Sub() ready.Set()
-                                         Catch ex As Exception
-                                             failure = ex
-                                             ready.Set()
-                                             Return
-                                         End Try
-                                         Application.Run(g_fMain)
-                                     End Sub)
-                ui.IsBackground = True
-                ui.SetApartmentState(ApartmentState.STA)
-                ui.Start()
-                ready.Wait()
-                If failure IsNot Nothing Then Throw failure
-            End If
-        End SyncLock
+        If g_fMain Is Nothing Then
+            Setup()
+            g_fMain.Show()
+            Application.DoEvents()
+        End If
         Return g_fMain
     End Function
 
@@ -65,19 +47,10 @@ Friend Module ProgramStart
         g_fMain = New FrmMain
     End Sub
 
-    ''' <summary>Runs f on the program's UI thread and returns its result.</summary>
-    Friend Function Ui(Of T)(f As Func(Of T)) As T
-        Return CType(Start().Invoke(f), T)
-    End Function
-
-    Friend Sub Ui(action As Action)
-        Start().Invoke(action)
-    End Sub
-
     ''' <summary>
-    ''' On the UI thread: runs action while a timer hands each window that opens meanwhile
-    ''' (dialogs, message boxes) to answer once; answer closes or fills it as a user would.
-    ''' Returns the windows seen; an answer that throws closes its window and fails the call.
+    ''' Runs action while a timer hands each window that opens meanwhile (dialogs, message boxes)
+    ''' to answer once; answer closes or fills it as a user would. Returns the windows seen; an
+    ''' answer that throws closes its window and fails the call.
     ''' </summary>
     Friend Function WithDialogs(action As Action, answer As Action(Of Form)) As List(Of Form)
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
