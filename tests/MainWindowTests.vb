@@ -10,12 +10,17 @@ Imports ICSharpCode.SharpZipLib.Zip
 ''' </summary>
 <Collection("Program")>
 Public Class MainWindowTests
+    Implements IDisposable
 
     Private Shared ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "pelrorix-main-" & Process.GetCurrentProcess().Id)
 
     Public Sub New()
         ProgramStart.Start()
         Directory.CreateDirectory(Folder)
+    End Sub
+
+    ' Each test leaves no object window open.
+    Public Sub Dispose() Implements IDisposable.Dispose
         g_fMain.CloseMDIChildrenWithoutAsk = True
         For Each child In g_fMain.MdiChildren
             child.Close()
