@@ -170,6 +170,25 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub SettingsFile_SavedValuesReadBack_AndAMissingKeyTakesItsDefault()
+        Dim file = Path.Combine(Folder, "round.ini")
+        Try
+            g_EnvironmentPref.HeaderSubstation = "North"
+            g_EnvironmentPref.SW_PhaseNotation = CommonEnums.SWINFO_PHASE_NOTATION.UVW_
+            Assert.True(New IniInterface With {.IniPathFile = file}.SaveIni())
+            IO.File.WriteAllLines(file, IO.File.ReadAllLines(file).Where(Function(l) Not l.StartsWith("ConnTCPPortRemoteControl=")))
+            g_EnvironmentPref = New IniMngr.EnvironmentPreferences
+
+            Assert.True(New IniInterface With {.IniPathFile = file}.OpenIni())
+            Assert.Equal("North", g_EnvironmentPref.HeaderSubstation)
+            Assert.Equal(CommonEnums.SWINFO_PHASE_NOTATION.UVW_, g_EnvironmentPref.SW_PhaseNotation)
+            Assert.Equal(4040, g_EnvironmentPref.ConnTCPPortRemoteControl)
+        Finally
+            IniMngr.g_IniInterface.OpenIni()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Licences_AddedAndImportedAreKept_ButAWrongNumberPassesNoCheck()
         Dim licences = Path.Combine(Path.GetDirectoryName(New Uri(GetType(FrmMain).Assembly.CodeBase).LocalPath), "Licenses.lic")
         Dim import = Path.Combine(Folder, "other.lic")
