@@ -9,7 +9,7 @@ Imports STSPrint.structures
 ' as the CT button makes it), the test's button in the plan (ManageButtonsClick), then the panel's
 ' own Start handler — the Start button itself stays hidden, as no licence is made for the stand-in's
 ' serial — through ClientManager to the instrument stand-in (stubs/Instrument) on 127.0.0.1:2040.
-<Collection("Instrument")>
+<Collection("Program")>
 Public Class CTPanelTests
     Implements IClassFixture(Of CTPanelTests.Link)
 
