@@ -53,7 +53,10 @@ Public Class CTPanelTests
             Until(Function() main.RemoteControl AndAlso main.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE)
         End Sub
 
+        ' Remote control released before the link closes, as the program's disconnect does.
         Public Sub Dispose() Implements IDisposable.Dispose
+            g_fMain.TCPProtocol.RemoteControl(False)
+            Until(Function() Not g_fMain.RemoteControl)
             g_fMain.TCPProtocol.ConnectToDevice(False)
             m_Device.Stop()
         End Sub
