@@ -102,37 +102,37 @@ Partial Public Class FrmMain
             Dim rowText As String = String.Empty
 
             For i = 0 To MDMessages.Combos.Length - 1
-                rowText = Translations.GetString($"combos({i})", "")
+                rowText = Translations.GetString($"combos({i})", Nothing)
                 MDMessages.Combos(i) = IIf(IsNothing(rowText), MDMessages.Combos(i), rowText)
             Next i
 
             For i = 0 To MDMessages.UnitOfMeasures.Length - 1
-                rowText = Translations.GetString($"unitofmeas({i})", "")
+                rowText = Translations.GetString($"unitofmeas({i})", Nothing)
                 MDMessages.UnitOfMeasures(i) = IIf(IsNothing(rowText), MDMessages.UnitOfMeasures(i), rowText)
             Next i
 
             For i = 0 To MDMessages.Messages.Length - 1
-                rowText = Translations.GetString($"Messages({i})", "")
+                rowText = Translations.GetString($"Messages({i})", Nothing)
                 MDMessages.Messages(i) = IIf(IsNothing(rowText), MDMessages.Messages(i), rowText)
             Next i
 
             For i = 0 To MDMessages.ExecutionMessages.Length - 1
-                rowText = Translations.GetString($"execmsg({i})", "")
+                rowText = Translations.GetString($"execmsg({i})", Nothing)
                 MDMessages.ExecutionMessages(i) = IIf(IsNothing(rowText), MDMessages.ExecutionMessages(i), rowText)
             Next i
 
             For i = 0 To MDMessages.VariacMessages.Length - 1
-                rowText = Translations.GetString($"variacmsg({i})", "")
+                rowText = Translations.GetString($"variacmsg({i})", Nothing)
                 MDMessages.VariacMessages(i) = IIf(IsNothing(rowText), MDMessages.VariacMessages(i), rowText)
             Next i
 
             For i = 0 To MDMessages.Months.Length - 1
-                rowText = Translations.GetString($"Months({i})", "")
+                rowText = Translations.GetString($"Months({i})", Nothing)
                 MDMessages.Months(i) = IIf(IsNothing(rowText), MDMessages.Months(i), rowText)
             Next i
 
             For i = 0 To MDMessages._reportMessages.Length - 1
-                rowText = Translations.GetString($"reportMessages({i})", "")
+                rowText = Translations.GetString($"reportMessages({i})", Nothing)
                 MDMessages.ReportMessages(i) = IIf(IsNothing(rowText), MDMessages.ReportMessages(i), rowText)
             Next i
         Catch ex As Exception
