@@ -1,0 +1,303 @@
+Imports System.Linq
+Imports System.Reflection
+Imports System.Threading
+Imports PELRORIX
+Imports STSPrint
+Imports STSPrint.structures
+
+' The CT test panels run as a user runs them: the program's main window, a new CT result (LoadForm,
+' as the CT button makes it), the test's button in the plan (ManageButtonsClick), then the panel's
+' own Start handler — the Start button itself stays hidden, as no licence is made for the stand-in's
+' serial — through ClientManager to the instrument stand-in (stubs/Instrument) on 127.0.0.1:2040.
+<Collection("Program")>
+Public Class CTPanelTests
+    Implements IClassFixture(Of CTPanelTests.Link)
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    ' Pumps the window messages ClientManager posts with BeginInvoke until done() holds.
+    Private Shared Function Until(ByVal done As Func(Of Boolean)) As Boolean
+        Dim limit As DateTime = DateTime.Now.AddSeconds(30)
+        While Not done() AndAlso DateTime.Now < limit
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Return done()
+    End Function
+
+    Private Shared Sub Invoke(ByVal target As Object, ByVal name As String, ParamArray args() As Object)
+        target.GetType().GetMethod(name, Flags).Invoke(target, args)
+    End Sub
+
+    ' A WithEvents field is a property over a hidden field.
+    Private Shared Function Member(Of T)(ByVal target As Object, ByVal name As String) As T
+        Return CType(target.GetType().GetProperty(name, Flags).GetValue(target), T)
+    End Function
+
+    ''' <summary>
+    ''' The main window in remote control of a stand-in of the configured model, no licence for its
+    ''' serial: one link for the class, as ClientManager's reading thread outlives a quick reconnect.
+    ''' </summary>
+    Public NotInheritable Class Link
+        Implements IDisposable
+
+        Private ReadOnly m_Device As Global.Instrument.DeviceServer
+
+        Public Sub New()
+            Dim main As FrmMain = ProgramStart.Start()
+            IniMngr.g_EnvironmentPref.ConnTCPIPAddress = "127.0.0.1"
+            m_Device = New Global.Instrument.DeviceServer(IniMngr.g_EnvironmentPref.HW_STSModel, "TEST-SERIAL", 2040)
+            m_Device.Start()
+            main.TCPProtocol.ConnectToDevice(True)
+            main.TCPProtocol.RemoteControl(True)
+            Until(Function() main.RemoteControl AndAlso main.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE)
+        End Sub
+
+        ' Remote control released before the link closes, as the program's disconnect does.
+        Public Sub Dispose() Implements IDisposable.Dispose
+            g_fMain.TCPProtocol.RemoteControl(False)
+            Until(Function() Not g_fMain.RemoteControl)
+            g_fMain.TCPProtocol.ConnectToDevice(False)
+            m_Device.Stop()
+        End Sub
+    End Class
+
+    Public Sub New(ByVal link As Link)
+        Assert.True(g_fMain.RemoteControl)
+        Assert.False(g_fMain.isBaseLicenseValid)
+    End Sub
+
+    ''' <summary>A new result of the type, and the panel of moduleId opened from its plan, as a user gets there.</summary>
+    Private NotInheritable Class Session
+        Implements IDisposable
+
+        Public ReadOnly Result As FrmResult
+        Public ReadOnly Panel As UserControl
+
+        Public Sub New(ByVal moduleId As MODULE_ID, ByVal panelField As String, Optional ByVal type As MD_STSPRO.RESULT_TYPE = MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
+            Dim before = g_fMain.MdiChildren.OfType(Of FrmResult).ToList()
+            Invoke(g_fMain, "LoadForm", type)
+            Result = g_fMain.MdiChildren.OfType(Of FrmResult).Except(before).Single()
+            Invoke(Result, "ManageButtonsClick", moduleId, type)
+            Panel = Member(Of UserControl)(Result, panelField)
+            Application.DoEvents()
+        End Sub
+
+        ''' <summary>The panel's Start handler, then messages pumped until the device is back at START.</summary>
+        Public Function Run() As Boolean
+            Invoke(Panel, "btnStart_Click", Panel, EventArgs.Empty)
+            Return Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.START AndAlso Not g_fMain.TCPProtocol.Device.IsRunTestPressed)
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If Result IsNot Nothing Then
+                g_fMain.CloseMDIChildrenWithoutAsk = True
+                Result.Close()
+                g_fMain.CloseMDIChildrenWithoutAsk = False
+            End If
+        End Sub
+    End Class
+
+    ' Job 22: winding resistance with the panel's defaults (0.1 ohm copper at 40 °C, 25 °C
+    ' ambient, 5 A): the reading at ambient, compensated back; stored through the panel's boxes.
+    <Fact>
+    Public Sub CTWindingRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_WINDING_OR_BURDEN_RESISTANCE, "UcCTWinding")
+            Assert.True(s.Run())
+            Dim t As struct_CT_WINDING = s.Result.PT_MyDatabase.CT_Winding(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(5, t.MeasCurrentDC, 3)
+            Assert.Equal(0.1 * 260 / 275, t.ResMeasuredRes, 4)
+            Assert.Equal(0.1, t.ResCompensatedRes, 4)
+        End Using
+    End Sub
+
+    ' Job 18: CT ratio by current on the new result's 800/1 A tap, the panel's 200 A.
+    <Fact>
+    Public Sub CTRatioIRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_RATIO_POLARITY_CURRENT_MODE, "UcCTRatioI")
+            Assert.True(s.Run())
+            Dim t As struct_CT_RATIOI = s.Result.PT_MyDatabase.CT_RatioI(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestI / 800, t.MeasISecondary, 6)
+            Assert.Equal(800, t.ResRatio, 3)
+        End Using
+    End Sub
+
+    ' Job 20: burden from the secondary side, the header's 20 VA at 1 A (20 ohm) at the panel's 5 A.
+    <Fact>
+    Public Sub CTBurdenRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_BURDEN_SECONDARY_SIDE, "UcCTBurdenSS")
+            Assert.True(s.Run())
+            Dim t As struct_CT_BURDEN = s.Result.PT_MyDatabase.CT_BurdenSS(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestI * 20, t.MeasVSecondary, 3)
+            Assert.Equal(20, t.ResBurden, 3)
+        End Using
+    End Sub
+
+    ' Job 25: CT ratio by voltage on the 800/1 A tap.
+    <Fact>
+    Public Sub CTRatioVRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_RATIO_POLARITY_VOLTAGE_MODE, "UcCTRatioV")
+            Assert.True(s.Run())
+            Dim t As struct_CT_RATIOV = s.Result.PT_MyDatabase.CT_RatioV(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestV / 800, t.MeasVPrimary, 6)
+            Assert.Equal(800, t.ResRatio, 3)
+        End Using
+    End Sub
+
+    ' Job 23: withstand across the header's insulation capacitance (Cn1), I = V·2πf·C.
+    <Fact>
+    Public Sub CTWithstandRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_VOLTAGE_WITHSTAND, "UcCTWithstand")
+            Assert.True(s.Run())
+            Dim db As MDDatabase.structDatabase = s.Result.PT_MyDatabase
+            Dim t As struct_CT_WITHSTAND = db.CT_Withstand(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestVoltage * 2 * Math.PI * t.TestFrequency * db.CT_Header(0).Cn1, t.MeasCurrentAC, 7)
+            Assert.Equal(t.TestTime, t.ResTime, 3)
+        End Using
+    End Sub
+
+    ' Job 23, VT side: the same test from ucVTWithstand in a VT result.
+    <Fact>
+    Public Sub VTWithstandRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.VT_VOLTAGE_WITHSTAND, "UcVTWithstand", MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER)
+            Assert.True(s.Run())
+            Dim db As MDDatabase.structDatabase = s.Result.PT_MyDatabase
+            Dim t As struct_CT_WITHSTAND = db.VT_Withstand(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestVoltage * 2 * Math.PI * t.TestFrequency * db.VT_Header(0).Cn1, t.MeasCurrentAC, 7)
+        End Using
+    End Sub
+
+    ' Job 21: excitation curve in chart mode up to the panel's 200 V, below the header's 400 V /
+    ' 0.05 A knee: ten points on the linear part, no knee found.
+    <Fact>
+    Public Sub CTExcitationRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_EXCITATION_CURVE, "UcCTExcitation")
+            Assert.True(s.Run())
+            Dim t As struct_CT_EXCITATION = s.Result.PT_MyDatabase.CT_Excitation(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(10, t.XValues(0).Length)
+            Assert.Equal(t.TestVmax, t.YValues(0).Last(), 3)
+            Assert.Equal(0.05 * t.TestVmax / 400, t.XValues(0).Last(), 6)
+            Assert.False(t.ResKnee(0).KneeValid)
+        End Using
+    End Sub
+
+    ' Job 24: polarity by impulses on a point added to the panel's table (the device sends no values).
+    <Fact>
+    Public Sub CTPolarityRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_POLARITY_BY_IMPULSES, "UcCTPolarity")
+            Invoke(s.Panel, "TableAdd_Click", s.Panel, EventArgs.Empty)
+            Assert.Null(s.Result.PT_MyDatabase.CT_Polarity)
+            Assert.True(s.Run())
+            Assert.Single(s.Result.PT_MyDatabase.CT_Polarity(0).TestPoints)
+        End Using
+    End Sub
+
+    ' Job 26: low-power CT at its nominal ratio: the measured ratio is the nominal one.
+    <Fact>
+    Public Sub CTLowPowerRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_LOW_POWER_RATIO, "UcCTLowPower")
+            Assert.True(s.Run())
+            Dim t As struct_CT_LOWPOWER = s.Result.PT_MyDatabase.CT_LowPower(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.TestI * t.NomVSecondary / t.NomIPrimary, t.MeasVSecondary, 3)
+            Assert.Equal(t.NomRatio, t.ResRatio, 3)
+            Assert.Equal(0, t.ResErrorPer100, 3)
+        End Using
+    End Sub
+
+    ' Job 27: Rogowski coil, its voltage following current and frequency; corrected to nominal it
+    ' is the nominal secondary voltage.
+    <Fact>
+    Public Sub CTRogowskiRunsFromItsPanel()
+        Using s As New Session(MODULE_ID.CT_ROGOWSKY_RATIO, "UcCTRogowski")
+            Assert.True(s.Run())
+            Dim t As struct_CT_ROGOWSKI = s.Result.PT_MyDatabase.CT_Rogowski(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(t.NomVSecondary * t.TestI / t.NomIPrimary * t.TestFrequency / t.NomFrequency, t.MeasVSecondary, 3)
+            Assert.Equal(90, t.MeasVSecondaryAngle, 3)
+            Assert.Equal(t.NomVSecondary, t.CorrectedVSec, 3)
+        End Using
+    End Sub
+
+    ' Job 19: the sampled-value capture library is Windows-only. The run goes through; the first
+    ' values start the capture, whose missing library the panel's handler swallows: no capture
+    ' timers run and nothing is stored.
+    <Fact>
+    Public Sub CTRatioIEC9CaptureEndsWithoutTheLibrary()
+        Using s As New Session(MODULE_ID.CT_RATIO_POLARITY_IEC9, "UcCTRatioIEC9")
+            Assert.True(s.Run())
+            Assert.True(CBool(s.Panel.GetType().GetField("IsCapturing", Flags).GetValue(s.Panel)))
+            Assert.False(Member(Of Windows.Forms.Timer)(s.Panel, "tmrPollingIEC9").Enabled)
+            Assert.Null(s.Result.PT_MyDatabase.CT_IEC9)
+        End Using
+    End Sub
+
+    ' Stop mid-run: the device ends the test unfinished, and the panel stores nothing.
+    <Fact>
+    Public Sub StoppedRunStoresNothing()
+        Using s As New Session(MODULE_ID.CT_WINDING_OR_BURDEN_RESISTANCE, "UcCTWinding")
+            Invoke(s.Panel, "btnStart_Click", s.Panel, EventArgs.Empty)
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.RUNNING))
+            Invoke(s.Panel, "btnStop_Click", s.Panel, EventArgs.Empty)
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.START AndAlso Not g_fMain.TCPProtocol.Device.IsRunTestPressed))
+            Assert.Null(s.Result.PT_MyDatabase.CT_Winding)
+        End Using
+    End Sub
+
+    ' Job 28: the ALF panel has no Start; it lists the ALF rows a result holds (as the instrument
+    ' writes them) when its plan row is shown, as CreateByCurrentPlan shows it.
+    <Fact>
+    Public Sub CTALFListsTheResultsRows()
+        Using s As New Session(MODULE_ID.CT_ALF, "UcCTALF")
+            Dim db As MDDatabase.structDatabase = s.Result.PT_MyDatabase
+            Dim row As Integer = db.CT_TestPlan.Length - 1
+            db.CT_TestPlan(row).OrdinalKey = {7}
+            db.CT_ALF = {New struct_CT_ALF With {.OrdinalKey = 7, .NomALF = 20, .NomVARating = 20, .NomISecondary = 1,
+                         .AlfResults = {New struct_CT_ALF_Results With {.tapnr = 1, .tapname = "Tap 1", .burdenR = 0.8, .windingR = 0.2, .alfCalc = 25.5}}}}
+            Dim panel As ucCTALF = s.Panel
+            panel.PT_MyData = db
+            panel.PlanTestIndex = row
+            panel.Init(s.Result)
+            Dim grid = Member(Of DataGridView)(panel, "grdResults")
+            Dim cells = grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Single().Cells
+            Assert.Equal("Tap 1", cells("colTap").FormattedValue)
+            Assert.Equal(Utilities.FormatValue(25.5, "", 3, True), cells("colALF").FormattedValue)
+        End Using
+    End Sub
+
+    ' Job 46: the tap dialog opened from the CT header's tap grid (double-click) edits the tap;
+    ' the knee current is typed in mA and kept in A.
+    <Fact>
+    Public Sub CTTapEditDialogEditsTheHeaderTap()
+        Dim before = g_fMain.MdiChildren.OfType(Of FrmResult).ToList()
+        Invoke(g_fMain, "LoadForm", MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
+        Dim result As FrmResult = g_fMain.MdiChildren.OfType(Of FrmResult).Except(before).Single()
+        Try
+            Dim header As ucCTHeader = result.UcCTHeader
+            Dim grid = Member(Of DataGridView)(header, "griCTTaps")
+            ' the click that enters the first row, then the double-click
+            Invoke(header, "EventRowEnter_griCTTaps", grid, New DataGridViewCellEventArgs(0, 0))
+            Dim seen = ProgramStart.WithDialogs(
+                Sub() Invoke(header, "EventMouseDoubleClick_griCTTaps", grid, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)),
+                Sub(f)
+                    Member(Of Ext_Controls.Ext_Textbox)(f, "txtCurrentKnee").PT_TxtValue = 80
+                    Member(Of Button)(f, "btnOk").PerformClick()
+                End Sub)
+            Assert.IsType(Of FrmCTTapEdit)(seen.Single())
+            Assert.Equal(0.08, header.PT_CT_HEADER.Taps(0).CurrentKnee, 6)
+            Assert.Equal(800, header.PT_CT_HEADER.Taps(0).PrimaryCurrent, 6)
+        Finally
+            g_fMain.CloseMDIChildrenWithoutAsk = True
+            result.Close()
+            g_fMain.CloseMDIChildrenWithoutAsk = False
+        End Try
+    End Sub
+
+End Class
