@@ -14,9 +14,6 @@ Public Class EvaluateExportTests
 
     Private Shared Sub Start()
         ProgramStart.Start()
-        ' The main window's load reads Resources/<culture>.resources beside the test host, finds
-        ' none and blanks every message text; the built-in English texts (what en-US holds) back.
-        MDMessages.InitializeLanguageResources()
         ' Result windows close without the save question, as when the main window closes them.
         MDGlobal.g_fMain.CloseMDIChildrenWithoutAsk = True
     End Sub
