@@ -5,7 +5,8 @@ Imports STSPrint
 ''' <summary>
 ''' What MDMain.Main does before Application.Run, for tests: the settings are a temp copy of the
 ''' program's STSPRO.ini (the test host's startup folder is the SDK's), the main window is shown
-''' and loaded. One program per test process: later calls return the same window.
+''' and loaded. One program per test process: later calls return the same window. Test classes
+''' that use it join the "Program" collection, which runs alone, on one thread.
 ''' </summary>
 Friend Module ProgramStart
 
@@ -13,7 +14,15 @@ Friend Module ProgramStart
     Friend IniPath As String
 
     Friend Function Start() As FrmMain
-        If g_fMain IsNot Nothing AndAlso Not g_fMain.IsDisposed Then Return g_fMain
+        If g_fMain Is Nothing Then
+            Setup()
+            g_fMain.Show()
+            Application.DoEvents()
+        End If
+        Return g_fMain
+    End Function
+
+    Private Sub Setup()
         Utilities.gcNomProc = New Collection
 
         Dim folder = Path.Combine(Path.GetTempPath(), "pelrorix-tests-" & Process.GetCurrentProcess().Id)
@@ -32,25 +41,36 @@ Friend Module ProgramStart
         MDMessages.InitializeLanguageResources()
         STSPrint.Resources.InitializeResources()
 
+        ' Plant files unzip into the startup folder's Templates\temp: a temp folder here instead.
+        GetType(General).GetField("DIR_UNZIP_STB").SetValue(Nothing, Path.Combine(folder, "stb") & Path.DirectorySeparatorChar)
+
         g_fMain = New FrmMain
-        g_fMain.Show()
-        Application.DoEvents()
-        Return g_fMain
-    End Function
+    End Sub
 
     ''' <summary>
     ''' Runs action while a timer hands each window that opens meanwhile (dialogs, message boxes)
-    ''' to answer once; answer closes or fills it as a user would. Returns the windows seen.
+    ''' to answer once; answer closes or fills it as a user would. Returns the windows seen; an
+    ''' answer that throws closes its window and fails the call.
     ''' </summary>
     Friend Function WithDialogs(action As Action, answer As Action(Of Form)) As List(Of Form)
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim seen As New List(Of Form)
-        Using timer As New Timer With {.Interval = 200}
+        Dim failure As Exception = Nothing
+        Using timer As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler timer.Tick, Sub()
                                        For Each f In Application.OpenForms.Cast(Of Form).ToList()
                                            If before.Add(f) Then
                                                seen.Add(f)
-                                               answer(f)
+                                               ' Posted, so the tick ends first: Mono fires no tick of a timer whose
+                                               ' tick is running, and the answer may open a dialog of its own.
+                                               f.BeginInvoke(Sub()
+                                                                 Try
+                                                                     answer(f)
+                                                                 Catch ex As Exception
+                                                                     If failure Is Nothing Then failure = ex
+                                                                     f.Close()
+                                                                 End Try
+                                                             End Sub)
                                            End If
                                        Next
                                    End Sub
@@ -58,7 +78,13 @@ Friend Module ProgramStart
             action()
             timer.Stop()
         End Using
+        If failure IsNot Nothing Then Throw New InvalidOperationException("Answering a dialog failed", failure)
         Return seen
     End Function
 
 End Module
+
+''' <summary>Tests that drive the one program of the test process run one at a time, alone.</summary>
+<CollectionDefinition("Program", DisableParallelization:=True)>
+Public Class ProgramCollection
+End Class
