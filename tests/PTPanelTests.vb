@@ -5,14 +5,20 @@ Imports STSPrint
 Imports STSPrint.structures
 
 ' The power-transformer test panels run as a user runs them, against the instrument stand-in
-' (stubs/Instrument) on 127.0.0.1:2040: the main window's link (connect, remote control,
-' GET_MODEL), a new PT object from the program's defaults, the test's button in the result
-' window, then the panel's own Start handler (the Start button itself stays hidden behind the
-' licence check, which no test gets past).
-<Collection("Instrument")>
+' (stubs/Instrument) on 127.0.0.1:2040: the main window's link (CTPanelTests.Link: remote
+' control, GET_MODEL), a new PT object from the program's defaults, the test's button in the
+' result window, then the panel's own Start handler (the Start button itself stays hidden behind
+' the licence check, which no test gets past).
+<Collection("Program")>
 Public Class PTPanelTests
+    Implements IClassFixture(Of CTPanelTests.Link)
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase
+
+    Public Sub New(ByVal link As CTPanelTests.Link)
+        Assert.True(g_fMain.RemoteControl)
+        Assert.False(g_fMain.isBaseLicenseValid)
+    End Sub
 
     Private Shared Function Until(ByVal done As Func(Of Boolean)) As Boolean
         Dim limit As DateTime = DateTime.Now.AddSeconds(30)
@@ -28,12 +34,11 @@ Public Class PTPanelTests
     End Function
 
     ''' <summary>
-    ''' The instrument stand-in, the main window linked to it under remote control, and a new PT
-    ''' result window (as the New PT button makes it) with the test of moduleId added to its plan.
+    ''' A new PT result window (as the New PT button makes it) with the test of moduleId added to
+    ''' its plan.
     ''' </summary>
     Private Class Bench
         Implements IDisposable
-        Public Device As Global.Instrument.DeviceServer
         Public Result As FrmResult
         ' Leaving a panel's test value validates it, which asks before resetting results: No
         ' (then OK to any other message), as a user keeping the results answers.
@@ -49,16 +54,6 @@ Public Class PTPanelTests
                                         Next
                                     End Sub
             Answer.Start()
-            ProgramStart.Start()
-            MDMessages.InitializeLanguageResources()
-            g_fMain.CloseMDIChildrenWithoutAsk = True
-            IniMngr.g_EnvironmentPref.ConnTCPIPAddress = "127.0.0.1"
-            Device = New Global.Instrument.DeviceServer(CType(IniMngr.g_EnvironmentPref.HW_STSModel, CommonEnums.STSMODEL), "TEST-SERIAL", 2040)
-            Device.Start()
-            g_fMain.TCPProtocol.ConnectToDevice(True)
-            g_fMain.TCPProtocol.RemoteControl(True)
-            Assert.True(Until(Function() g_fMain.RemoteControl AndAlso g_fMain.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE))
-
             Dim before = g_fMain.MdiChildren.ToList()
             [Call](g_fMain, "LoadForm", MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER)
             Result = g_fMain.MdiChildren.OfType(Of FrmResult).Single(Function(f) Not before.Contains(f))
@@ -66,7 +61,7 @@ Public Class PTPanelTests
             If header IsNot Nothing Then
                 Dim db = Result.PT_MyDatabase
                 db.PT_Header(0) = header(db.PT_Header(0))
-                Result.Close()
+                Close()
                 Result = New FrmResult With {.TestType = MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER, .PT_MyDatabase = db, .MdiParent = g_fMain}
                 Result.Show()
                 Application.DoEvents()
@@ -87,12 +82,15 @@ Public Class PTPanelTests
             Application.DoEvents()
         End Sub
 
-        Public Sub Dispose() Implements IDisposable.Dispose
+        Private Sub Close()
+            g_fMain.CloseMDIChildrenWithoutAsk = True
             Result.Close()
+            g_fMain.CloseMDIChildrenWithoutAsk = False
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
             Answer.Dispose()
-            g_fMain.TCPProtocol.ConnectToDevice(False)
-            Device.Stop()
-            Until(Function() Not g_fMain.RemoteControl)
         End Sub
     End Class
 
