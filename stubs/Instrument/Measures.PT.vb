@@ -320,7 +320,7 @@ Partial Public Module Measures
     ''' Zpu/100 · V²/S, its load loss (kW) the resistance P · V²/S². A per-phase measure sees it
     ''' at Zpu1ph, a three-phase one between two lines twice it at Zpu3ph; the reactance follows
     ''' the measure's frequency. TestVoltage drives it, held to MaxCurrent. Results as
-    ''' ucPTShortZ works them out (CalcMeasure).
+    ''' ucPTShortZ works them out (CalcResults).
     ''' </summary>
     Private Function PTShortZ(ByRef t As struct_PT_SHORTZ, ByVal h As struct_PT_HEADER, ByVal fraction As Double, ByVal executed As EXECUTION_) As Boolean
         Dim hv As Boolean = t.ShortZType = PTSHORTZ_TYPE.HV_LV_ OrElse t.ShortZType = PTSHORTZ_TYPE.HV_T_
