@@ -1726,6 +1726,7 @@ Partial Public Class FrmMain
 
         'Loads the new result form (MDI)
         With f1
+            .TestType = ResultType
             .PT_ReadOnly = False
             ' Hardware and software info is filled after the Select, so every result type carries
             ' it.

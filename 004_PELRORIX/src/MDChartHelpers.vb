@@ -86,6 +86,7 @@ Public Module MDChartHelpers
 
         cs.GraphTitle.visible = False
         cs.Legend.visible = False
+        cs.Legend.font = titleFont
         cs.SelectionMode = False
         Return cs
     End Function
