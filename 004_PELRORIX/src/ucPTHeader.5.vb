@@ -369,15 +369,16 @@ ManageErr:
                 If VB.IsNumeric(Valuel) Then
                     PT_MyData.PT_Header(0).DETCtaps(e.RowIndex).Voltage = Convert.ToDouble(Valuel)
                 Else
-                    ' On non-numeric input the stored voltage is left unchanged, and the LoadTaps
-                    ' call below redraws the grid from the array, so the cell goes back to its
-                    ' previous value.
+                    ' On non-numeric input the stored voltage is left unchanged. The LoadTaps call
+                    ' below redraws the grid from the array only once the cell has left edit mode
+                    ' (rebinding during the commit breaks the grid), so the cell keeps the typed
+                    ' text until the grid is next reloaded.
                     MessageBox.Show(g_fMain.Translations.GetString("messageBox(10)", ""))
                 End If
             ElseIf e.ColumnIndex = 1 Then
                 PT_MyData.PT_Header(0).DETCtaps(e.RowIndex).Name = table.Rows(e.RowIndex)(e.ColumnIndex).ToString
             End If
-            LoadTaps(Me.griDETCTaps, PT_MyData.PT_Header(0).DETCtaps)
+            If Not griDETCTaps.IsCurrentCellInEditMode Then LoadTaps(Me.griDETCTaps, PT_MyData.PT_Header(0).DETCtaps)
 
         Catch ex As Exception
 
@@ -402,7 +403,7 @@ ManageErr:
             ElseIf e.ColumnIndex = 1 Then
                 PT_MyData.PT_Header(0).OLTCtaps(e.RowIndex).Name = table.Rows(e.RowIndex)(e.ColumnIndex).ToString
             End If
-            LoadTaps(Me.griOLTCTaps, PT_MyData.PT_Header(0).OLTCtaps)
+            If Not griOLTCTaps.IsCurrentCellInEditMode Then LoadTaps(Me.griOLTCTaps, PT_MyData.PT_Header(0).OLTCtaps)
 
         Catch ex As Exception
         End Try
