@@ -39,7 +39,7 @@ Public Class PrintTests
     ' (error boxes) are closed and their titles returned in unexpected. Mono's preview shows its
     ' own "Printing" progress window as it renders.
     Private Shared Function RunPrint(print As clsPrint, act As Func(Of Form, Boolean), unexpected As List(Of String)) As Boolean
-        Dim seen As New HashSet(Of Form)
+        Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
         Using timer As New Timer With {.Interval = 300}
             AddHandler timer.Tick, Sub()
                                        For Each f In Application.OpenForms.Cast(Of Form).ToList()
