@@ -26,6 +26,7 @@ Public Class DeviceServer
 
     Private m_Level As ProtocolEnums.DeviceLevel
     Private m_Module As MODULE_ID
+    Private m_Generic As Boolean ' test entered from START, with no object (manual measures, tan delta)
     Private m_Test As MDDatabase.structDatabase
     Private m_Step As Integer
     Private m_Stopped As Boolean
@@ -127,14 +128,15 @@ Public Class DeviceServer
                 ok = m_Level = ProtocolEnums.DeviceLevel.TYPE
                 If ok Then m_Level = ProtocolEnums.DeviceLevel.START
             Case ProtocolEnums.CommandType.START_TYPE_TEST
-                ok = m_Level = ProtocolEnums.DeviceLevel.TYPE
+                ok = m_Level = ProtocolEnums.DeviceLevel.TYPE OrElse m_Level = ProtocolEnums.DeviceLevel.START
                 If ok Then
+                    m_Generic = m_Level = ProtocolEnums.DeviceLevel.START
                     m_Module = data(2)
                     m_Level = ProtocolEnums.DeviceLevel.TEST
                 End If
             Case ProtocolEnums.CommandType.EXIT_TEST
                 ok = m_Level = ProtocolEnums.DeviceLevel.TEST OrElse m_Level = ProtocolEnums.DeviceLevel.RUNTEST
-                If ok Then m_Level = ProtocolEnums.DeviceLevel.TYPE
+                If ok Then m_Level = If(m_Generic, ProtocolEnums.DeviceLevel.START, ProtocolEnums.DeviceLevel.TYPE)
             Case ProtocolEnums.CommandType.SEND_TEST
                 ' while running it replaces the settings of the running test (ResendTest)
                 Dim test As New MDDatabase.structDatabase
