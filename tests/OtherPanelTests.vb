@@ -1,4 +1,5 @@
 Imports System.Linq
+Imports System.Reflection
 Imports System.Threading
 Imports PELRORIX
 Imports STSPrint
@@ -56,6 +57,65 @@ Public Class OtherPanelTests
         Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.START AndAlso Not g_fMain.TCPProtocol.Device.IsRunTestPressed))
         Return last
     End Function
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Private Shared Function Call_(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, Flags).Invoke(target, args)
+    End Function
+
+    ''' <summary>
+    ''' A new result of resultType (LoadForm, as its AddNew button makes it) and the panel of moduleId
+    ''' opened from the plan (ManageButtonsClick, as the test's button does), its values set by setup
+    ''' as a user types them. Then the panel's own Start handler (its Start
+    ''' button stays hidden without a licence) and the messages pumped until the link is back at
+    ''' START. Returns the result's database.
+    ''' </summary>
+    Private Shared Function RunPanel(ByVal resultType As MD_STSPRO.RESULT_TYPE, ByVal moduleId As MODULE_ID, ByVal panelName As String,
+                                     ByVal setup As Action(Of Control)) As MDDatabase.structDatabase
+        Dim device = Connect()
+        Dim result As FrmResult = Nothing
+        Try
+            Dim before = g_fMain.MdiChildren.OfType(Of FrmResult).ToList()
+            Call_(g_fMain, "LoadForm", resultType)
+            result = g_fMain.MdiChildren.OfType(Of FrmResult).Except(before).Single()
+            Call_(result, "ManageButtonsClick", moduleId, resultType)
+            Dim panel = result.Controls.Find(panelName, True).Single()
+            Application.DoEvents()
+            If setup IsNot Nothing Then setup(panel)
+            Call_(panel, "btnStart_Click", panel, EventArgs.Empty)
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.IsRunTestPressed))
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.START AndAlso Not g_fMain.TCPProtocol.Device.IsRunTestPressed))
+            Application.DoEvents()
+            Return result.PT_MyDatabase
+        Finally
+            Disconnect(device)
+            If result IsNot Nothing Then
+                g_fMain.CloseMDIChildrenWithoutAsk = True
+                result.Close()
+                g_fMain.CloseMDIChildrenWithoutAsk = False
+            End If
+        End Try
+    End Function
+
+    ' A value typed into a textbox of the panel.
+    Private Shared Sub Type(ByVal panel As Control, ByVal name As String, ByVal value As Double)
+        CType(panel.Controls.Find(name, True).Single(), Ext_Controls.Ext_Textbox).PT_TxtValue = value
+    End Sub
+
+    ' Job 32: VT burden, the test voltage across a burden rated 25 VA at power factor 0.8.
+    <Fact>
+    Public Sub VTBurdenRunsFromItsPanel()
+        Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER, MODULE_ID.VT_BURDEN, "UcVTBurden",
+                          Sub(p)
+                              Type(p, "txtVARating", 25)
+                              Type(p, "txtPowerFactor", 0.8)
+                          End Sub)
+        Dim t = db.VT_Burden(0)
+        Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+        Assert.Equal(25, t.ResBurden, 6)
+        Assert.Equal(0.8, t.ResPowerFactor, 6)
+    End Sub
 
     ' Job 42: a ground grid of 2 Ω (header), probes at 10, 30, 61.8 and 90 m with the 61.8 % rule
     ' at 61.8 m; the test's nominal 2.5 Ω shows the error.

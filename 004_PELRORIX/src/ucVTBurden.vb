@@ -63,6 +63,7 @@ Public Class ucVTBurden
         gcNomProc.Add("ucVTBurden:ChangeUserControlMessages")
         On Error GoTo GestError
 
+        gcNomProc.Remove(gcNomProc.Count) : Exit Sub
 GestError:
         nGestError = GestError(False)
         Select Case nGestError
@@ -79,6 +80,7 @@ GestError:
         gcNomProc.Add("ucVTBurden:SetUserControlLayout")
         On Error GoTo GestError
 
+        gcNomProc.Remove(gcNomProc.Count) : Exit Sub
 GestError:
         nGestError = GestError(False)
         Select Case nGestError
@@ -125,6 +127,7 @@ GestError:
         btnKeepValues.Visible = MDGlobal.g_fMain.isBaseLicenseValid
         btnEvaluate.Visible = MDGlobal.g_fMain.isBaseLicenseValid
         btnClear.Visible = MDGlobal.g_fMain.isBaseLicenseValid
+        gcNomProc.Remove(gcNomProc.Count) : Exit Sub
 GestError:
         nGestError = GestError(False)
         Select Case nGestError
@@ -157,6 +160,7 @@ GestError:
 
         m_IsLoaded = True
 
+        gcNomProc.Remove(gcNomProc.Count) : Exit Sub
 GestError:
         nGestError = GestError(False)
         Select Case nGestError

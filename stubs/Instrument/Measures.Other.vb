@@ -156,12 +156,12 @@ Partial Public Module Measures
     End Function
 
     ''' <summary>
-    ''' VT burden: TestV on the secondary across the rated burden (the header's VA and power factor,
-    ''' else the test's) at the rated secondary voltage; results as ucVTBurden.CalcResults works them out.
+    ''' VT burden: TestV on the secondary across the rated burden (the test's VA and power factor,
+    ''' else the header's) at the rated secondary voltage; results as ucVTBurden.CalcResults works them out.
     ''' </summary>
     Private Function VTBurden(ByRef t As struct_VT_BURDEN, ByVal h As struct_VT_HEADER, ByVal fraction As Double) As Boolean
-        Dim va As Double = If(h.VARating > 0, h.VARating, t.NomVARating)
-        Dim pf As Double = If(h.VARating > 0, h.PowerFactor, t.NomPowerFactor)
+        Dim va As Double = If(t.NomVARating > 0, t.NomVARating, h.VARating)
+        Dim pf As Double = If(t.NomVARating > 0, t.NomPowerFactor, h.PowerFactor)
         Dim rated As Double = Winding(t.NomVSecondary, t.NomVsecType)
         If va <= 0 OrElse rated <= 0 OrElse t.TestV <= 0 Then Return False
         If pf <= 0 OrElse pf > 1 Then pf = 1
