@@ -80,7 +80,7 @@ Public Class OtherPanelTests
             Call_(g_fMain, "LoadForm", resultType)
             result = g_fMain.MdiChildren.OfType(Of FrmResult).Except(before).Single()
             Call_(result, "ManageButtonsClick", moduleId, resultType)
-            Dim panel = result.Controls.Find(panelName, True).Single()
+            Dim panel As Control = result.GetType().GetProperty(panelName, Flags).GetValue(result)
             Application.DoEvents()
             If setup IsNot Nothing Then setup(panel)
             Call_(panel, "btnStart_Click", panel, EventArgs.Empty)
@@ -115,6 +115,47 @@ Public Class OtherPanelTests
         Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
         Assert.Equal(25, t.ResBurden, 6)
         Assert.Equal(0.8, t.ResPowerFactor, 6)
+    End Sub
+
+    ' Job 41: micro-ohm resistance of a circuit breaker, the panel's test current through its nominal.
+    <Fact>
+    Public Sub ResistanceRunsFromItsPanel()
+        Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.CIRCUIT_BREAKER, MODULE_ID.CB_RESISTANCE, "UcResistance",
+                          Sub(p) Type(p, "txtNomResistance", 0.002))
+        Dim t = db.CB_Resistance(0)
+        Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+        Assert.Equal(0.002, t.ResMeasuredRes, 9)
+        Assert.Equal(t.TestI, t.MeasCurrentDC, 9)
+    End Sub
+
+    ' Job 31: electronic VT ratio through the VT header's windings.
+    <Fact>
+    Public Sub VTRatioElectronicRunsFromItsPanel()
+        Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER, MODULE_ID.VT_RATIO_ELECTRONICS, "UcVTRatio", Nothing)
+        Dim t = db.VT_RatioElec(0)
+        Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+        Assert.True(t.MeasVSecondary > 0)
+        Assert.Equal(t.MeasVPrimary / t.MeasVSecondary, t.ResRatio, 9)
+    End Sub
+
+    ' Job 43: Wenner spacings of 2, 4 and 8 m on the soil a 2 Ω grid header stands for.
+    <Fact>
+    Public Sub SoilResistivityRunsThroughClientManager()
+        Dim device = Connect()
+        Try
+            Dim ground As New MDDatabase.structDatabase
+            ground.GG_Header = {New struct_GG_HEADER With {.NomResistance = 2}}
+            Dim test As struct_GGSOIL_RESISTIVITY = defaults.def_GGSOILRESISTIVITY.Clone
+            test.OrdinalKey = 1
+            test.TestVoltage = 50
+            test.TestPoints = {2, 4, 8}.Select(Function(a, k) New struct_GGSOIL With {.Number = k + 1, .Distance = a}).ToArray
+            Dim soil As struct_GGSOIL_RESISTIVITY = Run(ground.CreateDummyTest(MODULE_ID.GG_SOILRESISTIVITY, test), MODULE_ID.GG_SOILRESISTIVITY, 1).GG_SoilResistivity(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, soil.Evaluation.execution)
+            Assert.Equal(2 * Math.PI * 2 * 2, soil.ResResistivity, 6)
+            Assert.Equal(0.5, soil.TestPoints(2).R, 6)
+        Finally
+            Disconnect(device)
+        End Try
     End Sub
 
     ' Job 42: a ground grid of 2 Ω (header), probes at 10, 30, 61.8 and 90 m with the 61.8 % rule
