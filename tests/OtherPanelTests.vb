@@ -31,12 +31,17 @@ Public Class OtherPanelTests
         device.Start()
         main.TCPProtocol.ConnectToDevice(True)
         main.TCPProtocol.RemoteControl(True)
-        Assert.True(Until(Function() main.RemoteControl AndAlso main.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE))
+        If Not Until(Function() main.RemoteControl AndAlso main.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE) Then
+            Disconnect(device)
+            Assert.Fail("no remote control")
+        End If
         Return device
     End Function
 
     Private Shared Sub Disconnect(ByVal device As Global.Instrument.DeviceServer)
         g_fMain.TCPProtocol.ConnectToDevice(False)
+        ' the link's end reaches the window later, as remote control off
+        Until(Function() Not g_fMain.TCPProtocol.CheckComunication() AndAlso Not g_fMain.RemoteControl)
         device.Stop()
     End Sub
 
