@@ -39,8 +39,8 @@ Public Class OtherPanelTests
     End Function
 
     Private Shared Sub Disconnect(ByVal device As Global.Instrument.DeviceServer)
-        g_fMain.TCPProtocol.ConnectToDevice(False)
-        ' the link's end reaches the window later, as remote control off
+        ' as the main window disconnects: remote control off, the link closes on the device's answer
+        g_fMain.TCPProtocol.RemoteControl(False)
         Until(Function() Not g_fMain.TCPProtocol.CheckComunication() AndAlso Not g_fMain.RemoteControl)
         device.Stop()
     End Sub
