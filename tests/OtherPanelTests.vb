@@ -1,0 +1,194 @@
+Imports System.Linq
+Imports System.Reflection
+Imports System.Threading
+Imports PELRORIX
+Imports STSPrint
+Imports STSPrint.structures
+
+' Ground-grid, voltage-transformer, tan delta, manual and resistance tests through the program's
+' ClientManager (the main window's link, after the program's start) to the instrument stand-in
+' (stubs/Instrument) on 127.0.0.1:2040.
+<Collection("Instrument")>
+Public Class OtherPanelTests
+
+    ' Pumps the window messages ClientManager posts with BeginInvoke until done() holds.
+    Private Shared Function Until(ByVal done As Func(Of Boolean)) As Boolean
+        Dim limit As DateTime = DateTime.Now.AddSeconds(30)
+        While Not done() AndAlso DateTime.Now < limit
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Return done()
+    End Function
+
+    ''' <summary>
+    ''' The main window in remote control of a stand-in of the configured model, as Connect leaves it.
+    ''' </summary>
+    Private Shared Function Connect() As Global.Instrument.DeviceServer
+        Dim main As FrmMain = ProgramStart.Start()
+        IniMngr.g_EnvironmentPref.ConnTCPIPAddress = "127.0.0.1"
+        Dim device As New Global.Instrument.DeviceServer(IniMngr.g_EnvironmentPref.HW_STSModel, "TEST-SERIAL", 2040)
+        device.Start()
+        main.TCPProtocol.ConnectToDevice(True)
+        main.TCPProtocol.RemoteControl(True)
+        If Not Until(Function() main.RemoteControl AndAlso main.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE) Then
+            Disconnect(device)
+            Assert.Fail("no remote control")
+        End If
+        Return device
+    End Function
+
+    Private Shared Sub Disconnect(ByVal device As Global.Instrument.DeviceServer)
+        ' as the main window disconnects: remote control off, the link closes on the device's answer
+        g_fMain.TCPProtocol.RemoteControl(False)
+        Until(Function() Not g_fMain.TCPProtocol.CheckComunication() AndAlso Not g_fMain.RemoteControl)
+        device.Stop()
+    End Sub
+
+    ''' <summary>
+    ''' Runs test (the only element of its array in db) as the panels start it, returns the last
+    ''' database the device sent back once the link is back at START.
+    ''' </summary>
+    Private Shared Function Run(ByVal db As MDDatabase.structDatabase, ByVal moduleId As MODULE_ID, ByVal key As Integer) As MDDatabase.structDatabase
+        Dim states As New List(Of ProtocolEnums.ResponseValueGetMeasure)
+        Dim last As MDDatabase.structDatabase = Nothing
+        g_fMain.TCPProtocol.StartTestWithIndex(db, key, moduleId,
+                                               Sub(result, state, keep)
+                                                   states.Add(state)
+                                                   last = result
+                                               End Sub, 0, 0)
+        Assert.True(Until(Function() states.Contains(ProtocolEnums.ResponseValueGetMeasure.HighLight)))
+        Assert.Equal(ProtocolEnums.ResponseValueGetMeasure.Running, states.First())
+        Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.START AndAlso Not g_fMain.TCPProtocol.Device.IsRunTestPressed))
+        Return last
+    End Function
+
+    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    Private Shared Function Call_(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, Flags).Invoke(target, args)
+    End Function
+
+    ''' <summary>
+    ''' A new result of resultType (LoadForm, as its AddNew button makes it) and the panel of moduleId
+    ''' opened from the plan (ManageButtonsClick, as the test's button does), its values set by setup
+    ''' as a user types them. Then the panel's own Start handler (its Start
+    ''' button stays hidden without a licence) and the messages pumped until the link is back at
+    ''' START. Returns the result's database.
+    ''' </summary>
+    Private Shared Function RunPanel(ByVal resultType As MD_STSPRO.RESULT_TYPE, ByVal moduleId As MODULE_ID, ByVal panelName As String,
+                                     ByVal setup As Action(Of Control)) As MDDatabase.structDatabase
+        Dim device = Connect()
+        Dim result As FrmResult = Nothing
+        Try
+            Dim before = g_fMain.MdiChildren.OfType(Of FrmResult).ToList()
+            Call_(g_fMain, "LoadForm", resultType)
+            result = g_fMain.MdiChildren.OfType(Of FrmResult).Except(before).Single()
+            Call_(result, "ManageButtonsClick", moduleId, resultType)
+            Dim panel As Control = result.GetType().GetProperty(panelName, Flags).GetValue(result)
+            Application.DoEvents()
+            If setup IsNot Nothing Then setup(panel)
+            Call_(panel, "btnStart_Click", panel, EventArgs.Empty)
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.IsRunTestPressed))
+            Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.START AndAlso Not g_fMain.TCPProtocol.Device.IsRunTestPressed))
+            Application.DoEvents()
+            Return result.PT_MyDatabase
+        Finally
+            Disconnect(device)
+            If result IsNot Nothing Then
+                g_fMain.CloseMDIChildrenWithoutAsk = True
+                result.Close()
+                g_fMain.CloseMDIChildrenWithoutAsk = False
+            End If
+        End Try
+    End Function
+
+    ' A value typed into a textbox of the panel.
+    Private Shared Sub Type(ByVal panel As Control, ByVal name As String, ByVal value As Double)
+        CType(panel.Controls.Find(name, True).Single(), Ext_Controls.Ext_Textbox).PT_TxtValue = value
+    End Sub
+
+    ' Job 32: VT burden, the test voltage across a burden rated 25 VA at power factor 0.8.
+    <Fact>
+    Public Sub VTBurdenRunsFromItsPanel()
+        Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER, MODULE_ID.VT_BURDEN, "UcVTBurden",
+                          Sub(p)
+                              Type(p, "txtVARating", 25)
+                              Type(p, "txtPowerFactor", 0.8)
+                          End Sub)
+        Dim t = db.VT_Burden(0)
+        Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+        Assert.Equal(25, t.ResBurden, 6)
+        Assert.Equal(0.8, t.ResPowerFactor, 6)
+    End Sub
+
+    ' Job 41: micro-ohm resistance of a circuit breaker, the panel's test current through its nominal.
+    <Fact>
+    Public Sub ResistanceRunsFromItsPanel()
+        Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.CIRCUIT_BREAKER, MODULE_ID.CB_RESISTANCE, "UcResistance",
+                          Sub(p) Type(p, "txtNomResistance", 0.002))
+        Dim t = db.CB_Resistance(0)
+        Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+        Assert.Equal(0.002, t.ResMeasuredRes, 9)
+        Assert.Equal(t.TestI, t.MeasCurrentDC, 9)
+    End Sub
+
+    ' Job 31: electronic VT ratio through the VT header's windings.
+    <Fact>
+    Public Sub VTRatioElectronicRunsFromItsPanel()
+        Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER, MODULE_ID.VT_RATIO_ELECTRONICS, "UcVTRatio", Nothing)
+        Dim t = db.VT_RatioElec(0)
+        Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+        Assert.True(t.MeasVSecondary > 0)
+        Assert.Equal(t.MeasVPrimary / t.MeasVSecondary, t.ResRatio, 9)
+    End Sub
+
+    ' Job 43: Wenner spacings of 2, 4 and 8 m on the soil a 2 Ω grid header stands for.
+    <Fact>
+    Public Sub SoilResistivityRunsThroughClientManager()
+        Dim device = Connect()
+        Try
+            Dim ground As New MDDatabase.structDatabase
+            ground.GG_Header = {New struct_GG_HEADER With {.NomResistance = 2}}
+            Dim test As struct_GGSOIL_RESISTIVITY = defaults.def_GGSOILRESISTIVITY.Clone
+            test.OrdinalKey = 1
+            test.TestVoltage = 50
+            test.TestPoints = {2, 4, 8}.Select(Function(a, k) New struct_GGSOIL With {.Number = k + 1, .Distance = a}).ToArray
+            Dim soil As struct_GGSOIL_RESISTIVITY = Run(ground.CreateDummyTest(MODULE_ID.GG_SOILRESISTIVITY, test), MODULE_ID.GG_SOILRESISTIVITY, 1).GG_SoilResistivity(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, soil.Evaluation.execution)
+            Assert.Equal(2 * Math.PI * 2 * 2, soil.ResResistivity, 6)
+            Assert.Equal(0.5, soil.TestPoints(2).R, 6)
+        Finally
+            Disconnect(device)
+        End Try
+    End Sub
+
+    ' Job 42: a ground grid of 2 Ω (header), probes at 10, 30, 61.8 and 90 m with the 61.8 % rule
+    ' at 61.8 m; the test's nominal 2.5 Ω shows the error.
+    <Fact>
+    Public Sub EarthResistanceRunsThroughClientManager()
+        Dim device = Connect()
+        Try
+            Dim ground As New MDDatabase.structDatabase
+            ground.GG_Header = {New struct_GG_HEADER With {.NomResistance = 2}}
+            Dim test As struct_GGEARTH_RESISTANCE = defaults.def_GGEARTHRESISTANCE.Clone
+            test.OrdinalKey = 1
+            test.NomResistance = 2.5
+            test.ResDistance = 61.8
+            test.TestCurrent = 1
+            test.TestPoints = {10, 30, 61.8, 90}.Select(Function(x, k) New struct_GGEARTH With {.Number = k + 1, .Distance = x}).ToArray
+            Dim db = ground.CreateDummyTest(MODULE_ID.GG_EARTHRESISTANCE, test)
+
+            Dim earth As struct_GGEARTH_RESISTANCE = Run(db, MODULE_ID.GG_EARTHRESISTANCE, 1).GG_EarthResistance(0)
+            Assert.Equal(EXECUTION_.EXECUTED_, earth.Evaluation.execution)
+            Assert.All(earth.TestPoints, Sub(p) Assert.Equal(EXECUTION_.EXECUTED_, p.Evaluate.execution))
+            Assert.Equal(2, earth.TestPoints(2).R, 6)
+            Assert.True(earth.TestPoints(1).R < 2 AndAlso earth.TestPoints(3).R > 2)
+            Assert.Equal(2, earth.ResResistance, 6)
+            Assert.Equal(-20, earth.ResError100, 6)
+        Finally
+            Disconnect(device)
+        End Try
+    End Sub
+
+End Class
