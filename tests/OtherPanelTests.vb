@@ -77,7 +77,7 @@ Public Class OtherPanelTests
     ''' START. Returns the result's database.
     ''' </summary>
     Private Shared Function RunPanel(ByVal resultType As MD_STSPRO.RESULT_TYPE, ByVal moduleId As MODULE_ID, ByVal panelName As String,
-                                     ByVal setup As Action(Of Control)) As MDDatabase.structDatabase
+                                     ByVal setup As Action(Of Control), Optional ByVal check As Action(Of Control) = Nothing) As MDDatabase.structDatabase
         Dim device = Connect()
         Dim result As FrmResult = Nothing
         Try
@@ -92,6 +92,7 @@ Public Class OtherPanelTests
             Assert.True(Until(Function() g_fMain.TCPProtocol.Device.IsRunTestPressed))
             Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.START AndAlso Not g_fMain.TCPProtocol.Device.IsRunTestPressed))
             Application.DoEvents()
+            If check IsNot Nothing Then check(panel)
             Return result.PT_MyDatabase
         Finally
             Disconnect(device)
@@ -141,6 +142,19 @@ Public Class OtherPanelTests
         Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
         Assert.True(t.MeasVSecondary > 0)
         Assert.Equal(t.MeasVPrimary / t.MeasVSecondary, t.ResRatio, 9)
+    End Sub
+
+    ' Job 19b: the sampled-value capture library is Windows-only. The VT run goes through; the
+    ' first values start the capture, whose missing library the panel's handler swallows: no
+    ' capture timers run and nothing is stored.
+    <Fact>
+    Public Sub VTRatioIEC9CaptureEndsWithoutTheLibrary()
+        Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER, MODULE_ID.VT_RATIO_POLARITY_IEC9, "UcVTRatioIEC9", Nothing,
+                          Sub(p)
+                              Assert.True(CBool(p.GetType().GetField("IsCapturing", Flags).GetValue(p)))
+                              Assert.False(CType(p.GetType().GetProperty("tmrPollingIEC9", Flags).GetValue(p), Windows.Forms.Timer).Enabled)
+                          End Sub)
+        Assert.Null(db.VT_IEC9)
     End Sub
 
     ' Job 43: Wenner spacings of 2, 4 and 8 m on the soil a 2 Ω grid header stands for.
