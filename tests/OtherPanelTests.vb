@@ -144,6 +144,41 @@ Public Class OtherPanelTests
         Assert.Equal(t.MeasVPrimary / t.MeasVSecondary, t.ResRatio, 9)
     End Sub
 
+    ' Job 29: tan delta on the test added to the panel's table, at the nominal capacitance and
+    ' dissipation factor it carries; a stand-alone tan delta result keeps it as the panel saves it
+    ' (SaveOnlyCurrentChange, as on leaving the panel).
+    <Fact>
+    Public Sub TanDeltaRunsFromItsPanel()
+        Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.TANDELTA, MODULE_ID.TANGENT_DELTAAUTO, "UcTANDeltaAuto",
+                          Sub(p) Call_(p, "TestTableAdd_Click", p, EventArgs.Empty),
+                          Sub(p) Call_(p, "SaveOnlyCurrentChange"))
+        Dim test = db.TAN_DELTAAUTO(0).Tests(0)
+        Dim d = test.TestDetails(0)
+        Assert.Equal(EXECUTION_.EXECUTED_, d.Evaluation.execution)
+        Assert.True(test.Cnom > 0 AndAlso d.Voltage > 0)
+        Assert.Equal(test.Cnom, d.Cp, 15)
+        Assert.Equal(test.DFNom, d.Td, 9)
+        Assert.Equal(d.Voltage * 2 * Math.PI * d.Frequency * d.Cp * Math.Sqrt(1 + d.Td * d.Td), d.Iout, 9)
+    End Sub
+
+    ' Job 30: a manual measure on the first output at the 2 typed as its value, read back on the
+    ' first input; kept as the panel saves it (SaveOnlyCurrentChange, as on leaving the panel).
+    <Fact>
+    Public Sub ManualMeasureRunsFromItsPanel()
+        Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.MANUAL_MEASURES, MODULE_ID.MANUAL_MEASURE, "UcManMeasures",
+                          Sub(p)
+                              Dim o = CType(p.Controls.Find("cmbOutput", True).Single(), ComboBox)
+                              o.SelectedIndex = 1
+                              Call_(p, "rcmbOutput_Validated", o, EventArgs.Empty)
+                              Type(p, "txtOutputValue", 2)
+                          End Sub,
+                          Sub(p) Call_(p, "SaveOnlyCurrentChange"))
+        Dim t = db.Man_Measure(0)
+        Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+        Assert.Equal(2, t.TestSettings.OutputValue, 9)
+        Assert.Equal(2, t.Measures.Last().Meas1.value, 9)
+    End Sub
+
     ' Job 19b: the sampled-value capture library is Windows-only. The VT run goes through; the
     ' first values start the capture, whose missing library the panel's handler swallows: no
     ' capture timers run and nothing is stored.
