@@ -99,7 +99,11 @@ Public Class MainWindowTests
         SaveAs(file)
         Dim before = Results().Length
 
-        ProgramStart.WithDialogs(Sub() g_fMain.mnuFileOpen.PerformClick(), Sub(f) Choose(f, file))
+        ProgramStart.WithDialogs(Sub() g_fMain.mnuFileOpen.PerformClick(),
+                                 Sub(f)
+                                     ' Only the file dialog is this test's; a box a previous test left to come is closed.
+                                     If f.GetType().Name = "DialogForm" Then Choose(f, file) Else f.Close()
+                                 End Sub)
         Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)
         GetType(Form).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g_fMain, {drop})
         Dim opened = Results().Skip(before).ToArray()
