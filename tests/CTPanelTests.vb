@@ -48,9 +48,15 @@ Public Class CTPanelTests
             IniMngr.g_EnvironmentPref.ConnTCPIPAddress = "127.0.0.1"
             m_Device = New Global.Instrument.DeviceServer(IniMngr.g_EnvironmentPref.HW_STSModel, "TEST-SERIAL", 2040)
             m_Device.Start()
-            main.TCPProtocol.ConnectToDevice(True)
-            main.TCPProtocol.RemoteControl(True)
-            Until(Function() main.RemoteControl AndAlso main.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE)
+            For attempt = 1 To 3
+                main.TCPProtocol.ConnectToDevice(True)
+                main.TCPProtocol.RemoteControl(True)
+                If Until(Function() main.RemoteControl AndAlso main.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE) Then Exit For
+                ' The reading thread of an earlier test class's link can outlive its disconnect and take
+                ' the replies: the link is made again, as a user reconnects.
+                main.TCPProtocol.ConnectToDevice(False)
+                Threading.Thread.Sleep(2000)
+            Next
         End Sub
 
         ' Remote control released before the link closes, as the program's disconnect does.
