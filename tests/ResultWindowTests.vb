@@ -62,6 +62,8 @@ Public Class ResultWindowTests
         Dim types = String.Join(",", buttons.Select(Function(b) AddNew(b).TestType.ToString()))
         Assert.Equal("CURRENT_TRANSFORMER,VOLTAGE_TRANSFORMER,POWER_TRANSFORMER,CIRCUIT_BREAKER,GROUND_GRID,MANUAL_MEASURES,TANDELTA,REACTOR", types)
         Assert.Equal(2, g_fMain.NavigationCT.ClientArea.Controls.OfType(Of Button).Count())
+        ' The object's window and its navigation button carry its name.
+        Assert.StartsWith("Current Transformer: ", g_fMain.NavigationCT.ClientArea.Controls.OfType(Of Button).Last().Text)
     End Sub
 
     <Fact>
