@@ -91,6 +91,25 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub SaveAs_WritesTheGroundGridHeaderAsTyped()
+        Dim file = Path.Combine(Folder, "grid.sts")
+        ' Mono's PerformClick refuses a button in a band not shown: the click as the user makes it.
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g_fMain.GGAddNew, {EventArgs.Empty})
+        Application.DoEvents()
+        Dim header = Results().Last().UcGGHeader
+        header.txtSubstation.Text = "North yard"
+        header.txtResistance.PT_TxtValue = 0.5
+        header.txtTolerancesRes.PT_TxtValue = 2
+        SaveAs(file)
+        Dim db As New MDDatabase.structDatabase
+        Assert.Equal(ErrorEnums.LOAD_ERRORS.NO_ERROR, MDDatabase.LoadFromXMLFile(file, db))
+        Dim saved = db.GG_Header.Single()
+        Assert.Equal("North yard", saved.Substation)
+        Assert.Equal(0.5, saved.NomResistance)
+        Assert.Equal(2, saved.Tolerances.TolResistance)
+    End Sub
+
+    <Fact>
     Public Sub OpenAndDrop_ShowTheFileReadOnly_AndABadFileGivesTheLoadError()
         Dim file = Path.Combine(Folder, "open.sts")
         Dim bad = Path.Combine(Folder, "bad.sts")

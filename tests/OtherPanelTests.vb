@@ -45,24 +45,6 @@ Public Class OtherPanelTests
         device.Stop()
     End Sub
 
-    ''' <summary>
-    ''' Runs test (the only element of its array in db) as the panels start it, returns the last
-    ''' database the device sent back once the link is back at START.
-    ''' </summary>
-    Private Shared Function Run(ByVal db As MDDatabase.structDatabase, ByVal moduleId As MODULE_ID, ByVal key As Integer) As MDDatabase.structDatabase
-        Dim states As New List(Of ProtocolEnums.ResponseValueGetMeasure)
-        Dim last As MDDatabase.structDatabase = Nothing
-        g_fMain.TCPProtocol.StartTestWithIndex(db, key, moduleId,
-                                               Sub(result, state, keep)
-                                                   states.Add(state)
-                                                   last = result
-                                               End Sub, 0, 0)
-        Assert.True(Until(Function() states.Contains(ProtocolEnums.ResponseValueGetMeasure.HighLight)))
-        Assert.Equal(ProtocolEnums.ResponseValueGetMeasure.Running, states.First())
-        Assert.True(Until(Function() g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.START AndAlso Not g_fMain.TCPProtocol.Device.IsRunTestPressed))
-        Return last
-    End Function
-
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
 
     Private Shared Function Call_(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
@@ -70,20 +52,22 @@ Public Class OtherPanelTests
     End Function
 
     ''' <summary>
-    ''' A new result of resultType (LoadForm, as its AddNew button makes it) and the panel of moduleId
-    ''' opened from the plan (ManageButtonsClick, as the test's button does), its values set by setup
-    ''' as a user types them. Then the panel's own Start handler (its Start
-    ''' button stays hidden without a licence) and the messages pumped until the link is back at
-    ''' START. Returns the result's database.
+    ''' A new result of resultType (LoadForm, as its AddNew button makes it), its header typed by
+    ''' header, and the panel of moduleId opened from the plan (ManageButtonsClick, as the test's
+    ''' button does), its values set by setup as a user types them. Then the panel's own Start
+    ''' handler (its Start button stays hidden without a licence) and the messages pumped until the
+    ''' link is back at START. Returns the result's database.
     ''' </summary>
     Private Shared Function RunPanel(ByVal resultType As MD_STSPRO.RESULT_TYPE, ByVal moduleId As MODULE_ID, ByVal panelName As String,
-                                     ByVal setup As Action(Of Control), Optional ByVal check As Action(Of Control) = Nothing) As MDDatabase.structDatabase
+                                     ByVal setup As Action(Of Control), Optional ByVal check As Action(Of Control) = Nothing,
+                                     Optional ByVal header As Action(Of FrmResult) = Nothing) As MDDatabase.structDatabase
         Dim device = Connect()
         Dim result As FrmResult = Nothing
         Try
             Dim before = g_fMain.MdiChildren.OfType(Of FrmResult).ToList()
             Call_(g_fMain, "LoadForm", resultType)
             result = g_fMain.MdiChildren.OfType(Of FrmResult).Except(before).Single()
+            If header IsNot Nothing Then header(result)
             Call_(result, "ManageButtonsClick", moduleId, resultType)
             Dim panel As Control = result.GetType().GetProperty(panelName, Flags).GetValue(result)
             Application.DoEvents()
@@ -192,51 +176,50 @@ Public Class OtherPanelTests
         Assert.Null(db.VT_IEC9)
     End Sub
 
-    ' Job 43: Wenner spacings of 2, 4 and 8 m on the soil a 2 Ω grid header stands for.
+    ' Job 43: Wenner spacings of 2, 4 and 8 m on the soil the 1.5 Ω typed into the ground-grid header
+    ' stands for, ρ = 2π·2·1.5 = 18.85 Ω·m (its box keeps one decimal). The spacings come with the
+    ' panel's template for a new test (its point menu stays disabled); the panel shows the result and
+    ' stores it under its plan row.
     <Fact>
-    Public Sub SoilResistivityRunsThroughClientManager()
-        Dim device = Connect()
+    Public Sub SoilResistivityRunsFromItsPanel()
+        ProgramStart.Start() ' which sets the templates
+        Dim template = defaults.def_GGSOILRESISTIVITY
+        defaults.def_GGSOILRESISTIVITY.TestPoints = {2, 4, 8}.Select(Function(a, k) New struct_GGSOIL With {.Number = k + 1, .Distance = a}).ToArray
         Try
-            Dim ground As New MDDatabase.structDatabase
-            ground.GG_Header = {New struct_GG_HEADER With {.NomResistance = 2}}
-            Dim test As struct_GGSOIL_RESISTIVITY = defaults.def_GGSOILRESISTIVITY.Clone
-            test.OrdinalKey = 1
-            test.TestVoltage = 50
-            test.TestPoints = {2, 4, 8}.Select(Function(a, k) New struct_GGSOIL With {.Number = k + 1, .Distance = a}).ToArray
-            Dim soil As struct_GGSOIL_RESISTIVITY = Run(ground.CreateDummyTest(MODULE_ID.GG_SOILRESISTIVITY, test), MODULE_ID.GG_SOILRESISTIVITY, 1).GG_SoilResistivity(0)
+            Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.GROUND_GRID, MODULE_ID.GG_SOILRESISTIVITY, "UcGGSoilResistivity", Nothing,
+                              Sub(p) Assert.Equal(2 * Math.PI * 2 * 1.5, CType(p.Controls.Find("txtResSoilResistivity", True).Single(), Ext_Controls.Ext_Textbox).PT_TxtValue, 1),
+                              Sub(r) r.UcGGHeader.txtResistance.PT_TxtValue = 1.5)
+            Dim soil As struct_GGSOIL_RESISTIVITY = db.GG_SoilResistivity.Single()
+            Assert.Equal(soil.OrdinalKey, db.GG_TestPlan.Single().OrdinalKey.Single())
             Assert.Equal(EXECUTION_.EXECUTED_, soil.Evaluation.execution)
-            Assert.Equal(2 * Math.PI * 2 * 2, soil.ResResistivity, 6)
-            Assert.Equal(0.5, soil.TestPoints(2).R, 6)
+            Assert.Equal(2 * Math.PI * 2 * 1.5, soil.ResResistivity, 1)
+            Assert.Equal({1.5, 0.75, 0.375}, soil.TestPoints.Select(Function(t) Math.Round(t.R, 3)))
         Finally
-            Disconnect(device)
+            defaults.def_GGSOILRESISTIVITY = template
         End Try
     End Sub
 
-    ' Job 42: a ground grid of 2 Ω (header), probes at 10, 30, 61.8 and 90 m with the 61.8 % rule
-    ' at 61.8 m; the test's nominal 2.5 Ω shows the error.
+    ' Job 42: a ground grid of 2.4 Ω typed into its header, probes at 10, 20, 30 and 40 m with the
+    ' panel's template for a new test (its point menu stays disabled), the resistance read at 30.9 m
+    ' (the electrode at 50 m): the panel shows the result and stores it under its plan row.
     <Fact>
-    Public Sub EarthResistanceRunsThroughClientManager()
-        Dim device = Connect()
+    Public Sub EarthResistanceRunsFromItsPanel()
+        ProgramStart.Start() ' which sets the templates
+        Dim template = defaults.def_GGEARTHRESISTANCE
+        defaults.def_GGEARTHRESISTANCE.ResDistance = 30.9
+        defaults.def_GGEARTHRESISTANCE.TestPoints = {10, 20, 30, 40}.Select(Function(x, k) New struct_GGEARTH With {.Number = k + 1, .Distance = x}).ToArray
         Try
-            Dim ground As New MDDatabase.structDatabase
-            ground.GG_Header = {New struct_GG_HEADER With {.NomResistance = 2}}
-            Dim test As struct_GGEARTH_RESISTANCE = defaults.def_GGEARTHRESISTANCE.Clone
-            test.OrdinalKey = 1
-            test.NomResistance = 2.5
-            test.ResDistance = 61.8
-            test.TestCurrent = 1
-            test.TestPoints = {10, 30, 61.8, 90}.Select(Function(x, k) New struct_GGEARTH With {.Number = k + 1, .Distance = x}).ToArray
-            Dim db = ground.CreateDummyTest(MODULE_ID.GG_EARTHRESISTANCE, test)
-
-            Dim earth As struct_GGEARTH_RESISTANCE = Run(db, MODULE_ID.GG_EARTHRESISTANCE, 1).GG_EarthResistance(0)
+            Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.GROUND_GRID, MODULE_ID.GG_EARTHRESISTANCE, "UcGGEarthResistance", Nothing,
+                              Sub(p) Assert.Equal(2.446, CType(p.Controls.Find("txtResistance", True).Single(), Ext_Controls.Ext_Textbox).PT_TxtValue, 3),
+                              Sub(r) r.UcGGHeader.txtResistance.PT_TxtValue = 2.4)
+            Dim earth As struct_GGEARTH_RESISTANCE = db.GG_EarthResistance.Single()
+            Assert.Equal(earth.OrdinalKey, db.GG_TestPlan.Single().OrdinalKey.Single())
             Assert.Equal(EXECUTION_.EXECUTED_, earth.Evaluation.execution)
             Assert.All(earth.TestPoints, Sub(p) Assert.Equal(EXECUTION_.EXECUTED_, p.Evaluate.execution))
-            Assert.Equal(2, earth.TestPoints(2).R, 6)
-            Assert.True(earth.TestPoints(1).R < 2 AndAlso earth.TestPoints(3).R > 2)
-            Assert.Equal(2, earth.ResResistance, 6)
-            Assert.Equal(-20, earth.ResError100, 6)
+            Assert.Equal({0.12, 1.52, 2.32, 3.72}, earth.TestPoints.Select(Function(p) Math.Round(p.R, 2)))
+            Assert.Equal(2.446, earth.ResResistance, 3)
         Finally
-            Disconnect(device)
+            defaults.def_GGEARTHRESISTANCE = template
         End Try
     End Sub
 

@@ -236,6 +236,9 @@ Partial Public Class FrmResult
         If UcPTHeader IsNot Nothing Then
             AddHandler UcPTHeader.EventUserControlValidated, AddressOf EventValidateUserControl
         End If
+        If UcGGHeader IsNot Nothing Then
+            AddHandler UcGGHeader.EventUserControlValidated, AddressOf EventValidateUserControl
+        End If
         If UcResistance IsNot Nothing Then
             AddHandler UcResistance.EventUserControlValidated, AddressOf EventValidateUserControl
         End If

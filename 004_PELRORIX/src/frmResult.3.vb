@@ -148,7 +148,7 @@ Err_:
         If m_IsShowingHeader = True Then
             Select Case m_ResultType
                 Case MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER
-                    ' Only the four headers handled here are validated; any other result type
+                    ' Only the five headers handled here are validated; any other result type
                     ' picks no control.
                     nCurrentControl = UcCTHeader
                 Case MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER
@@ -157,6 +157,8 @@ Err_:
                     nCurrentControl = UcPTHeader
                 Case MD_STSPRO.RESULT_TYPE.CIRCUIT_BREAKER
                     nCurrentControl = UcCBHeader
+                Case MD_STSPRO.RESULT_TYPE.GROUND_GRID
+                    nCurrentControl = UcGGHeader
                 Case Else
                     nCurrentControl = Nothing
             End Select

@@ -717,11 +717,11 @@ EXT_SaveControlValues:
             If .OrdinalKey.Length > 0 Then Exit Sub
         End With
 
-        ' The module ID chooses whether the test goes into the CT or the VT plan list.
+        ' The module ID chooses whether the test goes into the CT or the ground-grid plan list.
         If m_ModuleID = MODULE_ID.CT_POLARITY_BY_IMPULSES Then
             m_MyData.AddTestNoTap(m_MyData.CT_TestPlan(PlanTestIndex), m_DummyData)
         Else
-            m_MyData.AddTestNoTap(m_MyData.VT_TestPlan(PlanTestIndex), m_DummyData)
+            m_MyData.AddTestNoTap(m_MyData.GG_TestPlan(PlanTestIndex), m_DummyData)
         End If
 
         CheckTap()
@@ -1001,6 +1001,13 @@ ERR_btnHelp_Click:
     ''' This callback method is called by the protocol when the request is terminated with the device.
     ''' </summary>
     Private Sub DeviceValuesCallback(ByVal Database As structDatabase, ByVal responceGetMeasure As ProtocolEnums.ResponseValueGetMeasure, ByVal KeepValueEnable As Boolean)
+        Dim CurrentKey As Integer
+        CurrentKey = m_DummyData.OrdinalKey
+
+        m_DummyData = Database.GetFirstTest(PlanTest.testtype)
+        m_DummyData.OrdinalKey = CurrentKey
+        UpdateUI(m_DummyData)
+
         ' Suppresses control events while the callback saves.
         m_IsLoaded = False
         ' On a HighLight response, a plan without a stored test gets one added (which also saves);

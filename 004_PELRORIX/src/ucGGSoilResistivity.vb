@@ -654,13 +654,13 @@ StartingPoint:
             Dim obj As Object
             obj = m_DummyData
             ' The test is added to CT_TestPlan only for CT_POLARITY_BY_IMPULSES; every other
-            ' module value uses VT_TestPlan.
+            ' module value uses GG_TestPlan.
             m_MyData.AddTestNoTap(m_MyData.CT_TestPlan(PlanTestIndex), obj)
             m_DummyData = CType(obj, structures.struct_GGSOIL_RESISTIVITY)
         Else
             Dim obj As Object
             obj = m_DummyData
-            m_MyData.AddTestNoTap(m_MyData.VT_TestPlan(PlanTestIndex), obj)
+            m_MyData.AddTestNoTap(m_MyData.GG_TestPlan(PlanTestIndex), obj)
             m_DummyData = CType(obj, structures.struct_GGSOIL_RESISTIVITY)
         End If
 
@@ -889,13 +889,19 @@ StartingPoint:
         ' Cleared so that combo events raised by the save and reload below are not written back
         ' into m_DummyData.
         m_IsLoaded = False
+        Dim CurrentKey As Integer
+        CurrentKey = m_DummyData.OrdinalKey
+
+        m_DummyData = Database.GetFirstTest(PlanTest.testtype)
+        m_DummyData.OrdinalKey = CurrentKey
+        UpdateUI(m_DummyData)
 
         ' Highlight = Start calculating
         If (responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight) Then
             ' Call Prepare Data
             If PlanTest.OrdinalKey.Length = 0 Then
                 ' With no stored test yet, one is created first; btnAddTap_Click also saves.
-                ' Responses other than HighLight only toggle m_IsLoaded.
+                ' Responses other than HighLight only refresh the screen.
                 btnAddTap_Click(Nothing, Nothing)
             Else
                 Save()
