@@ -260,8 +260,8 @@ Partial Public Module Measures
 
     ''' <summary>
     ''' Demagnetizer: TestI through the chosen winding (its header resistance), reversed and
-    ''' brought down step by step to zero; the samples of each reversal go back with the
-    ''' winding's flag set (HV A-C, LV A-C, T A-C).
+    ''' brought down step by step to zero; the samples of the reversals go back as the set of
+    ''' that winding and phase, with its flag (both at 3 · winding + phase: HV A-C, LV A-C, T A-C).
     ''' </summary>
     Private Function PTDemagnetizer(ByRef t As struct_PT_DEMAGNETIZER, ByVal h As struct_PT_HEADER, ByVal fraction As Double) As Boolean
         Dim r As Double = PTResistance(h, t.TestWinding, 0, t.TestPhase)
@@ -277,9 +277,11 @@ Partial Public Module Measures
         t.MeasVoltageDC = Math.Abs(voltage(steps - 1))
         t.ResMeasuredRes = t.MeasVoltageDC / t.MeasCurrentDC
         t.ResTime = time(steps - 1)
-        t.DemagnetizeSamples = {New structResistances With {.CurrentMeas = current, .VoltageMeas = voltage, .TimeOfMeas = time, .Count = steps}}
+        Dim index As Integer = CInt(t.TestWinding) * 3 + Math.Min(CInt(t.TestPhase), 2)
+        If t.DemagnetizeSamples Is Nothing OrElse t.DemagnetizeSamples.Length < 9 Then ReDim Preserve t.DemagnetizeSamples(8)
+        t.DemagnetizeSamples(index) = New structResistances With {.CurrentMeas = current, .VoltageMeas = voltage, .TimeOfMeas = time, .Count = steps}
         If t.ResTestExecuted Is Nothing OrElse t.ResTestExecuted.Length < 9 Then ReDim Preserve t.ResTestExecuted(8)
-        If fraction >= 1 Then t.ResTestExecuted(CInt(t.TestWinding) * 3 + Math.Min(CInt(t.TestPhase), 2)) = True
+        If fraction >= 1 Then t.ResTestExecuted(index) = True
         Return True
     End Function
 
@@ -317,10 +319,13 @@ Partial Public Module Measures
     ''' <summary>
     ''' Short-circuit impedance: the energized side (HV for HV-LV and HV-T, LV otherwise) at the
     ''' tested tap's voltage V; the header's per-cent impedance gives the star impedance
-    ''' Zpu/100 · V²/S, its load loss (kW) the resistance P · V²/S². A per-phase measure sees it
+    ''' Zpu/100 · V²/S, its load loss (W) the resistance P · V²/S². A per-phase measure sees it
     ''' at Zpu1ph, a three-phase one between two lines twice it at Zpu3ph; the reactance follows
     ''' the measure's frequency. TestVoltage drives it, held to MaxCurrent. Results as
-    ''' ucPTShortZ works them out (CalcResults).
+    ''' ucPTShortZ works them out (CalcResults), and the per-cent rows (CalcMeasures), one a
+    ''' connection measured at the nominal frequency: Zk% = 100 · Zk · S/V² (half that between
+    ''' two lines), Xk% = √(Zk%² - (100 · loss/S)²), against the header's Zpu and the reactance
+    ''' its load loss leaves.
     ''' </summary>
     Private Function PTShortZ(ByRef t As struct_PT_SHORTZ, ByVal h As struct_PT_HEADER, ByVal fraction As Double, ByVal executed As EXECUTION_) As Boolean
         Dim hv As Boolean = t.ShortZType = PTSHORTZ_TYPE.HV_LV_ OrElse t.ShortZType = PTSHORTZ_TYPE.HV_T_
@@ -334,7 +339,7 @@ Partial Public Module Measures
                 Dim three As Boolean = .meastype >= PTSHORTZ_MEASTYPE.THREEPHASE_A_
                 Dim lines As Double = If(three, 2, 1)
                 Dim z As Double = lines * If(three, h.Zpu3ph, h.Zpu1ph) / 100 * v * v / s
-                Dim r As Double = lines * If(three, h.WLoss3ph, h.WLoss1ph) * 1000 * v * v / (s * s)
+                Dim r As Double = lines * If(three, h.WLoss3ph, h.WLoss1ph) * v * v / (s * s)
                 If z <= r Then Return False
                 Dim x As Double = Math.Sqrt(z * z - r * r)
                 If .frequency > 0 AndAlso t.NominalFrequency > 0 Then x *= .frequency / t.NominalFrequency
@@ -352,6 +357,19 @@ Partial Public Module Measures
                 .evaluation.execution = executed
             End With
         Next
+        Dim rows As New Dictionary(Of PTSHORTZ_MEASTYPE, struct_shortzcalcmeasures)
+        For Each m In t.Measures
+            If m.evaluation.execution <> EXECUTION_.EXECUTED_ OrElse m.frequency <> t.NominalFrequency Then Continue For
+            Dim three As Boolean = m.meastype >= PTSHORTZ_MEASTYPE.THREEPHASE_A_
+            Dim row As New struct_shortzcalcmeasures With {.number = 1, .meastype = m.meastype, .ZkNom100 = If(three, h.Zpu3ph, h.Zpu1ph), .Zk100 = 100 * m.Zkcalc * s / (v * v) / If(three, 2, 1)}
+            row.Xk100 = Math.Sqrt(row.Zk100 ^ 2 - (100 * m.WattLoss / s) ^ 2)
+            row.XkNom100 = Math.Sqrt(row.ZkNom100 ^ 2 - (100 * If(three, h.WLoss3ph, h.WLoss1ph) / s) ^ 2)
+            row.DevZk100 = 100 * (row.Zk100 - row.ZkNom100) / row.ZkNom100
+            row.DevXk100 = 100 * (row.Xk100 - row.XkNom100) / row.XkNom100
+            row.evaluation.execution = EXECUTION_.EXECUTED_
+            rows(m.meastype) = row
+        Next
+        t.CalcMeasures = rows.Values.ToArray
         Return True
     End Function
 

@@ -12,6 +12,8 @@ Public Class Plot
     Private m_Controller As IPlotController
     Private m_ZoomRectangle As Rectangle = Rectangle.Empty
     Private m_Tracker As TrackerHitResult
+    Private m_UpdateDue As Boolean
+    Private m_UpdateData As Boolean
 
     Public Sub New()
         SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
@@ -60,13 +62,11 @@ Public Class Plot
         End Get
     End Property
 
+    ' As a plot view does: the model is updated when the view next paints, once its caller has
+    ' built it (axes, series), not at once.
     Public Sub InvalidatePlot(Optional ByVal updateData As Boolean = True) Implements IPlotView.InvalidatePlot
-        Dim m As PlotModel = m_Model
-        If m IsNot Nothing Then
-            SyncLock m.SyncRoot
-                DirectCast(m, IPlotModel).Update(updateData)
-            End SyncLock
-        End If
+        m_UpdateData = m_UpdateData OrElse updateData
+        m_UpdateDue = True
         If InvokeRequired Then
             BeginInvoke(New MethodInvoker(AddressOf Invalidate))
         Else
@@ -113,6 +113,11 @@ Public Class Plot
         Dim m As PlotModel = m_Model
         If m Is Nothing Then Return
         SyncLock m.SyncRoot
+            If m_UpdateDue Then
+                m_UpdateDue = False
+                DirectCast(m, IPlotModel).Update(m_UpdateData)
+                m_UpdateData = False
+            End If
             If m.Background.IsVisible() Then
                 Using b As New SolidBrush(Color.FromArgb(m.Background.A, m.Background.R, m.Background.G, m.Background.B))
                     e.Graphics.FillRectangle(b, ClientRectangle)
