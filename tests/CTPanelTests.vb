@@ -130,13 +130,15 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 20: burden from the secondary side, the header's 20 VA at 1 A (20 ohm) at the panel's 5 A.
+    ' Job 20: burden from the secondary side, the header's 20 VA at 1 A (20 ohm) at the panel's 5 A,
+    ' on the range its combo shows (AC 6A, the only one).
     <Fact>
     Public Sub CTBurdenRunsFromItsPanel()
         Using s As New Session(MODULE_ID.CT_BURDEN_SECONDARY_SIDE, "UcCTBurdenSS")
             Assert.True(s.Run())
             Dim t As struct_CT_BURDEN = s.Result.PT_MyDatabase.CT_BurdenSS(0)
             Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
+            Assert.Equal(CommonEnums.RANGE_OUTPUTS.AC_6A_, t.TestRange)
             Assert.Equal(t.TestI * 20, t.MeasVSecondary, 3)
             Assert.Equal(20, t.ResBurden, 3)
         End Using

@@ -153,7 +153,7 @@ Public Class EvaluateExportTests
         Dim db = CTResult()
         db.AddTestPlan(MODULE_ID.CT_ROGOWSKY_RATIO, MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
         Dim test As struct_CT_ROGOWSKI = CType(defaults.def_CTROGOWSKI.Clone, struct_CT_ROGOWSKI)
-        test.NomIPrimary = 800 : test.NomVSecondary = 0.15
+        test.NomIPrimary = 800 : test.NomVSecondary = 0.15 : test.NomFrequency = 50 : test.TestFrequency = 60
         test.MeasIPrimary = 250.5 : test.MeasVSecondary = 0.047
         test.Evaluation.execution = EXECUTION_.EXECUTED_
         db.AddTestNoTap(db.CT_TestPlan(0), test)
@@ -170,6 +170,7 @@ Public Class EvaluateExportTests
             Assert.Equal(Find(Of Label)(f, "lblNomIPrimary").Text, sheet.GetRow(0).GetCell(0).StringCellValue)
             Assert.Equal(800, sheet.GetRow(0).GetCell(1).NumericCellValue)
             Assert.Equal(0.15, sheet.GetRow(1).GetCell(1).NumericCellValue)
+            Assert.Equal(50, sheet.GetRow(2).GetCell(1).NumericCellValue)
             Assert.Equal(250.5, sheet.GetRow(7).GetCell(1).NumericCellValue)
             Assert.Equal(0.047, sheet.GetRow(8).GetCell(1).NumericCellValue)
         End Using

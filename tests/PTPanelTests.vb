@@ -124,9 +124,10 @@ Public Class PTPanelTests
     End Sub
 
     ' A PT with an on-load tap changer on HV (three taps, their own winding resistances): with
-    ' the tap changer driven from tap 1 (STCS), the first measure of each phase runs the taps up
-    ' and measures tap 1's resistance; its current wave carries the tap change, and the Up
-    ' graph's Manage times opens the timing shifting dialog with a curve a phase.
+    ' the tap changer driven from tap 1 (STCS) and the test current typed again, the first measure
+    ' of each phase runs the taps up and measures tap 1's resistance; its current wave carries the
+    ' tap change, and the Up graph's Manage times opens the timing shifting dialog with a curve a
+    ' phase, whose markers OK keeps in the measure.
     <Fact>
     Public Sub WindingAutoTapChangeShowsInTheTimingShiftingDialog()
         Dim oltc = Function(h As struct_PT_HEADER)
@@ -142,6 +143,7 @@ Public Class PTPanelTests
             auto.SelectedIndex = Enumerable.Range(0, auto.Items.Count).First(Function(i) Combos.GetOutputTrasfoAutoTap(i) = CommonEnums.PT_TAPTYPE.OLTC_)
             CType(bench.Panel("cmbSTCSStopTap"), ComboBox).SelectedIndex = 2
             CType(bench.Panel("cmbSTCSStartTap"), ComboBox).SelectedIndex = 0
+            [Call](bench.Panel("txtTestI"), "OnValidating", New System.ComponentModel.CancelEventArgs())
             bench.Start(panel)
 
             Dim stored = bench.Result.PT_MyDatabase.PT_WindingAuto.Single(Function(t) t.Tap = 1)
@@ -153,12 +155,18 @@ Public Class PTPanelTests
             ProgramStart.WithDialogs(Sub() [Call](panel, "btnManageTimes_Click", up, EventArgs.Empty),
                                      Sub(d)
                                          shown = TryCast(d, frmTimingShifting)
-                                         If shown IsNot Nothing Then points = {shown.SeriePhaseA, shown.SeriePhaseB, shown.SeriePhaseC}.Where(Function(x) x IsNot Nothing).Sum(Function(x) x.Points.Count)
-                                         d.Close()
+                                         If shown Is Nothing Then
+                                             d.Close()
+                                         Else
+                                             points = {shown.SeriePhaseA, shown.SeriePhaseB, shown.SeriePhaseC}.Where(Function(x) x IsNot Nothing).Sum(Function(x) x.Points.Count)
+                                             CType(shown.Controls.Find("btnOk", True).Single(), Button).PerformClick()
+                                         End If
                                      End Sub)
             Assert.NotNull(shown)
             Assert.NotNull(shown.SeriePhaseA)
             Assert.True(points > 0)
+            Dim kept = CType(panel.GetType().GetField("m_DummyData", Flags).GetValue(panel), struct_PT_WINDINGAUTO)
+            Assert.Equal(shown.MarkersPhaseA, kept.Measures(0).TimingShiftingMarkerUp)
         End Using
     End Sub
 
@@ -192,17 +200,26 @@ Public Class PTPanelTests
         End Using
     End Sub
 
-    ' Ratio per tap on the default PT: 400 kV YN over 135 kV y, every phase 400 / 135.
+    ' Ratio per tap on the default PT made YNd1: 400 kV YN over 135 kV d, every phase
+    ' 400 / √3 / 135, the nominal turns ratio (kept to the three decimals its box shows).
     <Fact>
     Public Sub RatioTapRunsThroughClientManager()
-        Using bench As New Bench(MODULE_ID.PT_RATIO)
+        Dim ynd1 = Function(h As struct_PT_HEADER)
+                       h.PtConfiguration.VectorGroup.Secondary = Combos.GROUP_SECONDARY_.d_
+                       h.PtConfiguration.VectorGroup.NumberSecondary = GROUP_NUMBER_._1_
+                       Return h
+                   End Function
+        ' The vector group lists are texts the program reads beside its exe (the test host's
+        ' startup folder has none).
+        g_fMain.LoadTranslations(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Resources", "en-US.resources"))
+        Using bench As New Bench(MODULE_ID.PT_RATIO, ynd1)
             bench.Start(bench.Panel("UcPTRatioTap"))
 
             Dim test = bench.Result.PT_MyDatabase.PT_RatioTap(0)
             For Each m In test.Measures
                 Assert.Equal(EXECUTION_.EXECUTED_, m.Evaluation.execution)
-                Assert.Equal(400 / 135, m.Ratio, 6)
-                Assert.Equal(100 * (m.Ratio - test.NomRatio) / test.NomRatio, m.Err100, 6)
+                Assert.Equal(400 / Math.Sqrt(3) / 135, m.Ratio, 6)
+                Assert.Equal(0, m.Err100, 1)
             Next
         End Using
     End Sub
@@ -237,11 +254,16 @@ Public Class PTPanelTests
     End Sub
 
     ' No-load current on the default PT (250 MVA, YN 400 kV / y 135 kV): the magnetizing
-    ' current follows the winding's rated current and voltage; the losses as the panel works them.
+    ' current follows the winding's rated current and voltage; the losses as the panel works them,
+    ' and the current at a reference voltage typed after the run.
     <Fact>
     Public Sub NoLoadCurrentRunsThroughClientManager()
         Using bench As New Bench(MODULE_ID.PT_NO_LOAD_CURRENT)
             bench.Start(bench.Panel("UcPTNoLoadI"))
+            CType(bench.Panel("chkSetReference"), CheckBox).Checked = True
+            Dim reference = CType(bench.Panel("txtReferenceV"), Ext_Controls.Ext_Textbox)
+            reference.PT_TxtValue = 200
+            [Call](reference, "OnValidated", EventArgs.Empty)
 
             Dim test = bench.Result.PT_MyDatabase.PT_NoLoadI(0)
             Dim winding As Double = If(test.WindingSide = PT_WINDING_SIDE.HV_, 400000.0, 135000.0) / Math.Sqrt(3)
@@ -249,6 +271,7 @@ Public Class PTPanelTests
                 Assert.Equal(EXECUTION_.EXECUTED_, m.evaluation.execution)
                 Assert.Equal(250000000.0 / 3 / winding * 0.005 * m.VoutMis / winding, m.IoutMis, 9)
                 Assert.Equal(m.IoutMis * m.VoutMis * Math.Cos(m.FiIout * Math.PI / 180), m.WattLoss, 6)
+                Assert.Equal(m.IoutMis * 200 / m.VoutMis, m.IoutAtVRef, 9)
             Next
         End Using
     End Sub

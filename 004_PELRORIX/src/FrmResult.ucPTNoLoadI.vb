@@ -464,8 +464,8 @@ Err_:
     Private Sub txtReferenceV_Validate(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtReferenceV.Validated
         If Not m_IsLoaded Then Exit Sub
         If chkSetReference.Checked Then
-            UpdateMeasuresWithVReference()
             Call SaveValues(m_DummyData)
+            UpdateMeasuresWithVReference()
             If Not IsRunningLevel() Then Call Owner.SaveBeforeSwitch()
             Call LoadGridPTNoLoadIMeasures(m_DummyData.Measures, m_DummyData.ptConfiguration.VectorGroup.Primary)
             Call RedrawChart(PlanTestIndex)

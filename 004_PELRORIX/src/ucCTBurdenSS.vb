@@ -378,7 +378,7 @@ CatchException:
         Item.NomISecondary = txtNomISecondary.PT_TxtValue
         Item.NomVARating = txtNomVARating.PT_TxtValue
         '
-        Item.TestRange = GetOutputCTType(cmbTestRange.SelectedIndex)
+        Item.TestRange = GetOutputHIGHIAC(cmbTestRange.SelectedIndex, structures.MODULE_ID.CT_BURDEN_SECONDARY_SIDE, m_MyData)
         Item.TestI = txtTestI.PT_TxtValue
         Item.TestFrequency = txtTestFrequency.PT_TxtValue
         '

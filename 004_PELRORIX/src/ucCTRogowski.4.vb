@@ -414,7 +414,7 @@ err_:
         objIRow = GetSheetRow(objISheet, intRow)
         objIRow.CreateCell(intCol).SetCellValue(lblNomFrequency.Text)
         intCol += 1
-        objIRow.CreateCell(intCol).SetCellValue(m_DummyData.TestFrequency)
+        objIRow.CreateCell(intCol).SetCellValue(m_DummyData.NomFrequency)
 
         intCol = 0
         intRow += 1

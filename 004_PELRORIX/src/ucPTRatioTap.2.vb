@@ -22,17 +22,13 @@ Partial Public Class ucPTRatioTap
     ''' case-sensitive match needs input converted to upper case first.
     ''' </summary>
     Dim k1() As String = {"DD0", "DD2", "DD4", "DD6", "DD8", "DD10", "DZ0", "DZ2", "DZ4", "DZ6", "DZ8", "DZ10", "YNYN0", "YNY0", "YYN0", "YY0", "YNYN6", "YNY6", "YYN6", "YY6"}
-    ''' <summary>
-    ''' YND1 is grouped here, while YND5, YND7 and YND11 are in k1_SQRT3, so the clock number as
-    ''' well as the letters decides which list applies.
-    ''' </summary>
-    Dim kSQRT3() As String = {"DYN1", "DYN5", "DYN7", "DYN11", "YZN1", "YZN5", "YZN7", "YZN11", "YND1"}
+    Dim kSQRT3() As String = {"DYN1", "DYN5", "DYN7", "DYN11", "YZN1", "YZN5", "YZN7", "YZN11"}
     Dim kSQRT3_2() As String = {"DY1", "DY5", "DY7", "DY11", "YZ1", "YZ5", "YZ7", "YZ11", "YD1", "YD5", "YD7", "YD11"}
     ''' <summary>
     ''' Only the DZN groups with even clock numbers, 0 to 10, are listed here.
     ''' </summary>
     Dim k15() As String = {"DZN0", "DZN2", "DZN4", "DZN6", "DZN8", "DZN10"}
-    Dim k1_SQRT3() As String = {"YND5", "YND7", "YND11"}
+    Dim k1_SQRT3() As String = {"YND1", "YND5", "YND7", "YND11"}
 
 #End Region
 

@@ -133,9 +133,9 @@ GestError:
             Phase = Item.Measures(T).Phase
             Rnom = Item.Measures(T).Rnom
             ' Only Rnom and Phase survive the reset. Every other field goes back to the structure
-            ' default, and Itest takes the new current. ByRef makes the change land in the
-            ' caller's array element.
-            Item.Measures(T) = New struct_PTWinding_Measures()
+            ' default, the four shifting markers on each side start at -1, and Itest takes the new
+            ' current. ByRef makes the change land in the caller's array element.
+            Item.Measures(T) = New struct_PTWinding_Measures With {.TimingShiftingMarkerDown = {-1, -1, -1, -1}, .TimingShiftingMarkerUp = {-1, -1, -1, -1}}
             Item.Measures(T).Rnom = Rnom
 
             Item.Measures(T).Itest = TestI

@@ -1011,15 +1011,15 @@ Public Module MDMessages
         _messages(549) = "Present"
         _messages(550) = "Winding"
         ' 551 to 555 each hold one ';'-separated list of vector-group codes, with no spaces and no
-        ' trailing ';'. Splitting on ';' gives 20 codes for 551, 9 for 552, 12 for 553, 6 for 554
-        ' and 3 for 555, 50 in all. No code appears in two lists. A trailing ';' added to any of
+        ' trailing ';'. Splitting on ';' gives 20 codes for 551, 8 for 552, 12 for 553, 6 for 554
+        ' and 4 for 555, 50 in all. No code appears in two lists. A trailing ';' added to any of
         ' them would yield an extra empty item.
         _messages(551) = "DD0;DD2;DD4;DD6;DD8;DD10;DZ0;DZ2;DZ4;DZ6;DZ8;DZ10;YNYN0;YNY0;YYN0;YY0;YNYN6;YNY6;YYN6;YY6"
-        _messages(552) = "DYN1;DYN5;DYN7;DYN11;YZN1;YZN5;YZN7;YZN11;YND1"
+        _messages(552) = "DYN1;DYN5;DYN7;DYN11;YZN1;YZN5;YZN7;YZN11"
         _messages(553) = "DY1;DY5;DY7;DY11;YZ1;YZ5;YZ7;YZ11;YD1;YD5;YD7;YD11"
         _messages(554) = "DZN0;DZN2;DZN4;DZN6;DZN8;DZN10"
         ' The last index equals MESSAGES_LENGTH.
-        _messages(555) = "YND5;YND7;YND11"
+        _messages(555) = "YND1;YND5;YND7;YND11"
     End Sub
 
     ''' <summary>
