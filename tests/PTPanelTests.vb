@@ -260,12 +260,17 @@ Public Class PTPanelTests
     Public Sub NoLoadCurrentRunsThroughClientManager()
         Using bench As New Bench(MODULE_ID.PT_NO_LOAD_CURRENT)
             bench.Start(bench.Panel("UcPTNoLoadI"))
-            CType(bench.Panel("chkSetReference"), CheckBox).Checked = True
+            ' a voltage typed before V reference is ticked, then one typed after: each is used at once
             Dim reference = CType(bench.Panel("txtReferenceV"), Ext_Controls.Ext_Textbox)
+            reference.PT_TxtValue = 100
+            [Call](reference, "OnValidated", EventArgs.Empty)
+            CType(bench.Panel("chkSetReference"), CheckBox).Checked = True
+            Dim test = bench.Result.PT_MyDatabase.PT_NoLoadI(0)
+            Assert.Equal(test.Measures(0).IoutMis * 100 / test.Measures(0).VoutMis, test.Measures(0).IoutAtVRef, 9)
             reference.PT_TxtValue = 200
             [Call](reference, "OnValidated", EventArgs.Empty)
 
-            Dim test = bench.Result.PT_MyDatabase.PT_NoLoadI(0)
+            test = bench.Result.PT_MyDatabase.PT_NoLoadI(0)
             Dim winding As Double = If(test.WindingSide = PT_WINDING_SIDE.HV_, 400000.0, 135000.0) / Math.Sqrt(3)
             For Each m In test.Measures
                 Assert.Equal(EXECUTION_.EXECUTED_, m.evaluation.execution)

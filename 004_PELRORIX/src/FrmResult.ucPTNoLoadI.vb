@@ -448,10 +448,10 @@ Err_:
 
         If Not m_IsLoaded Then Exit Sub
 
+        Call SaveValues(m_DummyData)
         ' Unchecking does not recompute; it only switches the grid back to the measured columns.
         If chkSetReference.Checked Then UpdateMeasuresWithVReference()
 
-        Call SaveValues(m_DummyData)
         ' The owner is asked to save only outside running level.
         If Not IsRunningLevel() Then Call Owner.SaveBeforeSwitch()
 
