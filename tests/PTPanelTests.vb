@@ -291,4 +291,28 @@ Public Class PTPanelTests
         End Using
     End Sub
 
+    ' No-load current with results: a new test voltage typed on the panel asks before the
+    ' results are reset; answered Yes, the results go and the typed voltage stays (under Mono the
+    ' question box disables the main window, which refreshes every control under it).
+    <Fact>
+    Public Sub NoLoadCurrentTypedVoltageSurvivesTheResetQuestion()
+        Using bench As New Bench(MODULE_ID.PT_NO_LOAD_CURRENT)
+            ' The bench answers No to every question: stopped, so this test answers Yes.
+            CType(GetType(Bench).GetField("Answer", Flags).GetValue(bench), System.Windows.Forms.Timer).Stop()
+            Dim panel = bench.Panel("UcPTNoLoadI")
+            bench.Start(panel)
+            Dim box = CType(panel.Controls.Find("txtTestVoltage", True).Single(), Ext_Controls.Ext_Textbox)
+            Dim typed As Double = box.PT_TxtValue / 2
+            box.PT_TxtValue = typed
+            Dim seen = ProgramStart.WithDialogs(Sub() [Call](panel, "txtTestVoltage_Validate", box, EventArgs.Empty),
+                                                Sub(d) d.Controls.OfType(Of Button).First(Function(b) b.Text = "Yes").PerformClick())
+
+            Assert.Equal("MessageBoxForm", Assert.Single(seen).GetType().Name)
+            Dim data As struct_PT_NOLOADI = panel.GetType().GetField("m_DummyData", Flags).GetValue(panel)
+            Assert.True(data.Measures.All(Function(m) m.evaluation.execution <> EXECUTION_.EXECUTED_))
+            Assert.Equal(typed, box.PT_TxtValue)
+            Assert.Equal(typed, data.TestVoltage)
+        End Using
+    End Sub
+
 End Class

@@ -579,9 +579,9 @@ ExitProc:
     End Sub
 
     ''' <summary>
-    ''' The controls are redrawn from the working copy, so edits not yet stored in it are replaced.
+    ''' The controls are redrawn from the working copy; the framework's own refreshes only repaint.
     ''' </summary>
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
         Me.UpdateUI(m_DummyData)
         MyBase.Refresh()
     End Sub

@@ -402,7 +402,7 @@ HandlerError:
     ''' <summary>
     ''' The controls are rebuilt from m_DummyData before the base refresh.
     ''' </summary>
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
         UpdateUI(m_DummyData)
         MyBase.Refresh()
     End Sub

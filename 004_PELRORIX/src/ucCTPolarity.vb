@@ -912,9 +912,10 @@ LeaveSubTag:
     End Property
 
     ''' <summary>
-    ''' The UI is reloaded from m_DummyData before repainting, so unsaved UI edits are replaced.
+    ''' The UI is reloaded from m_DummyData before repainting; the framework's own refreshes only
+    ''' repaint.
     ''' </summary>
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
         Call UpdateUI(m_DummyData)
         MyBase.Refresh()
     End Sub

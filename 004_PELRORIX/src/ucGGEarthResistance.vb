@@ -874,10 +874,10 @@ ERR_btnHelp_Click:
 #Region " Update UI load data "
 
     ''' <summary>
-    ''' Redraws all controls from m_DummyData before the base repaint, so control edits not yet
-    ''' saved are replaced.
+    ''' Redraws all controls from m_DummyData before the base repaint; the framework's own
+    ''' refreshes only repaint.
     ''' </summary>
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
 
         UpdateUI(m_DummyData)
 

@@ -775,9 +775,9 @@ StartingPoint:
     ''' Actualitzem la UI amb les dades a fer servir
     ''' </summary>
     ''' <remarks></remarks>
-    Public Overrides Sub Refresh()
-        ' Controls are reloaded from m_DummyData before repainting, so edits not yet saved into
-        ' m_DummyData are replaced.
+    Public Shadows Sub Refresh()
+        ' Controls are reloaded from m_DummyData before repainting. Shadows: the framework's own
+        ' refreshes (under Mono, of every child when a modal box opens) only repaint.
         UpdateUI(m_DummyData)
         MyBase.Refresh()
     End Sub

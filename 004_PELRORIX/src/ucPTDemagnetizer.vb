@@ -305,7 +305,7 @@ Exit_Renamed:
             Return g_fMain.TCPProtocol.Device.Level = ProtocolEnums.DeviceLevel.RUNNING
         End Get
     End Property
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
         UpdateUI(m_DummyData)
         MyBase.Refresh()
     End Sub

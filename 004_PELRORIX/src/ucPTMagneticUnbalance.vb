@@ -622,7 +622,7 @@ EXIT_SUB:
       End Get
    End Property
 
-   Public Overrides Sub Refresh()
+   Public Shadows Sub Refresh()
       UpdateUI(m_DummyData)
       MyBase.Refresh()
    End Sub

@@ -319,7 +319,7 @@ Err:  nGestError = GestError(False) : Select Case nGestError
         End Try
     End Sub
 
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
         UpdateUI(m_DummyData)
 
         MyBase.Refresh()

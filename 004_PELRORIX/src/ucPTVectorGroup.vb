@@ -371,7 +371,7 @@ Exit_:
     ''' <summary>
     ''' The controls are rebuilt from m_DummyData before the base redraw.
     ''' </summary>
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
         UpdateUI(m_DummyData)
         MyBase.Refresh()
     End Sub

@@ -786,9 +786,9 @@ GestError:
         End Try
     End Sub
     ''' <summary>
-    ''' Control edits not yet saved into m_DummyData are overwritten by this reload.
+    ''' Reloads the controls from m_DummyData; the framework's own refreshes only repaint.
     ''' </summary>
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
         UpdateUI(m_DummyData)
         MyBase.Refresh()
     End Sub

@@ -146,7 +146,7 @@ Gest_Exit:
             Return g_fMain.TCPProtocol.Device.Level = DeviceLevel.RUNNING
         End Get
     End Property
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
         MyBase.Refresh()
     End Sub
 

@@ -23,7 +23,7 @@ Partial Public Class ucTANDeltaAuto
     ''' <summary>
     ''' Redraws from m_DummyData before the base refresh.
     ''' </summary>
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
 
         UpdateUI(m_DummyData)
 

@@ -539,7 +539,7 @@ GestError:
         End Try
     End Sub
 
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
         ' Controls are reloaded from m_DummyData before the base repaint.
         Me.UpdateUI(m_DummyData)
 

@@ -518,7 +518,7 @@ EndSub:
     ''' <summary>
     ''' The working record is shown before the base repaint.
     ''' </summary>
-    Public Overrides Sub Refresh()
+    Public Shadows Sub Refresh()
 
         UpdateUI(m_DummyData)
         MyBase.Refresh()
