@@ -281,6 +281,6 @@ Public Class Constants
     ''' This path ends in a separator, but IEC9_FOLDER does not, so joining a file name differs
     ''' between the two.
     ''' </summary>
-    Public Shared ReadOnly HELP_IMAGES_FOLDER As String = Application.StartupPath & "\HelpImages\"
+    Public Shared ReadOnly HELP_IMAGES_FOLDER As String = Application.StartupPath & IO.Path.DirectorySeparatorChar & "HelpImages" & IO.Path.DirectorySeparatorChar
 End Class
 #End Region
