@@ -224,7 +224,7 @@ Public Module Utilities
     Dim pos As Integer
     Dim res As String
     Try
-      pos = FileName.LastIndexOf("\")
+      pos = FileName.LastIndexOfAny({"\"c, "/"c})
       If pos >= 0 Then
         res = FileName.Substring(pos + 1, FileName.Length - pos - 1)
       Else
