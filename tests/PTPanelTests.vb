@@ -281,6 +281,20 @@ Public Class PTPanelTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NoLoadOutputRangeChosenIsShownAgain()
+        ProgramStart.Start()
+        Using combo As New ComboBox
+            Dim data As New struct_PT_NOLOADI With {.WindingSide = PT_WINDING_SIDE.HV_}
+            Combos.LoadComboPTNoLoadOutputAC(combo, data)
+            For i = 0 To combo.Items.Count - 1
+                data.OutputRange = Combos.GetOutputPTNoLoadOutputAC(i)
+                Assert.True(Combos.SetComboPTNoLoadOutputAC(combo, data))
+                Assert.Equal(i, combo.SelectedIndex)
+            Next
+        End Using
+    End Sub
+
     ' Short-circuit impedance HV-LV on the default PT (250 MVA, 400 kV, 5 % both ways): each
     ' measure's impedance at the nominal frequency is the header's per-cent impedance in ohms,
     ' twice it between two lines.

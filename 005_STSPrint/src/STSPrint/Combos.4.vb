@@ -121,11 +121,11 @@ Partial Public Module Combos
         ' Off the HV side, any OutputRange maps to index 0 and the function returns True.
         If data.WindingSide = PT_WINDING_SIDE.HV_ Then
             Select Case data.OutputRange
-                Case RANGE_OUTPUTS.AC_2kV_
+                Case RANGE_OUTPUTS.AC_500V_
                     index = 0
                 Case RANGE_OUTPUTS.AC_1kV_
                     index = 1
-                Case RANGE_OUTPUTS.AC_500V_
+                Case RANGE_OUTPUTS.AC_2kV_
                     index = 2
                 Case RANGE_OUTPUTS.TD_12KV_
                     index = 3
