@@ -127,6 +127,7 @@ Public Class MainWindowTests
         GetType(Form).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g_fMain, {drop})
         Dim opened = Results().Skip(before).ToArray()
         Assert.Equal(2, opened.Length)
+        Assert.Equal(Path.GetDirectoryName(file), IniMngr.g_EnvironmentPref.FileResultOpenPath)
         Assert.All(opened, Sub(w)
                                Assert.Equal(file, w.PT_FilePath)
                                Assert.True(w.PT_ReadOnly)

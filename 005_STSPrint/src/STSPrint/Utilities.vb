@@ -200,13 +200,13 @@ Public Module Utilities
   End Function
 
   ''' <summary>
-  ''' The result has no trailing backslash. A name without one, or an exception, gives an empty
+  ''' The result has no trailing separator ("\" or "/"). A name without one, or an exception, gives an empty
   ''' string.
   ''' </summary>
   Public Function GetFilePath(ByVal FileName As String) As String
     Try
       Dim pos As Integer
-      pos = FileName.LastIndexOf("\")
+      pos = FileName.LastIndexOfAny({"\"c, "/"c})
       If pos >= 0 Then
         GetFilePath = FileName.Substring(0, pos)
       Else
