@@ -63,7 +63,7 @@ Public Class ResultWindowTests
         Assert.Equal("CURRENT_TRANSFORMER,VOLTAGE_TRANSFORMER,POWER_TRANSFORMER,CIRCUIT_BREAKER,GROUND_GRID,MANUAL_MEASURES,TANDELTA,REACTOR", types)
         Assert.Equal(2, g_fMain.NavigationCT.ClientArea.Controls.OfType(Of Button).Count())
         ' The object's window and its navigation button carry its name.
-        Assert.StartsWith("Current Transformer: ", g_fMain.NavigationCT.ClientArea.Controls.OfType(Of Button).Last().Text)
+        Assert.StartsWith("CT: CT_", g_fMain.NavigationCT.ClientArea.Controls.OfType(Of Button).Last().Text)
     End Sub
 
     <Fact>
