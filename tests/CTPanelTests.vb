@@ -173,11 +173,18 @@ Public Class CTPanelTests
     <Fact>
     Public Sub VTWithstandRunsFromItsPanel()
         Using s As New Session(MODULE_ID.VT_VOLTAGE_WITHSTAND, "UcVTWithstand", MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER)
+            ' 1800 V typed at 50 Hz, Enter, the box left: within the 2 kV range's limit, kept.
+            Dim voltage = Member(Of Ext_Controls.Ext_Textbox)(s.Panel, "txtTestVoltage")
+            voltage.Controls(0).Text = "1800"
+            Invoke(voltage.Controls(0), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Invoke(voltage, "OnValidated", EventArgs.Empty)
             Assert.True(s.Run())
             Dim db As MDDatabase.structDatabase = s.Result.PT_MyDatabase
             Dim t As struct_CT_WITHSTAND = db.VT_Withstand(0)
             Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
-            Assert.Equal(t.TestVoltage * 2 * Math.PI * t.TestFrequency * db.VT_Header(0).Cn1, t.MeasCurrentAC, 7)
+            Assert.Equal(1800, t.TestVoltage, 3)
+            ' stored as its box shows it, in tenths of a mA
+            Assert.Equal(Math.Round(t.TestVoltage * 2 * Math.PI * t.TestFrequency * db.VT_Header(0).Cn1, 4), t.MeasCurrentAC, 7)
         End Using
     End Sub
 

@@ -48,6 +48,7 @@ Public Class ucVTWithstand
             m_TestPlanIndex = Value
             ResetDummyData()
             FillControlValues()
+            CheckLimits(False)
             RefreshControlsByProtocol()
             m_IsLoaded = True
         End Set
