@@ -197,13 +197,20 @@ Public Class CTPanelTests
     End Sub
 
     ' Job 24: polarity by impulses on a point added to the panel's table (the device sends no values).
+    ' A VT result shows the same panel, headed for VTs (issue 16).
     <Fact>
     Public Sub CTPolarityRunsFromItsPanel()
+        ' The headers are texts the program reads beside its exe (the test host's startup folder has none).
+        g_fMain.LoadTranslations(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Resources", "en-US.resources"))
         Using s As New Session(MODULE_ID.CT_POLARITY_BY_IMPULSES, "UcCTPolarity")
+            Assert.Equal("CTs - Polarity Check", Member(Of Label)(s.Panel, "lblHeader").Text)
             Invoke(s.Panel, "TableAdd_Click", s.Panel, EventArgs.Empty)
             Assert.Null(s.Result.PT_MyDatabase.CT_Polarity)
             Assert.True(s.Run())
             Assert.Single(s.Result.PT_MyDatabase.CT_Polarity(0).TestPoints)
+        End Using
+        Using s As New Session(MODULE_ID.VT_POLARITY_BY_IMPULSES, "UcCTPolarity", MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER)
+            Assert.Equal("VTs - Polarity Check", Member(Of Label)(s.Panel, "lblHeader").Text)
         End Using
     End Sub
 

@@ -47,6 +47,10 @@ Public Class ucCTPolarity
                 Case RESULT_TYPE.VOLTAGE_TRANSFORMER
                     m_ModuleID = structures.MODULE_ID.VT_POLARITY_BY_IMPULSES
             End Select
+
+            ' The panel is loaded before its data is set, so the header is chosen again now that
+            ' the module is known. PlanTestIndex then refills the amplitude box.
+            Call SetUserControlLayout()
         End Set
     End Property
 
