@@ -204,7 +204,7 @@ Public Class CTPanelTests
     End Sub
 
     ' Job 24: polarity by impulses on a point added to the panel's table (the device sends no values).
-    ' A VT result shows the same panel, headed for VTs (issue 16).
+    ' A VT result shows the same panel, headed for VTs.
     <Fact>
     Public Sub CTPolarityRunsFromItsPanel()
         ' The headers are texts the program reads beside its exe (the test host's startup folder has none).
