@@ -175,6 +175,7 @@ Public Class CTPanelTests
         Using s As New Session(MODULE_ID.VT_VOLTAGE_WITHSTAND, "UcVTWithstand", MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER)
             ' 1800 V typed at 50 Hz, Enter, the box left: within the 2 kV range's limit, kept.
             Dim voltage = Member(Of Ext_Controls.Ext_Textbox)(s.Panel, "txtTestVoltage")
+            Assert.StartsWith("200", voltage.Controls(0).Text)
             voltage.Controls(0).Text = "1800"
             Invoke(voltage.Controls(0), "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Invoke(voltage, "OnValidated", EventArgs.Empty)

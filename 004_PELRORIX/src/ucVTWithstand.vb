@@ -47,8 +47,8 @@ Public Class ucVTWithstand
             m_IsLoaded = False
             m_TestPlanIndex = Value
             ResetDummyData()
-            FillControlValues()
             CheckLimits(False)
+            FillControlValues()
             RefreshControlsByProtocol()
             m_IsLoaded = True
         End Set
