@@ -118,7 +118,19 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 18: CT ratio by current on the new result's 800/1 A tap, the panel's 200 A.
+    ' Tap 2 appended in the header (half of tap 1: 400/1 A), the test's plan button clicked again,
+    ' tap 2 chosen in the panel with 820 A typed as its primary, and run: the first run of a tap.
+    Private Shared Function RunTap2(ByVal s As Session, ByVal moduleId As MODULE_ID) As Boolean
+        Invoke(s.Result, "ShowHeader", False)
+        Invoke(s.Result.UcCTHeader, "EventClick_mnuTaps", Member(Of ToolStripMenuItem)(s.Result.UcCTHeader, "mnuTapsAppend"), EventArgs.Empty)
+        Invoke(s.Result, "ManageButtonsClick", moduleId, MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
+        Member(Of ComboBox)(s.Panel, "cmbTaps").SelectedIndex = 1
+        Member(Of Ext_Controls.Ext_Textbox)(s.Panel, "txtNomIPrimary").PT_TxtValue = 820
+        Return s.Run()
+    End Function
+
+    ' Job 18: CT ratio by current on the new result's 800/1 A tap, the panel's 200 A; then tap 2,
+    ' measured as the header's tap 2, not as the typed nominal.
     <Fact>
     Public Sub CTRatioIRunsFromItsPanel()
         Using s As New Session(MODULE_ID.CT_RATIO_POLARITY_CURRENT_MODE, "UcCTRatioI")
@@ -127,6 +139,8 @@ Public Class CTPanelTests
             Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
             Assert.Equal(t.TestI / 800, t.MeasISecondary, 6)
             Assert.Equal(800, t.ResRatio, 3)
+            Assert.True(RunTap2(s, MODULE_ID.CT_RATIO_POLARITY_CURRENT_MODE))
+            Assert.Equal(400, s.Result.PT_MyDatabase.CT_RatioI.Single(Function(x) x.Tap = 2).ResRatio, 3)
         End Using
     End Sub
 
@@ -144,7 +158,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 25: CT ratio by voltage on the 800/1 A tap.
+    ' Job 25: CT ratio by voltage on the 800/1 A tap, then on tap 2 as in job 18.
     <Fact>
     Public Sub CTRatioVRunsFromItsPanel()
         Using s As New Session(MODULE_ID.CT_RATIO_POLARITY_VOLTAGE_MODE, "UcCTRatioV")
@@ -153,6 +167,8 @@ Public Class CTPanelTests
             Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
             Assert.Equal(t.TestV / 800, t.MeasVPrimary, 6)
             Assert.Equal(800, t.ResRatio, 3)
+            Assert.True(RunTap2(s, MODULE_ID.CT_RATIO_POLARITY_VOLTAGE_MODE))
+            Assert.Equal(400, s.Result.PT_MyDatabase.CT_RatioV.Single(Function(x) x.Tap = 2).ResRatio, 3)
         End Using
     End Sub
 

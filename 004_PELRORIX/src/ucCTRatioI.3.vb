@@ -383,6 +383,7 @@ ExitProc:
                 ' out-of-range tap keeps the default primary current.
                 If m_LastSelectedTap > 0 AndAlso m_LastSelectedTap <= m_MyData.CT_Header(0).Taps.Length Then
                     m_DummyData.NomIPrimary = m_MyData.CT_Header(0).Taps(m_LastSelectedTap - 1).PrimaryCurrent
+                    m_DummyData.Tap = m_LastSelectedTap
                 End If
                 m_DummyData.NomISecondary = m_MyData.CT_Header(0).SecondaryCurrent
                 ' The ratio is only recomputed when the secondary is non-zero, e.g. 1000 A / 5 A

@@ -264,6 +264,7 @@ EXIT_HANDLER:
                 ' default primary current.
                 If m_LastSelectedTap > 0 AndAlso m_LastSelectedTap <= m_MyData.CT_Header(0).Taps.Length Then
                     m_DummyData.NomIPrimary = m_MyData.CT_Header(0).Taps(m_LastSelectedTap - 1).PrimaryCurrent
+                    m_DummyData.Tap = m_LastSelectedTap
                 End If
                 m_DummyData.NomISecondary = m_MyData.CT_Header(0).SecondaryCurrent
                 If m_DummyData.NomISecondary <> 0 Then
