@@ -30,15 +30,7 @@ Public Class MainWindowTests
 
     ' A file dialog of Mono: types path into the file name box and presses Open/Save.
     Private Shared Sub Choose(dialog As Form, path As String)
-        ' Mono's file dialog may still be building its controls when it is handed over.
-        Dim name As ComboBox = Nothing
-        For i = 1 To 100
-            name = dialog.Controls.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-            If name IsNot Nothing Then Exit For
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Next
-        name.Text = path
+        dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
         CType(dialog.AcceptButton, Button).PerformClick()
     End Sub
 

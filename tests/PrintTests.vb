@@ -62,6 +62,8 @@ Public Class PrintTests
         print.InitializeResources(CommonEnums.SWINFO_PHASE_NOTATION.ABC_)
         print.ResourcesFilename = ""
         print.PT_PrintNotes = ""
+        ' FrmMain hands over its own preferences: PrintData makes these the program's.
+        print.PT_IniMngr = IniMngr.g_EnvironmentPref
         print.PT_ShowPrintExcitationPoints = True
         print.PT_PrintData = CTResult()
         Return print

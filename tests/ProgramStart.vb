@@ -50,7 +50,7 @@ Friend Module ProgramStart
     ''' <summary>
     ''' Runs action while a timer hands each window that opens meanwhile (dialogs, message boxes)
     ''' to answer once; answer closes or fills it as a user would. Returns the windows seen; an
-    ''' answer that throws closes its window and fails the call.
+    ''' answer that throws closes its window, cancels the others still open and fails the call.
     ''' </summary>
     Friend Function WithDialogs(action As Action, answer As Action(Of Form)) As List(Of Form)
         Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
@@ -68,6 +68,10 @@ Friend Module ProgramStart
                                                                      answer(f)
                                                                  Catch ex As Exception
                                                                      If failure Is Nothing Then failure = ex
+                                                                     ' A window whose answer is spent would wait for ever: all are cancelled.
+                                                                     For Each w In seen.Where(Function(s) s.Visible).ToList()
+                                                                         w.DialogResult = DialogResult.Cancel
+                                                                     Next
                                                                      f.Close()
                                                                  End Try
                                                              End Sub)
