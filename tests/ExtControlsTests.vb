@@ -146,4 +146,24 @@ Public Class ExtControlsTests
             Assert.Equal(210, v(1).Phase)                            ' keeps its 120 degree offset
         End Using
     End Sub
+
+    <Fact>
+    Public Sub VectorAfterAHiddenOneCanBeGrabbed()
+        Dim vectors As New Ext_Vectors With {.Size = New Size(300, 300), .PT_DesignMode = False}
+        Using form As New Form()
+            form.Controls.Add(vectors)
+            form.Show()
+            vectors.PT_Vectors = {New Ext_Vectors._Vector With {.Ampl_Ratio = Double.NaN, .Max_Ampl_Ratio = 1},
+                                  New Ext_Vectors._Vector With {.Ampl_Ratio = 0.5, .Max_Ampl_Ratio = 1, .Phase = 0}}
+            Dim pb = vectors.Controls(0)
+            Dim c = pb.Width \ 2
+            ' Vector 1's tip grabbed and dragged straight up; an error box, if one opens, is closed.
+            Dim boxes = ProgramStart.WithDialogs(Sub()
+                                                     Raise(pb, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, c + c \ 2, c, 0))
+                                                     Raise(pb, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, c, c - CInt(c * 0.6), 0))
+                                                 End Sub, Sub(f) f.Close())
+            Assert.Empty(boxes)
+            Assert.Equal(90, vectors.PT_Vectors(1).Phase)
+        End Using
+    End Sub
 End Class

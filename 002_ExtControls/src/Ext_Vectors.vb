@@ -471,6 +471,9 @@ EXIT_PROC:
             Dim h_0 As Integer
 
             For V = m_Vectors.GetLowerBound(0) To m_Vectors.GetUpperBound(0)
+                ' A hidden vector (NaN amplitude) has no tip to grab.
+                If Double.IsNaN(m_Vectors(V).Ampl_Ratio) Then Continue For
+
                 If Not (m_SelectedVectors Is Nothing) Then
                     For W = m_SelectedVectors.GetLowerBound(0) To m_SelectedVectors.GetUpperBound(0)
                         If V = m_SelectedVectors(W) Then Exit For
