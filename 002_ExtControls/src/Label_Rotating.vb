@@ -65,16 +65,17 @@ Public Class Label_Rotating
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
         If m_QuadrantMode Then
-            ' The branches test the raw angle, so only -360 to 359 can match the first three. Any
-            ' other angle takes the last offset.
-            If (m_RotationAngle >= 0 And m_RotationAngle < 90) Or _
-               (m_RotationAngle >= -360 And m_RotationAngle < -270) Then
+            ' The branches test the angle reduced with Mod 360, so it lies in -359 to 359. Angles
+            ' not matched by the first three take the last offset.
+            Dim Angolo As Integer = m_RotationAngle Mod 360
+            If (Angolo >= 0 And Angolo < 90) Or _
+               (Angolo >= -360 And Angolo < -270) Then
                 e.Graphics.TranslateTransform(CInt(Math.Sin(Radianti) * LabelStringHeight), 0)
-            ElseIf (m_RotationAngle >= 90 And m_RotationAngle < 180) Or _
-                   (m_RotationAngle >= -270 And m_RotationAngle < -180) Then
+            ElseIf (Angolo >= 90 And Angolo < 180) Or _
+                   (Angolo >= -270 And Angolo < -180) Then
                 e.Graphics.TranslateTransform(ClientRectangle.Width, CInt(LabelStringHeight - Math.Sin(Radianti) * LabelStringHeight))
-            ElseIf (m_RotationAngle >= 180 And m_RotationAngle < 270) Or _
-                   (m_RotationAngle >= -180 And m_RotationAngle < -90) Then
+            ElseIf (Angolo >= 180 And Angolo < 270) Or _
+                   (Angolo >= -180 And Angolo < -90) Then
                 e.Graphics.TranslateTransform(ClientRectangle.Width + CInt(Math.Sin(Radianti) * LabelStringHeight), ClientRectangle.Height)
             Else
                 e.Graphics.TranslateTransform(-2, LabelStringWidth + 30)
@@ -84,6 +85,8 @@ Public Class Label_Rotating
         ' origin.
         e.Graphics.RotateTransform(m_RotationAngle)
         e.Graphics.DrawString(Text, Font, DrawSolidBrush, 0, 0)
+        DrawSolidBrush.Dispose()
+        Stringa.Dispose()
         ' Resets the matrix so the transforms do not carry over to other drawing on this Graphics.
         e.Graphics.ResetTransform()
 
