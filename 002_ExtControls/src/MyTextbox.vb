@@ -9,8 +9,8 @@ Public Class MyTextbox
     Inherits TextBox
 
     ''' <summary>
-    ''' Re-reads the shown text, keeping only digits, '-', ',' and '.'. The unit and the prefix
-    ''' letter are dropped, so "1.50 kV" is read back as 1.5.
+    ''' Re-reads the shown text, keeping only digits, '-', ',' and '.'. The unit is dropped and the
+    ''' prefix of the current multiplier is applied, so "1.50 kV" is read back as 1500.
     ''' </summary>
     Private Sub WriteTextValue()
         Dim NewValue As Double
@@ -28,6 +28,7 @@ Public Class MyTextbox
                 End If
             Next
             NewValue = ourVal(_substr)
+            If Text.Contains(" " & GetMultiplier(Multiplier)) Then NewValue = NewValue * Multiplier
         End If
         MT_WriteTextValue(NewValue)
     End Sub
