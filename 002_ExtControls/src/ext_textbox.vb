@@ -80,6 +80,15 @@ Public Class Ext_Textbox
             ' This also starts and stops the timer, so the ticks only run while blinking is
             ' enabled.
             tmrBlink.Enabled = value
+            If m_CtrlHasFocus Then
+                If value Then
+                    ChangeOfCtrlFocus()
+                Else
+                    Me.BackColor = m_CtrlBackColor
+                    txtMain.BackColor = m_TxtBackColor
+                    txtMain.ForeColor = m_TxtForeColor
+                End If
+            End If
         End Set
     End Property
 
@@ -677,16 +686,16 @@ Description("The font of the textbox inside the control.")> _
             k = 1
 
 
-            ' A K anywhere in the text scales the parsed number by 1000. For example, a text
-            ' parsed as 1.5 gives 1500. This test runs before the unit is removed, so a unit
-            ' containing K also scales the value.
-            If txt.ToUpper.Contains("K") Then
-                k = 1000
-            End If
-
             ' VERIFY IF THE UNIT OF MEASUREMENT HAS BEEN SETTED
             If Trim(m_TxtUnitsText) <> "" Then
                 txt = txt.Replace(m_TxtUnitsText, "")
+            End If
+
+            ' A K anywhere in the text scales the parsed number by 1000. For example, a text
+            ' parsed as 1.5 gives 1500. This test runs after the unit is removed, so a unit
+            ' containing K does not scale the value.
+            If txt.ToUpper.Contains("K") Then
+                k = 1000
             End If
 
             Num = ourVal(txt)
