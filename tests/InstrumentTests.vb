@@ -71,6 +71,33 @@ Public Class InstrumentTests
         End Try
     End Sub
 
+    ' Stop pressed while no test runs: the link is fine, so the error says the device's state.
+    <Fact>
+    Public Sub StopWithoutARunningTestReportsTheDeviceState()
+        IniMngr.g_EnvironmentPref.ConnTCPIPAddress = "127.0.0.1"
+        Dim device As New Global.Instrument.DeviceServer(CommonEnums.STSMODEL.STS5000_, "TEST-SERIAL", 2040)
+        device.Start()
+        Dim previous As FrmMain = g_fMain
+        g_fMain = New FrmMain
+        Dim handle As IntPtr = g_fMain.Handle
+        Dim link As New ClientManager
+        Dim codes As New List(Of ProtocolEnums.ErrorProtocol)
+        AddHandler link.EventError, Sub(code, command) codes.Add(code)
+        Try
+            link.ConnectToDevice(True)
+            link.RemoteControl(True)
+            Assert.True(Until(Function() link.Device.HWInfo.HW_XWB115xx IsNot Nothing))
+            link.StopTestPlan()
+            Assert.True(Until(Function() codes.Count > 0))
+            Assert.Equal(ProtocolEnums.ErrorProtocol.ERROR_DEVICE_IS_RUNNING, codes.Single())
+        Finally
+            link.ConnectToDevice(False)
+            device.Stop()
+            g_fMain.Dispose()
+            g_fMain = previous
+        End Try
+    End Sub
+
     ' Results download, header upload and delete as MDConnection does them over FTP (the
     ' connection itself through FTPConnect, since InstrumentConnect fixes port 21).
     <Fact>

@@ -97,8 +97,9 @@ Public Class ClientManager
     Private Sub Close()
 
         Try
+            Dim wasOpened As Boolean = Opened
             Opened = False
-            If (Client.Connected) Then
+            If (wasOpened) Then
                 Client.Close()
                 g_fMain.BeginInvoke(New RaiseOnConnected(AddressOf OnConnected), False)
             End If
@@ -128,60 +129,62 @@ Public Class ClientManager
 
                 Try
 
-                    'RECEIVING
-                    If nwStream.DataAvailable Then
+                    SyncLock Commands
+                        'RECEIVING
+                        If nwStream.DataAvailable Then
 
-                        'reset counter
-                        LastComunication = DateTime.Now
-                        ' Any arriving bytes mark the channel IDLE before decoding, so the 60
-                        ' second reply wait ends even if decoding then fails.
-                        Device.ComunicationState = ProtocolEnums.ComunicationStatus.IDLE
+                            'reset counter
+                            LastComunication = DateTime.Now
+                            ' Any arriving bytes mark the channel IDLE before decoding, so the 60
+                            ' second reply wait ends even if decoding then fails.
+                            Device.ComunicationState = ProtocolEnums.ComunicationStatus.IDLE
 
-                        'read
-                        Dim canContinue As Boolean = DeviceProtocol.DecodeData(nwStream)
+                            'read
+                            Dim canContinue As Boolean = DeviceProtocol.DecodeData(nwStream)
 
-                        'elaboration
-                        If (canContinue) Then
+                            'elaboration
+                            If (canContinue) Then
 
-                            ' The reply is handled before the head command is removed. Handlers
-                            ' append follow-up commands such as GetModel or GetAlert at the end,
-                            ' so index 0 is still the command just answered. Handlers that reset
-                            ' the link clear the whole list, which is why the count is checked
-                            ' before removing.
-                            ManageResponce(DeviceProtocol, TimeoutSleep)
-                            If (Commands.Count > 0) Then
-                                Commands.RemoveAt(0)
+                                ' The reply is handled before the head command is removed. Handlers
+                                ' append follow-up commands such as GetModel or GetAlert at the end,
+                                ' so index 0 is still the command just answered. Handlers that reset
+                                ' the link clear the whole list, which is why the count is checked
+                                ' before removing.
+                                ManageResponce(DeviceProtocol, TimeoutSleep)
+                                If (Commands.Count > 0) Then
+                                    Commands.RemoveAt(0)
+                                End If
+
+                            Else
+                                ' Undecodable data closes the link; the loop ends and
+                                ' ResetComunication runs.
+                                deviceClient.Close()
+                                Exit While
                             End If
 
-                        Else
-                            ' Undecodable data closes the link; the loop ends and
-                            ' ResetComunication runs.
-                            deviceClient.Close()
-                            Exit While
+                            'SENDING
+                        ElseIf (Commands.Count > 0 And Device.ComunicationState = ProtocolEnums.ComunicationStatus.IDLE) Then
+                            nwStream.Write(Commands(0).DataToSend, 0, Commands(0).DataToSend.Length)
+                            Device.ComunicationState = ProtocolEnums.ComunicationStatus.TX
+                            StartWaitComand = DateTime.Now
+
+                            'IDLE
+                        ElseIf (Commands.Count = 0 And Device.ComunicationState = ProtocolEnums.ComunicationStatus.IDLE) Then
+
+                            Dim MaxDiffSeconds As Integer = 5
+
+                            'KEEP ALIVE
+                            If (DateTime.Now - LastComunication).TotalSeconds > MaxDiffSeconds Then
+                                KeepAlive()
+                                LastComunication = DateTime.Now
+
+                                'RUN or STOP
+                            ElseIf (Not Device.IsAlertPresent) Then
+                                ProcessCommandToRunOrStop()
+                            End If
+
                         End If
-
-                        'SENDING
-                    ElseIf (Commands.Count > 0 And Device.ComunicationState = ProtocolEnums.ComunicationStatus.IDLE) Then
-                        nwStream.Write(Commands(0).DataToSend, 0, Commands(0).DataToSend.Length)
-                        Device.ComunicationState = ProtocolEnums.ComunicationStatus.TX
-                        StartWaitComand = DateTime.Now
-
-                        'IDLE
-                    ElseIf (Commands.Count = 0 And Device.ComunicationState = ProtocolEnums.ComunicationStatus.IDLE) Then
-
-                        Dim MaxDiffSeconds As Integer = 5
-
-                        'KEEP ALIVE
-                        If (DateTime.Now - LastComunication).TotalSeconds > MaxDiffSeconds Then
-                            KeepAlive()
-                            LastComunication = DateTime.Now
-
-                            'RUN or STOP
-                        ElseIf (Not Device.IsAlertPresent) Then
-                            ProcessCommandToRunOrStop()
-                        End If
-
-                    End If
+                    End SyncLock
 
                     ' If no reply arrives within 60 seconds of a write, the loop ends and
                     ' ResetComunication closes the link and clears the queue.
@@ -360,7 +363,9 @@ Public Class ClientManager
             Device.LastTestSended = db
 
             oCommand.SendTest(type, DBSerialized)
-            Commands.Add(oCommand)
+            SyncLock Commands
+                Commands.Add(oCommand)
+            End SyncLock
 
         Catch ex As Exception
             ManageInternalError(ex.Message)
@@ -456,7 +461,7 @@ Public Class ClientManager
                         UpdateDeviceInfo(Device.State, Device.Level)
                     Else
                         g_fMain.BeginInvoke(New RaiseOnRemoteControl(AddressOf OnRemoteControl), False)
-                        g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_COMMAND_NOT_ACCEPT)
+                        g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_COMMAND_NOT_ACCEPT, DeviceProtocol.DataMessage(1))
                     End If
                 Case ProtocolEnums.CommandType.DEACTIVATE_REMOTE_CONTROL
                     ' Once the device confirms remote control is off, the connection is closed.
@@ -697,7 +702,7 @@ Public Class ClientManager
                 If MDDatabase.LoadFromXMLString(xmlData, DB) = ErrorEnums.LOAD_ERRORS.NO_ERROR Then
                     g_fMain.BeginInvoke(New RaiseDeviceValues(AddressOf OnDeviceValues), DB, response, KeepValueEnable)
                 Else
-                    g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_DESERIALIZE_DATABASE)
+                    g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_DESERIALIZE_DATABASE, DeviceProtocol.DataMessage(1))
                 End If
             End If
 
@@ -730,7 +735,7 @@ Public Class ClientManager
                     ' empty payload raises nothing.
                     g_fMain.BeginInvoke(New RaiseOnRemoteControl(AddressOf OnRemoteControl), True)
                 Else
-                    g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_DESERIALIZE_DATABASE)
+                    g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_DESERIALIZE_DATABASE, DeviceProtocol.DataMessage(1))
                 End If
 
             End If
@@ -1108,7 +1113,7 @@ Public Class ClientManager
                 Case MODULE_ID.PT_WINDING_RESISTANCE
                     Return sentDatabase.PT_Winding(0).OrdinalKey
                 Case MODULE_ID.PT_WINDING_RESISTANCE_AUTO
-                    Return sentDatabase.PT_Winding(0).OrdinalKey
+                    Return sentDatabase.PT_WindingAuto(0).OrdinalKey
                 Case MODULE_ID.PT_VOLTAGE_WITHSTAND
                     Return sentDatabase.PT_Withstand(0).OrdinalKey
                 Case MODULE_ID.PT_SHORT_CIRCUIT_IMPEDANCE
@@ -1255,8 +1260,8 @@ Public Class ClientManager
                 If structElement.OrdinalKey = Device.OrdinalKeyToExecute Then
                     Select Case Device.LastModuleIDToExecuted
                         Case MODULE_ID.MANUAL_MEASURE
-                            Test.CB_Man_Measure = New struct_MANMEASURE() {structElement}
-                            Test.CB_Man_Measure.SetValue(structElement, 0)
+                            Test.Man_Measure = New struct_MANMEASURE(0) {}
+                            Test.Man_Measure.SetValue(structElement, 0)
                         Case MODULE_ID.RESISTANCE
                             Test.Resistance = New struct_RESISTANCE(0) {}
                             Test.Resistance.SetValue(structElement, 0)
@@ -1687,8 +1692,10 @@ Public Class ClientManager
             oCommand.RemoteControl(Enable)
 
             ' Clearing first drops every pending command, so this request is the next one written.
-            Commands.Clear()
-            Commands.Add(oCommand)
+            SyncLock Commands
+                Commands.Clear()
+                Commands.Add(oCommand)
+            End SyncLock
         Catch ex As Exception
             ManageInternalError(ex.Message)
         End Try
@@ -1722,14 +1729,14 @@ Public Class ClientManager
         Try
 
             If Not CheckComunication() Then
-                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_COMUNICATION_NOT_STABLE)
+                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_COMUNICATION_NOT_STABLE, CByte(0))
                 Exit Sub
             End If
 
             ' Both preconditions fail with the same error code. Nothing is sent here; the
             ' connection thread starts the run on its next idle pass once the flag below is set.
             If Device.State <> ProtocolEnums.DeviceState.IDLE Then
-                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_COMUNICATION_NOT_STABLE)
+                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_COMUNICATION_NOT_STABLE, CByte(0))
                 Exit Sub
             End If
 
@@ -1764,12 +1771,12 @@ Public Class ClientManager
         Try
 
             If Not CheckComunication() Then
-                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_COMUNICATION_NOT_STABLE)
+                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_COMUNICATION_NOT_STABLE, CByte(0))
                 Exit Sub
             End If
 
             If Device.State <> ProtocolEnums.DeviceState.IDLE Then
-                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_DEVICE_IS_RUNNING)
+                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_DEVICE_IS_RUNNING, CByte(0))
                 Exit Sub
             End If
 
@@ -1789,16 +1796,16 @@ Public Class ClientManager
     Public Sub StopTestPlan()
         Try
 
-            ' Only a running test can be stopped. The stop command itself is sent by the
-            ' connection thread, and AckStopTest clears the flag.
-            If Device.Level <> ProtocolEnums.DeviceLevel.RUNNING Then
-                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_COMUNICATION_NOT_STABLE)
+            If Not CheckComunication() Then
+                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_COMUNICATION_NOT_STABLE, CByte(0))
                 Exit Sub
             End If
 
 
-            If Not CheckComunication() Then
-                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_DEVICE_IS_RUNNING)
+            ' Only a running test can be stopped. The stop command itself is sent by the
+            ' connection thread, and AckStopTest clears the flag.
+            If Device.Level <> ProtocolEnums.DeviceLevel.RUNNING Then
+                g_fMain.BeginInvoke(New RaiseOnError(AddressOf OnError), ProtocolEnums.ErrorProtocol.ERROR_DEVICE_IS_RUNNING, CByte(0))
                 Exit Sub
             End If
 
@@ -1891,7 +1898,9 @@ Public Class ClientManager
             Device.IsAlertPresent = False
             ' Run steps resume after this command's reply, since the idle pass also needs an empty
             ' queue.
-            Commands.Add(oCommand)
+            SyncLock Commands
+                Commands.Add(oCommand)
+            End SyncLock
         Catch ex As Exception
             ManageInternalError(ex.Message)
         End Try
@@ -1907,7 +1916,9 @@ Public Class ClientManager
             'RIMOVO L'ALERMT
             Device.IsAlertPresent = False
             ' As with SetAlert, run steps resume after this command's reply.
-            Commands.Add(oCommand)
+            SyncLock Commands
+                Commands.Add(oCommand)
+            End SyncLock
         Catch ex As Exception
             ManageInternalError(ex.Message)
         End Try
@@ -1993,12 +2004,14 @@ Public Class ClientManager
 
     Private Sub ResetComunication()
         ' Called on the connection thread, both from reply handlers and after the loop ends. Close
-        ' stops the loop and reports the disconnect only while the client is still connected, so a
+        ' stops the loop and reports the disconnect only while the loop is still marked open, so a
         ' second call does not report it twice. Resetting ComunicationState to IDLE lets a new
         ' connection send at once. Errors are ignored.
         Try
             Close()
-            Commands.Clear()
+            SyncLock Commands
+                Commands.Clear()
+            End SyncLock
             Device.ResetRunTestOrPlan()
             Device.ComunicationState = ProtocolEnums.ComunicationStatus.IDLE
             UpdateDeviceInfo(ProtocolEnums.DeviceState.NOT_CONNECTED, ProtocolEnums.DeviceLevel.START)
