@@ -198,8 +198,8 @@ Partial Public Module Combos
         Dim idx_cb As Integer
         Dim Flag As Boolean = False
         idx_cb = 0
-        For i = 0 To htTDTestTypesReactor.Keys.Count - 1
-            If CInt(htTDTestTypesReactor.Item(i)) = TDTestType Then 'Set the SelectedIndex
+        For i = 0 To htTDCapacitanceReactor.Keys.Count - 1
+            If CInt(htTDCapacitanceReactor.Item(i)) = TDTestType Then 'Set the SelectedIndex
                 Flag = True
                 Exit For
             End If
