@@ -295,6 +295,16 @@ Public Class PTPanelTests
         End Using
     End Sub
 
+    ' An autotransformer (YN-a) has no phase-number list: loaded into a new panel's empty list,
+    ' the list stays empty instead of throwing.
+    <Fact>
+    Public Sub AutotransformerGroupNumberLoadsIntoEmptyList()
+        Using combo As New ComboBox
+            Combos.LoadComboGroupNumber(combo, Combos.GROUP_PRIMARY_.YN_, Combos.GROUP_SECONDARY_.a_)
+            Assert.Equal(-1, combo.SelectedIndex)
+        End Using
+    End Sub
+
     ' Short-circuit impedance HV-LV on the default PT (250 MVA, 400 kV, 5 % both ways): each
     ' measure's impedance at the nominal frequency is the header's per-cent impedance in ohms,
     ' twice it between two lines.

@@ -209,7 +209,7 @@ Partial Public Module Combos
         ' 3, which is now "11".
         If iSelected > -1 And iSelected < MyCombo.Items.Count Then
             MyCombo.SelectedIndex = iSelected
-        Else
+        ElseIf MyCombo.Items.Count > 0 Then
             MyCombo.SelectedIndex = 0
         End If
 
@@ -499,7 +499,7 @@ Partial Public Module Combos
         End With
         If iSelected > -1 And iSelected < MyCombo.Items.Count Then
             MyCombo.SelectedIndex = iSelected
-        Else
+        ElseIf MyCombo.Items.Count > 0 Then
             MyCombo.SelectedIndex = 0
         End If
     End Sub
