@@ -295,6 +295,7 @@ Partial Public Module Combos
         Else
             MyCombo.SelectedIndex = 0
         End If
+        Return True
     End Function
     Public Sub LoadComboSTCSPhasesShortZ(ByRef MyCombo As ComboBox)
 
