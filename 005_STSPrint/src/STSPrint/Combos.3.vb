@@ -770,9 +770,9 @@ Partial Public Module Combos
                 End If
                 '	23 custom
                 If g_EnvironmentPref.HW_ExtBUXType = CommonEnums.RANGE_OUTPUTS.EXT_5000A_4 Then
-                    ' This assignment replaces the mask instead of adding to it. With EXT_5000A_4,
-                    ' only bit 23 is offered and bit 1 is dropped.
-                    ComboOutputsHIGHIACGetMask = 2 ^ 23
+                    ' Bit 23 is added to the mask, so with EXT_5000A_4 bit 1 is still offered
+                    ' alongside it.
+                    ComboOutputsHIGHIACGetMask = CInt(ComboOutputsHIGHIACGetMask + (2 ^ 23))
                 End If
             Case structures.MODULE_ID.CT_LOW_POWER_RATIO
                 ComboOutputsHIGHIACGetMask = (2 ^ 1)
