@@ -293,6 +293,13 @@ Public Class PTPanelTests
                 Assert.Equal(i, combo.SelectedIndex)
             Next
         End Using
+        ' off the HV side too: the default 2 kV range comes back as 2 kV
+        Using combo As New ComboBox
+            Dim data As New struct_PT_NOLOADI With {.WindingSide = PT_WINDING_SIDE.LV_, .OutputRange = CommonEnums.RANGE_OUTPUTS.AC_2kV_}
+            Combos.LoadComboPTNoLoadOutputAC(combo, data)
+            Combos.SetComboPTNoLoadOutputAC(combo, data)
+            Assert.Equal(CommonEnums.RANGE_OUTPUTS.AC_2kV_, Combos.GetOutputPTNoLoadOutputAC(combo.SelectedIndex))
+        End Using
     End Sub
 
     ' An autotransformer (YN-a) has no phase-number list: loaded into a new panel's empty list,

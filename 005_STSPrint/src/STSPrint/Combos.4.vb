@@ -118,7 +118,8 @@ Partial Public Module Combos
         Dim index As Integer
         Dim myRes As Boolean = False
 
-        ' Off the HV side, any OutputRange maps to index 0 and the function returns True.
+        ' Off the HV side, the three AC ranges map to their positions as on HV; any other
+        ' OutputRange maps to index 0 and the function returns True.
         If data.WindingSide = PT_WINDING_SIDE.HV_ Then
             Select Case data.OutputRange
                 Case RANGE_OUTPUTS.AC_500V_
@@ -133,7 +134,14 @@ Partial Public Module Combos
                     index = -1
             End Select
         Else
-            index = 0
+            Select Case data.OutputRange
+                Case RANGE_OUTPUTS.AC_1kV_
+                    index = 1
+                Case RANGE_OUTPUTS.AC_2kV_
+                    index = 2
+                Case Else
+                    index = 0
+            End Select
         End If
 
         If (index <> -1) Then myRes = True
