@@ -95,7 +95,7 @@ Partial Public Module Combos
                     ' After Exit For, i keeps the matching position; when nothing matches, i ends
                     ' at Items.Count, which is why the value flag, not i, decides whether to
                     ' select.
-                    If GetOutputSTSModel(i) = STSModel Then
+                    If GetOutputSTSModel(3 - i) = STSModel Then
                         value = True
                         Exit For
                     End If
