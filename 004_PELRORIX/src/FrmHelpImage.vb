@@ -91,6 +91,14 @@ Public Class FrmHelpImage
         End If
     End Sub
 
+    Private Sub pctHelpImageStde_DoubleClick(sender As Object, e As EventArgs) Handles pctHelpImageStde.DoubleClick
+        On Error Resume Next
+
+        If (ModifierKeys.HasFlag(Keys.Control)) Then
+            lblFilename.Text = FilenameStde
+        End If
+    End Sub
+
 #End Region
 
 End Class
