@@ -158,7 +158,7 @@ Exit_Proc:
             Dim MySTR = String.Format("{0}{1}{2}", Translations.GetString("messageBox(29)", ""), Environment.NewLine, Translations.GetString("messageBox(30)", ""))
             If MessageBox.Show(MySTR, "PADS", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.No Then
                 SetFormLayout()
-                Exit Sub
+                GoTo Exit_Proc
             End If
 
             If Instrument.ConnProperties.TCPConnCount > 0 Then
