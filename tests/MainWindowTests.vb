@@ -80,6 +80,11 @@ Public Class MainWindowTests
         IO.File.Delete(file)
         g_fMain.mnuFileSave.PerformClick()
         Assert.True(IO.File.Exists(file))
+
+        ' A name typed with the extension in capitals keeps it: no second ".sts".
+        Dim upper = Path.Combine(Folder, "upper.STS")
+        SaveAs(upper)
+        Assert.Equal(upper, ct.PT_FilePath)
     End Sub
 
     <Fact>

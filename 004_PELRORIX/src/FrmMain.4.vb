@@ -198,7 +198,7 @@ ExitProc:
                sFilePath = .FileName
                ' Any path that already contains ".sts" anywhere is kept as typed. Otherwise the
                ' extension is appended, e.g. "run1" becomes "run1.sts".
-               If sFilePath.IndexOf(".sts") = -1 Then
+               If sFilePath.IndexOf(".sts", StringComparison.OrdinalIgnoreCase) = -1 Then
                   sFilePath += ".sts"
                End If
 
