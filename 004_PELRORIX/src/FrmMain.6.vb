@@ -859,11 +859,11 @@ Partial Public Class FrmMain
                     For i = 1 To NrRes
                         If DemoGenerateManMeasures(RESULT_TYPE.CURRENT_TRANSFORMER, result_db, the_ManMeasure) = True Then
                             ' Assigns mstyle Item (Subitem)
-                            the_ManMeasure.OrdinalKey = iPrevIndex + i
+                            the_ManMeasure.OrdinalKey = iPrevIndex + (i - 1)
                             ReDim Preserve result_db.CT_Man_Measure(i - 1)
                             result_db.CT_Man_Measure(i - 1) = CType(the_ManMeasure.Clone, structures.struct_MANMEASURE)
                             ReDim mstyleMap(0)
-                            mstyleMap(0) = iPrevIndex + i
+                            mstyleMap(0) = iPrevIndex + (i - 1)
                             nItems = nItems + 1
                             ReDim Preserve result_db.CT_TestPlan(nItems)
                             result_db.CT_TestPlan(nItems).rowid = nItems
@@ -1179,8 +1179,8 @@ Partial Public Class FrmMain
                                     b = Int(11 * Rnd())
                                     ' The clamp primary is 0 to 10.
                                     .MeasCurrentClamp.Primary = b
-                                    b = Int(11 * Rnd()) / 1000
-                                    .MeasCurrentClamp.Secondary = b
+                                    b = Int(11 * Rnd())
+                                    .MeasCurrentClamp.Secondary = b / 1000
                                     ' The output is 0 to 2, stored as a CLAMP_OUTPUT value.
                                     b = Int(3 * Rnd()) + 0
                                     .MeasCurrentClamp.Output = b
