@@ -197,7 +197,7 @@ Partial Public Class FrmMain
                     XValues(i) = ourVal(dataValues(i))
                 Else
                     'QUI DEVO RIDIMENSIONARE IN MODO DA AVERE SEMPRE LO STESSO NUMERO DI PUNTI
-                    YValues(i) = ourVal(dataValues(i))
+                    If i < DemoLoadCTExc_XYValues Then YValues(i) = ourVal(dataValues(i))
                     ' Y is resized to the X count after its first value. When the Y file holds
                     ' fewer values, the remaining slots stay 0.
                     If YValues.GetUpperBound(0) <> DemoLoadCTExc_XYValues - 1 Then
@@ -271,19 +271,15 @@ ExitForm:
         aux_value = CInt(Math.Floor(15 * Rnd())) + 0
         MM.TestSettings.Trigger = CType(aux_value, MANMEASURE_TRIGGER)
 
-        ' aux_value is Integer, so the tenths are rounded away: 0.0 to 0.5 store 0, and 0.6 to 1.0
-        ' store 1.
-        aux_value = CInt(Math.Floor(11 * Rnd())) / 10
-        MM.TestSettings.TriggerThreshold = aux_value
+        ' The threshold runs from 0.0 to 1.0 in steps of 0.1.
+        MM.TestSettings.TriggerThreshold = CInt(Math.Floor(11 * Rnd())) / 10
 
 
         MM.TestSettings.BinaryStatus = 0
         MM.TestSettings.BinaryType = 0
 
-        ' The same rounding to Integer applies, so TriggerTime ends up a whole number from 0 to
-        ' 100.
-        aux_value = CInt(Math.Floor(1001 * Rnd())) / 10
-        MM.TestSettings.TriggerTime = aux_value
+        ' TriggerTime runs from 0.0 to 100.0 in steps of 0.1.
+        MM.TestSettings.TriggerTime = CInt(Math.Floor(1001 * Rnd())) / 10
 
         aux_value = CInt(Math.Floor(2 * Rnd()))
         MM.TestSettings.SwitchOff = IIf(aux_value = 0, True, False)
