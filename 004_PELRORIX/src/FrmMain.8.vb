@@ -189,7 +189,7 @@ Partial Public Class FrmMain
                     ' Random is 1 to 100, so the offset log10(Random / 100) runs from -2 to 0. For
                     ' example, 50 gives about -0.301, so Vout is slightly below the test voltage.
                     TD(I).Tests(J).TestDetails(K).Vout = TD(I).Tests(J).Voltage + Math.Log10(Random / 100)
-                    TD(I).Tests(J).TestDetails(K).Iout = IIf(Random = Int((800 * Rnd()) + 1) / 100000, True, False)
+                    TD(I).Tests(J).TestDetails(K).Iout = Int((800 * Rnd()) + 1) / 100000
                     ' 1 to 1,000,000 over 1.0E10 gives Cp from 1.0E-10 to 1.0E-4.
                     TD(I).Tests(J).TestDetails(K).Cp = Int((1000000 * Rnd()) + 1) / 10000000000.0
                     TD(I).Tests(J).TestDetails(K).Rp = Int((1000 * Rnd()) + 1) / 1000000
@@ -251,9 +251,7 @@ cleanUp:
         ElseIf sender Is mnuFilePrint Then
             FilePrint()
         ElseIf sender Is mnuFileExit Then
-            ' Remote control is released here, and again in EventFormClosing_FrmMain once the user
-            ' confirms.
-            m_Protocol.RemoteControl(False)
+            ' Remote control is released in EventFormClosing_FrmMain once the user confirms.
             Me.Close()
         End If
 
