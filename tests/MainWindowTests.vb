@@ -180,6 +180,12 @@ Public Class MainWindowTests
         Assert.Equal({"plant/" & resultName, "second/" & resultName},
                      Results().Skip(before).Select(Function(r) Path.GetFileName(Path.GetDirectoryName(r.PT_FilePath)) & "/" & Path.GetFileName(r.PT_FilePath)))
         Assert.True(g_fMain.btnTreeSTB.Enabled)
+
+        ' A plant whose unpacked folder is still there (as after a restart) shows its tree too.
+        Using again As New FrmPlant
+            again.LoadSubStation(Path.Combine(Folder, "second.stb"))
+            Assert.Equal(1, again.TreeSTB.Nodes.Count)
+        End Using
     End Sub
 
     <Fact>

@@ -51,8 +51,8 @@ Public Class FrmPlant
             End If
 
 
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         Finally
             If Not (srReader Is Nothing) Then srReader.Close()
@@ -96,7 +96,12 @@ Public Class FrmPlant
             End Try
 
         End If
-        Return Nothing
+        Dim existingPath As String = Nothing
+        For Each stb As String In Directory.GetFiles(General.DIR_UNZIP_STB + stbName, "*.stb")
+            existingPath = stb
+            General.stbFileName = stb
+        Next
+        Return existingPath
     End Function
 
     Private Sub PopulateTree(ByVal substations As MDDatabase.structDatabaseTree)
@@ -115,8 +120,11 @@ Public Class FrmPlant
 
         TreeSTB.Nodes.Clear()
         TreeSTB.BeginUpdate()
+        Try
 
+        Dim oldImageList As ImageList = TreeSTB.ImageList
         TreeSTB.ImageList = imageList
+        If oldImageList IsNot Nothing Then oldImageList.Dispose()
 
         For Each plant In substations.Substations
 
@@ -306,7 +314,9 @@ Public Class FrmPlant
             substationNode = substationNode + 1
         Next
 
-        TreeSTB.EndUpdate()
+        Finally
+            TreeSTB.EndUpdate()
+        End Try
 
     End Sub
 
