@@ -209,8 +209,11 @@ Partial Public Class FrmResult
         ' is set either way.
         If iImgIndex < imgIcons.Images.Count Then
             Dim bmpTemp As New Bitmap(imgIcons.Images(iImgIndex))
-            Dim icoTemp As Icon = Icon.FromHandle(bmpTemp.GetHicon)
-            Me.Icon = icoTemp
+            Dim hIcon As IntPtr = bmpTemp.GetHicon
+            Dim icoTemp As Icon = Icon.FromHandle(hIcon)
+            Me.Icon = CType(icoTemp.Clone(), Icon)
+            icoTemp.Dispose()
+            bmpTemp.Dispose()
         End If
         SetFormLayout()
 
