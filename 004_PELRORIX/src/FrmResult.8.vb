@@ -332,7 +332,7 @@ Partial Public Class FrmResult
                 ReStyleColor(oCtl)
                 Select Case oCtl.GetType.ToString
                     Case "System.Windows.Forms.UserControl"
-                        Ctl.BackColor = Color.White
+                        oCtl.BackColor = Color.White
                     Case "DPFormLibraryNS.FlatComboBox"
                         oCtl.BackColor = Color.White
                     Case "System.Windows.Forms.Button"
@@ -464,7 +464,14 @@ Partial Public Class FrmResult
             ' CreateUserControlIfNotExist skips creation while a child with the requested name is
             ' still in the panel, and that would leave its field Nothing. Controls.Clear does not
             ' dispose the removed controls.
+            Dim oOldCtls(PnlTestType.Controls.Count - 1) As Control
+            For i As Integer = 0 To PnlTestType.Controls.Count - 1
+                oOldCtls(i) = PnlTestType.Controls(i)
+            Next
             PnlTestType.Controls.Clear()
+            For Each oOldCtl As Control In oOldCtls
+                oOldCtl.Dispose()
+            Next
             ShowHeader(True)
         Catch ex As Exception
         End Try
