@@ -257,6 +257,8 @@ Partial Public Class FrmResult
             ElseIf CurrentPlan(RowIdx).testtype = MODULE_ID.MANUAL_MEASURE Then
                 m_LastSelectedCtlName = GetUCPnlNameFromModuleID(structures.MODULE_ID.MANUAL_MEASURE)
                 UcManMeasures.PT_MyData = m_MyDatabase.Clone
+                UcManMeasures.PlanTestIndex = RowIdx
+                UcManMeasures.Init(Me)
 
             ElseIf CurrentPlan(RowIdx).testtype = MODULE_ID.CB_MANUAL_MEASURE Then
                 m_LastSelectedCtlName = GetUCPnlNameFromModuleID(structures.MODULE_ID.CB_MANUAL_MEASURE)
