@@ -198,6 +198,8 @@ Public Class MainWindowTests
                                          settings.btnOk.PerformClick()
                                      End Sub)
             Assert.Contains("DIAG_V_Voltage=110", File.ReadAllLines(ProgramStart.IniPath))
+            ' No logo chosen: the logo path stays empty, not the program folder.
+            Assert.Contains("PrintLogoPath=", File.ReadAllLines(ProgramStart.IniPath))
         Finally
             g_EnvironmentPref.DIAG_V_Voltage = 230
             IniMngr.SaveIniFile()

@@ -16,6 +16,7 @@ Public Class FrmSettings
         NEEDRESTART
     End Enum
     Private m_NotValidField As NOT_VALID_FIELD
+    Private m_NeedRestart As Boolean
 
 #Region "Properties"
 
@@ -61,15 +62,17 @@ Public Class FrmSettings
             cmbDIAG_V_Voltage.SelectedIndex = 1
         End If
 
-        ' An empty path falls back to the startup folder and the current global logo. If the file
+        ' An empty path stays empty and keeps the current global logo. If the file
         ' is missing, the previous m_LogoImage is kept.
         If g_EnvironmentPref.PrintLogoPath = "" Then
-            m_LogoPath = Application.StartupPath
+            m_LogoPath = ""
             m_LogoImage = g_LogoImage
         Else
             m_LogoPath = g_EnvironmentPref.PrintLogoPath
             If File.Exists(g_EnvironmentPref.PrintLogoPath) Then
-                m_LogoImage = Image.FromFile(g_EnvironmentPref.PrintLogoPath)
+                Dim logoFileImage As Image = Image.FromFile(g_EnvironmentPref.PrintLogoPath)
+                m_LogoImage = New Bitmap(logoFileImage)
+                logoFileImage.Dispose()
             End If
         End If
 
@@ -123,6 +126,7 @@ ExitProc:
         End If
 
         g_EnvironmentPref.PrintLogoPath = m_LogoPath
+        If g_LogoImage IsNot Nothing AndAlso g_LogoImage IsNot m_LogoImage Then g_LogoImage.Dispose()
         g_LogoImage = m_LogoImage
 
         g_EnvironmentPref.HW_STSModel = Combos.GetInstrumentType(cmbInstrumentType.SelectedIndex)
@@ -215,7 +219,7 @@ ExitProc:
     End Sub
 
     Private Sub EventValidating_Textboxes(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtIPAddress.Validating
-        ' Each validation starts from OK, so its outcome replaces whatever state was held before.
+        ' Each validation starts from OK; a pending restart is restored afterwards when the field is valid.
         m_NotValidField = NOT_VALID_FIELD.OK
 
         If sender Is txtIPAddress Then
@@ -231,6 +235,14 @@ ExitProc:
             MessageBox.Show(msg, "PADS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' Cancelling keeps focus in the address box until the text parses as an IP address.
             e.Cancel = True
+        End If
+        If m_NotValidField = NOT_VALID_FIELD.OK AndAlso m_NeedRestart Then m_NotValidField = NOT_VALID_FIELD.NEEDRESTART
+    End Sub
+
+    Private Sub EventFormClosed_FrmSettings(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If m_LogoImage IsNot Nothing AndAlso m_LogoImage IsNot g_LogoImage Then
+            m_LogoImage.Dispose()
+            m_LogoImage = Nothing
         End If
     End Sub
 
@@ -347,6 +359,7 @@ ExitProc:
         If m_IsLoaded = False Then Return
 
         m_NotValidField = NOT_VALID_FIELD.NEEDRESTART
+        m_NeedRestart = True
     End Sub
 
 #End Region
