@@ -90,6 +90,7 @@ Partial Public Class FrmMain
         TDAddNew.Click, _
         GGAddNew.Click, _
         pbGG.Click, _
+        pbReactor.Click, _
         ReactorAddNew.Click
 
         If sender Is pbCT Or sender Is CTAddNew Then
@@ -528,7 +529,9 @@ Partial Public Class FrmMain
             While i >= 1
                 If TypeOf naviBand.ClientArea.Controls(i - 1) Is Button AndAlso naviBand.ClientArea.Controls(i - 1).Tag <> "ADDNEW" Then
 
+                    item = DirectCast(naviBand.ClientArea.Controls(i - 1), Button)
                     naviBand.ClientArea.Controls.RemoveAt(i - 1)
+                    item.Dispose()
                 End If
                 i = i - 1
             End While
@@ -562,6 +565,7 @@ Partial Public Class FrmMain
 
             Dim tip As New ToolTip
             tip.SetToolTip(item, itemText)
+            AddHandler item.Disposed, Sub(s As Object, ev As EventArgs) tip.Dispose()
             item.Tag = testTag
 
             item.BackColor = Color.White
