@@ -192,8 +192,8 @@ Public Class IniInterface
     ''' "=" are dropped and are not written back by SaveIni.
     ''' </summary>
     Public Function OpenIni() As Boolean
+        Dim StreamReader As StreamReader = Nothing
         Try
-            Dim StreamReader As StreamReader
             If File.Exists(m_IniPathFile) = True Then
                 StreamReader = New StreamReader(m_IniPathFile)
                 Dim Index As Integer = -1
@@ -210,6 +210,7 @@ Public Class IniInterface
                 StreamReader.Close()
             End If
         Catch ex As Exception
+            If StreamReader IsNot Nothing Then StreamReader.Close()
             MessageBox.Show("Error opening ini file " + m_IniPathFile + ".", "PADS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         End Try
@@ -321,9 +322,10 @@ Public Class IniInterface
 
 
         If includeError = False Then Return False
+        Dim StreamWriter As StreamWriter = Nothing
         Try
             ' This constructor overwrites the file rather than appending to it.
-            Dim StreamWriter As StreamWriter = New StreamWriter(m_IniPathFile)
+            StreamWriter = New StreamWriter(m_IniPathFile)
             StreamWriter.BaseStream.Seek(0, SeekOrigin.Begin)
 
             StreamWriter.WriteLine("[Preferencies]")
@@ -334,6 +336,12 @@ Public Class IniInterface
 
             StreamWriter.Close()
         Catch
+            If StreamWriter IsNot Nothing Then
+                Try
+                    StreamWriter.Close()
+                Catch
+                End Try
+            End If
             MessageBox.Show("Error writing ini file " + m_IniPathFile + ".", "PADS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         End Try
