@@ -386,6 +386,17 @@ Public Class LanguagesManager
         Dim labelControl As Label = DirectCast(control, Label)
         If IsNothing(labelControl) = True Then Exit Sub
         texts.Add(String.Format("{0}.{1}.Text={2}", controlName, labelControl.Name, labelControl.Text))
+
+      ElseIf control.GetType() Is GetType(UserControl) Or control.GetType().IsSubclassOf(GetType(UserControl)) Then
+        Dim userControlControl As UserControl = DirectCast(control, UserControl)
+        If IsNothing(userControlControl) = True Then Exit Sub
+        controlName = userControlControl.Name
+
+      ElseIf control.GetType() Is GetType(Form) Or control.GetType().IsSubclassOf(GetType(Form)) Then
+        Dim formControl As Form = DirectCast(control, Form)
+        If IsNothing(formControl) = True Then Exit Sub
+        texts.Add(String.Format("{0}.{1}.Text={2}", controlName, formControl.Name, formControl.Text))
+        controlName = formControl.Name
       End If
 
       For Each c As Control In control.Controls
