@@ -224,9 +224,11 @@ ExitProc:
 
                 If MyCTExcConf.DrawAll Then
                     Dim conta As Integer = 0
-                    For i As Integer = 0 To MyCTExc.Length - 1
-                        conta += MyCTExc(i).YValues.Count
-                    Next
+                    If Not MyCTExc Is Nothing Then
+                        For i As Integer = 0 To MyCTExc.Length - 1
+                            conta += MyCTExc(i).YValues.Count
+                        Next
+                    End If
                     If conta <> MyChart.ChartSettings.Series.Length Then
                         reload = True
                     End If
@@ -434,7 +436,9 @@ ExitProc:
             End If
             ' This paints over the whole control through a Graphics created from it. The reload
             ' flag tells Redraw whether the series were rebuilt.
-            myDataChart.Redraw(New System.Windows.Forms.PaintEventArgs(MyChart.CreateGraphics, New System.Drawing.Rectangle(0, 0, MyChart.Width, MyChart.Height)), reload)
+            Dim g As System.Drawing.Graphics = MyChart.CreateGraphics
+            myDataChart.Redraw(New System.Windows.Forms.PaintEventArgs(g, New System.Drawing.Rectangle(0, 0, MyChart.Width, MyChart.Height)), reload)
+            g.Dispose()
 
         End With
 
@@ -515,7 +519,9 @@ ExitProc:
 
                 End If
             End If
-            myDataChart.Redraw(New System.Windows.Forms.PaintEventArgs(MyChart.CreateGraphics, New System.Drawing.Rectangle(0, 0, MyChart.Width, MyChart.Height)), reload)
+            Dim g As System.Drawing.Graphics = MyChart.CreateGraphics
+            myDataChart.Redraw(New System.Windows.Forms.PaintEventArgs(g, New System.Drawing.Rectangle(0, 0, MyChart.Width, MyChart.Height)), reload)
+            g.Dispose()
         End With
 
         GoTo ExitProc
