@@ -205,6 +205,7 @@ Public Module MDConnection
         Select Case Instrument.ConnProperties.ConnectionType
             Case CONNECTION_TYPE.ETHERNET
                 Instrument.Connected = MDEthernet.EthConnect
+                If Not Instrument.Connected Then GoTo ExitPoint
             Case CONNECTION_TYPE.FTDI
             Case CONNECTION_TYPE.FTP
                 Instrument.Connected = FTPConnect(g_EnvironmentPref.ConnTCPIPAddress, 21, "FTP_USER", "FTP_PASSWORD")
@@ -475,7 +476,7 @@ ExitPoint:
                     g_FTPServerDir = g_cFTP.GetCurrentDir
                     Cont = Cont + 1
                 End While
-                If Cont = 5 Then GoTo ExitPoint
+                If Not g_FTPServerDir = strCurrentDir Then GoTo ExitPoint
                 InstrumentSetCurrentDir = True
         End Select
 
