@@ -243,7 +243,7 @@ ExitProc:
                     col = 0
                     s.color = colors(col)
                     s.name = "A"
-                    s.index = i
+                    s.index = 0
                     s.numberofelements = vx.Length
                     s.selected = False
                     s.selectedcolor = Color.Yellow
@@ -460,7 +460,9 @@ ExitProc:
         End Select
         ' Repaints right away over the whole control, using a Graphics from CreateGraphics, rather
         ' than waiting for the next Paint event.
-        mychart2.Redraw(New System.Windows.Forms.PaintEventArgs(chart.CreateGraphics, New System.Drawing.Rectangle(0, 0, chart.Width, chart.Height)), True)
+        Dim g As System.Drawing.Graphics = chart.CreateGraphics
+        mychart2.Redraw(New System.Windows.Forms.PaintEventArgs(g, New System.Drawing.Rectangle(0, 0, chart.Width, chart.Height)), True)
+        g.Dispose()
         ' Clears only the local reference. The chart passed in is unaffected.
         mychart2 = Nothing
         GoTo ExitProc
