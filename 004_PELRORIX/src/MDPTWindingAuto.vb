@@ -332,7 +332,7 @@ EsciFunction:
                                         ' default markers, so its size and colours follow the
                                         ' settings from PrepareChartWinding. Only visibility and
                                         ' shape are then changed for the point.
-                                        MarkersA(MarkersA.Length - 1) = .ChartArea.Markers.Clone
+                                        MarkersA(MarkersA.Length - 1) = chartAreaStruct.Markers.Clone
                                         MarkersA(MarkersA.Length - 1).visible = True
                                         ' A TestDir outside these cases, for example NONE_ or
                                         ' DOWN_, keeps the shape copied from the chart area
@@ -410,10 +410,10 @@ EsciFunction:
                             ' yvalues.
                             serie.markers = DirectCast(MarkersA.Clone, struct_markers())
                             .AddSerie(serie)
-                            ' Widens the X axis to one past the tap of the last point added, and
-                            ' never below the 2 set above. For example, a last tap of 17 gives a
+                            ' Widens the X axis to one past the highest tap among the points, and
+                            ' never below the 2 set above. For example, a highest tap of 17 gives a
                             ' maxvalue of 18.
-                            If chartAreaStruct.XAxis.maxvalue < PhaseA(PhaseA.Length - 1) + 1 Then chartAreaStruct.XAxis.maxvalue = PhaseA(PhaseA.Length - 1) + 1
+                            If chartAreaStruct.XAxis.maxvalue < GetMaxArrayValue(PhaseA) + 1 Then chartAreaStruct.XAxis.maxvalue = GetMaxArrayValue(PhaseA) + 1
                         End If
 
                         ' The tick count is set equal to the axis maximum, so a maxvalue of 18
@@ -866,7 +866,9 @@ EsciFunction:
 
             ' Repaints on every call, forced or not, over the whole control from (0,0) to its
             ' current Width and Height. ForceRedraw is passed through to Redraw.
-            .Redraw(New PaintEventArgs(chart.CreateGraphics(), New Rectangle(0, 0, chart.Width, chart.Height)), ForceRedraw)
+            Dim redrawGraphics As Graphics = chart.CreateGraphics()
+            .Redraw(New PaintEventArgs(redrawGraphics, New Rectangle(0, 0, chart.Width, chart.Height)), ForceRedraw)
+            redrawGraphics.Dispose()
 
         End With
 
