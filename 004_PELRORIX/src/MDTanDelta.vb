@@ -305,7 +305,9 @@ processexit:
         chart.ChartArea = charttdsct
         chart.GraphTitle = charttitlesct
 processexit:
-        chart.Redraw(New System.Windows.Forms.PaintEventArgs(chart.CreateGraphics(), New Rectangle(0, 0, chart.Width, chart.Height)), True)
+        Dim redrawGraphics As System.Drawing.Graphics = chart.CreateGraphics()
+        chart.Redraw(New System.Windows.Forms.PaintEventArgs(redrawGraphics, New Rectangle(0, 0, chart.Width, chart.Height)), True)
+        redrawGraphics.Dispose()
         GoTo processexit2
 errRedrawGraphTanDelta:
         nGestError = GestError(False)
