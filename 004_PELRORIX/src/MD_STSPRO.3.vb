@@ -108,14 +108,16 @@ Partial Public Module MD_STSPRO
 
 
         If IsNothing(database) OrElse IsNothing(database.CT_Header) OrElse database.CT_Header.Length = 0 Then
-            Return tap
+            GetCTTap = tap
+            GoTo exitHere
         End If
         ' Tap numbers are 1-based and index the first CT header's taps. Zero, negative or
         ' out-of-range taps come back as the number itself.
         If tap > 0 AndAlso database.CT_Header(0).Taps.Length >= tap Then
-            Return database.CT_Header(0).Taps(tap - 1).Name
+            GetCTTap = database.CT_Header(0).Taps(tap - 1).Name
+            GoTo exitHere
         End If
-        Return tap
+        GetCTTap = tap
 
 exitHere:
         gcNomProc.Remove(gcNomProc.Count)
