@@ -277,6 +277,8 @@ Partial Public Module MD_STSPRO
           Return structures.MODULE_ID.PT_DEMAGNETIZER
         Case "ucGGHeader"
           Return structures.MODULE_ID.GG_HEADER
+        Case "ucGGEarthResistance"
+          Return structures.MODULE_ID.GG_EARTHRESISTANCE
         Case "UcGGSoilResistivity"
           Return structures.MODULE_ID.GG_SOILRESISTIVITY
         Case "ucStepAndTouch"
