@@ -284,8 +284,7 @@ Partial Public Module MD_STSPRO
                     If MyWindingSide = structures.PT_WINDING_SIDE.LV_ Then
                         ret = MDMessages.Combos(135)
                     End If
-                Case STSPrint.structures.PT_TYPES.REACT_NEUTRALCONDUCTOR_
-                Case STSPrint.structures.PT_TYPES.REACT_SHUNTPHASE_
+                Case STSPrint.structures.PT_TYPES.REACT_NEUTRALCONDUCTOR_, STSPrint.structures.PT_TYPES.REACT_SHUNTPHASE_
                     If MyWindingSide = structures.PT_WINDING_SIDE.LV_ Then
                         ret = MDMessages.Combos(135)
                     ElseIf MyWindingSide = structures.PT_WINDING_SIDE.T_ Then
