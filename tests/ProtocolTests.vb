@@ -6,17 +6,25 @@ Imports PELRORIX
 Public Class ProtocolTests
 
     ' Writes a frame into one end of a loopback connection and lets the program's reader decode
-    ' it from the other end.
-    Private Shared Function ReadBack(frame As Byte(), reader As ProtocolDeviceToPC) As Boolean
+    ' it from the other end. With split, the bytes from split on follow a moment later.
+    Private Shared Function ReadBack(frame As Byte(), reader As ProtocolDeviceToPC, Optional split As Integer = 0) As Boolean
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
         Try
             Using client As New TcpClient()
                 client.Connect(IPAddress.Loopback, CType(listener.LocalEndpoint, IPEndPoint).Port)
                 Using server = listener.AcceptTcpClient()
-                    client.GetStream().Write(frame, 0, frame.Length)
-                    client.Client.Shutdown(SocketShutdown.Send)
-                    Return reader.DecodeData(server.GetStream())
+                    Dim cut As Integer = If(split > 0, split, frame.Length)
+                    client.GetStream().Write(frame, 0, cut)
+                    Dim rest As New Threading.Thread(Sub()
+                                                         Threading.Thread.Sleep(If(split > 0, 300, 0))
+                                                         client.GetStream().Write(frame, cut, frame.Length - cut)
+                                                         client.Client.Shutdown(SocketShutdown.Send)
+                                                     End Sub)
+                    rest.Start()
+                    Dim decoded As Boolean = reader.DecodeData(server.GetStream())
+                    rest.Join()
+                    Return decoded
                 End Using
             End Using
         Finally
@@ -36,6 +44,16 @@ Public Class ProtocolTests
         Dim expected As New List(Of Byte) From {ProtocolEnums.CommandGroup.Run, ProtocolEnums.CommandType.SEND_TEST, 2}
         expected.AddRange(Text.Encoding.UTF8.GetBytes(xml))
         Assert.Equal(expected.ToArray(), reader.DataMessageDestuffed)
+    End Sub
+
+    ' A reply whose header arrives in two reads (cut inside its description) is read whole.
+    <Fact>
+    Public Sub FrameArrivingInPartsReadsBack()
+        Dim command As New ProtocolPCToDevice
+        command.RunTest(2, 0)
+        Dim reader As New ProtocolDeviceToPC
+        Assert.True(ReadBack(command.DataToSend, reader, 10))
+        Assert.Equal(ProtocolEnums.CommandType.RUN_TEST, CType(reader.DataMessage(1), ProtocolEnums.CommandType))
     End Sub
 
     <Fact>

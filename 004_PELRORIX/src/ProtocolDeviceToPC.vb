@@ -289,13 +289,23 @@ Friend Class ProtocolDeviceToPC
 
     Private Function ReadTerminatorMessage(clientStream As NetworkStream) As Boolean
         Try
-            Return clientStream.Read(_Terminator.ETX, 0, _Terminator.ETX.Length) = _Terminator.ETX.Length AndAlso
-                   clientStream.Read(_Terminator.LRC, 0, _Terminator.LRC.Length) = _Terminator.LRC.Length
+            Return ReadFull(clientStream, _Terminator.ETX) = _Terminator.ETX.Length AndAlso
+                   ReadFull(clientStream, _Terminator.LRC) = _Terminator.LRC.Length
 
         Catch ex As Exception
 
         End Try
         Return Nothing
+    End Function
+
+    Private Function ReadFull(clientStream As NetworkStream, buffer() As Byte) As Integer
+        Dim total As Integer = 0
+        While total < buffer.Length
+            Dim n As Integer = clientStream.Read(buffer, total, buffer.Length - total)
+            If n = 0 Then Exit While
+            total += n
+        End While
+        Return total
     End Function
 
     Private Function ReadDataMessage(clientStream As NetworkStream) As Boolean
@@ -330,13 +340,13 @@ Friend Class ProtocolDeviceToPC
 
     Private Function ReadHeaderMessage(clientStream As NetworkStream) As Boolean
         Try
-            Return clientStream.Read(_Header.SYNC, 0, _Header.SYNC.Length) = _Header.SYNC.Length AndAlso          '0x01 0x02
+            Return ReadFull(clientStream, _Header.SYNC) = _Header.SYNC.Length AndAlso          '0x01 0x02
                    ReadeHeaderMessageLenght(clientStream) = _Header.DataLenght.Length AndAlso                   '0x01 0x01 0x02 0x02
-                   clientStream.Read(_Header.IdDevice, 0, _Header.IdDevice.Length) = _Header.IdDevice.Length AndAlso              '0x01
-                   clientStream.Read(_Header.Description, 0, _Header.Description.Length) = _Header.Description.Length AndAlso      'range 0x20 - 0x7E -> 10 byte
-                   clientStream.Read(_Header.Sender, 0, _Header.Sender.Length) = _Header.Sender.Length AndAlso  '0x3C -> se viene da PC o 0x3E -> se viene da strumento
-                   clientStream.Read(_Header.MessageNumber, 0, _Header.MessageNumber.Length) = _Header.MessageNumber.Length AndAlso  'Identificativo Messaggio
-                   clientStream.Read(_Header.Reserved, 0, _Header.Reserved.Length) = _Header.Reserved.Length 'Riservato tenuto a 0x00, e' il FWRevision
+                   ReadFull(clientStream, _Header.IdDevice) = _Header.IdDevice.Length AndAlso              '0x01
+                   ReadFull(clientStream, _Header.Description) = _Header.Description.Length AndAlso      'range 0x20 - 0x7E -> 10 byte
+                   ReadFull(clientStream, _Header.Sender) = _Header.Sender.Length AndAlso  '0x3C -> se viene da PC o 0x3E -> se viene da strumento
+                   ReadFull(clientStream, _Header.MessageNumber) = _Header.MessageNumber.Length AndAlso  'Identificativo Messaggio
+                   ReadFull(clientStream, _Header.Reserved) = _Header.Reserved.Length 'Riservato tenuto a 0x00, e' il FWRevision
 
 
         Catch ex As Exception
