@@ -39,7 +39,7 @@ Public Class Security
 
             Return Convert.ToBase64String(ms.ToArray())
         Catch ex As Exception
-            Return ex.Message
+            Throw
         End Try
     End Function
 
@@ -59,7 +59,7 @@ Public Class Security
             Dim textEncoding As Encoding = System.Text.Encoding.UTF8
             Return textEncoding.GetString(ms.ToArray())
         Catch ex As Exception
-            Return ex.Message
+            Throw
         End Try
     End Function
 
