@@ -109,7 +109,7 @@ Public Module Utilities
   End Function
 
   Public Function ConvNullStr(ByVal vIn As Object) As String
-    If IsDBNull(vIn) = True Or vIn Is Nothing Or vIn = String.Empty Then
+    If IsDBNull(vIn) = True OrElse vIn Is Nothing OrElse vIn = String.Empty Then
       ConvNullStr = ""
     Else
       ConvNullStr = CType(vIn, String)
@@ -681,7 +681,7 @@ Public Module Utilities
     End If
 
     If MySecond = "60" Then MySecond = "0"
-    If (CInt(MySecond) < 0) OrElse (CInt(MySecond) > 59) Then
+    If (Not IsNumeric(MySecond)) OrElse (CInt(MySecond) < 0) OrElse (CInt(MySecond) > 59) Then
       GoTo End_
     End If
 
