@@ -293,7 +293,7 @@ Public Module defaults
         ' throw. Nothing in this method catches that.
         DHCP = MYreg.GetValue("EnableDHCP")
 
-        def_SWINFO.SW_Network.Configuration = STSPrint.structures.NETWORK_IP_CONF.DHCP_DISABLED
+        def_SWINFO.SW_Network.Configuration = If(DHCP <> 0, STSPrint.structures.NETWORK_IP_CONF.DHCP_ENABLED, STSPrint.structures.NETWORK_IP_CONF.DHCP_DISABLED)
 
         If def_SWINFO.SW_Network.Configuration = STSPrint.structures.NETWORK_IP_CONF.DHCP_ENABLED Then
             Try
@@ -315,6 +315,7 @@ Public Module defaults
         ' IPAddress.
         SubnetMask = MYreg.GetValue("SubnetMask")
         DefaultGateway = MYreg.GetValue("DefaultGateway")
+        MYreg.Close()
 
         ' Split must yield at least four parts. Fewer parts throw IndexOutOfRangeException, and a
         ' non-numeric part makes CInt throw; parts beyond the fourth are ignored.
