@@ -82,6 +82,7 @@ GestError:
         End Select
 
 ExitProc:
+        If dlg IsNot Nothing Then dlg.Dispose()
         gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
