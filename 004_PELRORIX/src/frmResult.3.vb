@@ -15,8 +15,9 @@ Partial Public Class FrmResult
 
         ' Builds "yyyyMMddHHmmss-<SourceFilename>-<testName>" from the current time. D4/D2 pad
         ' with zeros, so 9:05:03 gives 090503 and names sort by time.
+        Dim dtNow As Date = Date.Now
         GetSourceFilenameAndTest = String.Format("{0:D4}{1:D2}{2:D2}{3:D2}{4:D2}{5:D2}-{6}-{7}", _
-                            Date.Now.Year, Date.Now.Month, Date.Now.Day, Date.Now.Hour, Date.Now.Minute, Date.Now.Second, _
+                            dtNow.Year, dtNow.Month, dtNow.Day, dtNow.Hour, dtNow.Minute, dtNow.Second, _
                             SourceFilename, testName)
 
         GoTo Exit_
