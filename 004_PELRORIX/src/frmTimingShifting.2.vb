@@ -65,18 +65,21 @@ Partial Public Class frmTimingShifting
             ' ResetMarker writes into the array it is given, so the recomputed indices end up in
             ' the property the caller reads.
             If IsNothing(MarkersPhaseA) OrElse Enumerable.Any(MarkersPhaseA, Function(kvp) kvp < 0) Then
+                If IsNothing(MarkersPhaseA) Then MarkersPhaseA = New Integer(3) {}
                 ResetMarker(plotPhaseA, SeriePhaseA, MarkersPhaseA)
             Else
                 SetMarker(plotPhaseA, MarkersPhaseA, SeriePhaseA)
             End If
 
             If IsNothing(MarkersPhaseB) OrElse Enumerable.Any(MarkersPhaseB, Function(kvp) kvp < 0) Then
+                If IsNothing(MarkersPhaseB) Then MarkersPhaseB = New Integer(3) {}
                 ResetMarker(plotPhaseB, SeriePhaseB, MarkersPhaseB)
             Else
                 SetMarker(plotPhaseB, MarkersPhaseB, SeriePhaseB)
             End If
 
             If IsNothing(MarkersPhaseC) OrElse Enumerable.Any(MarkersPhaseC, Function(kvp) kvp < 0) Then
+                If IsNothing(MarkersPhaseC) Then MarkersPhaseC = New Integer(3) {}
                 ResetMarker(plotPhaseC, SeriePhaseC, MarkersPhaseC)
             Else
                 SetMarker(plotPhaseC, MarkersPhaseC, SeriePhaseC)
@@ -176,7 +179,7 @@ ExitProc:
         On Error GoTo ErrorHandler
 
         If (IsNothing(serie) OrElse Not serie.Points.Any) Then
-            Exit Sub
+            GoTo ExitProc
         End If
 
         Dim color As OxyColor
@@ -221,14 +224,15 @@ ExitProc:
         ' point's own index only when X values repeat.
         markers(1) = serie.Points.IndexOf(serie.Points.Where(Function(kvp) kvp.X = pointA1.X).FirstOrDefault)
 
-        ' LastOrDefault after an ascending sort gives the highest point before the minimum. Ties
-        ' resolve to the latest such point, which becomes marker A.
-        Dim pointC2 = serie.Points.Take(serie.Points.IndexOf(pointA1)).OrderBy(Function(kvp) kvp.Y).LastOrDefault
+        ' Last after an ascending sort gives the highest point before the minimum, or the minimum
+        ' itself when it is the first point. Ties resolve to the latest such point, which becomes marker A.
+        Dim pointC2 = serie.Points.Take(serie.Points.IndexOf(pointA1)).OrderBy(Function(kvp) kvp.Y).DefaultIfEmpty(pointA1).Last
         CType(plot.Model.Annotations(0), LineAnnotation).X = pointC2.X
         markers(0) = serie.Points.IndexOf(serie.Points.Where(Function(kvp) kvp.X = pointC2.X).FirstOrDefault)
 
-        ' The candidates run from marker A inclusive up to marker B exclusive.
-        Dim tempPoints = serie.Points.Skip(serie.Points.IndexOf(pointC2)).Take(Math.Abs(serie.Points.IndexOf(pointA1) - serie.Points.IndexOf(pointC2))).ToList()
+        ' The candidates run from marker A inclusive up to marker B exclusive, or are marker B
+        ' alone when A and B coincide.
+        Dim tempPoints = serie.Points.Skip(serie.Points.IndexOf(pointC2)).Take(Math.Max(Math.Abs(serie.Points.IndexOf(pointA1) - serie.Points.IndexOf(pointC2)), 1)).ToList()
         ' If A is at X = 10 and B at X = 30, the target is 15 for C1 and 25 for C2. The point
         ' nearest each target is used.
         Dim pointM2 As DataPoint, xValue = pointC2.X + Math.Abs(pointA1.X - pointC2.X) * 0.25
@@ -236,7 +240,7 @@ ExitProc:
         CType(plot.Model.Annotations(2), LineAnnotation).X = pointM2.X
         markers(2) = serie.Points.IndexOf(serie.Points.Where(Function(kvp) kvp.X = pointM2.X).FirstOrDefault)
 
-        tempPoints = serie.Points.Skip(serie.Points.IndexOf(pointC2)).Take(Math.Abs(serie.Points.IndexOf(pointA1) - serie.Points.IndexOf(pointC2))).ToList()
+        tempPoints = serie.Points.Skip(serie.Points.IndexOf(pointC2)).Take(Math.Max(Math.Abs(serie.Points.IndexOf(pointA1) - serie.Points.IndexOf(pointC2)), 1)).ToList()
         xValue = pointC2.X + Math.Abs(pointA1.X - pointC2.X) * 0.75
         pointM2 = tempPoints.OrderBy(Function(kvp) Math.Abs(kvp.X - xValue)).First()
         CType(plot.Model.Annotations(3), LineAnnotation).X = pointM2.X
@@ -250,7 +254,7 @@ ExitProc:
         gcNomProc.Add("frmTimingShifting:SetMarker", Nothing, Nothing, Nothing)
         On Error GoTo ErrorHandler
 
-        If (Not plot.Model.Annotations.Any) Then Exit Sub
+        If (Not plot.Model.Annotations.Any) Then GoTo ExitProc
 
         CType(plot.Model.Annotations(0), LineAnnotation).X = serie.Points(markers(0)).X
         CType(plot.Model.Annotations(1), LineAnnotation).X = serie.Points(markers(1)).X
