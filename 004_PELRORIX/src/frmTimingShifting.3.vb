@@ -33,7 +33,7 @@ Partial Public Class frmTimingShifting
         On Error GoTo L_ERROR
 
         ' An empty or missing trace leaves the slider untouched.
-        If IsNothing(serie) OrElse IsNothing(serie.Points) OrElse serie.Points.Any = False Then Exit Sub
+        If IsNothing(serie) OrElse IsNothing(serie.Points) OrElse serie.Points.Any = False Then GoTo L_EXIT
 
         trackBar.Minimum = 0
         ' Maximum is set before Value so the new index is inside the range. Setting Value raises
@@ -303,7 +303,7 @@ L_EXIT:
 L_noTime:
         txtDeltaTapStart.PT_TxtValue = 0
         txtDeltaTapEnd.PT_TxtValue = 0
-        Exit Sub
+        GoTo L_EXIT
 
 L_ERROR:
         nGestError = GestError()
