@@ -160,4 +160,14 @@ Public Class ModelTests
         Assert.True(db.GenerateOrdinalKey() > key)
     End Sub
 
+    ' The panels edit a stored result through its Clone (ucPTWindingAuto, ucCTBurdenSS).
+    <Fact>
+    Public Sub PanelCopyOfAResultKeepsGroupAndPassFail()
+        Dim w As New struct_PT_WINDINGAUTO With {.Group = Combos.GROUP_SECONDARY_.yn_}
+        Assert.Equal(Combos.GROUP_SECONDARY_.yn_, CType(w.Clone(), struct_PT_WINDINGAUTO).Group)
+        Dim b As New struct_CT_BURDEN
+        b.ResultValidity.Burden.PassFail = PASSFAIL_.FAIL_
+        Assert.Equal(PASSFAIL_.FAIL_, CType(b.Clone(), struct_CT_BURDEN).ResultValidity.Burden.PassFail)
+    End Sub
+
 End Class

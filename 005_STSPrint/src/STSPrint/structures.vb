@@ -964,6 +964,7 @@ Public Module structures
                 .SW_TemperatureIn = Me.SW_TemperatureIn
                 .SW_DateFormat = Me.SW_DateFormat
                 .SW_DateTime = Me.SW_DateTime
+                .SW_Network = Me.SW_Network
                 .SW_LogInfo = Me.SW_LogInfo
                 .SW_LogWarning = Me.SW_LogWarning
                 .SW_LogErrors = Me.SW_LogErrors
@@ -1124,7 +1125,9 @@ Public Module structures
             Next
             ' Shrinking a one-element array to an upper bound of -1 leaves a zero-length array,
             ' not Nothing. AddOrdinalKey and ContainsOrdinalKey still work on it afterwards.
-            ReDim Preserve OrdinalKey(OrdinalKey.GetUpperBound(0) - 1)
+            If i <= OrdinalKey.GetUpperBound(0) Then
+                ReDim Preserve OrdinalKey(OrdinalKey.GetUpperBound(0) - 1)
+            End If
         End Sub
 
         ''' <summary>
@@ -1437,14 +1440,13 @@ Public Module structures
                     If index = 0 Then
                         YValues = New System.Collections.Generic.List(Of Double())
                     End If
-                    ' The same array instance goes into both XValues and YValues. Until one of the
-                    ' two entries is replaced, writing a point through XValues(i) also changes
-                    ' YValues(i).
-                    YValues.Add(value)
+                    ' YValues gets its own copy of the array, so writing a point through
+                    ' XValues(i) does not change YValues(i).
+                    YValues.Add(DirectCast(value.Clone(), Double()))
                 Next index
             Else
-                ' Only XValues is resized or extended on this path, and YValues keeps its current
-                ' arrays and count. ReDim Preserve keeps existing points up to the new length and
+                ' XValues and YValues are each resized or extended on this path in the same way.
+                ' ReDim Preserve keeps existing points up to the new length and
                 ' drops any beyond it. For example, an 8-point series cut to 5 keeps its first 5
                 ' points.
                 If (idxColl < XValues.Count) Then
@@ -1458,6 +1460,14 @@ Public Module structures
                     ' lands at index Count, which equals idxColl only when idxColl = Count.
                     ReDim value(howmany - 1)
                     XValues.Add(value)
+                End If
+                If (idxColl < YValues.Count) Then
+                    value = YValues.Item(idxColl)
+                    ReDim Preserve value(howmany - 1)
+                    YValues.Item(idxColl) = value
+                Else
+                    ReDim value(howmany - 1)
+                    YValues.Add(value)
                 End If
             End If
         End Sub
@@ -3874,6 +3884,7 @@ Public Module structures
                 .AutomaticTest = Me.AutomaticTest
                 .Tmax = Me.Tmax
                 .WindingSide = Me.WindingSide
+                .Group = Me.Group
                 Dim obj As Object = Me.ptConfiguration.Clone()
                 Dim tmpPTConfig As New structures.PT_CONFIGURATION
                 If (obj Is Nothing) Then
@@ -4338,6 +4349,7 @@ Public Module structures
                 .ExternalV = Me.ExternalV
                 .ResBurden = Me.ResBurden
                 .ResPowerFactor = Me.ResPowerFactor
+                .ResultValidity = Me.ResultValidity
             End With
             Return temp
         End Function
