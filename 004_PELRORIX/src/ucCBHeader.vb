@@ -176,9 +176,11 @@ Uscita:
             Utilities.SetTextBoxValue(Me.txtCnB, .CnB, "F", True)
             Utilities.SetTextBoxValue(Me.txtTdnB, .TdnB * Factor, GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
 
-            ' After load, a change here runs chkTolerancesAll_CheckedChanged, which also writes
-            ' the three individual flags in m_CB_Header.
+            ' chkTolerancesAll_CheckedChanged is detached here so it does not overwrite the
+            ' three individual flags in m_CB_Header before they are read below.
+            RemoveHandler Me.chkTolerancesAll.CheckedChanged, AddressOf chkTolerancesAll_CheckedChanged
             Me.chkTolerancesAll.Checked = .Tolerances.ChkAll
+            AddHandler Me.chkTolerancesAll.CheckedChanged, AddressOf chkTolerancesAll_CheckedChanged
             Me.chkTolerancesRes.Checked = .Tolerances.ChkResistance
             Utilities.SetTextBoxValue(Me.txtTolerancesRes, .Tolerances.TolResistance, "%", True)
             Me.chkTolerancesCap.Checked = .Tolerances.ChkCapacitance
