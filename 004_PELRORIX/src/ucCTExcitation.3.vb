@@ -237,7 +237,7 @@ Partial Public Class ucCTExcitation
 
         With Item.Evaluation
             .execution = GetLblExecuted(lblExecuted)
-            .evaluated = GetLblExecuted(lblEvaluated)
+            .evaluated = GetLblEvaluated(lblEvaluated)
         End With
         Item.AutomaticTest = chkAuto.Checked
         'NOMINAL
@@ -526,6 +526,7 @@ HandlerError:
                 EnableProtocolControls(False)
             End If
         Catch ex As Exception
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
 
@@ -571,13 +572,15 @@ HandlerError:
         Dim frmHelp As New FrmHelpImage
         frmHelp.Filename = g_fMain(HELP_IMAGE_FILENAME)
         frmHelp.ShowDialog()
+        frmHelp.Dispose()
+        gcNomProc.Remove(gcNomProc.Count)
         Exit Sub
 HandlerError:
         nGestError = GestError(False)
         Select Case nGestError
             Case 1 : Resume
             Case 2 : Resume Next
-            Case 0
+            Case 0 : gcNomProc.Remove(gcNomProc.Count)
         End Select
     End Sub
 
