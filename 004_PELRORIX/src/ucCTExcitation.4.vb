@@ -105,9 +105,9 @@ Partial Public Class ucCTExcitation
                 Utilities.SetTextBoxValue(Me.txtTestVmax, m_DummyData.TestVmax, "V", True)
             End If
 
-            ' The voltage box is limited to the instrument maximum, while the stored voltage is
-            ' clamped to the lower TestVmax below.
-            txtTestVoltage.PT_TxtMaxValue = vMax
+            ' The voltage box is limited to the test Vmax, and the stored voltage is
+            ' clamped to it below.
+            txtTestVoltage.PT_TxtMaxValue = m_DummyData.TestVmax
 
             If m_DummyData.TestVoltage > m_DummyData.TestVmax Then
                 m_DummyData.TestVoltage = m_DummyData.TestVmax
