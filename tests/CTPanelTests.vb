@@ -220,6 +220,22 @@ Public Class CTPanelTests
         End Using
     End Sub
 
+    ' Job 21, after the run: the chart exported to a .bmp file is a bitmap.
+    <Fact>
+    Public Sub CTExcitationExportsItsChartAsABitmap()
+        Using s As New Session(MODULE_ID.CT_EXCITATION_CURVE, "UcCTExcitation")
+            Assert.True(s.Run())
+            Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".bmp")
+            ProgramStart.WithDialogs(Sub() Invoke(s.Panel, "ExportBMP", CommonEnums.CTEXC_CURVE_MODE.CURVE_CHART_),
+                Sub(f)
+                    f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                    CType(f.AcceptButton, Button).PerformClick()
+                End Sub)
+            Assert.Equal("BM", Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(file), 0, 2))
+            IO.File.Delete(file)
+        End Using
+    End Sub
+
     ' Job 24: polarity by impulses on a point added to the panel's table (the device sends no values).
     ' A VT result shows the same panel, headed for VTs.
     <Fact>

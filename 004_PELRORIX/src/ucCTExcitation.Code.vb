@@ -442,7 +442,7 @@ EXIT_LABEL:
 
             ' The bitmap is disposed once it has been saved to the chosen file.
             graph = oCTExc.GetBitmap
-            graph.Save(sPathName)
+            graph.Save(sPathName, System.Drawing.Imaging.ImageFormat.Bmp)
             graph.Dispose()
             graph = Nothing
 
@@ -463,6 +463,8 @@ GestError:
 
 EXIT_LABEL:
 
+        If sfd IsNot Nothing Then sfd.Dispose()
+        If oCTExc IsNot Nothing Then oCTExc.Dispose()
         gcNomProc.Remove(gcNomProc.Count)
 
     End Function
@@ -667,7 +669,7 @@ EXIT_LABEL:
 
         Dim nIdx As Integer
         For nIdx = m_MyData.CT_Excitation.GetLowerBound(0) To m_MyData.CT_Excitation.GetUpperBound(0)
-            m_MyData.CT_Excitation(nIdx).GraphMode = m_DummyData.GraphMode
+            m_MyData.CT_Excitation(nIdx).TestMode = m_DummyData.TestMode
         Next
 
         Call SetGraphModeLayout()
@@ -804,7 +806,7 @@ EXIT_LABEL:
             ' are swallowed, so a failed clear leaves the data unchanged.
             If griModeTable.CurrentRow.Index >= 0 AndAlso griModeTable.CurrentRow.Index < m_DummyData.TestPoints.Length Then
                 Dim nNum As Integer = m_DummyData.TestPoints(griModeTable.CurrentRow.Index).Number
-                Dim nVoltage As Integer = CInt(m_DummyData.TestPoints(griModeTable.CurrentRow.Index).Voltage)
+                Dim nVoltage As Double = m_DummyData.TestPoints(griModeTable.CurrentRow.Index).Voltage
                 m_DummyData.TestPoints(griModeTable.CurrentRow.Index) = New STSPrint.structures.struct_CTEXC_TestPoints
                 m_DummyData.TestPoints(griModeTable.CurrentRow.Index).Number = nNum
                 m_DummyData.TestPoints(griModeTable.CurrentRow.Index).Voltage = nVoltage
