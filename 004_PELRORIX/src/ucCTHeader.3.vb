@@ -329,6 +329,7 @@ DisplayXmlDataXt:
             ' when saving.
             txtStreamNumber.Text = IIf(.NominalIEC61850_9.Stream = 0, String.Empty, .NominalIEC61850_9.Stream)
             txtAppId.Text = .NominalIEC61850_9.AppID
+            txtAdapterId.Text = .NominalIEC61850_9.AdapterID
 
             LoadStreams(.CapturedIEC61850_9)
 
