@@ -11,6 +11,9 @@ Partial Public Class ucCTHeader
     Public Delegate Sub EventUserControlValidatedEventHandler(ByVal sender As Object, ByVal e As EventArgs)
     Public Delegate Sub EventUserChangedTransformTypeEventHandler(ByVal sender As Object, ByVal e As EventArgs)
 
+    ' 1-based adapter number passed to the last scan started.
+    Private m_ScanAdapterID As Integer
+
     Private Sub btnStreamSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStreamSearch.Click
 
         gcNomProc.Add("ucCTHeader:btnStreamSearch_Click")
@@ -18,14 +21,14 @@ Partial Public Class ucCTHeader
 
         If cmbNetworks.SelectedIndex = -1 Then
             MessageBox.Show("Select the network adapter before run the stream search", "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Exit Sub
+            GoTo Fine
         End If
 
         ' A nonzero id means a scan is still running; the timer handler resets it to 0 when the
         ' scan ends or fails.
         If Me.dllIdOperation <> 0 Then
             MessageBox.Show("Another scan is already running. Wait the end in order to start a new scan", "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Exit Sub
+            GoTo Fine
         End If
 
         Me.tmrStreamSearch.Stop()
@@ -43,6 +46,7 @@ Partial Public Class ucCTHeader
 
         ' The adapter is passed 1-based (first combo entry is 1); the returned id is what the
         ' timer polls.
+        Me.m_ScanAdapterID = cmbNetworks.SelectedIndex + 1
         Me.dllIdOperation = FrmMain.eth_scan(cmbNetworks.SelectedIndex + 1, strFilePath, 3000)
         Me.prgStreamSearch.Value = 0
         Me.prgStreamSearch.Visible = True
@@ -84,14 +88,14 @@ Fine:
                     .Value += 1
                 End With
                 Me.tmrStreamSearch.Start()
-                Exit Sub
+                GoTo Fine
             Case 3
             Case 4
                 MessageBox.Show("Error during stream search", "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Me.btnStreamSearch.Enabled = True
                 Me.prgStreamSearch.Visible = False
                 Me.dllIdOperation = 0
-                Exit Sub
+                GoTo Fine
         End Select
 
         Me.dllIdOperation = 0
@@ -120,9 +124,9 @@ Fine:
                     .AppID = strSplit(3)
                     .svID = strSplit(4)
                     .Stream = strSplit(5)
-                    ' This is the same 1-based adapter number passed to the scan, taken from the
-                    ' current combo selection.
-                    .AdapterID = (Me.cmbNetworks.SelectedIndex + 1)
+                    ' This is the same 1-based adapter number passed to the scan, saved when the
+                    ' scan started.
+                    .AdapterID = Me.m_ScanAdapterID
                 End With
 
                 StrAppo = fs.ReadLine
@@ -132,7 +136,7 @@ Fine:
 
         LoadStreams(m_CT_Header.CapturedIEC61850_9)
 
-        If m_CT_Header.CapturedIEC61850_9.Length > 0 Then
+        If m_CT_Header.CapturedIEC61850_9.Length > 0 AndAlso m_CT_Header.CapturedIEC61850_9(0).Number <> 0 Then
             Me.txtMACDestination.Text = m_CT_Header.CapturedIEC61850_9(0).MACAddressDestination
             Me.txtMACSender.Text = m_CT_Header.CapturedIEC61850_9(0).MACAddressSender
             Me.txtStreamNumber.Text = m_CT_Header.CapturedIEC61850_9(0).Stream
@@ -182,7 +186,7 @@ Fine:
         Dim i As Integer
         i = 0
         ' Rows are added in array order, so a grid row index equals the array index; the selection
-        ' handler relies on this.
+        ' handler uses colNumber instead, which stays valid after sorting.
         For i = streams.GetLowerBound(0) To streams.GetUpperBound(0)
             drRow = dtTable.NewRow()
             With streams(i)
@@ -234,10 +238,10 @@ Fine:
         gcNomProc.Add("ucCTHeader:dgvAvailableStreams_SelectionChanged")
         On Error GoTo Gest_Error
 
-        If dgvAvailableStreams.SelectedRows.Count = 0 Then Exit Sub
+        If dgvAvailableStreams.SelectedRows.Count = 0 Then GoTo Fine
 
-        ' The grid row index is used directly as the array index.
-        Dim streamIndex As Integer = dgvAvailableStreams.SelectedRows(0).Index
+        ' The array index is taken from the row's stream number, which is the array index plus 1.
+        Dim streamIndex As Integer = CInt(CType(dgvAvailableStreams.SelectedRows(0).DataBoundItem, DataRowView)("colNumber")) - 1
         With m_CT_Header.CapturedIEC61850_9(streamIndex)
             Me.txtMACDestination.Text = .MACAddressDestination
             Me.txtMACSender.Text = .MACAddressSender
