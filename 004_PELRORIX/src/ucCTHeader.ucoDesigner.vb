@@ -379,7 +379,7 @@ EXIT_Function:
             If m_SelectedTap - 1 >= m_CT_Header.Taps.GetLowerBound(0) And _
                m_SelectedTap - 1 <= m_CT_Header.Taps.GetUpperBound(0) Then
 
-                Dim FrmCTTapEdit As New FrmCTTapEdit()
+                Using FrmCTTapEdit As New FrmCTTapEdit()
 
                 With FrmCTTapEdit
                     ' The dialog edits a copy. The header entry is replaced only when it returns
@@ -391,6 +391,7 @@ EXIT_Function:
                         Call LoadTaps(m_CT_Header.Taps)
                     End If
                 End With
+                End Using
             End If
         End If
 
@@ -454,8 +455,15 @@ EXIT_Function:
 
         Dim myIndex As Integer
 
-        If m_SelectedTap - 1 < m_CT_Header.Taps.GetLowerBound(0) Or _
-           m_SelectedTap - 1 > m_CT_Header.Taps.GetUpperBound(0) Then GoTo EXIT_Function
+        If Not m_CT_Header.Taps Is Nothing AndAlso _
+           (m_SelectedTap - 1 < m_CT_Header.Taps.GetLowerBound(0) Or _
+           m_SelectedTap - 1 > m_CT_Header.Taps.GetUpperBound(0)) Then GoTo EXIT_Function
+
+        ' Upper bound 49 means 50 taps, the most allowed.
+        If Not m_CT_Header.Taps Is Nothing AndAlso m_CT_Header.Taps.GetUpperBound(0) = 49 Then
+            MessageBox.Show(g_fMain.Translations.GetString("messageBox(31)", ""), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            GoTo EXIT_Function
+        End If
 
         Dim dblPrimaryCurrent As Double = 10
 
@@ -514,7 +522,7 @@ EXIT_Function:
         Dim dblPrimaryCurrent As Double
 
         ' Upper bound 49 means 50 taps, the most allowed.
-        If m_CT_Header.Taps.GetUpperBound(0) = 49 Then
+        If Not m_CT_Header.Taps Is Nothing AndAlso m_CT_Header.Taps.GetUpperBound(0) = 49 Then
             MessageBox.Show(g_fMain.Translations.GetString("messageBox(31)", ""), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             GoTo EXIT_Function
         End If
@@ -635,6 +643,8 @@ EXIT_Function:
 
         On Error GoTo ERR_Control
 
+        If Not optConventional.Checked Then GoTo EXIT_Function
+
         gboNominals.Visible = True
         grpIECNominals.Visible = False
         gboCTType.Location = New Point(9, 109)
@@ -669,6 +679,8 @@ EXIT_Function:
         gcNomProc.Add("ucCTHeader:optNotConventional_CheckedChanged")
 
         On Error GoTo ERR_Control
+
+        If Not optNotConventional.Checked Then GoTo EXIT_Function
 
         gboNominals.Visible = False
         grpIECNominals.Visible = True
