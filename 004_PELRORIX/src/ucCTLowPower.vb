@@ -325,6 +325,7 @@ GestError:
 
         fHelp.Filename = g_fMain.GetHelpImageFullPath(HELP_IMAGE_FILENAME)
         fHelp.ShowDialog()
+        fHelp.Dispose()
 
 ERoutine:
         gcNomProc.Remove(gcNomProc.Count)
@@ -565,7 +566,7 @@ GestError:
 
 
     Private Sub btnEvaluate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEvaluate.Click
-        Dim FrmEval As New FrmEvaluation
+        Using FrmEval As New FrmEvaluation
         FrmEval.Evaluation = Me.m_DummyData.Evaluation
 
         If FrmEval.ShowDialog() = DialogResult.OK Then
@@ -579,6 +580,7 @@ GestError:
                 Me.Save()
             End If
         End If
+        End Using
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
@@ -851,8 +853,8 @@ GestError:
 
                 Me.EnableBodyControl(False)
             End If
-        Catch
-
+        Catch ex As Exception
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
 
