@@ -240,7 +240,9 @@ LeaveSubTag:
                     Else
                         idx = 0
                     End If
-                    Dim bmpExe As Bitmap = New Bitmap(imgExecuted.Images(idx))
+                    Dim imgExeSrc As Image = imgExecuted.Images(idx)
+                    Dim bmpExe As Bitmap = New Bitmap(imgExeSrc)
+                    imgExeSrc.Dispose()
 
                     ' The image index is kept in the bitmap Tag. SaveValues reads it back to
                     ' restore execution and evaluated, so every row needs its own bitmap with the
@@ -260,7 +262,9 @@ LeaveSubTag:
                     Else
                         idx = 0
                     End If
-                    Dim bmpEval As Bitmap = New Bitmap(imgEvaluated.Images(idx))
+                    Dim imgEvalSrc As Image = imgEvaluated.Images(idx)
+                    Dim bmpEval As Bitmap = New Bitmap(imgEvalSrc)
+                    imgEvalSrc.Dispose()
 
                     bmpEval.Tag = idx
                     tmpRow("colEvaluated") = bmpEval
@@ -272,7 +276,17 @@ LeaveSubTag:
 
         ' The grid is rebound to a new table on every call, so row state exists only in
         ' TestPoints.
+        Dim oldTable As DataTable = TryCast(griTestPoints.DataSource, DataTable)
         griTestPoints.DataSource = tmpTable
+        If oldTable IsNot Nothing Then
+            For Each oldRow As DataRow In oldTable.Rows
+                Dim oldExe As Bitmap = TryCast(oldRow("colExecution"), Bitmap)
+                If oldExe IsNot Nothing Then oldExe.Dispose()
+                Dim oldEval As Bitmap = TryCast(oldRow("colEvaluated"), Bitmap)
+                If oldEval IsNot Nothing Then oldEval.Dispose()
+            Next
+            oldTable.Dispose()
+        End If
 
         ' Location (column 2) and Note (column 4) are editable only while the context menu is
         ' enabled. EnableProtocolControls applies the same rule from the device state.
@@ -538,6 +552,7 @@ LeaveSubTag:
                         griTestPoints.CurrentCell = griTestPoints(0, tmpIndex)
                     End If
                 End If
+                fMnl.Dispose()
             End If
         Catch ex As Exception
         End Try
@@ -560,8 +575,9 @@ LeaveSubTag:
         fHelpImg = New FrmHelpImage()
         fHelpImg.Filename = g_fMain(sImgFilename)
         fHelpImg.ShowDialog()
+        fHelpImg.Dispose()
 
-        Exit Sub
+        GoTo LeaveSubTag
 eTag:
         nGestError = GestError(False)
         Select Case nGestError
@@ -571,6 +587,8 @@ eTag:
                 Resume Next
             Case 0
         End Select
+LeaveSubTag:
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 #End Region
 
@@ -656,10 +674,13 @@ eTag:
     ''' L'interfaccia utente dovrebbe essere aggiornata in base al database corrente e l'indice di prova corrente.
     ''' </remarks>
     Private Sub UpdateUI(ByRef Item As STSPrint.structures.struct_POLARITY)
-        ' Reloading the combo can raise SelectedIndexChanged. When m_IsLoaded is True, the handler
-        ' then recomputes Range from the new selection.
+        ' Reloading the combo can raise SelectedIndexChanged, so m_IsLoaded is cleared until the
+        ' stored range has been reapplied.
+        Dim bWasLoaded As Boolean = m_IsLoaded
+        m_IsLoaded = False
         Combos.LoadComboOutputsHIGHIAC(Me.cmbTestRange, m_ModuleID, m_MyData)
         Call Combos.SetComboOutputsHIGHIAC(Me.cmbTestRange, m_ModuleID, Item.Range, m_MyData)
+        m_IsLoaded = bWasLoaded
 
         Combos.LoadComboPolarityDetector(Me.cmbDetector)
         Call Combos.SetComboPolarityDetector(Me.cmbDetector, Item.Detector)
@@ -715,9 +736,9 @@ eTag:
 
                     ' This assumes TestPoints has at least as many elements as the table has rows.
                     ' A failure stops the loop and leaves the remaining points unchanged.
-                    Item.TestPoints(i).Location = CStr(dr.Item("colLocation"))
+                    Item.TestPoints(i).Location = dr.Item("colLocation").ToString()
                     Item.TestPoints(i).PhaseShift = CDbl(dr.Item("colPhaseShift"))
-                    Item.TestPoints(i).Evaluate.usernote = CStr(dr.Item("colNote"))
+                    Item.TestPoints(i).Evaluate.usernote = dr.Item("colNote").ToString()
 
                     Item.TestPoints(i).Evaluate.execution = CType(CType(dr.Item("colExecution"), Bitmap).Tag, STSPrint.structures.EXECUTION_)
                     Item.TestPoints(i).Evaluate.evaluated = CType(CType(dr.Item("colEvaluated"), Bitmap).Tag, STSPrint.structures.EVALUATED_)
@@ -728,26 +749,38 @@ eTag:
 
         Try
             ' Range, amplitude, detector and timings, but not the test points, go to every
-            ' CT_Polarity entry and to def_POLARITYCT. New tests therefore start from the last
-            ' used settings.
-            For i As Integer = m_MyData.CT_Polarity.GetLowerBound(0) To m_MyData.CT_Polarity.GetUpperBound(0)
-                With m_MyData.CT_Polarity(i)
+            ' polarity entry of the shown module, and for CT also to def_POLARITYCT. New tests
+            ' therefore start from the last used CT settings.
+            If m_ModuleID = STSPrint.structures.MODULE_ID.CT_POLARITY_BY_IMPULSES Then
+                For i As Integer = m_MyData.CT_Polarity.GetLowerBound(0) To m_MyData.CT_Polarity.GetUpperBound(0)
+                    With m_MyData.CT_Polarity(i)
+                        .Range = Item.Range
+                        .TestCurrent = Item.TestCurrent
+                        .Detector = Item.Detector
+                        .Ton = Item.Ton
+                        .Toff = Item.Toff
+                    End With
+                Next
+
+                ' Riversamento valori nei defaults
+                With defaults.def_POLARITYCT
                     .Range = Item.Range
                     .TestCurrent = Item.TestCurrent
                     .Detector = Item.Detector
                     .Ton = Item.Ton
                     .Toff = Item.Toff
                 End With
-            Next
-
-            ' Riversamento valori nei defaults
-            With defaults.def_POLARITYCT
-                .Range = Item.Range
-                .TestCurrent = Item.TestCurrent
-                .Detector = Item.Detector
-                .Ton = Item.Ton
-                .Toff = Item.Toff
-            End With
+            ElseIf m_ModuleID = STSPrint.structures.MODULE_ID.VT_POLARITY_BY_IMPULSES Then
+                For i As Integer = m_MyData.VT_Polarity.GetLowerBound(0) To m_MyData.VT_Polarity.GetUpperBound(0)
+                    With m_MyData.VT_Polarity(i)
+                        .Range = Item.Range
+                        .TestCurrent = Item.TestCurrent
+                        .Detector = Item.Detector
+                        .Ton = Item.Ton
+                        .Toff = Item.Toff
+                    End With
+                Next
+            End If
         Catch ex As Exception
         End Try
     End Sub
@@ -816,7 +849,7 @@ LeaveSubTag:
     Private Sub btnPass_Click(sender As Object, e As EventArgs) Handles btnPass.Click
         Dim tmpIndex As Integer
 
-        If griTestPoints.CurrentRow.Index >= 0 AndAlso griTestPoints.CurrentRow.Index < m_DummyData.TestPoints.Length Then
+        If griTestPoints.CurrentRow IsNot Nothing AndAlso m_DummyData.TestPoints IsNot Nothing AndAlso griTestPoints.CurrentRow.Index >= 0 AndAlso griTestPoints.CurrentRow.Index < m_DummyData.TestPoints.Length Then
             m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.evaluated = _
                 STSPrint.structures.EVALUATED_.OK_
             m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.execution = _
@@ -841,7 +874,7 @@ LeaveSubTag:
     Private Sub btnFail_Click(sender As Object, e As EventArgs) Handles btnFail.Click
         Dim tmpIndex As Integer
 
-        If griTestPoints.CurrentRow.Index >= 0 AndAlso griTestPoints.CurrentRow.Index < m_DummyData.TestPoints.Length Then
+        If griTestPoints.CurrentRow IsNot Nothing AndAlso m_DummyData.TestPoints IsNot Nothing AndAlso griTestPoints.CurrentRow.Index >= 0 AndAlso griTestPoints.CurrentRow.Index < m_DummyData.TestPoints.Length Then
             m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.evaluated = _
                 STSPrint.structures.EVALUATED_.KO_
             m_DummyData.TestPoints(griTestPoints.CurrentRow.Index).Evaluate.execution = _
