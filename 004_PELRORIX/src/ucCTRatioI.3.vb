@@ -516,7 +516,7 @@ ExitProc:
     End Sub
     Private Sub SaveValues(ByRef Item As struct_CT_RATIOI)
         Item.Evaluation.execution = GetLblExecuted(lblExecuted)
-        Item.Evaluation.evaluated = GetLblExecuted(lblEvaluated)
+        Item.Evaluation.evaluated = GetLblEvaluated(lblEvaluated)
         Item.AutomaticTest = chkAuto.Checked
         Item.NomIPrimary = txtNomIPrimary.PT_TxtValue
         Item.NomISecondary = txtNomISecondary.PT_TxtValue
