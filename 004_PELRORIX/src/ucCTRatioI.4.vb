@@ -95,7 +95,11 @@ Partial Public Class ucCTRatioI
             ' The two errors have opposite signs and different bases. ResErrorPer100 is relative
             ' to the nominal ratio and ResCurrentErrorPer100 to the measured one. For example,
             ' ratio 20 against nominal 20.2 gives about -0.99 % and +1 %.
-            m_DummyData.ResErrorPer100 = 100 * (m_DummyData.ResRatio - m_DummyData.NomIRatio) / m_DummyData.NomIRatio
+            If m_DummyData.NomIRatio <> 0 Then
+                m_DummyData.ResErrorPer100 = 100 * (m_DummyData.ResRatio - m_DummyData.NomIRatio) / m_DummyData.NomIRatio
+            Else
+                m_DummyData.ResErrorPer100 = def_CTRATIOI.ResErrorPer100
+            End If
             m_DummyData.ResCurrentErrorPer100 = 100 * (m_DummyData.NomIRatio - m_DummyData.ResRatio) / m_DummyData.ResRatio
             Utilities.SetTextBoxValue(txtResErrorPer100, m_DummyData.ResErrorPer100, "%", False)
             Utilities.SetTextBoxValue(txtResCurrentErrorPer100, m_DummyData.ResCurrentErrorPer100, "%", False)
@@ -349,8 +353,8 @@ Partial Public Class ucCTRatioI
                 DisableAllButton()
                 EnableBodyControl(False)
             End If
-        Catch
-
+        Catch ex As Exception
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
 
