@@ -344,7 +344,7 @@ Endsub:
             .ShowDialog()
         End With
 
-        Exit Sub
+        GoTo Endsub
 
 MngError:
         nGestError = GestError(False)
@@ -355,6 +355,8 @@ MngError:
                 Resume Next
             Case 0
         End Select
+Endsub:
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
     Private m_FormResult As FrmResult
@@ -511,7 +513,7 @@ MngError:
 
         With Item.Evaluation
             .execution = GetLblExecuted(lblExecuted)
-            .evaluated = GetLblExecuted(lblEvaluated)
+            .evaluated = GetLblEvaluated(lblEvaluated)
 
         End With
 
@@ -809,8 +811,8 @@ Endsub:
             l_TestDummy = m_MyData.CreateDummyTest(PlanTest.testtype, m_DummyData)
             l_TestDummy.HwInfo.HW_ExtBUXType = g_EnvironmentPref.HW_ExtBUXType
 
-            ' The test is sent only from IDLE. Exceptions in this method are swallowed without a
-            ' message.
+            ' The test is sent only from IDLE. Exceptions in this method are reported through
+            ' ManageInternalError.
             If g_fMain.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE Then
                 g_fMain.TCPProtocol.StartTest(l_TestDummy, m_DummyData.OrdinalKey, PlanTest.testtype,
                                    New DelegateEventDeviceValues(AddressOf DeviceValuesCallback))
@@ -818,6 +820,7 @@ Endsub:
                 EnableBodyControl(False)
             End If
         Catch ex As Exception
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
     Private Sub StopTest()
