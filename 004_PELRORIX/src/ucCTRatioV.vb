@@ -353,7 +353,7 @@ EXIT_HANDLER:
 
         With Item
             .Evaluation.execution = CType(GetLblExecuted(Me.lblExecuted), STSPrint.structures.EXECUTION_)
-            .Evaluation.evaluated = CType(GetLblExecuted(Me.lblEvaluated), STSPrint.structures.EVALUATED_)
+            .Evaluation.evaluated = CType(GetLblEvaluated(Me.lblEvaluated), STSPrint.structures.EVALUATED_)
             .AutomaticTest = chkAuto.Checked
             .NomIPrimary = txtNomIPrimary.PT_TxtValue
             .NomISecondary = txtNomISecondary.PT_TxtValue
@@ -481,9 +481,9 @@ EXIT_HANDLER:
     ''' </summary>
     Private Sub CalcResults()
         Try
-            ' This leaves stored results untouched when either divisor used on the next two steps
-            ' is zero. A zero nominal ratio comes from a zero nominal secondary current.
-            If m_DummyData.MeasVPrimary = 0 Or m_DummyData.NomIRatio = 0 Then Exit Sub
+            ' This leaves stored results untouched when any divisor used below is zero. A zero
+            ' nominal ratio comes from a zero nominal secondary current.
+            If m_DummyData.MeasVPrimary = 0 Or m_DummyData.NomIRatio = 0 Or m_DummyData.MeasVSecondary = 0 Then Exit Sub
             m_DummyData.ResRatio = m_DummyData.MeasVSecondary / m_DummyData.MeasVPrimary
             SetTextBoxValue(txtResRatio, m_DummyData.ResRatio, "", True)
 
@@ -536,14 +536,16 @@ EXIT_HANDLER:
         frmHelp = New FrmHelpImage
         frmHelp.Filename = g_fMain(String.Format("CT - Ratio {0} (Voltage Mode).jpg", ImgFilenname))
         frmHelp.ShowDialog()
-        Exit Sub
+        GoTo EXIT_HANDLER
 ERR_HANDLER:
         nGestError = GestError(False)
         Select Case nGestError
             Case 1 : Resume
             Case 2 : Resume Next
-            Case 0 : Exit Sub
+            Case 0 : GoTo EXIT_HANDLER
         End Select
+EXIT_HANDLER:
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
     Public ReadOnly Property PlanTest() As STSPrint.structures.struct_Testplan
@@ -669,7 +671,7 @@ ERR_HANDLER:
             Dim d As Object = m_DummyData
             Dim ud As MDDatabase.structDatabase = m_MyData.CreateDummyTest(PlanTest.testtype, d)
             m_DummyData = CType(d, STSPrint.structures.struct_CT_RATIOV)
-            ' A test starts only from IDLE. Exceptions are swallowed, so buttons stay as they were
+            ' A test starts only from IDLE. Exceptions are reported, and buttons stay as they were
             ' on failure.
             If g_fMain.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE Then
                 g_fMain.TCPProtocol.StartTest(ud, m_DummyData.OrdinalKey, _
@@ -678,6 +680,7 @@ ERR_HANDLER:
                 EnableBodyControl(False)
             End If
         Catch e As Exception
+            g_fMain.ManageInternalError(e)
         End Try
     End Sub
     Private Sub StopTest()
