@@ -106,7 +106,8 @@ EXIT_LABEL:
         Dim frmImage As New FrmHelpImage()
         frmImage.Filename = g_fMain(HELP_IMAGE_FILENAME)
         frmImage.ShowDialog()
-        Exit Sub
+        frmImage.Dispose()
+        GoTo EXIT_LABEL
 ERROR_LABEL:
         nGestError = GestError(False)
         Select Case nGestError
@@ -116,7 +117,8 @@ ERROR_LABEL:
                 Resume Next
             Case ERROR_ACTION.ERROR_NO_ACTION
         End Select
-
+EXIT_LABEL:
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
     Private Sub EventLoad_ucCTRogowski(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         gcNomProc.Add("ucCTRogowski:EventLoad_ucCTRogowski")
@@ -565,7 +567,9 @@ EXIT_LABEL:
                 m_DummyData.ResVSecErrorPer100 = 100 * (m_DummyData.CorrectedVSec - m_DummyData.NomVSecondary) / m_DummyData.NomVSecondary
             End If
 
-            m_DummyData.CorrectedVSec = m_DummyData.MeasVSecondary * m_DummyData.NomIPrimary / (m_DummyData.MeasIPrimary) * (m_DummyData.NomFrequency / m_DummyData.TestFrequency)
+            If m_DummyData.MeasIPrimary <> 0 Then
+                m_DummyData.CorrectedVSec = m_DummyData.MeasVSecondary * m_DummyData.NomIPrimary / (m_DummyData.MeasIPrimary) * (m_DummyData.NomFrequency / m_DummyData.TestFrequency)
+            End If
             SetTextBoxValue(txtCorrectedVSec, m_DummyData.CorrectedVSec, "V", True)
 
             'ErrV100
