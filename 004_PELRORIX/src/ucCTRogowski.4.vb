@@ -137,7 +137,7 @@ Partial Public Class ucCTRogowski
                 EnableBodyControl(False)
             End If
         Catch ex As Exception
-
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
 
@@ -568,6 +568,7 @@ err_:
 
 exit_:
         gcNomProc.Remove(gcNomProc.Count)
+        If Not objFileStream Is Nothing Then objFileStream.Close()
         Cursor = Cursors.Arrow
         Exit Sub
 
@@ -603,7 +604,7 @@ err_:
 
         ' Adding is refused while the test runs, though the control values have already been
         ' saved.
-        If IsRunningLevel Then Exit Sub
+        If IsRunningLevel Then GoTo exit_
 
         ' An empty array has upper bound -1, so the loop below runs zero times and the new element
         ' gets index 0.
