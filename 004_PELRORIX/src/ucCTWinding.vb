@@ -833,7 +833,7 @@ ExitProcedure:
             End If
 
         Catch ex As Exception
-
+            MDGlobal.g_fMain.ManageInternalError(ex)
         End Try
     End Sub
     Private Sub StopTest()
