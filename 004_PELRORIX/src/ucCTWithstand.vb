@@ -221,7 +221,7 @@ Ending:
         helpForm.Filename = g_fMain(HELP_IMAGE_FILENAME)
         helpForm.ShowDialog()
 
-        Exit Sub
+        GoTo Ending
 ErrorHandler:
         nGestError = GestError(False)
         Select Case nGestError
@@ -231,6 +231,8 @@ ErrorHandler:
                 Resume Next
             Case 0
         End Select
+Ending:
+        gcNomProc.Remove(gcNomProc.Count)
 
     End Sub
 
@@ -414,8 +416,10 @@ Ending:
 
         Me.m_MyData.RemoveTestNoTap(Me.m_MyData.CT_TestPlan(Me.PlanTestIndex))
         ' After removal, the screen falls back to default values.
+        Me.m_IsLoaded = False
         ResetDummyData()
         FillControlValues()
+        Me.m_IsLoaded = True
         Me.Save()
 
     End Sub
