@@ -465,6 +465,7 @@ EXT_EventSelectedIndexChanged_chkStepCompensation:
                 End If
             End If
         Catch ex As Exception
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
 
@@ -840,7 +841,7 @@ On Error GoTo ERR_btnHelp_Click
         f.Filename = g_fMain(strFileName)
         f.ShowDialog()
         '----------------------------------------------------------------------------------
-        Exit Sub
+        GoTo EXT_btnHelp_Click
 
 ERR_btnHelp_Click:
         nGestError = Utilities.GestError(False)
@@ -850,7 +851,11 @@ ERR_btnHelp_Click:
             Case 2
                 Resume Next
             Case 0
+                GoTo EXT_btnHelp_Click
         End Select
+
+EXT_btnHelp_Click:
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
 #End Region
