@@ -183,6 +183,7 @@ errorHandler:
         End Select
 
 removeSub:
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
 #Region "Private Procedures"
@@ -492,6 +493,7 @@ errorHandler:
 
 removeSub:
         gcNomProc.Remove(gcNomProc.Count)
+        If fs IsNot Nothing Then fs.Close()
         Cursor = Cursors.Arrow
 
 
