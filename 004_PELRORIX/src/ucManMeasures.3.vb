@@ -264,6 +264,7 @@ ErrorHandler:
                 Resume ExitPoint
         End Select
 ExitPoint:
+        If result Then m_IsLoaded = True
         Utilities.gcNomProc.Remove(Utilities.gcNomProc.Count)
     End Sub
 
