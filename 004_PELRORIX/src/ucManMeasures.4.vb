@@ -71,8 +71,12 @@ Partial Public Class ucManMeasures
                 End Select
             Case Is = CommonEnums.RANGE_OUTPUTS.DC_400A_, CommonEnums.RANGE_OUTPUTS.DC_300A_, CommonEnums.RANGE_OUTPUTS.DC_200A_, CommonEnums.RANGE_OUTPUTS.DC_100A_
                 Select Case m_DummyData.TestSettings.Output
-                    ' Moving within the DC family leaves the value untouched, with no cap.
+                    ' Moving within the DC family keeps the value, capped at the new range maximum.
                     Case Is = RANGE_OUTPUTS.DC_400A_, RANGE_OUTPUTS.DC_300A_, RANGE_OUTPUTS.DC_200A_, RANGE_OUTPUTS.DC_100A_
+                        cur_output = ranges.GetMaxOutput(m_DummyData.TestSettings.Output, m_DummyData.TestSettings.Frequency, MODULE_ID.MANUAL_MEASURE, ishighpower)
+                        If (m_DummyData.TestSettings.OutputValue > cur_output) Then
+                            m_DummyData.TestSettings.OutputValue = cur_output
+                        End If
                     Case Is = RANGE_OUTPUTS.EXT_3000A_, RANGE_OUTPUTS.EXT_2000A_
                         m_DummyData.TestSettings.OutputValue = Me.txtOutputValue.PT_TxtMinValue
                     Case Else
@@ -121,6 +125,8 @@ Partial Public Class ucManMeasures
                         If (m_DummyData.TestSettings.OutputValue > max_voltage) Then
                             m_DummyData.TestSettings.OutputValue = max_voltage
                         End If
+                    Case Is = RANGE_OUTPUTS.DC_400A_, RANGE_OUTPUTS.EXT_3000A_
+                        m_DummyData.TestSettings.OutputValue = Me.txtOutputValue.PT_TxtMinValue
                     Case Else
                         m_DummyData.TestSettings.OutputValue = 0
                 End Select
@@ -210,6 +216,8 @@ Partial Public Class ucManMeasures
             ' 0 and any stored value is capped to 0.
             max_val = 0
             Select Case m_DummyData.TestSettings.Output
+                Case Is = RANGE_OUTPUTS.AC_200A_, RANGE_OUTPUTS.AC_400A_, RANGE_OUTPUTS.AC_600A_
+                    max_val = ranges.GetMaxOutput(m_DummyData.TestSettings.Output, m_DummyData.TestSettings.Frequency, MODULE_ID.MANUAL_MEASURE, ishighpower)
                 Case Is = RANGE_OUTPUTS.AC_800A_
                     max_val = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_800A_, m_DummyData.TestSettings.Frequency, MODULE_ID.MANUAL_MEASURE, ishighpower)
                 Case Is = RANGE_OUTPUTS.AC_2kV_
