@@ -102,6 +102,7 @@ Partial Public Class ucManMeasures
             DisableAllButton()
             EnableBodyControl(False)
         Catch ex As Exception
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
 
@@ -273,7 +274,7 @@ Partial Public Class ucManMeasures
     Private Sub btnEvaluate_Click(sender As Object, e As EventArgs) Handles btnEvaluate.Click
         Try
 
-            Dim evaluationForm As New FrmEvaluation
+            Using evaluationForm As New FrmEvaluation
             evaluationForm.Evaluation = m_DummyData.Evaluation
             If evaluationForm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 m_DummyData.Evaluation = evaluationForm.Evaluation
@@ -284,6 +285,7 @@ Partial Public Class ucManMeasures
                 ' evaluation is kept in memory only.
                 If m_DummyData.OrdinalKey > 0 Then Save()
             End If
+            End Using
 
         Catch ex As Exception
             g_fMain.ManageInternalError(ex)
