@@ -253,6 +253,21 @@ Public Class PTPanelTests
         End Using
     End Sub
 
+    ' Clear after a run, answered OK: the stored test loses its results and keeps its place.
+    <Fact>
+    Public Sub DemagnetizerClearResetsTheStoredTest()
+        Using bench As New Bench(MODULE_ID.PT_DEMAGNETIZER)
+            Dim panel = bench.Panel("ucPTDemagnetizer")
+            bench.Start(panel)
+            ProgramStart.WithDialogs(Sub() [Call](panel, "btnClear_Click", panel, EventArgs.Empty),
+                                     Sub(d) d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick())
+
+            Dim test = Assert.Single(bench.Result.PT_MyDatabase.PT_Demagnetizer)
+            Assert.NotEqual(EXECUTION_.EXECUTED_, test.Evaluation.execution)
+            Assert.False(test.ResTestExecuted.Any(Function(x) x))
+        End Using
+    End Sub
+
     ' No-load current on the default PT (250 MVA, YN 400 kV / y 135 kV): the magnetizing
     ' current follows the winding's rated current and voltage; the losses as the panel works them,
     ' and the current at a reference voltage typed after the run.

@@ -401,7 +401,7 @@ Exit_Renamed:
                 EnableProtocolControls(False)
             End If
         Catch ex As Exception
-
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
     Private Sub StopTest()
@@ -480,7 +480,9 @@ Exit_Renamed:
     End Sub
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
         If MessageBox.Show(g_fMain.Translations.GetString("messageBox(5)", ""), g_fMain.Translations.GetString("messageBoxWarningCaption", ""), MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
-            m_DummyData = defaults.def_PTDEMAGNETIZER
+            Dim OrdinalKey As Integer = m_DummyData.OrdinalKey
+            m_DummyData = defaults.def_PTDEMAGNETIZER.Clone()
+            m_DummyData.OrdinalKey = OrdinalKey
             UpdateUI(m_DummyData)
             Save()
         End If
@@ -543,7 +545,7 @@ Exit_Renamed:
         fBitmap.FilenameStde = g_fMain(HELP_IMAGE_FILENAME)
         fBitmap.FilenameStcsPlus = g_fMain(HELP_IMAGE_FILENAME_STCS_PLUS)
         fBitmap.ShowDialog()
-        Exit Sub
+        GoTo Exit_Renamed
 Error_Renamed:
         nGestError = GestError(False)
         Select Case nGestError
@@ -553,5 +555,7 @@ Error_Renamed:
                 Resume Next
             Case 0
         End Select
+Exit_Renamed:
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 End Class
