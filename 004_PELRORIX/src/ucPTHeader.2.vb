@@ -229,7 +229,6 @@ ReturnFunction:
                 ' Voltage and RWind are parsed with ourVal from the cell text.
                 MyTaps(index).Voltage = ourVal(CStr(.Rows(index).Cells(2).Value))
                 MyTaps(index).RWindPresent = CBool(.Rows(index).Cells(3).Value)
-                MyTaps(index).RWindPresent = False
                 MyTaps(index).RWind = ourVal(CStr(.Rows(index).Cells(4).Value))
             Next
         End With
