@@ -13,7 +13,7 @@ Partial Class ucPTHeader
         ' An inconsistent form leaves without writing anything to m_PT_Header, so the stored
         ' header keeps its previous values.
         If Not (IsValid) Then
-            Return
+            GoTo Uscita
         End If
 
         ' The dissipation-factor fields are shown scaled by TDfactor and stored unscaled. With the
