@@ -799,6 +799,7 @@ EXIT_SUB:
             EnableBodyControl(False)
          End If
       Catch ex As Exception
+         g_fMain.ManageInternalError(ex)
       End Try
    End Sub
 
@@ -847,9 +848,8 @@ EXIT_SUB:
             ' UBound lookups depend on that order.
             m_MyData.PT_MagneticUnbalance(UBound(m_MyData.PT_MagneticUnbalance)) = CType(Database.PT_MagneticUnbalance(testIndex).Clone, STSPrint.structures.struct_PT_MAGNETICUNBALANCE)
             m_MyData.PT_MagneticUnbalance(UBound(m_MyData.PT_MagneticUnbalance)).OrdinalKey = m_MyData.PT_TestPlan(PlanTestIndex).OrdinalKey(UBound(m_MyData.PT_TestPlan(PlanTestIndex).OrdinalKey))
-            ' The appended test is stored under the winding side selected on screen, not the side
-            ' reported in the device record.
-            m_MyData.PT_MagneticUnbalance(UBound(m_MyData.PT_MagneticUnbalance)).WindingSide = m_LastSelectedWindingSide
+            ' The appended test is stored under the winding side reported in the device record.
+            m_MyData.PT_MagneticUnbalance(UBound(m_MyData.PT_MagneticUnbalance)).WindingSide = Database.PT_MagneticUnbalance(testIndex).WindingSide
          End If
       Next
 
@@ -1138,7 +1138,7 @@ EXIT_SUB:
 		frmHelp.FilenameStcs = strFileStcs
 		frmHelp.FilenameStcsPlus = strFileStcsPlus
 		frmHelp.ShowDialog()
-		Exit Sub
+		GoTo EXIT_SUB
 		'-----------------------------------------------------------------------------------------------
 ERR_BTN_HELP_CLICK:
 
@@ -1150,7 +1150,8 @@ ERR_BTN_HELP_CLICK:
 				Resume Next
 			Case 0
 		End Select
-
+EXIT_SUB:
+		gcNomProc.Remove(Utilities.gcNomProc.Count)
 	End Sub
 
    ''' <summary>
