@@ -447,7 +447,7 @@ Err:  nGestError = GestError(False) : Select Case nGestError
 
                 ' A measure row must be selected, because its index tells the instrument which
                 ' measure to fill.
-                If griMeasures.CurrentCell.RowIndex < 0 Then
+                If griMeasures.CurrentCell Is Nothing OrElse griMeasures.CurrentCell.RowIndex < 0 Then
                     MessageBox.Show(g_fMain.Translations.GetString("messageBox(6)"), g_fMain.Translations.GetString("messageBoxWarningCaption"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Exit Sub
                 End If
@@ -459,7 +459,7 @@ Err:  nGestError = GestError(False) : Select Case nGestError
             End If
 
         Catch ex As Exception
-
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
     Private Sub StopTest()
