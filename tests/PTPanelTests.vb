@@ -296,6 +296,28 @@ Public Class PTPanelTests
         End Using
     End Sub
 
+    ' A low test frequency typed on the panel at the highest test voltage: the voltage is held
+    ' to that frequency's limit and the typed frequency stays.
+    <Fact>
+    Public Sub NoLoadCurrentTypedFrequencyLimitsTheVoltage()
+        Using bench As New Bench(MODULE_ID.PT_NO_LOAD_CURRENT)
+            Dim panel = bench.Panel("UcPTNoLoadI")
+            Dim box = CType(bench.Panel("txtTestFrequency"), Ext_Controls.Ext_Textbox)
+            Dim data As struct_PT_NOLOADI = panel.GetType().GetField("m_DummyData", Flags).GetValue(panel)
+            data.TestVoltage = ranges.GetMaxOutput(data.OutputRange, data.TestFrequency, MODULE_ID.PT_NO_LOAD_CURRENT, False)
+            panel.GetType().GetField("m_DummyData", Flags).SetValue(panel, data)
+            Dim limit As Double = ranges.GetMaxOutput(data.OutputRange, 15, MODULE_ID.PT_NO_LOAD_CURRENT, False)
+            Assert.True(limit < data.TestVoltage)
+            box.PT_TxtValue = 15
+            [Call](panel, "txtTestFrequency_Validated", box, EventArgs.Empty)
+
+            data = panel.GetType().GetField("m_DummyData", Flags).GetValue(panel)
+            Assert.Equal(15, box.PT_TxtValue)
+            Assert.Equal(15, data.TestFrequency)
+            Assert.Equal(limit, data.TestVoltage)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub NoLoadOutputRangeChosenIsShownAgain()
         ProgramStart.Start()

@@ -173,16 +173,17 @@ Partial Public Class ucPTNoLoadI
     Private Sub txtTestFrequency_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbOutputRange.Validated, txtTestFrequency.Validated
         If sender Is txtTestFrequency Then
             Dim maxOutput As Double = 0
+            Dim newFrequency As Double = txtTestFrequency.PT_TxtValue
             Select Case m_DummyData.OutputRange
                 Case CommonEnums.RANGE_OUTPUTS.AC_500V_
                     ' The limit depends on both the output range and the test frequency.
-                    maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_500V_, m_DummyData.TestFrequency, structures.MODULE_ID.PT_NO_LOAD_CURRENT, False)
+                    maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_500V_, newFrequency, structures.MODULE_ID.PT_NO_LOAD_CURRENT, False)
                 Case CommonEnums.RANGE_OUTPUTS.AC_1kV_
-                    maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_1kV_, m_DummyData.TestFrequency, structures.MODULE_ID.PT_NO_LOAD_CURRENT, False)
+                    maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_1kV_, newFrequency, structures.MODULE_ID.PT_NO_LOAD_CURRENT, False)
                 Case CommonEnums.RANGE_OUTPUTS.AC_2kV_
-                    maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_2kV_, m_DummyData.TestFrequency, structures.MODULE_ID.PT_NO_LOAD_CURRENT, False)
+                    maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_2kV_, newFrequency, structures.MODULE_ID.PT_NO_LOAD_CURRENT, False)
                 Case CommonEnums.RANGE_OUTPUTS.TD_12KV_
-                    maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.TD_12KV_, m_DummyData.TestFrequency, structures.MODULE_ID.PT_NO_LOAD_CURRENT, False)
+                    maxOutput = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.TD_12KV_, newFrequency, structures.MODULE_ID.PT_NO_LOAD_CURRENT, False)
                 Case Else
 
             End Select
@@ -193,6 +194,7 @@ Partial Public Class ucPTNoLoadI
             If (m_DummyData.TestVoltage > maxOutput) Then
                 m_DummyData.TestVoltage = maxOutput
                 FillControlValues()
+                txtTestFrequency.PT_TxtValue = newFrequency
             End If
         End If
 
@@ -284,7 +286,7 @@ Partial Public Class ucPTNoLoadI
         filename = g_fMain(filename)
 
         ' Without the base image, no dialog is shown, even if STCS images exist.
-        If IO.File.Exists(filename) = False Then Exit Sub
+        If IO.File.Exists(filename) = False Then GoTo ExitFunc
 
         ' The STCS image names stay empty unless chkSTCS is checked.
         Dim filenameStcs As String = String.Empty
@@ -316,8 +318,9 @@ Partial Public Class ucPTNoLoadI
         Frm.FilenameStcs = filenameStcs
         Frm.FilenameStcsPlus = filenameStcsPlus
         Frm.ShowDialog()
+        Frm.Dispose()
 
-        Exit Sub
+        GoTo ExitFunc
 
 label:
         Utilities.nGestError = GestError(False)
@@ -331,6 +334,8 @@ label:
 
         End Select
 
+ExitFunc:
+        Utilities.gcNomProc.Remove(gcNomProc.Count)
 
     End Sub
 
