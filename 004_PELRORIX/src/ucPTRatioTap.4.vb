@@ -192,7 +192,7 @@ EX:
 
                     nPhase = m_DummyData.Measures(nIndex).Phase
 
-                    m_DummyData.Measures(nIndex) = New structures.struct_PTRATIO_Measures With {.VPrim = m_DummyData.TestV, .IPrim = m_DummyData.TestFrequency, .Phase = nPhase}
+                    m_DummyData.Measures(nIndex) = New structures.struct_PTRATIO_Measures With {.Phase = nPhase}
 
                 Next
 
