@@ -239,6 +239,9 @@ Partial Public Class ucPTRatioTap
         If (SyncTap(True) = False) Then
             m_DummyData.TestV = t_old
             m_DummyData.TestFrequency = tr_old
+            If (Not IsRunningLevel) Then
+                m_MyData.SaveTest(PlanTest.testtype, m_DummyData)
+            End If
         End If
         UpdateUI(m_DummyData)
     End Sub
