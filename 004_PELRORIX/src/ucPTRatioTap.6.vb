@@ -462,8 +462,8 @@ skipped:
 			End With 'With MD_STSPRO.PTRatio
 		Next 'For k
 
-		If Not isFirstSheetCreated Then wb.RemoveSheetAt(0)
 		If Not isSecondSheetCreated Then wb.RemoveSheetAt(1)
+		If Not isFirstSheetCreated Then wb.RemoveSheetAt(0)
 
 		Dim fileOutForTest As FileStream
 		' File.Create replaces an existing file; the dialog has already asked the user to confirm
