@@ -204,9 +204,10 @@ EndProc:
         frm.FilenameStcs = strImageSTCS
         frm.FilenameStcsPlus = strImageSTCSP
         frm.ShowDialog()
+        frm.Dispose()
 
 
-        Exit Sub
+        GoTo EndProc
 GestError:
         nGestError = GestError(False)
         Select Case nGestError
@@ -214,6 +215,8 @@ GestError:
             Case 2 : Resume Next
             Case 0
         End Select
+EndProc:
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
     ''' <summary>
