@@ -429,7 +429,7 @@ ExitSub:
     ''' <summary>
     ''' Runs three steps in this order: txtK is written first, then m_DummyData is passed to
     ''' SaveValues, then RecalculateImpedances runs. An exception at any step skips the remaining
-    ''' steps and is not reported.
+    ''' steps and is passed to ManageInternalError.
     ''' </summary>
     Private Sub UpdateK()
         Try
@@ -449,7 +449,7 @@ ExitSub:
 
 
         Catch ex As Exception
-
+            g_fMain.ManageInternalError(ex)
         End Try
 
     End Sub
