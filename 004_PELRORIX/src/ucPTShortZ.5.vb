@@ -467,7 +467,9 @@ Partial Public Class ucPTShortZ
             ' reach the chart only through this assignment. It must stay before Redraw.
             .ChartArea = MyChartArea
 
-            .Redraw(New System.Windows.Forms.PaintEventArgs(chart.CreateGraphics, New Rectangle(0, 0, chart.Width, chart.Height)), True)
+            Using ChartGraphics As System.Drawing.Graphics = chart.CreateGraphics
+                .Redraw(New System.Windows.Forms.PaintEventArgs(ChartGraphics, New Rectangle(0, 0, chart.Width, chart.Height)), True)
+            End Using
 
         End With
     End Sub
@@ -563,7 +565,10 @@ MANAGEERROR:
 
         ' This ignores selection changes fired before loading finishes, when the combos may not
         ' yet hold their final lists.
-        If Not m_IsLoaded Then Exit Sub
+        If Not m_IsLoaded Then
+            gcNomProc.Remove(gcNomProc.Count)
+            Exit Sub
+        End If
 
         Dim PtType As structures.PT_TYPES
 
