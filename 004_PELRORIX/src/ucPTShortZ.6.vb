@@ -219,7 +219,7 @@ Partial Public Class ucPTShortZ
             Dim i As Int32 = GetMeasureIndex(Meastype, griMeasures.CurrentRow.Index)
             If i >= 0 AndAlso i <= UBound(m_DummyData.Measures) Then
                 If m_DummyData.Measures(i).evaluation.execution <> structures.EXECUTION_.EXECUTED_ Then Return
-                Dim fEval As New FrmEvaluation
+                Using fEval As New FrmEvaluation
                 fEval.Evaluation = m_DummyData.Measures(i).evaluation
                 If fEval.ShowDialog() = DialogResult.OK Then
                     m_DummyData.Measures(i).evaluation = fEval.Evaluation
@@ -230,6 +230,7 @@ Partial Public Class ucPTShortZ
                         Save()
                     End If
                 End If
+                End Using
             End If
         Catch ex As Exception
             g_fMain.ManageInternalError(ex)
@@ -397,7 +398,7 @@ Partial Public Class ucPTShortZ
             Dim secondary As Boolean = False
             Dim tertiary As Boolean = False
 
-            If (m_MyData.PT_Header(0).DETCpresent) Then
+            If (m_MyData.PT_Header IsNot Nothing AndAlso m_MyData.PT_Header(0).DETCpresent) Then
                 If (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.HV_) Then
                     primary = True
                 ElseIf (m_MyData.PT_Header(0).DETCside = structures.PT_WINDING_SIDE.LV_) Then
@@ -407,7 +408,7 @@ Partial Public Class ucPTShortZ
                 End If
             End If
 
-            If (m_MyData.PT_Header(0).OLTCpresent) Then
+            If (m_MyData.PT_Header IsNot Nothing AndAlso m_MyData.PT_Header(0).OLTCpresent) Then
                 If (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.HV_) Then
                     primary = True
                 ElseIf (m_MyData.PT_Header(0).OLTCside = structures.PT_WINDING_SIDE.LV_) Then
@@ -463,11 +464,15 @@ Partial Public Class ucPTShortZ
             End If
             PnlTapChanger.Visible = Item.TapChanger.STCS
             chkSTCS.Checked = Item.TapChanger.STCS
-            Combos.LoadComboTrasfoAutoTap(m_DummyData, m_MyData.PT_Header(0), cmbSTCSAutoTap, m_LastSelectedShortZType)
-            Combos.SetComboTrasfoAutoTap(cmbSTCSAutoTap, Item.TapChanger.AutoTap)
+            If m_MyData.PT_Header IsNot Nothing Then
+                Combos.LoadComboTrasfoAutoTap(m_DummyData, m_MyData.PT_Header(0), cmbSTCSAutoTap, m_LastSelectedShortZType)
+                Combos.SetComboTrasfoAutoTap(cmbSTCSAutoTap, Item.TapChanger.AutoTap)
+            End If
             Utilities.SetTextBoxValue(txtSTCSPulse, Item.TapChanger.Pulse, "s", True)
-            Combos.LoadComboTrasfoAutoPhase(m_MyData.PT_Header(0).PtConfiguration, cmbSTCSAutoPhase)
-            Combos.SetComboTrasfoAutoPhase(cmbSTCSAutoPhase, Item.TapChanger.AutoPhase)
+            If m_MyData.PT_Header IsNot Nothing Then
+                Combos.LoadComboTrasfoAutoPhase(m_MyData.PT_Header(0).PtConfiguration, cmbSTCSAutoPhase)
+                Combos.SetComboTrasfoAutoPhase(cmbSTCSAutoPhase, Item.TapChanger.AutoPhase)
+            End If
 
             Call SetSTCSOptionsVisibility(Item)
 
