@@ -246,9 +246,8 @@ ExitManage:
         Dim DBDummy As MDDatabase.structDatabase
         Try
 
-            ' Start is refused only when Measures is an empty array. A Nothing array passes this
-            ' check.
-            If Me.m_DummyData.Measures IsNot Nothing AndAlso Me.m_DummyData.Measures.Length = 0 Then
+            ' Start is refused when Measures is Nothing or an empty array.
+            If Me.m_DummyData.Measures Is Nothing OrElse Me.m_DummyData.Measures.Length = 0 Then
                 MessageBox.Show(g_fMain.Translations.GetString("13", ""))
                 Exit Sub
             End If
@@ -276,7 +275,7 @@ ExitManage:
             End If
 
         Catch ex As Exception
-
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
 
