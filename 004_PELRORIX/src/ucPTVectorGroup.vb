@@ -489,6 +489,7 @@ Exit_:
                 EnableProtocolControls(False)
             End If
         Catch exStartTest As Exception
+            g_fMain.ManageInternalError(exStartTest)
         End Try
     End Sub
 
@@ -579,7 +580,9 @@ Exit_:
 
     Private Sub btnClear_Click(sender As System.Object, e As System.EventArgs) Handles btnClear.Click
         If (MessageBox.Show(g_fMain.Translations.GetString("messageBox(5)", ""), g_fMain.Translations.GetString("messageBoxWarningCaption", ""), MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = DialogResult.OK) Then
-            m_DummyData = defaults.def_PTVECTORGROUP
+            Dim idOld As Integer = m_DummyData.OrdinalKey
+            m_DummyData = DirectCast(defaults.def_PTVECTORGROUP.Clone, STSPrint.structures.struct_PT_VECTORGROUP)
+            m_DummyData.OrdinalKey = idOld
             UpdateUI(m_DummyData)
             Save()
         End If
