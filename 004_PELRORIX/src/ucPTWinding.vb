@@ -970,6 +970,7 @@ GestError:
             End If
 
         Catch ex As Exception
+            g_fMain.ManageInternalError(ex)
         End Try
 
 
@@ -1121,6 +1122,7 @@ GestError:
         FrmHelpImage.ShowDialog()
 
 SalFn:
+        Utilities.gcNomProc.Remove(Utilities.gcNomProc.Count)
 
         Exit Sub
 GestError:
