@@ -50,6 +50,8 @@ Partial Public Class ucPTWindingAuto
             ' The bitmap is released at once after saving.
             bmp.Dispose()
             bmp = Nothing
+            Chart.Dispose()
+            ExportBMP = True
         End With
         GoTo GestError
 
@@ -160,7 +162,7 @@ GestError:
             ' A zero OrdinalKey, or CheckResults not True, skips the confirmation entirely.
             If CheckResults = True AndAlso m_DummyData.OrdinalKey <> 0 Then
                 For b = 0 To m_MyData.PT_WindingAuto.GetUpperBound(0)
-                    If m_DummyData.OrdinalKey = m_MyData.PT_WindingAuto(b).OrdinalKey Then
+                    If m_DummyData.OrdinalKey = m_MyData.PT_WindingAuto(b).OrdinalKey OrElse (m_MyData.PT_WindingAuto(b).WindingSide = m_DummyData.WindingSide AndAlso Array.IndexOf(m_MyData.PT_TestPlan(m_TestPlanIndex).OrdinalKey, m_MyData.PT_WindingAuto(b).OrdinalKey) >= 0) Then
                         For Measures = 0 To m_MyData.PT_WindingAuto(b).Measures.GetUpperBound(0)
                             ' CreateNewOrdinalKey makes sure the question is asked at most once,
                             ' even when several measures are evaluated. Answering No returns False
