@@ -376,8 +376,8 @@ Gest_Exit:
         For i As Integer = 0 To m_MyData.PT_WindingAuto.GetUpperBound(0)
 
             ' The first test in m_MyData order with a NON_TESTED measure becomes current, and its
-            ' first NON_TESTED row is selected. This path returns early, so the HighLight save
-            ' below is skipped.
+            ' first NON_TESTED row is selected. This path returns early, after making the same
+            ' HighLight save as below.
             With m_MyData.PT_WindingAuto(i)
                 If .Measures IsNot Nothing Then
                     For j As Integer = .Measures.GetLowerBound(0) To .Measures.GetUpperBound(0)
@@ -399,6 +399,10 @@ Gest_Exit:
                             If rowIndex >= 0 AndAlso rowIndex < griMeasures.RowCount Then
                                 griMeasures.FirstDisplayedScrollingRowIndex = rowIndex
                                 griMeasures.CurrentCell = griMeasures(0, rowIndex)
+                            End If
+
+                            If (responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight) Then
+                                Owner.Save(m_MyData)
                             End If
 
                             m_IsLoaded = True
