@@ -203,12 +203,12 @@ Exit_Renamed:
 
             pltView.Model.Series.Clear()
 
-            Exit Sub
+            GoTo Exit_Renamed
 
         End If
 
         If m_DummyData.Measures Is Nothing Then
-            Exit Sub
+            GoTo Exit_Renamed
         End If
 
         For Each measure As structures.struct_PTWinding_Measures In m_DummyData.Measures
