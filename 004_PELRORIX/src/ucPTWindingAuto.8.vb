@@ -295,6 +295,10 @@ ERR_btnExportExcel:
             Case 1 : Resume
             Case 2 : Resume Next
             Case 0
+                If nCurrentWinding IsNot Nothing Then
+                    cmbWindingSide.SelectedIndex = nCurrentWinding
+                    cmbTap.SelectedIndex = nCurrentTap
+                End If
         End Select
 FINISH:
         ' Both the normal path and the error path reach here, so the cursor is reset either way.
