@@ -400,7 +400,7 @@ l_exit:
 
         With Item
             .Evaluation.execution = GetLblExecuted(lblExecuted)
-            .Evaluation.evaluated = GetLblExecuted(lblEvaluated)
+            .Evaluation.evaluated = GetLblEvaluated(lblEvaluated)
 
             .AutomaticTest = chkAuto.Checked
 
@@ -854,8 +854,9 @@ l_exit:
         FrmHelpImage = New FrmHelpImage
         FrmHelpImage.Filename = g_fMain(ImageName)
         FrmHelpImage.ShowDialog()
+        FrmHelpImage.Dispose()
 
-        Exit Sub
+        GoTo l_exit
 l_error:
         nGestError = GestError(False)
         Select Case nGestError
@@ -865,6 +866,8 @@ l_error:
                 Resume Next
             Case 0
         End Select
+l_exit:
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
     Private Sub gboTestValues_Enter(sender As System.Object, e As System.EventArgs) Handles gboTestValues.Enter
