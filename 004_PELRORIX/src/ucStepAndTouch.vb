@@ -187,7 +187,7 @@ exit_proc:
                     End If
                     ' Each row gets its own Bitmap, so its Tag can hold that row's index. The Tag
                     ' lets the state be read back from the cell rather than from the picture.
-                    bmpExecuted = New Bitmap(imgExecuted.Images(nImageIndex))
+                    bmpExecuted = CopyImage(imgExecuted.Images(nImageIndex))
                     bmpExecuted.Tag = nImageIndex
                     drTestPoint.Item("colExecution") = bmpExecuted
                     '2 Manual Generation
@@ -196,7 +196,7 @@ exit_proc:
                     Else
                         nImageIndex = 0
                     End If
-                    ImgGenType = New Bitmap(imgGeneration.Images(nImageIndex))
+                    ImgGenType = CopyImage(imgGeneration.Images(nImageIndex))
                     ImgGenType.Tag = nImageIndex
                     drTestPoint.Item("colManual") = ImgGenType
                     '3 Description
@@ -246,7 +246,7 @@ exit_proc:
                     Else
                         nImageIndex = 0
                     End If
-                    bmpEvaluated = New Bitmap(imgEvaluated.Images(nImageIndex))
+                    bmpEvaluated = CopyImage(imgEvaluated.Images(nImageIndex))
                     bmpEvaluated.Tag = nImageIndex
                     drTestPoint.Item("colEvaluated") = bmpEvaluated
                 End With
@@ -256,11 +256,15 @@ exit_proc:
 
         '-------------------------
         ' Attach data table to data grid
+        Dim dtOld As DataTable
         If FullColumns = False Then
+            dtOld = TryCast(griStep.DataSource, DataTable)
             griStep.DataSource = dtTestPoints
         Else
+            dtOld = TryCast(griTouch.DataSource, DataTable)
             griTouch.DataSource = dtTestPoints
         End If
+        DisposeTableImages(dtOld)
         GoTo exit_proc
 
 error_manager:
@@ -276,6 +280,21 @@ exit_proc:
         gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
+
+    Private Function CopyImage(ByVal Source As Image) As Bitmap
+        Using Source
+            Return New Bitmap(Source)
+        End Using
+    End Function
+
+    Private Sub DisposeTableImages(ByVal Table As DataTable)
+        If Table Is Nothing Then Exit Sub
+        For Each Row As DataRow In Table.Rows
+            For Each Value As Object In Row.ItemArray
+                If TypeOf Value Is Image Then CType(Value, Image).Dispose()
+            Next
+        Next
+    End Sub
 
     Public Property Owner() As FrmResult
         Get
@@ -408,10 +427,10 @@ exit_proc:
         Dim Row2Show As Integer
         ' Tab 0 is Step and any other tab is Touch. An empty grid exits before CurrentRow is read.
         If Me.GridContainer.SelectedIndex = 0 Then
-            If griStep.Rows.Count = 0 Then Exit Sub
+            If griStep.Rows.Count = 0 Then GoTo exit_proc
             Row2Show = griStep.CurrentRow.Index
         Else
-            If griTouch.Rows.Count = 0 Then Exit Sub
+            If griTouch.Rows.Count = 0 Then GoTo exit_proc
             Row2Show = griTouch.CurrentRow.Index
         End If
         GoTo exit_proc
@@ -434,7 +453,7 @@ exit_proc:
         gcNomProc.Add("ucStepAndTouch:btnHelp_Click")
 
         On Error GoTo error_manager
-        Dim myForm As FrmHelpImage
+        Dim myForm As FrmHelpImage = Nothing
         Dim myFile As String
         myFile = "Step and Touch - STLG"
         ' The file is picked from the loaded data, not the radio buttons. Manual mode opens "Step
@@ -446,7 +465,7 @@ exit_proc:
         myForm = New FrmHelpImage
         myForm.Filename = g_fMain.GetHelpImageFullPath(myFile)
         myForm.ShowDialog()
-        Exit Sub
+        GoTo exit_proc
 
 error_manager:
         nGestError = GestError(False)
@@ -457,6 +476,9 @@ error_manager:
                 Resume Next
             Case 0
         End Select
+exit_proc:
+        If myForm IsNot Nothing Then myForm.Dispose()
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
     Public ReadOnly Property PlanTest() As structures.struct_Testplan
