@@ -159,7 +159,7 @@ exit_:
                 SetSheetCell(sheet, row, 4, m_DummyData.Tests(testIdx).TestDetails(k).Cp, True, Me.detailDataEsp)
 
                 ' Column 5 holds CosPhi for US naming and Td otherwise. It is scaled by pf_value,
-                ' while column 6 below is written unscaled.
+                ' as is column 6 below.
                 Select Case m_MyData.SwInfo.SW_PFNaming
                     Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PF
                         SetSheetCell(sheet, row, 5, CDbl(m_DummyData.Tests(testIdx).TestDetails(k).CosPhi * pf_value), True, Me.detailDataEsp)
@@ -169,9 +169,9 @@ exit_:
 
                 Select Case m_MyData.SwInfo.SW_PFNaming
                     Case STSPrint.CommonEnums.SWINFO_PF_NAMING.PF
-                        SetSheetCell(sheet, row, 6, m_DummyData.Tests(testIdx).TestDetails(k).CosPhiCalc, True, Me.detailDataEsp)
+                        SetSheetCell(sheet, row, 6, CDbl(m_DummyData.Tests(testIdx).TestDetails(k).CosPhiCalc * pf_value), True, Me.detailDataEsp)
                     Case STSPrint.CommonEnums.SWINFO_PF_NAMING.DF, STSPrint.CommonEnums.SWINFO_PF_NAMING.TANDELTA
-                        SetSheetCell(sheet, row, 6, m_DummyData.Tests(testIdx).TestDetails(k).TdCalc, True, Me.detailDataEsp)
+                        SetSheetCell(sheet, row, 6, CDbl(m_DummyData.Tests(testIdx).TestDetails(k).TdCalc * pf_value), True, Me.detailDataEsp)
                 End Select
 
                 ' Columns 7 and 8 always hold CosPhi values, whatever the naming setting.
