@@ -14,6 +14,7 @@ Partial Public Class ucTANDeltaAuto
 
         ' Empties the details grid so it no longer lists points from a previously shown test.
         If griTestsDetails.DataSource IsNot Nothing Then
+            DisposeRowImages(griTestsDetails.DataSource)
             CType(griTestsDetails.DataSource, DataTable).Rows.Clear()
         End If
 
@@ -191,7 +192,9 @@ Partial Public Class ucTANDeltaAuto
                 .Columns(nCount).SortMode = DataGridViewColumnSortMode.NotSortable
             Next
 
+            Dim oldTests As Object = .DataSource
             .DataSource = dttableX
+            DisposeRowImages(oldTests)
         End With
 
         ' Jumps past the handler so that the normal path also reaches finalize.
@@ -443,7 +446,9 @@ finalize:
             .Columns("colTDTDTdCalc").Visible = (m_MyData.SwInfo.SW_PFNaming <> CommonEnums.SWINFO_PF_NAMING.PF _
                                              And bUseCapCompensation)
 
+            Dim oldDetails As Object = .DataSource
             .DataSource = dttableX
+            DisposeRowImages(oldDetails)
         End With
 
         ' Both charts are prepared on every successful load, before they are either redrawn or
@@ -476,6 +481,17 @@ finalError:
         ' path come through here.
         gcNomProc.Remove(gcNomProc.Count)
     End Function
+
+    ' Releases the per-row images held by a grid's table before it is cleared or replaced.
+    Private Sub DisposeRowImages(ByVal source As Object)
+        Dim dt As DataTable = TryCast(source, DataTable)
+        If dt Is Nothing Then Exit Sub
+        For Each row As DataRow In dt.Rows
+            For Each value As Object In row.ItemArray
+                If TypeOf value Is Image Then CType(value, Image).Dispose()
+            Next
+        Next
+    End Sub
 
 
 #End Region
