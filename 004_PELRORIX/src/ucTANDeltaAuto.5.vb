@@ -91,6 +91,7 @@ ExitSub:
 
             Dim bmp As Bitmap = left_TANDelta.GetBitmap
             bmp.Save(finalAccFileName)
+            ExportBMP = True
             bmp.Dispose()
             bmp = Nothing
         End With
@@ -197,12 +198,12 @@ ExitSub:
             Next
 
             ' This is reached only when at least one voltage exceeded the cap, so VSweepVoltage is
-            ' not Nothing here. If some voltages are still below the cap, the user may continue.
+            ' not Nothing here. If some voltages are not above the cap, the user may continue.
             ' If none are, only OK is offered and the result stays False.
             If Not CheckMaxVoltage Then
                 Dim DoSomething As Boolean = False
                 For i = 0 To m_DummyData.VSweepVoltage.Length - 1
-                    If m_DummyData.VSweepVoltage(i).Voltage < maxvUsed Then
+                    If m_DummyData.VSweepVoltage(i).Voltage <= maxvUsed Then
                         DoSomething = True
                         Exit For
                     End If
