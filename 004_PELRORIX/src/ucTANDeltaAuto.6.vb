@@ -337,8 +337,8 @@ ErrorHandler:
                 ' test's steps.
                 CType(griTestsDetails.DataSource, DataTable).Rows.Clear()
             End If
-        Catch
-            ' Do nothing
+        Catch ex As Exception
+            MDGlobal.g_fMain.ManageInternalError(ex)
         End Try
     End Sub
 
@@ -480,7 +480,7 @@ ErrorHandler:
             If m_DummyData.Tests(auto).Evaluation.execution <> structures.EXECUTION_.EXECUTED_ Then
                 Exit Sub
             End If
-            Dim fEval As New FrmEvaluation
+            Using fEval As New FrmEvaluation
             fEval.Evaluation = m_DummyData.Tests(auto).Evaluation
 
             If fEval.ShowDialog = DialogResult.OK Then
@@ -500,6 +500,7 @@ ErrorHandler:
                     griTests.CurrentCell = griTests.Item(0, auto)
                 End If
             End If
+            End Using
         Catch ex As Exception
             MDGlobal.g_fMain.ManageInternalError(ex)
         End Try
@@ -521,7 +522,7 @@ ErrorHandler:
             If m_DummyData.Tests(auto).TestDetails(Index).Evaluation.execution <> structures.EXECUTION_.EXECUTED_ Then
                 Exit Sub
             End If
-            Dim fEval As New FrmEvaluation
+            Using fEval As New FrmEvaluation
             fEval.Evaluation = m_DummyData.Tests(auto).TestDetails(Index).Evaluation
 
             If fEval.ShowDialog = DialogResult.OK Then
@@ -547,6 +548,7 @@ ErrorHandler:
                     griTestsDetails.CurrentCell = griTestsDetails.Item(0, Index)
                 End If
             End If
+            End Using
         Catch ex As Exception
             MDGlobal.g_fMain.ManageInternalError(ex)
         End Try
