@@ -259,7 +259,7 @@ Partial Public Class ucTANDeltaAuto
                     End If
                     ' Column comes from the last row searched. It is only a valid detail index
                     ' when an EXECUTING_ detail was found; otherwise the fallback is Device.Index2.
-                    If (Column >= 0 AndAlso Column < griTestsDetails.RowCount) Then
+                    If (find AndAlso Column >= 0 AndAlso Column < griTestsDetails.RowCount) Then
                         griTestsDetails.FirstDisplayedScrollingRowIndex = Column
                         griTestsDetails.CurrentCell = griTestsDetails(0, Column)
                     ElseIf (g_fMain.TCPProtocol.Device.Index2 <> -1) Then
