@@ -155,11 +155,11 @@ Partial Public Class ucTANDeltaAuto
                 End Select
                 Select Case m_MyData.SwInfo.SW_PFNaming
                     Case CommonEnums.SWINFO_PF_NAMING.PF
-                        ' The calculated value in column 11 is written without the pf scale,
-                        ' unlike columns 10, 12 and 13.
-                        SetSheetCell(sheet, row, 11, m_DummyData.Tests(testIdx).TestDetails(i).CosPhiCalc, True, detailDataEsp)
+                        ' The calculated value in column 11 is written with the pf scale,
+                        ' like columns 10, 12 and 13.
+                        SetSheetCell(sheet, row, 11, m_DummyData.Tests(testIdx).TestDetails(i).CosPhiCalc * pf, True, detailDataEsp)
                     Case CommonEnums.SWINFO_PF_NAMING.DF, CommonEnums.SWINFO_PF_NAMING.TANDELTA
-                        SetSheetCell(sheet, row, 11, m_DummyData.Tests(testIdx).TestDetails(i).TdCalc, True, detailDataEsp)
+                        SetSheetCell(sheet, row, 11, m_DummyData.Tests(testIdx).TestDetails(i).TdCalc * pf, True, detailDataEsp)
                 End Select
                 ' Columns 12 and 13 always hold the power factor, whatever naming is chosen.
                 SetSheetCell(sheet, row, 12, m_DummyData.Tests(testIdx).TestDetails(i).CosPhi * pf, True, detailDataEsp)
