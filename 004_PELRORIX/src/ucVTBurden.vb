@@ -103,6 +103,7 @@ GestError:
         ' then.
         If Not IsRunningLevel Then CheckTap()
 
+        gcNomProc.Remove(gcNomProc.Count)
         Exit Sub
 GestError:
         nGestError = GestError(False)
@@ -289,7 +290,7 @@ GestError:
 
     Private Sub SaveValues(ByRef Item As STSPrint.structures.struct_VT_BURDEN)
         Item.Evaluation.execution = GetLblExecuted(lblExecuted)
-        Item.Evaluation.evaluated = GetLblExecuted(lblEvaluated)
+        Item.Evaluation.evaluated = GetLblEvaluated(lblEvaluated)
         Item.AutomaticTest = chkAuto.Checked
 
         Item.NomVSecondary = txtNomVSecondary.PT_TxtValue
@@ -323,6 +324,7 @@ GestError:
         ' device leaves RUNNING.
         If Not IsRunningLevel Then m_MyData.SaveTest(Me.PlanTest.testtype, m_DummyData)
 
+        gcNomProc.Remove(gcNomProc.Count)
         Exit Sub
 GestError:
         nGestError = GestError(False)
@@ -701,6 +703,7 @@ case_TYPE:
                 End If
             End If
         Catch ex As Exception
+            MDGlobal.g_fMain.ManageInternalError(ex)
         End Try
     End Sub
 
@@ -767,6 +770,7 @@ case_TYPE:
 #Region "Test values"
 
     Private Sub rtxtTestNominals_Validate(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTestFrequency.Validated, txtTestV.Validated, cmbTestRange.SelectedIndexChanged
+        If Not m_IsLoaded Then Exit Sub
         CheckLimits()
     End Sub
 
