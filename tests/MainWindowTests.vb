@@ -106,6 +106,29 @@ Public Class MainWindowTests
         Assert.Equal(2, saved.Tolerances.TolResistance)
     End Sub
 
+    ' A VT header shown again from its data, as an opened file shows it, is saved with its
+    ' stream's adapter and its own tolerance boxes.
+    <Fact>
+    Public Sub SaveAs_WritesTheVTHeaderAsShown()
+        Dim file = Path.Combine(Folder, "vt.sts")
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g_fMain.VTAddNew, {EventArgs.Empty})
+        Application.DoEvents()
+        Dim vt = Results().Last()
+        Dim header = vt.PT_MyDatabase.VT_Header(0)
+        header.NominalIEC61850_9.AdapterID = 2
+        header.Tolerances.ChkAll = False
+        header.Tolerances.ChkDF = False
+        vt.PT_MyDatabase.VT_Header(0) = header
+        GetType(FrmResult).GetMethod("ShowHeader", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(vt, {True})
+        SaveAs(file)
+        Dim db As New MDDatabase.structDatabase
+        Assert.Equal(ErrorEnums.LOAD_ERRORS.NO_ERROR, MDDatabase.LoadFromXMLFile(file, db))
+        Dim saved = db.VT_Header.Single()
+        Assert.Equal(2, saved.NominalIEC61850_9.AdapterID)
+        Assert.True(saved.Tolerances.ChkRatio)
+        Assert.False(saved.Tolerances.ChkDF)
+    End Sub
+
     <Fact>
     Public Sub OpenAndDrop_ShowTheFileReadOnly_AndABadFileGivesTheLoadError()
         Dim file = Path.Combine(Folder, "open.sts")

@@ -95,6 +95,7 @@ EndProc:
         txtTolRatio.Enabled = m_VT_Header.Tolerances.ChkRatio
         txtTolPolarity.Enabled = m_VT_Header.Tolerances.ChkPolarity
         txtTolBurdenCosFi.Enabled = m_VT_Header.Tolerances.ChkBurdenCosFi
+        txtTolClamp.Enabled = m_VT_Header.Tolerances.ChkClamp
         txtTolCapacitance.Enabled = m_VT_Header.Tolerances.ChkCapacitance
         txtTolDF.Enabled = m_VT_Header.Tolerances.ChkDF
 
@@ -157,7 +158,9 @@ EndProc:
         Call SetTextBoxValue(txtCn1, m_VT_Header.Cn1, "F", True) 'IEEE/IEC : Transformer nominal Capacitance 1U-1
         Call SetTextBoxValue(txtTd1, m_VT_Header.Td1 * dblUIScaleFactor, GetTDUOM(m_MyData.SwInfo.SW_PFValue), True)
 
+        RemoveHandler chkTolAllTolerances.CheckedChanged, AddressOf chkTolAllTolerances_CheckedChanged
         chkTolAllTolerances.Checked = m_VT_Header.Tolerances.ChkAll
+        AddHandler chkTolAllTolerances.CheckedChanged, AddressOf chkTolAllTolerances_CheckedChanged
         chkTolRatio.Checked = m_VT_Header.Tolerances.ChkRatio
         Call SetTextBoxValue(txtTolRatio, m_VT_Header.Tolerances.TolRatio, "%", False)
         chkTolBurdenVA.Checked = m_VT_Header.Tolerances.ChkBurdenVA
@@ -187,6 +190,7 @@ EndProc:
         ' A stream of 0 is shown as an empty box. Val of empty text gives 0 again when saving.
         txtStreamNumber.Text = IIf(m_VT_Header.NominalIEC61850_9.Stream = 0, String.Empty, m_VT_Header.NominalIEC61850_9.Stream)
         txtAppId.Text = m_VT_Header.NominalIEC61850_9.AppID
+        txtAdapterId.Text = m_VT_Header.NominalIEC61850_9.AdapterID
         Call LoadStreams(m_VT_Header.CapturedIEC61850_9)
 
         GoTo EndProc
@@ -302,8 +306,7 @@ EndProc:
         If Not m_IsLoaded Then GoTo EndProc
         oChk = sender
         ' The child handlers are detached so that setting each child box does not recompute the
-        ' All box halfway through. chkTolBurdenVA is not in the Handles list, so removing it does
-        ' nothing, and the AddHandler below wires it from then on.
+        ' All box halfway through.
         RemoveHandler chkTolRatio.CheckedChanged, AddressOf EventCheckedChanged_Tolerances
         RemoveHandler chkTolPolarity.CheckedChanged, AddressOf EventCheckedChanged_Tolerances
         RemoveHandler chkTolBurdenVA.CheckedChanged, AddressOf EventCheckedChanged_Tolerances
@@ -358,11 +361,10 @@ EndProc:
     End Sub
     Private Sub EventCheckedChanged_Tolerances(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles chkTolRatio.CheckedChanged, chkTolPolarity.CheckedChanged _
-        , chkTolBurdenCosFi.CheckedChanged, chkCurrentClamp.CheckedChanged, chkCapacitance.CheckedChanged, chkDF.CheckedChanged
+        , chkTolBurdenVA.CheckedChanged, chkTolBurdenCosFi.CheckedChanged, chkCurrentClamp.CheckedChanged, chkCapacitance.CheckedChanged, chkDF.CheckedChanged
         gcNomProc.Add("ucVTHeader:EventCheckedChanged_Tolerances")
         On Error GoTo Err_Renamed
-        ' Comparisons bind tighter than And. The result is True only when ratio, polarity and
-        ' burden VA are checked and the other four boxes match the box just changed.
+        ' The result is True only when all seven tolerance boxes are checked.
         Dim bolEqualTolerances As Boolean
         Dim oChk As CheckBox
         If Not m_IsLoaded Then GoTo EndProc
@@ -388,11 +390,11 @@ EndProc:
             m_VT_Header.Tolerances.ChkDF = oChk.Checked
             txtTolDF.Enabled = oChk.Checked
         End If
-        ' Example: every box is checked and DF is unchecked. Cos phi (True) = DF (False) is False,
+        ' Example: every box is checked and DF is unchecked. DF is False,
         ' so All becomes unchecked.
         bolEqualTolerances = chkTolRatio.Checked And chkTolPolarity.Checked And chkTolBurdenVA.Checked _
-            And chkTolBurdenCosFi.Checked = oChk.Checked And chkCurrentClamp.Checked = oChk.Checked _
-            And chkCapacitance.Checked = oChk.Checked And chkDF.Checked = oChk.Checked
+            And chkTolBurdenCosFi.Checked And chkCurrentClamp.Checked _
+            And chkCapacitance.Checked And chkDF.Checked
         If bolEqualTolerances <> chkTolAllTolerances.Checked Then
             ' Detached so that setting All does not run its handler and force every child box to
             ' the same state.
@@ -466,7 +468,7 @@ EndProc:
         ' A negative result or 4 counts as failure. The cursor was already reset above.
         If nRes < 0 Or nRes = 4 Then
             MessageBox.Show("Error adapters search", "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Exit Sub
+            GoTo EndProc
         End If
         cmbNetworks.Items.Clear()
         Using sr As New StreamReader(networkscsv)
@@ -500,12 +502,12 @@ EndProc:
         On Error GoTo Err_Renamed
         If cmbNetworks.SelectedIndex = -1 Then
             MessageBox.Show("Select the network adapter before run the stream search", "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Exit Sub
+            GoTo EndProc
         End If
         ' Only one scan at a time, tracked by a non-zero dllIdOperation.
         If dllIdOperation <> 0 Then
             MessageBox.Show("Another scan is already running. Wait the end in order to start a new scan", "PADS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Exit Sub
+            GoTo EndProc
         End If
 
         tmrStreamSearch.Stop()
@@ -554,7 +556,7 @@ EndProc:
 
                 prgStreamSearch.Value += 1
                 tmrStreamSearch.Start()
-                Exit Sub
+                GoTo EndProc
             ' Result 3, and any code other than 1, 2 or 4, continues to read the streams file.
             Case 3 'Ok
             Case 4 'Error 
@@ -562,7 +564,7 @@ EndProc:
                 btnStreamSearch.Enabled = True
                 prgStreamSearch.Visible = False
                 dllIdOperation = 0
-                Exit Sub
+                GoTo EndProc
         End Select
 
         dllIdOperation = 0
@@ -686,7 +688,7 @@ EndProc:
         gcNomProc.Add("ucVTHeader:dgvAvailableStreams_SelectionChanged")
         On Error GoTo Err_Renamed
 
-        If dgvAvailableStreams.SelectedRows.Count = 0 Then Exit Sub
+        If dgvAvailableStreams.SelectedRows.Count = 0 Then GoTo EndProc
         ' Uses the row index as the array index, which relies on the row order built by
         ' LoadStreams.
         Dim iCenterIndex As Integer = dgvAvailableStreams.SelectedRows(0).Index
