@@ -121,7 +121,15 @@ Public Class OtherPanelTests
     ' Job 31: electronic VT ratio through the VT header's windings.
     <Fact>
     Public Sub VTRatioElectronicRunsFromItsPanel()
-        Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER, MODULE_ID.VT_RATIO_ELECTRONICS, "UcVTRatio", Nothing)
+        ' Then Line-Line typed on a new plain ratio test: the electronic one, shown again, keeps its own type.
+        Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER, MODULE_ID.VT_RATIO_ELECTRONICS, "UcVTRatio", Nothing,
+                          Sub(p)
+                              Call_(p.FindForm(), "ManageButtonsClick", MODULE_ID.VT_RATIO, MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER)
+                              Dim prim = CType(p.Controls.Find("cmbNomVPrimType", True).Single(), ComboBox)
+                              prim.SelectedIndex = 1
+                              Call_(p.FindForm(), "ShowUC", 0, 0, False)
+                              Assert.Equal(0, prim.SelectedIndex)
+                          End Sub)
         Dim t = db.VT_RatioElec(0)
         Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
         Assert.True(t.MeasVSecondary > 0)

@@ -58,8 +58,8 @@ Public Class ucVTRatio
             ' the refill do not write half-loaded controls back into m_DummyData.
             m_IsLoaded = False
             ResetDummyData()
-            m_IsLoaded = True
             FillControlValues()
+            m_IsLoaded = True
             Call RefreshControlsByProtocol()
             m_IsLoaded = True
         End Set
@@ -297,7 +297,7 @@ Exit_Proc:
         FimgHelp = New FrmHelpImage
         FimgHelp.Filename = MDGlobal.g_fMain(Query)
         FimgHelp.ShowDialog()
-        Exit Sub
+        GoTo Exit_Proc
 Gest_Err:
         nGestError = GestError(False)
         Select Case nGestError
@@ -305,6 +305,8 @@ Gest_Err:
             Case 2 : Resume Next
             Case 0
         End Select
+Exit_Proc:
+        Call gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
 #End Region
@@ -406,7 +408,7 @@ Gest_Err:
 
         Call LoadComboOutputsHIGHIAC(cmbTestRange, structures.MODULE_ID.VT_RATIO, m_MyData)
         Call SetComboOutputsHIGHIAC(cmbTestRange, structures.MODULE_ID.VT_RATIO, Item.TestRange, m_MyData)
-        If (Not IsRunningLevel) And (Not txtTestV.Focus) Then Call SetTextBoxValue(txtTestV, Item.TestV, "V", True)
+        If (Not IsRunningLevel) And (Not txtTestV.Focused) Then Call SetTextBoxValue(txtTestV, Item.TestV, "V", True)
         Call SetTextBoxValue(txtTestFrequency, Item.TestFrequency, "Hz", True)
         Call LoadComboExternalV(cmbExternalV)
         Call SetComboExternalV(cmbExternalV, Item.ExternalV)
