@@ -235,7 +235,7 @@ EndSub:
         fh.Filename = g_fMain(filename)
         fh.ShowDialog()
 
-        Exit Sub
+        GoTo EndSub
 GestError:
         nGestError = GestError(False)
         Select Case nGestError
@@ -244,8 +244,11 @@ GestError:
             Case 2
                 Resume Next
             Case 0
-                Exit Sub
+                GoTo EndSub
         End Select
+EndSub:
+        If fh IsNot Nothing Then fh.Dispose()
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
 #Region " Public methods "
@@ -371,7 +374,7 @@ GestError:
                 Item.Evaluation.execution = MD_STSPRO.GetLblExecuted(lblExecuted)
 
                 'event evaluate
-                Item.Evaluation.evaluated = MD_STSPRO.GetLblExecuted(lblEvaluated)
+                Item.Evaluation.evaluated = MD_STSPRO.GetLblEvaluated(lblEvaluated)
 
 
                 'testing
@@ -475,6 +478,7 @@ EndSub:
                 Save()
             End If
         End If
+        formEvaluation.Dispose()
     End Sub
 
 
@@ -679,6 +683,7 @@ EndSub:
             End If
 
         Catch ex As Exception
+            g_fMain.ManageInternalError(ex)
             Exit Sub
         End Try
     End Sub
