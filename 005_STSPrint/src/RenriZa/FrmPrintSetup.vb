@@ -116,6 +116,7 @@ EndProc:
 
         Dim tfrmNotes As FrmNotes
         Dim frmLogoDlg As frmLogo
+        Dim loadedLogo As Image = Nothing
         Dim obj As Object
 
         If sender Is btnModifyNotes Then
@@ -147,7 +148,10 @@ EndProc:
                 Else
                     .LogoPath = IniMngr.g_EnvironmentPref.PrintLogoPath
                     ' If the saved file is gone, only the path is passed on.
-                    If File.Exists(IniMngr.g_EnvironmentPref.PrintLogoPath) = True Then .LogoImage = Image.FromFile(IniMngr.g_EnvironmentPref.PrintLogoPath)
+                    If File.Exists(IniMngr.g_EnvironmentPref.PrintLogoPath) = True Then
+                        loadedLogo = Image.FromFile(IniMngr.g_EnvironmentPref.PrintLogoPath)
+                        .LogoImage = loadedLogo
+                    End If
                 End If
 
                 ' Closing the logo dialog from its title bar also returns Cancel; any other result
@@ -160,6 +164,8 @@ EndProc:
                 .Dispose()
             End With
 
+            If loadedLogo IsNot Nothing AndAlso loadedLogo IsNot IniMngr.g_LogoImage Then loadedLogo.Dispose()
+
             frmLogoDlg = Nothing
 
         ElseIf sender Is btnPreview Then
@@ -168,7 +174,7 @@ EndProc:
             ' leaves this dialog open and saves none of the options below.
             If Me.chkPrintWindingAutoSamplesGraphs.Checked And Me.chkPrintWindingAutoSamplesGraphs.Visible Then
                 obj = ReportMessages
-                If MessageBox.Show(CStr(obj(745)), "PADS", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+                If MessageBox.Show(CStr(obj(745)), "PADS", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then GoTo EndProc
             End If
             IniMngr.g_EnvironmentPref.PrintDateTimeOfTest = Me.chkPrintDateTimeOfTest.Checked
             IniMngr.g_EnvironmentPref.PrintShowNotes = Me.chkNotesPage.Checked
