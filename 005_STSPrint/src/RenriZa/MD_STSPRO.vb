@@ -34,9 +34,10 @@ Partial Public Module MD_STSPRO
                 nEnd = values(ii)
             Else
                 ' Sorted input "3,1,2,5" gives runs 1-3 and 5, so the result is "1-3,5". A
-                ' repeated number is not one more than the number before it, so it closes the
-                ' current run.
-                If values(ii) = values(ii - 1) + 1 Then
+                ' repeated number is skipped and leaves the current run open.
+                If values(ii) = values(ii - 1) Then
+                    ' Valore ripetuto
+                ElseIf values(ii) = values(ii - 1) + 1 Then
                     ' Il valore contiguo al precedente
                     nEnd = values(ii)
                 Else
@@ -119,14 +120,16 @@ Partial Public Module MD_STSPRO
         On Error GoTo err_Renamed
 
         'if there is no tap name in database output tap number
-        If IsNothing(database) OrElse IsNothing(database.CT_Header) OrElse database.CT_Header.Length = 0 Then Return CStr(tap)
+        If IsNothing(database) OrElse IsNothing(database.CT_Header) OrElse database.CT_Header.Length = 0 Then gcNomProc.Remove(gcNomProc.Count) : Return CStr(tap)
 
 
         ' Tap numbers are 1-based, so tap 1 reads Taps(0). Only the names of the first CT header
         ' are used.
         If tap > 0 AndAlso database.CT_Header(0).Taps.Length >= tap Then
+            gcNomProc.Remove(gcNomProc.Count)
             Return database.CT_Header(0).Taps(tap - 1).Name
         Else
+            gcNomProc.Remove(gcNomProc.Count)
             Return CStr(tap)
         End If
 
