@@ -476,7 +476,9 @@ fine:
 
             ' bResetSeries is passed on so the chart knows whether the series set was replaced or
             ' only updated.
-            .Redraw(New PaintEventArgs(MyChart.CreateGraphics, New Rectangle(0, 0, MyChart.Width, MyChart.Height)), bResetSeries)
+            Dim gChart As Graphics = MyChart.CreateGraphics
+            .Redraw(New PaintEventArgs(gChart, New Rectangle(0, 0, MyChart.Width, MyChart.Height)), bResetSeries)
+            gChart.Dispose()
 
         End With
 
@@ -578,7 +580,9 @@ fine:
 
             End If
 
-            .Redraw(New PaintEventArgs(MyChart.CreateGraphics, New Rectangle(0, 0, MyChart.Width, MyChart.Height)), bresetseries)
+            Dim gChart As Graphics = MyChart.CreateGraphics
+            .Redraw(New PaintEventArgs(gChart, New Rectangle(0, 0, MyChart.Width, MyChart.Height)), bresetseries)
+            gChart.Dispose()
 
         End With
 
