@@ -265,7 +265,7 @@ EndSub:
                         lastnisnom = 0
                         s.color = colori(lastnisnom)
                         s.name = "A"
-                        s.index = i
+                        s.index = 0
                         s.numberofelements = Taps.Length
                         s.selected = False
                         s.selectedcolor = Color.Yellow
@@ -491,7 +491,9 @@ EndSub:
 
             ' Paints the whole control immediately instead of waiting for the next Paint event.
             ' The rectangle covers the full width and height.
-            .Redraw(New System.Windows.Forms.PaintEventArgs(chart.CreateGraphics, New Rectangle(0, 0, chart.Width, chart.Height)), True)
+            Dim g As Graphics = chart.CreateGraphics
+            .Redraw(New System.Windows.Forms.PaintEventArgs(g, New Rectangle(0, 0, chart.Width, chart.Height)), True)
+            g.Dispose()
         End With
 
         GoTo EndSub
