@@ -226,7 +226,7 @@ GestErr:
 
         ' A Nothing array ends the call before anything is cleared or repainted, even with
         ' ForceRedraw set.
-        If PTWindingAuto Is Nothing Then Exit Sub
+        If PTWindingAuto Is Nothing Then GoTo GestExit
 
         ' Only entries 0 to 2 are used, for series A, B and C.
         Dim ColorsPhases() As Color = {Color.Red, Color.Yellow, Color.Blue, Color.Brown, Color.Violet, Color.Green}
@@ -438,12 +438,11 @@ GestErr:
                             End With 'SERIEA
                             .AddSerie(serieA)
 
-                            ' Takes the tap of the last point added. The axis covers every point
-                            ' only when records arrive in ascending tap order; the three-phase
-                            ' case takes the largest tap instead. Example: taps 1 to 17 in order
+                            ' Takes the largest tap, so the axis covers every point whatever the
+                            ' record order, as in the three-phase case. Example: taps 1 to 17
                             ' give maxvalue 18.
-                            If chartArea.XAxis.maxvalue < xValuesA(xValuesA.Length - 1) + 1 Then
-                                chartArea.XAxis.maxvalue = xValuesA(xValuesA.Length - 1) + 1
+                            If chartArea.XAxis.maxvalue < GetMaxArrayValue(xValuesA) + 1 Then
+                                chartArea.XAxis.maxvalue = GetMaxArrayValue(xValuesA) + 1
                             End If
                         End If
 
@@ -1061,7 +1060,9 @@ GestErr:
 
             ' Runs on every call, forced or not, over the whole control from (0, 0) to Width by
             ' Height. ForceRedraw is passed straight through.
-            .Redraw(New System.Windows.Forms.PaintEventArgs(chart.CreateGraphics, New System.Drawing.Rectangle(0, 0, chart.Width, chart.Height)), ForceRedraw)
+            Dim redrawGraphics As System.Drawing.Graphics = chart.CreateGraphics
+            .Redraw(New System.Windows.Forms.PaintEventArgs(redrawGraphics, New System.Drawing.Rectangle(0, 0, chart.Width, chart.Height)), ForceRedraw)
+            redrawGraphics.Dispose()
         End With
 
 GestExit:
