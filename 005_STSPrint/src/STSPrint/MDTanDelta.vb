@@ -389,7 +389,9 @@ EventExitSub:
 RedrawChart:
         With chart
             ' Paints the whole control at once instead of waiting for the next paint message.
-            .Redraw(New System.Windows.Forms.PaintEventArgs(chart.CreateGraphics(), New Rectangle(0, 0, chart.Width, chart.Height)), True)
+            Dim g As System.Drawing.Graphics = chart.CreateGraphics()
+            .Redraw(New System.Windows.Forms.PaintEventArgs(g, New Rectangle(0, 0, chart.Width, chart.Height)), True)
+            g.Dispose()
         End With
 
         GoTo EventExitSub
