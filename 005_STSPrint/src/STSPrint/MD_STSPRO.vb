@@ -227,13 +227,14 @@ Partial Public Module MD_STSPRO
                 Case "ucPTNoLoadI" : Return structures.MODULE_ID.PT_NO_LOAD_CURRENT
 
                 Case "ucPTVectorGroup" : Return structures.MODULE_ID.PT_VECTORGROUP
-                Case "ucPTMagneticUnbalance" : Return structures.MODULE_ID.PT_MAGNETICUNBALANCE
+                Case "ucPTMagneticUnbalance", "UcPTMagneticUnbalance" : Return structures.MODULE_ID.PT_MAGNETICUNBALANCE
                 Case "ucPTDemagnetizer" : Return structures.MODULE_ID.PT_DEMAGNETIZER
 
 
                     'GROUND GRID
                 Case "ucGGHeader" : Return structures.MODULE_ID.GG_HEADER
-                Case "UcGGSoilResistivity" : Return structures.MODULE_ID.GG_SOILRESISTIVITY
+                Case "UcGGSoilResistivity", "ucGGSoilResistivity" : Return structures.MODULE_ID.GG_SOILRESISTIVITY
+                Case "ucGGEarthResistance" : Return structures.MODULE_ID.GG_EARTHRESISTANCE
                 Case "ucStepAndTouch" : Return structures.MODULE_ID.STEP_AND_TOUCH
                 Case "ucGGLineImpedance" : Return structures.MODULE_ID.LINE_IMPEDANCE
 
