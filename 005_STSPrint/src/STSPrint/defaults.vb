@@ -245,12 +245,17 @@ Public Module defaults
         ' OpenSubKey returns Nothing when the key does not exist. This key must be present, or the
         ' GetValue calls that follow fail. The key is opened with write access.
         RKLocMac = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Drivers\BuiltIn\PCI\Instance\E1Y51CE61\TCPIP", True)
+        Try
         ' A missing EnableDHCP value makes GetValue return Nothing, and CInt turns that into 0.
         tmpDHCP = CInt(RKLocMac.GetValue("EnableDHCP"))
 
-        ' The configuration is set just before the test below, so the result of that test depends
-        ' only on this assignment.
-        def_SWINFO.SW_Network.Configuration = structures.NETWORK_IP_CONF.FIXEDIP
+        ' The configuration follows the EnableDHCP value read above: any non-zero value means
+        ' DHCP.
+        If tmpDHCP <> 0 Then
+            def_SWINFO.SW_Network.Configuration = structures.NETWORK_IP_CONF.DHCP
+        Else
+            def_SWINFO.SW_Network.Configuration = structures.NETWORK_IP_CONF.FIXEDIP
+        End If
 
         If def_SWINFO.SW_Network.Configuration = structures.NETWORK_IP_CONF.DHCP Then
             Try
@@ -291,6 +296,9 @@ Public Module defaults
         def_SWINFO.SW_Network.Gateway2 = CInt(tmpIPstr(1))
         def_SWINFO.SW_Network.Gateway3 = CInt(tmpIPstr(2))
         def_SWINFO.SW_Network.Gateway4 = CInt(tmpIPstr(3))
+        Finally
+            If RKLocMac IsNot Nothing Then RKLocMac.Close()
+        End Try
 
         ' Polarity
         def_SWINFO.SW_PFWarningBuzzer = False  'in the ini file the settings .SW_PFWarningBuzzer = def_SWINFO.SW_WarningBuzzer
