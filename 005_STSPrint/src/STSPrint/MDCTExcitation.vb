@@ -258,9 +258,11 @@ fine:
                 NtotPoints = 0
                 ' NtotPoints counts curves, one per YValues entry of each tap, not single measured
                 ' points. This matches the one-series-per-entry build below.
-                For idxtest = 0 To MyCTExc.Length - 1
-                    NtotPoints += MyCTExc(idxtest).YValues.Count
-                Next
+                If Not MyCTExc Is Nothing Then
+                    For idxtest = 0 To MyCTExc.Length - 1
+                        NtotPoints += MyCTExc(idxtest).YValues.Count
+                    Next
+                End If
                 If NtotPoints <> MyChart.ChartSettings.Series.Length Then bResetSeries = True
             Else
                 If MyCTExcConf.YValues.Count <> MyChart.ChartSettings.Series.Length Then bResetSeries = True
