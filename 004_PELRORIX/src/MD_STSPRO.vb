@@ -271,7 +271,7 @@ Partial Public Module MD_STSPRO
           Return structures.MODULE_ID.PT_NO_LOAD_CURRENT
         Case "ucPTVectorGroup"
           Return structures.MODULE_ID.PT_VECTORGROUP
-        Case "ucPTMagneticUnbalance"
+        Case "ucPTMagneticUnbalance", "UcPTMagneticUnbalance"
           Return structures.MODULE_ID.PT_MAGNETICUNBALANCE
         Case "ucPTDemagnetizer"
           Return structures.MODULE_ID.PT_DEMAGNETIZER
@@ -279,7 +279,7 @@ Partial Public Module MD_STSPRO
           Return structures.MODULE_ID.GG_HEADER
         Case "ucGGEarthResistance"
           Return structures.MODULE_ID.GG_EARTHRESISTANCE
-        Case "UcGGSoilResistivity"
+        Case "UcGGSoilResistivity", "ucGGSoilResistivity"
           Return structures.MODULE_ID.GG_SOILRESISTIVITY
         Case "ucStepAndTouch"
           Return structures.MODULE_ID.STEP_AND_TOUCH
