@@ -41,7 +41,9 @@ Partial Public Module MD_STSPRO
                 last = n(i)
             Else
 
-                If n(i) = n(i - 1) + 1 Then
+                If n(i) = n(i - 1) Then
+                    ' a repeated number leaves the run open
+                ElseIf n(i) = n(i - 1) + 1 Then
                     last = n(i)
                 Else
                     If first = last Then
