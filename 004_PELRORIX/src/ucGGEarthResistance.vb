@@ -463,6 +463,7 @@ EXT_EventSelectedIndexChanged_chkStepCompensation:
                     End If
 
                 End If
+                fEval.Dispose()
             End If
         Catch ex As Exception
             g_fMain.ManageInternalError(ex)
@@ -840,6 +841,7 @@ On Error GoTo ERR_btnHelp_Click
         f = New FrmHelpImage
         f.Filename = g_fMain(strFileName)
         f.ShowDialog()
+        f.Dispose()
         '----------------------------------------------------------------------------------
         GoTo EXT_btnHelp_Click
 
