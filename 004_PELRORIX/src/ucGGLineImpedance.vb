@@ -169,6 +169,7 @@ removeSub:
 
         cFormHelp.Filename = g_fMain(HELP_IMAGE_FILENAME)
         cFormHelp.ShowDialog()
+        cFormHelp.Dispose()
 
         GoTo removeSub
 errorHandler:
