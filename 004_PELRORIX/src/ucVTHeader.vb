@@ -31,6 +31,8 @@ Public Class ucVTHeader
     ''' zero when the search ends or fails.
     ''' </summary>
     Private dllIdOperation As Integer = 0
+    ' 1-based adapter number passed to the last scan started.
+    Private m_ScanAdapterID As Integer
 #End Region
 
 #Region "Class Properties"
@@ -519,6 +521,7 @@ EndProc:
         Dim streamscsv As String = System.IO.Path.Combine(Constants.IEC9_FOLDER, "Streams.csv")
         ' Removes the earlier result so that the tick reads only this scan's output.
         File.Delete(streamscsv)
+        m_ScanAdapterID = cmbNetworks.SelectedIndex + 1
         dllIdOperation = FrmMain.eth_scan(cmbNetworks.SelectedIndex + 1, streamscsv, 3000)
         prgStreamSearch.Value = 0
         prgStreamSearch.Visible = True
@@ -592,18 +595,17 @@ EndProc:
                     .AppID = CInt(sData(3))
                     .svID = sData(4)
                     .Stream = CInt(sData(5))
-                    ' The adapter index is stored in the same 1-based form that was passed to
-                    ' eth_scan.
-                    .AdapterID = cmbNetworks.SelectedIndex + 1
+                    ' The adapter index is the same 1-based one that was passed to eth_scan.
+                    .AdapterID = m_ScanAdapterID
                 End With
                 line = sr.ReadLine
                 iCnt += 1
             Loop
         End Using
         LoadStreams(m_VT_Header.CapturedIEC61850_9)
-        ' Length is at least 1 after the ReDim, so the first element is always copied into the
-        ' selection boxes.
-        If m_VT_Header.CapturedIEC61850_9.Length > 0 Then
+        ' The first stream found is copied into the selection boxes; the empty placeholder
+        ' (Number 0) left by a scan that found none is not.
+        If m_VT_Header.CapturedIEC61850_9.Length > 0 AndAlso m_VT_Header.CapturedIEC61850_9(0).Number <> 0 Then
             txtMACDestination.Text = m_VT_Header.CapturedIEC61850_9(0).MACAddressDestination
             txtMACSender.Text = m_VT_Header.CapturedIEC61850_9(0).MACAddressSender
             txtStreamNumber.Text = m_VT_Header.CapturedIEC61850_9(0).Stream
@@ -689,9 +691,9 @@ EndProc:
         On Error GoTo Err_Renamed
 
         If dgvAvailableStreams.SelectedRows.Count = 0 Then GoTo EndProc
-        ' Uses the row index as the array index, which relies on the row order built by
-        ' LoadStreams.
-        Dim iCenterIndex As Integer = dgvAvailableStreams.SelectedRows(0).Index
+        ' The array index is taken from the row's stream number (array index plus 1), which
+        ' stays valid after the grid is sorted.
+        Dim iCenterIndex As Integer = CInt(CType(dgvAvailableStreams.SelectedRows(0).DataBoundItem, DataRowView)("colNumber")) - 1
         txtMACDestination.Text = m_VT_Header.CapturedIEC61850_9(iCenterIndex).MACAddressDestination
         txtMACSender.Text = m_VT_Header.CapturedIEC61850_9(iCenterIndex).MACAddressSender
         txtStreamNumber.Text = m_VT_Header.CapturedIEC61850_9(iCenterIndex).Stream
