@@ -419,8 +419,9 @@ EndProc:
     Private Sub optConventional_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optConventional.CheckedChanged
         gcNomProc.Add("ucVTHeader:optConventional_CheckedChanged")
         On Error GoTo Err_Renamed
-        ' Neither option handler reads Checked. Switching type changes both buttons, so both
-        ' handlers run and the event is raised twice.
+        ' Switching type changes both buttons; only the handler of the checked one acts, so the
+        ' event is raised once.
+        If Not optConventional.Checked Then GoTo EndProc
         gboNominals.Visible = True
         grpIECNominals.Visible = False
         grpAvailableDevices.Visible = False
@@ -438,6 +439,7 @@ EndProc:
     Private Sub optNotConventional_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optNotConventional.CheckedChanged
         gcNomProc.Add("ucVTHeader:optNotConventional_CheckedChanged")
         On Error GoTo Err_Renamed
+        If Not optNotConventional.Checked Then GoTo EndProc
         gboNominals.Visible = False
         grpIECNominals.Visible = True
         grpAvailableDevices.Visible = True
