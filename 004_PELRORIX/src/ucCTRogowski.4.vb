@@ -670,7 +670,7 @@ err_:
 
         ' Grid rows are taken to match Measures indexes one to one. With a single row the new
         ' array has upper bound -1, that is, it is empty.
-        If griMeasures.Rows.Count = 0 Then Exit Sub
+        If griMeasures.Rows.Count = 0 Then GoTo exit_
 
         Dim NewArray(griMeasures.Rows.Count - 2) As struct_ctrogowski_measures
         Dim k As Integer
