@@ -90,7 +90,7 @@ ExitSub:
             End If
 
             Dim bmp As Bitmap = left_TANDelta.GetBitmap
-            bmp.Save(finalAccFileName)
+            bmp.Save(finalAccFileName, System.Drawing.Imaging.ImageFormat.Bmp)
             ExportBMP = True
             bmp.Dispose()
             bmp = Nothing
