@@ -46,7 +46,7 @@ Partial Public Class ucPTWindingAuto
 
             ' Load chart graphic
             Dim bmp As Bitmap = Chart.GetBitmap()
-            bmp.Save(sFile)
+            bmp.Save(sFile, System.Drawing.Imaging.ImageFormat.Bmp)
             ' The bitmap is released at once after saving.
             bmp.Dispose()
             bmp = Nothing
