@@ -242,7 +242,7 @@ Err_:
                 Call MDPTNoLoadI.RedrawGraphPTNoLoadI(datStruct, m_PT_NoLoadI(m_LastSelectedTap - 1).Clone, m_LastSelectedTap, Me.m_PT_NoLoadI, False)
             End If
             img = .GetBitmap
-            img.Save(sFilename)
+            img.Save(sFilename, System.Drawing.Imaging.ImageFormat.Bmp)
             ' Disposed right after saving so the GDI bitmap is not held until collection.
             img.Dispose()
             img = Nothing
