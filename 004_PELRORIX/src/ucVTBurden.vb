@@ -181,7 +181,9 @@ GestError:
         Dim f As New FrmHelpImage()
         f.Filename = MDGlobal.g_fMain.GetHelpImageFullPath(HELP_IMAGE_FILENAME)
         f.ShowDialog()
+        f.Dispose()
 
+        gcNomProc.Remove(gcNomProc.Count)
         Exit Sub
 GestError:
         nGestError = GestError(False)
@@ -192,6 +194,7 @@ GestError:
                 Resume Next
             Case Else
         End Select
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
 #End Region
@@ -386,6 +389,7 @@ GestError:
                 ' stays in memory until the test is added.
                 If m_DummyData.OrdinalKey > 0 Then Save()
             End If
+            f.Dispose()
         Catch ex As Exception
             MDGlobal.g_fMain.ManageInternalError(ex)
         End Try
