@@ -297,6 +297,7 @@ Exit_Proc:
         FimgHelp = New FrmHelpImage
         FimgHelp.Filename = MDGlobal.g_fMain(Query)
         FimgHelp.ShowDialog()
+        FimgHelp.Dispose()
         GoTo Exit_Proc
 Gest_Err:
         nGestError = GestError(False)
@@ -511,6 +512,7 @@ Exit_Proc:
             ' m_DummyData.
             If m_DummyData.OrdinalKey > 0 Then Call Save()
         End If
+        fEval.Dispose()
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
