@@ -355,7 +355,7 @@ Gest_Error:
         ' seleziona la portata in uscita
         SetComboOutputsHIGHIAC(cmbTestRange, MODULE_ID.VT_RATIO, Item.TestRange, m_MyData)
 
-        If Not IsRunningLevel And Not txtTestV.Focus Then SetTextBoxValue(txtTestV, Item.TestV, "V", True)
+        If Not IsRunningLevel And Not txtTestV.Focused Then SetTextBoxValue(txtTestV, Item.TestV, "V", True)
         SetTextBoxValue(txtTestFrequency, Item.TestFrequency, "Hz", True)
 
         SetTextBoxValue(txtMeasVPrimary, Item.MeasVPrimary, "V", True)
