@@ -272,6 +272,8 @@ On Error GoTo Gest_Error
 
         f.Filename = g_fMain(HELP_IMAGE_FILENAME)
         f.ShowDialog()
+        f.Dispose()
+        gcNomProc.Remove(gcNomProc.Count)
 Exit Sub '				EXIT PROCEDURE
 
 Gest_Error:
@@ -281,6 +283,7 @@ Gest_Error:
         ElseIf nGestError = 2 Then
             Resume Next
         End If
+        gcNomProc.Remove(gcNomProc.Count)
     End Sub
 
     Private m_FormResult As FrmResult
@@ -478,6 +481,7 @@ Gest_Error:
             ' Evaluation is saved only for a test that already has a stored key.
             If m_DummyData.OrdinalKey > 0 Then Save()
         End If
+        f.Dispose()
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClear.Click
