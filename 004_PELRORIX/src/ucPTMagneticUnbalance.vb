@@ -858,12 +858,14 @@ EXIT_SUB:
             If Not .Measures Is Nothing Then
                For MeasIndex = .Measures.GetLowerBound(0) To .Measures.GetUpperBound(0)
                   ' The first measure marked EXECUTING_ in any test decides which winding side is
-                  ' shown. This path exits before the HighLight save below, so nothing is saved
-                  ' here.
+                  ' shown. This path exits after making the same HighLight save as below.
                   If .Measures(MeasIndex).execution1.execution = EXECUTION_.EXECUTING_ Or .Measures(MeasIndex).execution2.execution = EXECUTION_.EXECUTING_ Then
                      m_LastSelectedWindingSide = .WindingSide
                      m_DummyData = CType(m_MyData.PT_MagneticUnbalance(testIndex).Clone, STSPrint.structures.struct_PT_MAGNETICUNBALANCE)
                      FillControlValues()
+                     If responceGetMeasure = ResponseValueGetMeasure.HighLight Then
+                        Owner.Save(m_MyData)
+                     End If
                      m_IsLoaded = True
                      Exit Sub
                   End If
