@@ -110,8 +110,11 @@ Partial Public Class ucPTNoLoadI
                                     griMeasures.CurrentCell = griMeasures(0, p)
                                 End If
 
-                                ' Exit Sub skips the reset after End Try, so the flag has to be
-                                ' restored here.
+                                ' Exit Sub skips the HighLight save below and the reset after
+                                ' End Try, so both are done here.
+                                If responceGetMeasure = ProtocolEnums.ResponseValueGetMeasure.HighLight Then
+                                    Owner.Save(m_MyData)
+                                End If
                                 m_IsLoaded = True
                                 Exit Sub
                             End If
