@@ -67,13 +67,13 @@ Partial Public Class ucPTNoLoadI
                                           m_LastSelectedTap, _
                                           False)
 
-                    ' The clone carries the device's key and selection, so OrdinalKey, WindingSide
-                    ' and Tap are set again afterwards. The key is the last one in the plan test's
-                    ' OrdinalKey array.
+                    ' The clone carries the device's key, so OrdinalKey is set again afterwards;
+                    ' WindingSide and Tap stay those the device reported. The key is the last one
+                    ' in the plan test's OrdinalKey array.
                     m_MyData.PT_NoLoadI(UBound(m_MyData.PT_NoLoadI)) = CType(Database.PT_NoLoadI(i).Clone(), structures.struct_PT_NOLOADI)
                     m_MyData.PT_NoLoadI(UBound(m_MyData.PT_NoLoadI)).OrdinalKey = m_MyData.PT_TestPlan(PlanTestIndex).OrdinalKey(UBound(m_MyData.PT_TestPlan(PlanTestIndex).OrdinalKey))
-                    m_MyData.PT_NoLoadI(UBound(m_MyData.PT_NoLoadI)).WindingSide = m_LastSelectedWindingSide
-                    m_MyData.PT_NoLoadI(UBound(m_MyData.PT_NoLoadI)).Tap = m_LastSelectedTap
+                    m_MyData.PT_NoLoadI(UBound(m_MyData.PT_NoLoadI)).WindingSide = Database.PT_NoLoadI(i).WindingSide
+                    m_MyData.PT_NoLoadI(UBound(m_MyData.PT_NoLoadI)).Tap = Database.PT_NoLoadI(i).Tap
 
                 End If
 
