@@ -354,9 +354,8 @@ Gest_Exit:
                 End If
             Next
 
-            ' Results with no stored match are appended, then overwritten by the device record,
-            ' but they take the plan's last OrdinalKey and the last selected side and tap, not the
-            ' ones from the device record.
+            ' Results with no stored match are appended, then overwritten by the device record;
+            ' they take the plan's last OrdinalKey and keep the side and tap of the device record.
             If Not bFound Then
                 m_MyData.AddTestByKey(m_MyData.PT_TestPlan(PlanTestIndex), Database.PT_WindingAuto(i), m_Keys, Database.PT_WindingAuto(i).WindingSide, m_LastSelectedWindingSide, Database.PT_WindingAuto(i).Tap, m_LastSelectedTap, False)
 
@@ -364,8 +363,8 @@ Gest_Exit:
 
                 ' degenerate coding
                 m_MyData.PT_WindingAuto(UBound(m_MyData.PT_WindingAuto)).OrdinalKey = m_MyData.PT_TestPlan(PlanTestIndex).OrdinalKey(UBound(m_MyData.PT_TestPlan(PlanTestIndex).OrdinalKey))  ' add a dammy item
-                m_MyData.PT_WindingAuto(UBound(m_MyData.PT_WindingAuto)).WindingSide = m_LastSelectedWindingSide
-                m_MyData.PT_WindingAuto(UBound(m_MyData.PT_WindingAuto)).Tap = m_LastSelectedTap  ' add a dammy item
+                m_MyData.PT_WindingAuto(UBound(m_MyData.PT_WindingAuto)).WindingSide = Database.PT_WindingAuto(i).WindingSide
+                m_MyData.PT_WindingAuto(UBound(m_MyData.PT_WindingAuto)).Tap = Database.PT_WindingAuto(i).Tap  ' add a dammy item
             End If
         Next
 
