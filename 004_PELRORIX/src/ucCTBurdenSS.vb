@@ -728,6 +728,7 @@ ExitProc:
             End If
 
         Catch ex As Exception
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
 
