@@ -595,14 +595,14 @@ Ending:
             SaveControlValues()
             Dim dummyTest As structDatabase = m_MyData.CreateDummyTest(PlanTest.testtype, m_DummyData)
             ' A start is sent only from IDLE. Any other state, or any exception, leaves the screen
-            ' unchanged.
+            ' unchanged; an exception is reported.
             If g_fMain.TCPProtocol.Device.State = ProtocolEnums.DeviceState.IDLE Then
                 g_fMain.TCPProtocol.StartTest(dummyTest, Me.m_DummyData.OrdinalKey, PlanTest.testtype, AddressOf DeviceValuesCallback)
                 DisableAllButton()
                 EnableBodyControl(False)
             End If
-        Catch
-
+        Catch ex As Exception
+            g_fMain.ManageInternalError(ex)
         End Try
     End Sub
     Private Sub StopTest()
