@@ -709,7 +709,7 @@ l_exit:
                 EnableBodyControl(False)
             End If
         Catch ex As Exception
-
+            g_fMain.ManageInternalError(ex)
         End Try
 
     End Sub
