@@ -722,6 +722,7 @@ Gest_Error:
             EnableBodyControl(False)
 
         Catch ex As Exception
+            g_fMain.ManageInternalError(ex)
         End Try
 
     End Sub
