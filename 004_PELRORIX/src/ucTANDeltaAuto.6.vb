@@ -335,6 +335,7 @@ ErrorHandler:
             Else
                 ' With no tests left, the details grid is emptied instead of showing the removed
                 ' test's steps.
+                DisposeRowImages(griTestsDetails.DataSource)
                 CType(griTestsDetails.DataSource, DataTable).Rows.Clear()
             End If
         Catch ex As Exception
