@@ -209,8 +209,7 @@ Partial Public Class FrmResult
         ' is set either way.
         If iImgIndex < imgIcons.Images.Count Then
             Dim bmpTemp As New Bitmap(imgIcons.Images(iImgIndex))
-            Dim hIcon As IntPtr = bmpTemp.GetHicon
-            Dim icoTemp As Icon = Icon.FromHandle(hIcon)
+            Dim icoTemp As Icon = Icon.FromHandle(bmpTemp.GetHicon)
             Me.Icon = CType(icoTemp.Clone(), Icon)
             icoTemp.Dispose()
             bmpTemp.Dispose()
