@@ -301,12 +301,12 @@ fine:
                                     ' Colours repeat every five taps: tap 1 gets Red and tap 7
                                     ' gets index 6 - 5 = 1, which is Blue. Tap must be 1 or more,
                                     ' since the loop only brings down indexes above 4.
-                                    Dim textile_index As Integer = MyCTExc(idxtest).Tap - 1
-                                    While textile_index > (myexccolor.Length - 1)
-                                        textile_index -= myexccolor.Length
+                                    Dim colorIndex As Integer = MyCTExc(idxtest).Tap - 1
+                                    While colorIndex > (myexccolor.Length - 1)
+                                        colorIndex -= myexccolor.Length
                                     End While
                                     myserie.name = "tap #" & MyCTExc(idxtest).Tap
-                                    myserie.color = myexccolor(textile_index)
+                                    myserie.color = myexccolor(colorIndex)
                                     myserie.index = idxvolt
                                     ' XValues(idxvolt) and YValues(idxvolt) are expected to be the
                                     ' same length; numberofelements is taken from the X array
@@ -374,12 +374,12 @@ fine:
                                 'inserisco la MyCTExcConf.YValues nella serie Values per rappresentare la curva in grafico
                                 myserie = New CustomChart.CustomChart.struct_serie
 
-                                Dim textile_index As Integer = MyCTExcConf.Tap - 1
-                                While textile_index > (myexccolor.Length - 1)
-                                    textile_index -= myexccolor.Length
+                                Dim colorIndex As Integer = MyCTExcConf.Tap - 1
+                                While colorIndex > (myexccolor.Length - 1)
+                                    colorIndex -= myexccolor.Length
                                 End While
                                 myserie.name = "tap #" & MyCTExcConf.Tap
-                                myserie.color = myexccolor(textile_index)
+                                myserie.color = myexccolor(colorIndex)
                                 myserie.index = idxvolt
                                 myserie.numberofelements = MyCTExcConf.XValues(idxvolt).Length
                                 myserie.selected = False
