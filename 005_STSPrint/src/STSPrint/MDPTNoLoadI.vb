@@ -190,7 +190,7 @@ EndSub:
     Public Sub RedrawGraphPTNoLoadI(ByRef chart As CustomChart.CustomChart, CurrentPTNoLoadI As structures.struct_PT_NOLOADI, CurrentTapIdx As Integer, PTNoLoadI As structures.struct_PT_NOLOADI(), Optional forceredraw As Boolean = False)
         Dim i As Integer
         Dim colori() As Color = {Color.Red, Color.Yellow, Color.Blue, Color.Brown, Color.Violet, Color.Green}
-        Dim lastnisnom As Integer
+        Dim colorIndex As Integer
 
         ' This is paired with the pop at EndSub. Leaving the method with Exit Sub would skip the
         ' pop.
@@ -262,8 +262,8 @@ EndSub:
 
                     If Taps IsNot Nothing Then
                         Dim s As New CustomChart.CustomChart.struct_serie
-                        lastnisnom = 0
-                        s.color = colori(lastnisnom)
+                        colorIndex = 0
+                        s.color = colori(colorIndex)
                         s.name = "A"
                         s.index = 0
                         s.numberofelements = Taps.Length
@@ -416,8 +416,8 @@ EndSub:
                     ' point adds no series.
                     If TapsA IsNot Nothing Then
                         Dim s As New CustomChart.CustomChart.struct_serie
-                        lastnisnom = 0
-                        s.color = colori(lastnisnom)
+                        colorIndex = 0
+                        s.color = colori(colorIndex)
                         s.name = "A"
                         s.index = 0
                         s.numberofelements = TapsA.Length
@@ -441,8 +441,8 @@ EndSub:
                     End If
                     If TapsB IsNot Nothing Then
                         Dim s As New CustomChart.CustomChart.struct_serie
-                        lastnisnom = 1
-                        s.color = colori(lastnisnom)
+                        colorIndex = 1
+                        s.color = colori(colorIndex)
                         s.name = "B"
                         s.index = 1
                         s.numberofelements = TapsB.Length
@@ -464,8 +464,8 @@ EndSub:
                     End If
                     If TapsC IsNot Nothing Then
                         Dim s As New CustomChart.CustomChart.struct_serie
-                        lastnisnom = 2
-                        s.color = colori(lastnisnom)
+                        colorIndex = 2
+                        s.color = colori(colorIndex)
                         s.name = "C"
                         s.index = 2
                         s.numberofelements = TapsC.Length
