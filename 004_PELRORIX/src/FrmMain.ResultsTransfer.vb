@@ -474,20 +474,20 @@ GestError:
         On Error GoTo GestError
 
         Dim TmpDbs As STSPrint.MDDatabase.structDatabase
-        Dim CR4 As FrmResult
+        Dim resultForm As FrmResult
 
         If MdiChildren.Length = 0 Then GoTo ExitProc
         If Not TypeOf (ActiveMdiChild) Is FrmResult Then GoTo ExitProc
-        CR4 = CType(ActiveMdiChild, FrmResult)
-        If CR4 Is Nothing Then GoTo ExitProc
+        resultForm = CType(ActiveMdiChild, FrmResult)
+        If resultForm Is Nothing Then GoTo ExitProc
 
-        With CR4.PT_MyDatabase
+        With resultForm.PT_MyDatabase
             TmpDbs = CType(.Clone, STSPrint.MDDatabase.structDatabase)
 
             ' When the form has a saved file path, the report shows that file's name instead of
             ' the name stored in the header.
-            If Trim(CR4.PT_FilePath) <> "" Then
-                TmpDbs.FileHeader.FileName = GetFileName(CR4.PT_FilePath)
+            If Trim(resultForm.PT_FilePath) <> "" Then
+                TmpDbs.FileHeader.FileName = GetFileName(resultForm.PT_FilePath)
             End If
         End With
 
