@@ -107,7 +107,7 @@ GestError:
         Dim fileList() As MDDatabase.st_FileHeader
         Dim Fop As FrmOperation = Nothing
         Dim i As Integer
-        Dim readCB As STSPrint.MDDatabase.structDatabase
+        Dim readDb As STSPrint.MDDatabase.structDatabase
         Dim FileContent() As Byte
         Dim msFile As IO.MemoryStream
         Dim MsgError As String = ""
@@ -127,7 +127,7 @@ GestError:
         If Not ShowFileList(fileList, False) Then GoTo ExitProc
 
         'scarichiamo i files selezionati
-        readCB = Nothing
+        readDb = Nothing
 
         Fop = New FrmOperation
         With Fop
@@ -160,37 +160,37 @@ GestError:
                         Dim Data As String
                         ' The downloaded bytes are decoded as UTF-8 text before XML parsing.
                         Data = System.Text.Encoding.UTF8.GetString(FileContent)
-                        Select Case LoadFromXMLString(Data, readCB)
+                        Select Case LoadFromXMLString(Data, readDb)
                             Case ErrorEnums.LOAD_ERRORS.NO_ERROR
                                 ' A result recorded with an external BUX type is refused when that
                                 ' type differs from the configured one. A type of zero means none
                                 ' was recorded, and such a result is accepted. Refusals are
                                 ' collected and reported together after the loop.
-                                If Not (readCB.HwInfo.HW_ExtBUXType = 0) And readCB.HwInfo.HW_ExtBUXType <> g_EnvironmentPref.HW_ExtBUXType Then
+                                If Not (readDb.HwInfo.HW_ExtBUXType = 0) And readDb.HwInfo.HW_ExtBUXType <> g_EnvironmentPref.HW_ExtBUXType Then
                                     TypeDES = String.Format(Messages(527), Environment.NewLine, GetRangeOutputDesc(g_EnvironmentPref.HW_ExtBUXType, structures.MODULE_ID.PT_MANUAL_MEASURE, 1),
-                                                                                                GetRangeOutputDesc(readCB.HwInfo.HW_ExtBUXType, structures.MODULE_ID.PT_MANUAL_MEASURE, 1))
+                                                                                                GetRangeOutputDesc(readDb.HwInfo.HW_ExtBUXType, structures.MODULE_ID.PT_MANUAL_MEASURE, 1))
                                     ' Only the text before the first space of the file name is
                                     ' reported.
                                     ErrorList.Add(fileList(i).FileName.Split(New Char() {CChar(" ")})(0) + " - " + TypeDES)
-                                    readCB = Nothing
+                                    readDb = Nothing
                                     GoTo ContinueSubItems
                                 End If
                                 'check if file type is coherent with GUI type
-                                If MD_STSPRO.GetResultType(readCB) = MD_STSPRO.RESULT_TYPE.NOT_VALID Then
+                                If MD_STSPRO.GetResultType(readDb) = MD_STSPRO.RESULT_TYPE.NOT_VALID Then
                                     GoTo ContinueSubItems
                                 End If
 
-                                readCB.FixZeroOrdinalKey()
-                                readCB.ResetOrdinalKey()
+                                readDb.FixZeroOrdinalKey()
+                                readDb.ResetOrdinalKey()
 
                                 Frm = New FrmResult
                                 With Frm
-                                    .TestType = GetTestTypeFromDB(readCB)
+                                    .TestType = GetTestTypeFromDB(readDb)
                                     ' Read-only is set on both the form and the file header, so
                                     ' the flag travels with the database.
                                     .PT_ReadOnly = True
-                                    readCB.FileHeader.ReadOnly_ = True
-                                    .PT_MyDatabase = readCB
+                                    readDb.FileHeader.ReadOnly_ = True
+                                    .PT_MyDatabase = readDb
                                     .PT_FileType = FrmResult.FILE_TYPE.DOWNLOAD_
                                     .MdiParent = Me
                                     .WindowState = FormWindowState.Maximized
@@ -272,8 +272,8 @@ GestError:
         On Error GoTo GestError
 
         Dim cFrm As FrmResult
-        Dim readCB As STSPrint.MDDatabase.structDatabase
-        Dim writeCB As STSPrint.MDDatabase.structDatabase
+        Dim readDb As STSPrint.MDDatabase.structDatabase
+        Dim writeDb As STSPrint.MDDatabase.structDatabase
         Dim m_fileName As String
         Dim resultType As MD_STSPRO.RESULT_TYPE
 
@@ -284,29 +284,29 @@ GestError:
 
         'recuperiamo i dati della head attuale
         cFrm = CType(ActiveMdiChild, FrmResult)
-        readCB = cFrm.PT_MyDatabase
-        writeCB = Nothing
-        resultType = MD_STSPRO.GetResultType(readCB)
+        readDb = cFrm.PT_MyDatabase
+        writeDb = Nothing
+        resultType = MD_STSPRO.GetResultType(readDb)
         ' Only the file header and a clone of element 0 of the matching header array are written.
         ' Measurement data and other headers are not uploaded.
-        writeCB.FileHeader = readCB.FileHeader
+        writeDb.FileHeader = readDb.FileHeader
 
         Select Case resultType
             Case MD_STSPRO.RESULT_TYPE.CIRCUIT_BREAKER
-                ReDim writeCB.CB_Header(0)
-                writeCB.CB_Header(0) = CType(readCB.CB_Header(0).Clone, struct_CB_HEADER)
+                ReDim writeDb.CB_Header(0)
+                writeDb.CB_Header(0) = CType(readDb.CB_Header(0).Clone, struct_CB_HEADER)
             Case MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER
-                ReDim writeCB.CT_Header(0)
-                writeCB.CT_Header(0) = CType(readCB.CT_Header(0).Clone, struct_CT_HEADER)
+                ReDim writeDb.CT_Header(0)
+                writeDb.CT_Header(0) = CType(readDb.CT_Header(0).Clone, struct_CT_HEADER)
             Case MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER
-                ReDim writeCB.VT_Header(0)
-                writeCB.VT_Header(0) = CType(readCB.VT_Header(0).Clone, struct_VT_HEADER)
+                ReDim writeDb.VT_Header(0)
+                writeDb.VT_Header(0) = CType(readDb.VT_Header(0).Clone, struct_VT_HEADER)
             Case MD_STSPRO.RESULT_TYPE.POWER_TRANSFORMER
-                ReDim writeCB.PT_Header(0)
-                writeCB.PT_Header(0) = CType(readCB.PT_Header(0).Clone, struct_PT_HEADER)
+                ReDim writeDb.PT_Header(0)
+                writeDb.PT_Header(0) = CType(readDb.PT_Header(0).Clone, struct_PT_HEADER)
             Case MD_STSPRO.RESULT_TYPE.GROUND_GRID
-                ReDim writeCB.GG_Header(0)
-                writeCB.GG_Header(0) = CType(readCB.GG_Header(0).Clone, struct_GG_HEADER)
+                ReDim writeDb.GG_Header(0)
+                writeDb.GG_Header(0) = CType(readDb.GG_Header(0).Clone, struct_GG_HEADER)
             Case Else
                 MessageBox.Show(String.Format("{0}{1}{2}", Translations.GetString("ProtocolMessages(15)", ""), Environment.NewLine, Translations.GetString("ProtocolMessages(16)", "")), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 GoTo ExitProc
@@ -315,8 +315,8 @@ GestError:
         'scriviamo il file sullo temp
         m_fileName = Application.StartupPath
         AddDirSep(m_fileName)
-        m_fileName += readCB.FileHeader.FileName
-        If readCB.FileHeader.FileName.IndexOf(".sts") = -1 Then
+        m_fileName += readDb.FileHeader.FileName
+        If readDb.FileHeader.FileName.IndexOf(".sts") = -1 Then
             m_fileName = m_fileName + ".sts"
         End If
 
@@ -324,7 +324,7 @@ GestError:
         ' now.
         If File.Exists(m_fileName) Then File.Delete(m_fileName)
 
-        If Not SaveToXML(m_fileName, writeCB, False) Then
+        If Not SaveToXML(m_fileName, writeDb, False) Then
             MessageBox.Show(Translations.GetString("ProtocolMessages(17)", ""), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             GoTo ExitProc
         End If
