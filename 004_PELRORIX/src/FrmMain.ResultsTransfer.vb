@@ -274,7 +274,7 @@ GestError:
         Dim cFrm As FrmResult
         Dim readDb As STSPrint.MDDatabase.structDatabase
         Dim writeDb As STSPrint.MDDatabase.structDatabase
-        Dim m_fileName As String
+        Dim tempFileName As String
         Dim resultType As MD_STSPRO.RESULT_TYPE
 
         If Not Instrument.Connected Then GoTo ExitProc
@@ -313,18 +313,18 @@ GestError:
         End Select
 
         'scriviamo il file sullo temp
-        m_fileName = Application.StartupPath
-        AddDirSep(m_fileName)
-        m_fileName += readDb.FileHeader.FileName
+        tempFileName = Application.StartupPath
+        AddDirSep(tempFileName)
+        tempFileName += readDb.FileHeader.FileName
         If readDb.FileHeader.FileName.IndexOf(".sts") = -1 Then
-            m_fileName = m_fileName + ".sts"
+            tempFileName = tempFileName + ".sts"
         End If
 
         ' Removing a stale file first means the instrument always receives what SaveToXML writes
         ' now.
-        If File.Exists(m_fileName) Then File.Delete(m_fileName)
+        If File.Exists(tempFileName) Then File.Delete(tempFileName)
 
-        If Not SaveToXML(m_fileName, writeDb, False) Then
+        If Not SaveToXML(tempFileName, writeDb, False) Then
             MessageBox.Show(Translations.GetString("ProtocolMessages(17)", ""), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             GoTo ExitProc
         End If
@@ -335,14 +335,14 @@ GestError:
             GoTo ExitProc
         End If
 
-        If InstrumentFilePut(m_fileName) Then
+        If InstrumentFilePut(tempFileName) Then
             MessageBox.Show(Translations.GetString("ProtocolMessages(19)", ""), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             MessageBox.Show(Translations.GetString("ProtocolMessages(20)", ""), "PADS", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
 
         ' The temporary file is removed once the upload has been tried, whatever its result.
-        File.Delete(m_fileName)
+        File.Delete(tempFileName)
 
         '********************
 ExitProc:
