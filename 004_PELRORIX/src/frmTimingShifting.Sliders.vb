@@ -330,13 +330,13 @@ L_ERROR:
             ' follow the corrected position.
             Dim slider As System.Windows.Forms.TrackBar = sender
             Dim markerIdx As Integer
-            Dim slected As Integer
+            Dim selectedTab As Integer
             markerIdx = Integer.Parse(DirectCast(slider.Tag, String))
-            slected = tbPhases.SelectedIndex
+            selectedTab = tbPhases.SelectedIndex
 
             ' The slider group comes from the selected tab, not from the sender's name. Tabs 0, 1
             ' and 2 must stay phases A, B and C.
-            Select Case slected
+            Select Case selectedTab
                 Case 0
                     CheckMarkerPosition(markerIdx, slider, trbPhaseA_A, trbPhaseA_B, trbPhaseA_C1, trbPhaseA_C2)
                 Case 1
