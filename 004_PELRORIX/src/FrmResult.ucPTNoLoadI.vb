@@ -229,17 +229,17 @@ Err_:
         End With
         ' The bitmap is drawn on a separate chart of the same size, so the on-screen chart is not
         ' redrawn by the export.
-        Dim datStruct As New CustomChart.CustomChart
+        Dim exportChart As New CustomChart.CustomChart
         Dim img As Bitmap
 
-        With datStruct
+        With exportChart
             .Width = wBMP
             .Height = hBMP
-            Call MDPTNoLoadI.PrepareChartPTNoLoadI(datStruct)
+            Call MDPTNoLoadI.PrepareChartPTNoLoadI(exportChart)
             ' m_LastSelectedTap is 1-based while m_PT_NoLoadI is 0-based. An out-of-range tap
             ' exports the prepared chart without data.
             If m_LastSelectedTap - 1 >= Me.m_PT_NoLoadI.GetLowerBound(0) And m_LastSelectedTap - 1 <= Me.m_PT_NoLoadI.GetUpperBound(0) Then
-                Call MDPTNoLoadI.RedrawGraphPTNoLoadI(datStruct, m_PT_NoLoadI(m_LastSelectedTap - 1).Clone, m_LastSelectedTap, Me.m_PT_NoLoadI, False)
+                Call MDPTNoLoadI.RedrawGraphPTNoLoadI(exportChart, m_PT_NoLoadI(m_LastSelectedTap - 1).Clone, m_LastSelectedTap, Me.m_PT_NoLoadI, False)
             End If
             img = .GetBitmap
             img.Save(sFilename, System.Drawing.Imaging.ImageFormat.Bmp)
