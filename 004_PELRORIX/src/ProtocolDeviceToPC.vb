@@ -205,7 +205,6 @@ Friend Class ProtocolDeviceToPC
 
     Public ReadOnly Property MessageParam() As String
         Get
-            Dim ParamString As String
             Dim trimArray As Char()
             Dim StrDestuffedEnc As String
             Dim StrSplit() As String
