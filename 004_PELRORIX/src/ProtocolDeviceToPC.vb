@@ -205,7 +205,7 @@ Friend Class ProtocolDeviceToPC
 
     Public ReadOnly Property MessageParam() As String
         Get
-            Dim trimArray As Char()
+            Dim separators As Char()
             Dim StrDestuffedEnc As String
             Dim StrSplit() As String
             Try
@@ -213,10 +213,10 @@ Friend Class ProtocolDeviceToPC
                     Return Nothing
                 End If
 
-                trimArray = New Char() {"|"c}
+                separators = New Char() {"|"c}
                 StrDestuffedEnc = System.Text.Encoding.Unicode.GetString(DataMessageDestuffedParams)
                 If Not (StrDestuffedEnc Is Nothing) And StrDestuffedEnc.Contains("|") Then
-                    StrSplit = StrDestuffedEnc.Split(trimArray)
+                    StrSplit = StrDestuffedEnc.Split(separators)
                     If Not (StrSplit Is Nothing) And StrSplit.Length > 1 Then
                         Return StrSplit(0)
                     End If
