@@ -116,10 +116,8 @@ Public Class ClientManager
             Dim nwStream As NetworkStream
             Dim deviceClient As TcpClient
             Dim DeviceProtocol As New ProtocolDeviceToPC()
-            Dim DeviceProtocolState As ProtocolEnums.ComunicationStatus = ProtocolEnums.ComunicationStatus.IDLE
             Dim LastComunication As DateTime = DateTime.Now
             Dim StartWaitComand As DateTime = DateTime.Now
-            Dim Timeout_Sleep = 1000000
             Dim TimeoutSleep = 10
 
             deviceClient = connectedClient
