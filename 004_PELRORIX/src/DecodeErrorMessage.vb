@@ -635,9 +635,8 @@ Public Class DecodeErrorMessage
 
     End Function
     Public Function HandleErrorDSP(ByVal err As Integer) As String
-        Dim err1 As DSPStructures.DSP_Errlist = CType(err, DSPStructures.DSP_Errlist)
-        ' The table is indexed with the raw integer, not the enum value above. An index the table
-        ' does not cover is caught by GetErrorMessage.
+        ' The table is indexed with the raw integer. An index the table does not cover is caught
+        ' by GetErrorMessage.
         Return DSPStructures.DSP_ErrlistMsg(err)
     End Function
 
