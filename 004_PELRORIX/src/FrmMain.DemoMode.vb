@@ -1060,7 +1060,6 @@ Partial Public Class FrmMain
                     If NrRes > 0 Then
                         ' a) Adds Ratio Tests
                         ReDim result_db.VT_RatioElec(NrRes - 1)     ' mstyle Item (Main)
-                        Dim vIdx As Integer = 0
                         For i = 1 To NrRes
 
                             ' b) Updates result Test Plan
