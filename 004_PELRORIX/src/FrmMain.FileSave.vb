@@ -397,8 +397,6 @@ ExitProc:
 
       On Error GoTo cError
 
-      Dim componentsResources As New System.ComponentModel.ComponentResourceManager(GetType(FrmMain))
-
       If g_fMain.isTDConnected <> 0 Then
          ' A tdDiagnosticError of 0 selects the warning images, and any other value selects the
          ' connected images. An isTDConnected of 0 selects the not-connected set.
