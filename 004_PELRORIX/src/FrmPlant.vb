@@ -337,8 +337,6 @@ Public Class FrmPlant
     End Function
 
     Private Sub TreeSTB_NodeMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles TreeSTB.NodeMouseDoubleClick
-        Dim filter As String() = New String(0) {}
-
         If Not IsNothing(e.Node) Then
             If IsNothing(e.Node.Tag) Then Exit Sub
             Dim filePath As String = Path.Combine(System.IO.Path.GetDirectoryName(General.stbFileName), CStr(e.Node.Tag))
