@@ -426,12 +426,6 @@ ExitProc:
     ''' control do not reach the stored copy.
     ''' </summary>
     Private Sub EventValidateUserControl(sender As Object, e As EventArgs)
-        Dim Header As structures.struct_CB_HEADER = New structures.struct_CB_HEADER()
-        Dim VT_Header As structures.struct_VT_HEADER = New structures.struct_VT_HEADER()
-        Dim CT_Header As structures.struct_CT_HEADER = New structures.struct_CT_HEADER()
-        Dim PT_Header As structures.struct_PT_HEADER = New structures.struct_PT_HEADER()
-        Dim GG_Header As structures.struct_GG_HEADER = New structures.struct_GG_HEADER()
-
         gcNomProc.Add("FrmResult:EventValidateUserControl")
         On Error GoTo ErrorHandler
 
