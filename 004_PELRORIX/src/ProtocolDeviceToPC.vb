@@ -391,7 +391,6 @@ Friend Class ProtocolDeviceToPC
         Dim buff(0) As Byte
         Dim lastByte As Byte
         Try
-            Dim checksumList As New List(Of Byte)
             Dim rightByte As Boolean
             lastByte = 0
             rightByte = False
