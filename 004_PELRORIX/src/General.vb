@@ -196,7 +196,7 @@ Public Module General
         ' is position 0 and the first match is match 0.
         Dim number_meas As Integer = -1
         Dim number_meas_of_meastype As Integer = -1
-        Dim idex_measure As Boolean = False
+        Dim measureFound As Boolean = False
 
         ' This loop leaves number_meas at the position in arr of the matching entry. It must run
         ' over arr, not col, so that positions line up with the Collection before any removal.
@@ -206,7 +206,7 @@ Public Module General
             If arr(i).meastype = meastype Then
                 number_meas_of_meastype = number_meas_of_meastype + 1
                 If number_meas_of_meastype = idx Then
-                    idex_measure = True
+                    measureFound = True
                     Exit For
                 End If
             End If
@@ -215,7 +215,7 @@ Public Module General
 
         ' When fewer than idx + 1 entries have this meastype, or idx is negative, nothing is
         ' removed and an unchanged copy is returned. An empty arr still gives Nothing.
-        If idex_measure = True Then
+        If measureFound = True Then
             col.Remove(number_meas + 1)
         End If
 
