@@ -35,7 +35,7 @@ Partial Public Class FrmMain
         ' -----------------------------------------------------------------
 
         'Load instance of result form
-        Dim f1 As New FrmResult
+        Dim resultForm As New FrmResult
         Dim i As Integer
         ' The time is taken once so that the file date and SwInfo.SW_DateTime hold the same
         ' moment. Each test's Evaluation.data reads Now separately.
@@ -79,7 +79,7 @@ Partial Public Class FrmMain
 
         ' Setting MdiParent before Show makes the result form open as a child inside the main
         ' window.
-        f1.MdiParent = MDGlobal.g_fMain
+        resultForm.MdiParent = MDGlobal.g_fMain
 
         Select Case ResultType
             Case MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER
@@ -1724,7 +1724,7 @@ Partial Public Class FrmMain
         End Select
 
         'Loads the new result form (MDI)
-        With f1
+        With resultForm
             .TestType = ResultType
             .PT_ReadOnly = False
             ' Hardware and software info is filled after the Select, so every result type carries
