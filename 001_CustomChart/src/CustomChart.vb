@@ -776,7 +776,7 @@ Public Class CustomChart
     ''' </summary>
     Default Public Property SeriesX(ByVal index) As Double()
         Get
-            Return CType(m_chart.Series(index).xvalues, Double())
+            Return m_chart.Series(index).xvalues
         End Get
         Set(ByVal Value As Double())
             If Value Is Nothing Then
@@ -791,7 +791,7 @@ Public Class CustomChart
     ''' </summary>
     Public Property SeriesY(ByVal index) As Double()
         Get
-            Return CType(m_chart.Series(index).yvalues, Double())
+            Return m_chart.Series(index).yvalues
         End Get
         Set(ByVal Value As Double())
             If Value Is Nothing Then
@@ -938,7 +938,7 @@ Public Class CustomChart
         Dim mypen As System.Drawing.Pen
         Dim mysolidbrush As New SolidBrush(m_chart.BackColor)
         With Me
-            e.Graphics.FillRectangle(CType(mysolidbrush, Brush), m_chart.SelectionMargins.left, m_chart.SelectionMargins.top, MyBase.Width - 1 - m_chart.SelectionMargins.left - m_chart.SelectionMargins.right, MyBase.Height - 1 - m_chart.SelectionMargins.top - m_chart.SelectionMargins.bottom)
+            e.Graphics.FillRectangle(mysolidbrush, m_chart.SelectionMargins.left, m_chart.SelectionMargins.top, MyBase.Width - 1 - m_chart.SelectionMargins.left - m_chart.SelectionMargins.right, MyBase.Height - 1 - m_chart.SelectionMargins.top - m_chart.SelectionMargins.bottom)
             If m_chart.Borders.visible Then
                 mypen = New Pen(m_chart.Borders.color, CType(m_chart.Borders.size, Single))
                 ' GDI+ centres the pen on the outline, so the rectangle is moved in by half the
@@ -1084,29 +1084,29 @@ Public Class CustomChart
                         ' The offset (markersize - 1) / 2 centres the marker on the point. Size 9
                         ' gives an offset of 4, so the box starts at x1 - 4. CInt rounds halves to
                         ' even, so size 10 also gives 4.
-                        e.Graphics.FillRectangle(CType(BMarkerColor, Brush), CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                        e.Graphics.DrawRectangle(PMarkerBorder, CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                        e.Graphics.FillRectangle(BMarkerColor, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
+                        e.Graphics.DrawRectangle(PMarkerBorder, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
                     End If
                     If m_chart.Series(index).markers(i - 1).shape = enum_markershape.CIRCLE_ Then
-                        e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                        e.Graphics.DrawEllipse(PMarkerBorder, CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                        e.Graphics.FillEllipse(BMarkerColor, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
+                        e.Graphics.DrawEllipse(PMarkerBorder, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
                     End If
                     ' Screen rows grow downward, so this arrow hangs below the marker with its tip
                     ' pointing up at the point. ARROWDOWN_ mirrors it above the point.
                     If m_chart.Series(index).markers(i - 1).shape = enum_markershape.ARROWUP_ Then
-                        e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                        e.Graphics.DrawLine(PMarkerBorder, CType(x1, Integer), CType(y1 + markersize, Integer), CType(x1, Integer), CType(y1 + 2 * markersize, Integer))
-                        e.Graphics.DrawLine(PMarkerBorder, CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 + markersize, Integer), CType(x1, Integer), CType(y1 + CInt((markersize - 1) / 2), Integer))
-                        e.Graphics.DrawLine(PMarkerBorder, CType(x1 + CInt((markersize - 1) / 2), Integer), CType(y1 + markersize, Integer), CType(x1, Integer), CType(y1 + CInt((markersize - 1) / 2), Integer))
-                        e.Graphics.DrawLine(PMarkerBorder, CType(x1, Integer), CType(y1, Integer), CType(x1, Integer), CType(y1 + 2 * markersize, Integer))
-                        e.Graphics.DrawEllipse(PMarkerBorder, CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                        e.Graphics.FillEllipse(BMarkerColor, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
+                        e.Graphics.DrawLine(PMarkerBorder, x1, y1 + markersize, x1, y1 + 2 * markersize)
+                        e.Graphics.DrawLine(PMarkerBorder, x1 - CInt((markersize - 1) / 2), y1 + markersize, x1, y1 + CInt((markersize - 1) / 2))
+                        e.Graphics.DrawLine(PMarkerBorder, x1 + CInt((markersize - 1) / 2), y1 + markersize, x1, y1 + CInt((markersize - 1) / 2))
+                        e.Graphics.DrawLine(PMarkerBorder, x1, y1, x1, y1 + 2 * markersize)
+                        e.Graphics.DrawEllipse(PMarkerBorder, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
                     End If
                     If m_chart.Series(index).markers(i - 1).shape = enum_markershape.ARROWDOWN_ Then
-                        e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                        e.Graphics.DrawLine(PMarkerBorder, CType(x1, Integer), CType(y1, Integer), CType(x1, Integer), CType(y1 - 2 * markersize, Integer))
-                        e.Graphics.DrawLine(PMarkerBorder, CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - markersize, Integer), CType(x1, Integer), CType(y1 - CInt((markersize - 1) / 2), Integer))
-                        e.Graphics.DrawLine(PMarkerBorder, CType(x1 + CInt((markersize - 1) / 2), Integer), CType(y1 - markersize, Integer), CType(x1, Integer), CType(y1 - CInt((markersize - 1) / 2), Integer))
-                        e.Graphics.DrawEllipse(PMarkerBorder, CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                        e.Graphics.FillEllipse(BMarkerColor, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
+                        e.Graphics.DrawLine(PMarkerBorder, x1, y1, x1, y1 - 2 * markersize)
+                        e.Graphics.DrawLine(PMarkerBorder, x1 - CInt((markersize - 1) / 2), y1 - markersize, x1, y1 - CInt((markersize - 1) / 2))
+                        e.Graphics.DrawLine(PMarkerBorder, x1 + CInt((markersize - 1) / 2), y1 - markersize, x1, y1 - CInt((markersize - 1) / 2))
+                        e.Graphics.DrawEllipse(PMarkerBorder, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
                     End If
                 End If
             Else
@@ -1115,12 +1115,12 @@ Public Class CustomChart
                     ' The chart-wide marker setting is drawn for SQUARE_ and CIRCLE_. The arrow
                     ' shapes take effect through per-point custom markers.
                     If m_chart.ChartArea.Markers.shape = enum_markershape.SQUARE_ Then
-                        e.Graphics.FillRectangle(CType(BMarkerColor, Brush), CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
-                        e.Graphics.DrawRectangle(PMarkerBorder, CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                        e.Graphics.FillRectangle(BMarkerColor, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
+                        e.Graphics.DrawRectangle(PMarkerBorder, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
                     End If
                     If m_chart.ChartArea.Markers.shape = enum_markershape.CIRCLE_ Then
-                        e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
-                        e.Graphics.DrawEllipse(PMarkerBorder, CType(x1 - CInt((markersize - 1) / 2), Integer), CType(y1 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                        e.Graphics.FillEllipse(BMarkerColor, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
+                        e.Graphics.DrawEllipse(PMarkerBorder, x1 - CInt((markersize - 1) / 2), y1 - CInt((markersize - 1) / 2), markersize, markersize)
                     End If
                 End If
             End If
@@ -1147,39 +1147,39 @@ Public Class CustomChart
         If m_chart.Series(index).custommarkers Then
             If m_chart.Series(index).markers(m_chart.Series(index).numberofelements - 1).visible = True Then
                 If m_chart.Series(index).markers(m_chart.Series(index).numberofelements - 1).shape = enum_markershape.SQUARE_ Then
-                    e.Graphics.FillRectangle(CType(BMarkerColor, Brush), CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                    e.Graphics.DrawRectangle(PMarkerBorder, CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                    e.Graphics.FillRectangle(BMarkerColor, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
+                    e.Graphics.DrawRectangle(PMarkerBorder, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
                 End If
                 If m_chart.Series(index).markers(m_chart.Series(index).numberofelements - 1).shape = enum_markershape.CIRCLE_ Then
-                    e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                    e.Graphics.DrawEllipse(PMarkerBorder, CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                    e.Graphics.FillEllipse(BMarkerColor, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
+                    e.Graphics.DrawEllipse(PMarkerBorder, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
                 End If
                 If m_chart.Series(index).markers(m_chart.Series(index).numberofelements - 1).shape = enum_markershape.ARROWUP_ Then
-                    e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                    e.Graphics.DrawLine(PMarkerBorder, CType(x2, Integer), CType(y2, Integer), CType(x2, Integer), CType(y2 + 2 * markersize, Integer))
-                    e.Graphics.DrawLine(PMarkerBorder, CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 + markersize, Integer), CType(x2, Integer), CType(y2 + CInt((markersize - 1) / 2), Integer))
-                    e.Graphics.DrawLine(PMarkerBorder, CType(x2 + CInt((markersize - 1) / 2), Integer), CType(y2 + markersize, Integer), CType(x2, Integer), CType(y2 + CInt((markersize - 1) / 2), Integer))
-                    e.Graphics.DrawEllipse(PMarkerBorder, CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                    e.Graphics.FillEllipse(BMarkerColor, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
+                    e.Graphics.DrawLine(PMarkerBorder, x2, y2, x2, y2 + 2 * markersize)
+                    e.Graphics.DrawLine(PMarkerBorder, x2 - CInt((markersize - 1) / 2), y2 + markersize, x2, y2 + CInt((markersize - 1) / 2))
+                    e.Graphics.DrawLine(PMarkerBorder, x2 + CInt((markersize - 1) / 2), y2 + markersize, x2, y2 + CInt((markersize - 1) / 2))
+                    e.Graphics.DrawEllipse(PMarkerBorder, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
                 End If
                 'draw markers
                 If m_chart.Series(index).markers(m_chart.Series(index).numberofelements - 1).shape = enum_markershape.ARROWDOWN_ Then
 
-                    e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                    e.Graphics.DrawLine(PMarkerBorder, CType(x2, Integer), CType(y2, Integer), CType(x2, Integer), CType(y2 - 2 * markersize, Integer))
-                    e.Graphics.DrawLine(PMarkerBorder, CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - markersize, Integer), CType(x2, Integer), CType(y2 - CInt((markersize - 1) / 2), Integer))
-                    e.Graphics.DrawLine(PMarkerBorder, CType(x2 + CInt((markersize - 1) / 2), Integer), CType(y2 - markersize, Integer), CType(x2, Integer), CType(y2 - CInt((markersize - 1) / 2), Integer))
-                    e.Graphics.DrawEllipse(PMarkerBorder, CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                    e.Graphics.FillEllipse(BMarkerColor, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
+                    e.Graphics.DrawLine(PMarkerBorder, x2, y2, x2, y2 - 2 * markersize)
+                    e.Graphics.DrawLine(PMarkerBorder, x2 - CInt((markersize - 1) / 2), y2 - markersize, x2, y2 - CInt((markersize - 1) / 2))
+                    e.Graphics.DrawLine(PMarkerBorder, x2 + CInt((markersize - 1) / 2), y2 - markersize, x2, y2 - CInt((markersize - 1) / 2))
+                    e.Graphics.DrawEllipse(PMarkerBorder, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
                 End If
             End If
         Else
             If m_chart.ChartArea.Markers.visible Then
                 If m_chart.ChartArea.Markers.shape = enum_markershape.SQUARE_ Then
-                    e.Graphics.FillRectangle(CType(BMarkerColor, Brush), CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                    e.Graphics.DrawRectangle(PMarkerBorder, CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                    e.Graphics.FillRectangle(BMarkerColor, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
+                    e.Graphics.DrawRectangle(PMarkerBorder, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
                 End If
                 If m_chart.ChartArea.Markers.shape = enum_markershape.CIRCLE_ Then
-                    e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                    e.Graphics.DrawEllipse(PMarkerBorder, CType(x2 - CInt((markersize - 1) / 2), Integer), CType(y2 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                    e.Graphics.FillEllipse(BMarkerColor, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
+                    e.Graphics.DrawEllipse(PMarkerBorder, x2 - CInt((markersize - 1) / 2), y2 - CInt((markersize - 1) / 2), markersize, markersize)
                 End If
             End If
         End If
@@ -1208,16 +1208,16 @@ Public Class CustomChart
         ' visible. PIN_ draws an unfilled cross kneepointsize pixels wide.
         If m_chart.Series(index).kneepoint.valid And m_chart.Series(index).kneepoint.visible Then
             If m_chart.Series(index).kneepoint.shape = enum_kneepointstyle.PIN_ Then
-                e.Graphics.DrawLine(PKneepoint, CType(x0, Integer), CType(y0 - CInt((kneepointsize - 1) / 2), Integer), CType(x0, Integer), CType(y0 + CInt((kneepointsize - 1) / 2), Integer))
-                e.Graphics.DrawLine(PKneepoint, CType(x0 - CInt((kneepointsize - 1) / 2), Integer), CType(y0, Integer), CType(x0 + CInt((kneepointsize - 1) / 2), Integer), CType(y0, Integer))
+                e.Graphics.DrawLine(PKneepoint, x0, y0 - CInt((kneepointsize - 1) / 2), x0, y0 + CInt((kneepointsize - 1) / 2))
+                e.Graphics.DrawLine(PKneepoint, x0 - CInt((kneepointsize - 1) / 2), y0, x0 + CInt((kneepointsize - 1) / 2), y0)
             End If
             If m_chart.Series(index).kneepoint.shape = enum_kneepointstyle.SQUARE_ Then
-                e.Graphics.FillRectangle(CType(BKneepoint, Brush), CType(x0 - CInt((kneepointsize - 1) / 2), Integer), CType(y0 - CInt((kneepointsize - 1) / 2), Integer), CType(kneepointsize, Integer), CType(kneepointsize, Integer))
-                e.Graphics.DrawRectangle(PKneepoint, CType(x0 - CInt((kneepointsize - 1) / 2), Integer), CType(y0 - CInt((kneepointsize - 1) / 2), Integer), kneepointsize, kneepointsize)
+                e.Graphics.FillRectangle(BKneepoint, x0 - CInt((kneepointsize - 1) / 2), y0 - CInt((kneepointsize - 1) / 2), kneepointsize, kneepointsize)
+                e.Graphics.DrawRectangle(PKneepoint, x0 - CInt((kneepointsize - 1) / 2), y0 - CInt((kneepointsize - 1) / 2), kneepointsize, kneepointsize)
             End If
             If m_chart.Series(index).kneepoint.shape = enum_kneepointstyle.CIRCLE_ Then
-                e.Graphics.FillEllipse(CType(BKneepoint, Brush), CType(x0 - CInt((kneepointsize - 1) / 2), Integer), CType(y0 - CInt((kneepointsize - 1) / 2), Integer), CType(kneepointsize, Integer), CType(kneepointsize, Integer))
-                e.Graphics.DrawEllipse(PKneepoint, CType(x0 - CInt((kneepointsize - 1) / 2), Integer), CType(y0 - CInt((kneepointsize - 1) / 2), Integer), kneepointsize, kneepointsize)
+                e.Graphics.FillEllipse(BKneepoint, x0 - CInt((kneepointsize - 1) / 2), y0 - CInt((kneepointsize - 1) / 2), kneepointsize, kneepointsize)
+                e.Graphics.DrawEllipse(PKneepoint, x0 - CInt((kneepointsize - 1) / 2), y0 - CInt((kneepointsize - 1) / 2), kneepointsize, kneepointsize)
             End If
         End If
 
@@ -1253,7 +1253,7 @@ Public Class CustomChart
                     ' The cursor positions are stored back in pixels during the paint, so they
                     ' reflect the last selection drawn.
                     m_chart.ChartArea.LeftCursor.position = x0
-                    e.Graphics.DrawLine(PMarkerBorder, CType(x0, Integer), CType(m_chart.ChartArea.Margins.top + m_chart.ChartArea.Borders.size, Integer), CType(x0, Integer), MyBase.Height - m_chart.ChartArea.Margins.bottom - m_chart.ChartArea.Borders.size)
+                    e.Graphics.DrawLine(PMarkerBorder, x0, m_chart.ChartArea.Margins.top + m_chart.ChartArea.Borders.size, x0, MyBase.Height - m_chart.ChartArea.Margins.bottom - m_chart.ChartArea.Borders.size)
                 End If
 
                 'check top cursor enabled
@@ -1261,7 +1261,7 @@ Public Class CustomChart
                     PMarkerBorder.Color = m_chart.ChartArea.TopCursor.color
                     PMarkerBorder.Width = CType(m_chart.ChartArea.TopCursor.size, Single)
                     m_chart.ChartArea.TopCursor.position = y0
-                    e.Graphics.DrawLine(PMarkerBorder, CType(m_chart.ChartArea.Margins.left + m_chart.ChartArea.Borders.size, Integer), CType(y0, Integer), MyBase.Width - m_chart.ChartArea.Margins.right - m_chart.ChartArea.Borders.size, CType(y0, Integer))
+                    e.Graphics.DrawLine(PMarkerBorder, m_chart.ChartArea.Margins.left + m_chart.ChartArea.Borders.size, y0, MyBase.Width - m_chart.ChartArea.Margins.right - m_chart.ChartArea.Borders.size, y0)
                 End If
 
 
@@ -1276,39 +1276,39 @@ Public Class CustomChart
                 If m_chart.Series(index).custommarkers Then
                     If m_chart.Series(index).markers(m_chart.Series(index).selectedpointidx).visible = True Then
                         If m_chart.Series(index).markers(m_chart.Series(index).selectedpointidx).shape = enum_markershape.SQUARE_ Then
-                            e.Graphics.FillRectangle(CType(BMarkerColor, Brush), CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                            e.Graphics.DrawRectangle(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                            e.Graphics.FillRectangle(BMarkerColor, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
+                            e.Graphics.DrawRectangle(PMarkerBorder, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
                         End If
                         If m_chart.Series(index).markers(m_chart.Series(index).selectedpointidx).shape = enum_markershape.CIRCLE_ Then
-                            e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                            e.Graphics.DrawEllipse(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                            e.Graphics.FillEllipse(BMarkerColor, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
+                            e.Graphics.DrawEllipse(PMarkerBorder, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
                         End If
                         If m_chart.Series(index).markers(m_chart.Series(index).selectedpointidx).shape = enum_markershape.ARROWUP_ Then
-                            e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                            e.Graphics.DrawLine(PMarkerBorder, CType(x0, Integer), CType(y0, Integer), CType(x0, Integer), CType(y0 + 2 * markersize, Integer))
-                            e.Graphics.DrawLine(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 + markersize, Integer), CType(x0, Integer), CType(y0 + CInt((markersize - 1) / 2), Integer))
-                            e.Graphics.DrawLine(PMarkerBorder, CType(x0 + CInt((markersize - 1) / 2), Integer), CType(y0 + markersize, Integer), CType(x0, Integer), CType(y0 + CInt((markersize - 1) / 2), Integer))
-                            e.Graphics.DrawEllipse(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                            e.Graphics.FillEllipse(BMarkerColor, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
+                            e.Graphics.DrawLine(PMarkerBorder, x0, y0, x0, y0 + 2 * markersize)
+                            e.Graphics.DrawLine(PMarkerBorder, x0 - CInt((markersize - 1) / 2), y0 + markersize, x0, y0 + CInt((markersize - 1) / 2))
+                            e.Graphics.DrawLine(PMarkerBorder, x0 + CInt((markersize - 1) / 2), y0 + markersize, x0, y0 + CInt((markersize - 1) / 2))
+                            e.Graphics.DrawEllipse(PMarkerBorder, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
                         End If
                         'draw markers
                         If m_chart.Series(index).markers(m_chart.Series(index).selectedpointidx).shape = enum_markershape.ARROWDOWN_ Then
 
-                            e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                            e.Graphics.DrawLine(PMarkerBorder, CType(x0, Integer), CType(y0, Integer), CType(x0, Integer), CType(y0 - 2 * markersize, Integer))
-                            e.Graphics.DrawLine(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - markersize, Integer), CType(x0, Integer), CType(y0 - CInt((markersize - 1) / 2), Integer))
-                            e.Graphics.DrawLine(PMarkerBorder, CType(x0 + CInt((markersize - 1) / 2), Integer), CType(y0 - markersize, Integer), CType(x0, Integer), CType(y0 - CInt((markersize - 1) / 2), Integer))
-                            e.Graphics.DrawEllipse(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                            e.Graphics.FillEllipse(BMarkerColor, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
+                            e.Graphics.DrawLine(PMarkerBorder, x0, y0, x0, y0 - 2 * markersize)
+                            e.Graphics.DrawLine(PMarkerBorder, x0 - CInt((markersize - 1) / 2), y0 - markersize, x0, y0 - CInt((markersize - 1) / 2))
+                            e.Graphics.DrawLine(PMarkerBorder, x0 + CInt((markersize - 1) / 2), y0 - markersize, x0, y0 - CInt((markersize - 1) / 2))
+                            e.Graphics.DrawEllipse(PMarkerBorder, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
                         End If
                     End If
                 Else
                     If m_chart.ChartArea.Markers.visible Then
                         If m_chart.ChartArea.Markers.shape = enum_markershape.SQUARE_ Then
-                            e.Graphics.FillRectangle(CType(BMarkerColor, Brush), CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                            e.Graphics.DrawRectangle(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                            e.Graphics.FillRectangle(BMarkerColor, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
+                            e.Graphics.DrawRectangle(PMarkerBorder, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
                         End If
                         If m_chart.ChartArea.Markers.shape = enum_markershape.CIRCLE_ Then
-                            e.Graphics.FillEllipse(CType(BMarkerColor, Brush), CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), CType(markersize, Integer), CType(markersize, Integer))
-                            e.Graphics.DrawEllipse(PMarkerBorder, CType(x0 - CInt((markersize - 1) / 2), Integer), CType(y0 - CInt((markersize - 1) / 2), Integer), markersize, markersize)
+                            e.Graphics.FillEllipse(BMarkerColor, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
+                            e.Graphics.DrawEllipse(PMarkerBorder, x0 - CInt((markersize - 1) / 2), y0 - CInt((markersize - 1) / 2), markersize, markersize)
                         End If
                     End If
                 End If
@@ -1336,8 +1336,8 @@ Public Class CustomChart
                     ' The label gets a patch of plot background so grid lines do not run through
                     ' the text.
                     BMarkerColor.Color = m_chart.ChartArea.BackColor
-                    e.Graphics.FillRectangle(BMarkerColor, CType(xx - 2, Single), CType(yy - 2, Single), CType(e.Graphics.MeasureString(subs, Fstring).Width + 1, Single), CType(e.Graphics.MeasureString(subs, Fstring).Height + 1, Single))
-                    e.Graphics.DrawString(subs, Fstring, BString, CType(xx, Single), CType(yy, Single))
+                    e.Graphics.FillRectangle(BMarkerColor, xx - 2, yy - 2, e.Graphics.MeasureString(subs, Fstring).Width + 1, e.Graphics.MeasureString(subs, Fstring).Height + 1)
+                    e.Graphics.DrawString(subs, Fstring, BString, xx, yy)
                 End If
             End If
         End If
@@ -1365,7 +1365,7 @@ Public Class CustomChart
         Dim m_leftborder, m_topborder, m_rightborder, m_bottomborder As Integer
         Dim mysolidbrush As New SolidBrush(m_chart.ChartArea.BackColor)
         With Me
-            e.Graphics.FillRectangle(CType(mysolidbrush, Brush), m_chart.ChartArea.Margins.left, m_chart.ChartArea.Margins.top, MyBase.Width - (m_chart.ChartArea.Margins.left + m_chart.ChartArea.Margins.right), MyBase.Height - (m_chart.ChartArea.Margins.top + m_chart.ChartArea.Margins.bottom))
+            e.Graphics.FillRectangle(mysolidbrush, m_chart.ChartArea.Margins.left, m_chart.ChartArea.Margins.top, MyBase.Width - (m_chart.ChartArea.Margins.left + m_chart.ChartArea.Margins.right), MyBase.Height - (m_chart.ChartArea.Margins.top + m_chart.ChartArea.Margins.bottom))
             If m_chart.ChartArea.Borders.visible Then
                 mypen = New Pen(m_chart.ChartArea.Borders.color, CType(m_chart.ChartArea.Borders.size, Single))
                 m_leftborder = m_chart.ChartArea.Margins.left
@@ -1389,34 +1389,34 @@ Public Class CustomChart
             If m_chart.ChartArea.XAxis.logarithmic Then
                 Return (Math.Log10(m_chart.ChartArea.XAxis.minvalue))
             Else
-                Return (CType(m_chart.ChartArea.XAxis.minvalue, Double))
+                Return (m_chart.ChartArea.XAxis.minvalue)
             End If
         End Get
     End Property
     Private ReadOnly Property ScaleWidth() As Double
         Get
             If m_chart.ChartArea.XAxis.logarithmic Then
-                Return ((Math.Log10(CType(m_chart.ChartArea.XAxis.maxvalue, Double)) - Math.Log10(CType(m_chart.ChartArea.XAxis.minvalue, Double))))
+                Return ((Math.Log10(m_chart.ChartArea.XAxis.maxvalue) - Math.Log10(m_chart.ChartArea.XAxis.minvalue)))
             Else
-                Return ((CType(m_chart.ChartArea.XAxis.maxvalue, Double) - CType(m_chart.ChartArea.XAxis.minvalue, Double)))
+                Return ((m_chart.ChartArea.XAxis.maxvalue - m_chart.ChartArea.XAxis.minvalue))
             End If
         End Get
     End Property
     Private ReadOnly Property ScaleTop() As Double
         Get
             If m_chart.ChartArea.Yaxis.logarithmic Then
-                Return (CType(Math.Log10(CType(m_chart.ChartArea.Yaxis.maxvalue, Double)), Double))
+                Return (Math.Log10(m_chart.ChartArea.Yaxis.maxvalue))
             Else
-                Return (CType(m_chart.ChartArea.Yaxis.maxvalue, Double))
+                Return (m_chart.ChartArea.Yaxis.maxvalue)
             End If
         End Get
     End Property
     Private ReadOnly Property ScaleHeight() As Double
         Get
             If m_chart.ChartArea.Yaxis.logarithmic Then
-                Return ((Math.Log10(CType(m_chart.ChartArea.Yaxis.maxvalue, Double)) - Math.Log10(CType(m_chart.ChartArea.Yaxis.minvalue, Double))))
+                Return ((Math.Log10(m_chart.ChartArea.Yaxis.maxvalue) - Math.Log10(m_chart.ChartArea.Yaxis.minvalue)))
             Else
-                Return (CType(m_chart.ChartArea.Yaxis.maxvalue, Double) - CType(m_chart.ChartArea.Yaxis.minvalue, Double))
+                Return (m_chart.ChartArea.Yaxis.maxvalue - m_chart.ChartArea.Yaxis.minvalue)
             End If
         End Get
     End Property
@@ -1486,8 +1486,8 @@ Public Class CustomChart
                 m_chart.ChartArea.XAxis.minvalue = minx
                 m_chart.ChartArea.XAxis.maxvalue = maxx
             Else
-                minx = CType(m_chart.ChartArea.XAxis.minvalue, Double)
-                maxx = CType(m_chart.ChartArea.XAxis.maxvalue, Double)
+                minx = m_chart.ChartArea.XAxis.minvalue
+                maxx = m_chart.ChartArea.XAxis.maxvalue
             End If
             If m_chart.ChartArea.Yaxis.automatic Then
                 If m_chart.ChartArea.Yaxis.logarithmic Then
@@ -1500,8 +1500,8 @@ Public Class CustomChart
                 m_chart.ChartArea.Yaxis.minvalue = miny
                 m_chart.ChartArea.Yaxis.maxvalue = maxy
             Else
-                miny = CType(m_chart.ChartArea.Yaxis.minvalue, Double)
-                maxy = CType(m_chart.ChartArea.Yaxis.maxvalue, Double)
+                miny = m_chart.ChartArea.Yaxis.minvalue
+                maxy = m_chart.ChartArea.Yaxis.maxvalue
             End If
         Else
             If m_chart.ChartArea.XAxis.automatic Then 'la scala x è configurata in automatico
@@ -1536,8 +1536,8 @@ Public Class CustomChart
                     m_chart.ChartArea.XAxis.maxvalue = (maxx + minx) / 2 + deltax / 2
                 End If
             Else
-                minx = CType(m_chart.ChartArea.XAxis.minvalue, Double)
-                maxx = CType(m_chart.ChartArea.XAxis.maxvalue, Double)
+                minx = m_chart.ChartArea.XAxis.minvalue
+                maxx = m_chart.ChartArea.XAxis.maxvalue
             End If
             If m_chart.ChartArea.Yaxis.automatic Then
                 miny = Double.MaxValue
@@ -1568,12 +1568,12 @@ Public Class CustomChart
                     Else
                         deltay *= 1.2
                     End If
-                    m_chart.ChartArea.Yaxis.minvalue = (CType(maxy, Double) + CType(miny, Double)) / 2 - deltay / 2
-                    m_chart.ChartArea.Yaxis.maxvalue = (CType(maxy, Double) + CType(miny, Double)) / 2 + deltay / 2
+                    m_chart.ChartArea.Yaxis.minvalue = (maxy + miny) / 2 - deltay / 2
+                    m_chart.ChartArea.Yaxis.maxvalue = (maxy + miny) / 2 + deltay / 2
                 End If
             Else
-                miny = CType(m_chart.ChartArea.Yaxis.minvalue, Double)
-                maxy = CType(m_chart.ChartArea.Yaxis.maxvalue, Double)
+                miny = m_chart.ChartArea.Yaxis.minvalue
+                maxy = m_chart.ChartArea.Yaxis.maxvalue
             End If
         End If 'ci sono valori
     End Sub
@@ -1617,17 +1617,17 @@ Public Class CustomChart
             With Me
                 ' The fill height is lowY - highY, which is positive when SafeHighLimit lies above
                 ' SafeLowLimit.
-                e.Graphics.FillRectangle(CType(mysolidbrush, Brush), m_chart.ChartArea.Margins.left, highY, MyBase.Width - (m_chart.ChartArea.Margins.left + m_chart.ChartArea.Margins.right), lowY - highY)
+                e.Graphics.FillRectangle(mysolidbrush, m_chart.ChartArea.Margins.left, highY, MyBase.Width - (m_chart.ChartArea.Margins.left + m_chart.ChartArea.Margins.right), lowY - highY)
             End With 'Me
         End If
 
         If m_chart.ChartArea.VerticalGrid.visible Then
-            mysolidbrush = New SolidBrush(CType(m_chart.ChartArea.XAxis.numbers.color, Color))
-            Fstring = New System.Drawing.Font(CType("Tahoma", System.String), CType(8, System.Single), FontStyle.Regular)
+            mysolidbrush = New SolidBrush(m_chart.ChartArea.XAxis.numbers.color)
+            Fstring = New System.Drawing.Font("Tahoma", CType(8, System.Single), FontStyle.Regular)
             If m_chart.ChartArea.XAxis.logarithmic Then
                 'Disegno griglia verticale
                 mypen1 = New System.Drawing.Pen(m_chart.ChartArea.VerticalGrid.color, CType(m_chart.ChartArea.VerticalGrid.size, Single))
-                mypen1.DashStyle = CType(m_chart.ChartArea.VerticalGrid.style, System.Drawing.Drawing2D.DashStyle)
+                mypen1.DashStyle = m_chart.ChartArea.VerticalGrid.style
                 Dim mypen3 As New System.Drawing.Pen(m_chart.ChartArea.XAxis.majorticks.color, CType(m_chart.ChartArea.XAxis.majorticks.size, Single))
                 Dim mypen4 As New System.Drawing.Pen(m_chart.ChartArea.XAxis.minorticks.color, CType(m_chart.ChartArea.XAxis.minorticks.size, Single))
                 Dim phaseend As Double
@@ -1652,10 +1652,10 @@ Public Class CustomChart
                         If phase2 >= phaseend And phase2 <= phase Then
                             e.Graphics.DrawLine(mypen1, Xposition(phase2), m_chart.ChartArea.Margins.top, Xposition(phase2), MyBase.Height - m_chart.ChartArea.Margins.bottom)
                             If ((j = 1) Or (j = 10)) And m_chart.ChartArea.XAxis.majorticks.visible Then
-                                e.Graphics.DrawLine(mypen3, Xposition(phase2), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom, Integer), Xposition(phase2), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght, Integer))
+                                e.Graphics.DrawLine(mypen3, Xposition(phase2), MyBase.Height - m_chart.ChartArea.Margins.bottom, Xposition(phase2), MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght)
                             Else
                                 If m_chart.ChartArea.XAxis.minorticks.visible Then
-                                    e.Graphics.DrawLine(mypen4, Xposition(phase2), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom, Integer), Xposition(phase2), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.minorticks.lenght, Integer))
+                                    e.Graphics.DrawLine(mypen4, Xposition(phase2), MyBase.Height - m_chart.ChartArea.Margins.bottom, Xposition(phase2), MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.minorticks.lenght)
                                 End If
                             End If
                             If m_chart.ChartArea.XAxis.numbers.visible Then
@@ -1666,7 +1666,7 @@ Public Class CustomChart
                                     dimension = e.Graphics.MeasureString(textToDisplay, Fstring).Width
                                     ' The label is centred under its line and starts just below
                                     ' the tick.
-                                    e.Graphics.DrawString(textToDisplay, Fstring, CType(mysolidbrush, Brush), Xposition(phase2) - dimension / 2, CType(MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght, Single))
+                                    e.Graphics.DrawString(textToDisplay, Fstring, mysolidbrush, Xposition(phase2) - dimension / 2, CType(MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght, Single))
                                 End If
                             End If
                         End If
@@ -1696,12 +1696,12 @@ Public Class CustomChart
                 For i = -m_chart.ChartArea.XAxis.numticks To m_chart.ChartArea.XAxis.numticks
                     If deltax * i > m_chart.ChartArea.XAxis.minvalue And deltax * i < m_chart.ChartArea.XAxis.maxvalue Then
                         tickvisible += 1
-                        e.Graphics.DrawLine(mypen3, Xposition(CType((deltax * i), Double)), CType(m_chart.ChartArea.Margins.top, Integer), Xposition(CType((deltax * i), Double)), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom, Integer))
-                        If CType(m_chart.ChartArea.XAxis.majorticks.visible, Boolean) Then e.Graphics.DrawLine(mypen4, Xposition(CType((deltax * i), Double)), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom, Integer), Xposition(CType((deltax * i), Double)), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght, Integer))
-                        If CType(m_chart.ChartArea.XAxis.numbers.visible, Boolean) Then
-                            textToDisplay = FormatValue(CType(deltax * i, Double), m_chart.ChartArea.XAxis.numbers.format)
+                        e.Graphics.DrawLine(mypen3, Xposition(deltax * i), m_chart.ChartArea.Margins.top, Xposition(deltax * i), MyBase.Height - m_chart.ChartArea.Margins.bottom)
+                        If m_chart.ChartArea.XAxis.majorticks.visible Then e.Graphics.DrawLine(mypen4, Xposition(deltax * i), MyBase.Height - m_chart.ChartArea.Margins.bottom, Xposition(deltax * i), MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght)
+                        If m_chart.ChartArea.XAxis.numbers.visible Then
+                            textToDisplay = FormatValue(deltax * i, m_chart.ChartArea.XAxis.numbers.format)
                             dimension = e.Graphics.MeasureString(textToDisplay, Fstring).Width
-                            e.Graphics.DrawString(textToDisplay, Fstring, CType(mysolidbrush, Brush), CType(Xposition(CType((deltax * i), Double)) - dimension / 2, Single), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght, Single))
+                            e.Graphics.DrawString(textToDisplay, Fstring, mysolidbrush, Xposition(deltax * i) - dimension / 2, CType(MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght, Single))
                         End If
                     End If
                 Next i
@@ -1729,15 +1729,15 @@ Public Class CustomChart
                         If endx = Double.MaxValue Then endx = 0
                         If startx = Double.MinValue Then startx = 1
 
-                        e.Graphics.DrawLine(mypen3, Xposition(endx), CType(m_chart.ChartArea.Margins.top, Integer), Xposition(endx), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom, Integer))
-                        textToDisplay = FormatValue(CType(endx, Double), m_chart.ChartArea.XAxis.numbers.format)
+                        e.Graphics.DrawLine(mypen3, Xposition(endx), m_chart.ChartArea.Margins.top, Xposition(endx), MyBase.Height - m_chart.ChartArea.Margins.bottom)
+                        textToDisplay = FormatValue(endx, m_chart.ChartArea.XAxis.numbers.format)
                         dimension = e.Graphics.MeasureString(textToDisplay, Fstring).Width
-                        e.Graphics.DrawString(textToDisplay, Fstring, CType(mysolidbrush, Brush), CType(Xposition(endx) - dimension / 2, Single), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght, Single))
+                        e.Graphics.DrawString(textToDisplay, Fstring, mysolidbrush, Xposition(endx) - dimension / 2, CType(MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght, Single))
 
-                        e.Graphics.DrawLine(mypen3, Xposition(startx), CType(m_chart.ChartArea.Margins.top, Integer), Xposition(startx), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom, Integer))
-                        textToDisplay = FormatValue(CType(startx, Double), m_chart.ChartArea.XAxis.numbers.format)
+                        e.Graphics.DrawLine(mypen3, Xposition(startx), m_chart.ChartArea.Margins.top, Xposition(startx), MyBase.Height - m_chart.ChartArea.Margins.bottom)
+                        textToDisplay = FormatValue(startx, m_chart.ChartArea.XAxis.numbers.format)
                         dimension = e.Graphics.MeasureString(textToDisplay, Fstring).Width
-                        e.Graphics.DrawString(textToDisplay, Fstring, CType(mysolidbrush, Brush), CType(Xposition(startx) - dimension / 2, Single), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght, Single))
+                        e.Graphics.DrawString(textToDisplay, Fstring, mysolidbrush, Xposition(startx) - dimension / 2, CType(MyBase.Height - m_chart.ChartArea.Margins.bottom + m_chart.ChartArea.XAxis.majorticks.lenght, Single))
                     End If
                 End If
 
@@ -1746,7 +1746,7 @@ Public Class CustomChart
         If m_chart.ChartArea.HorizontalGrid.visible Then
             mysolidbrush = New SolidBrush(m_chart.ChartArea.Yaxis.numbers.color)
             'legenda
-            Fstring = New System.Drawing.Font(CType("Tahoma", System.String), CType(8, System.Single), FontStyle.Regular)
+            Fstring = New System.Drawing.Font("Tahoma", CType(8, System.Single), FontStyle.Regular)
             If m_chart.ChartArea.Yaxis.logarithmic Then
                 mypen1 = New Pen(m_chart.ChartArea.HorizontalGrid.color, CType(m_chart.ChartArea.HorizontalGrid.size, Single))
                 mypen1.DashStyle = m_chart.ChartArea.HorizontalGrid.style
@@ -1771,11 +1771,11 @@ Public Class CustomChart
                         phase2 = Math.Log10(Math.Pow(10, CType(JJ, Double)) - (10 - j) * Math.Pow(10, CType(JJ - 1, Double)))
 
                         If phase2 >= phaseend And phase2 <= phase Then
-                            e.Graphics.DrawLine(mypen1, CType(m_chart.ChartArea.Margins.left, Integer), Yposition(phase2), MyBase.Width - m_chart.ChartArea.Margins.right, Yposition(phase2))
+                            e.Graphics.DrawLine(mypen1, m_chart.ChartArea.Margins.left, Yposition(phase2), MyBase.Width - m_chart.ChartArea.Margins.right, Yposition(phase2))
                             If ((j = 1) Or (j = 10)) And m_chart.ChartArea.Yaxis.majorticks.visible Then
-                                e.Graphics.DrawLine(mypen3, CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Integer), Yposition(phase2), CType(m_chart.ChartArea.Margins.left, Integer), Yposition(phase2))
+                                e.Graphics.DrawLine(mypen3, m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Yposition(phase2), m_chart.ChartArea.Margins.left, Yposition(phase2))
                             Else
-                                If m_chart.ChartArea.Yaxis.minorticks.visible Then e.Graphics.DrawLine(mypen4, CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.minorticks.lenght, Integer), Yposition(phase2), CType(m_chart.ChartArea.Margins.left, Integer), Yposition(phase2))
+                                If m_chart.ChartArea.Yaxis.minorticks.visible Then e.Graphics.DrawLine(mypen4, m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.minorticks.lenght, Yposition(phase2), m_chart.ChartArea.Margins.left, Yposition(phase2))
                             End If
                             If m_chart.ChartArea.Yaxis.numbers.visible Then
                                 If (j = 1) Or (j = 10) Then
@@ -1783,7 +1783,7 @@ Public Class CustomChart
                                     dimension = e.Graphics.MeasureString(textToDisplay, Fstring).Width
                                     ' The label is right-aligned against the tick and centred
                                     ' vertically on its row.
-                                    e.Graphics.DrawString(textToDisplay, Fstring, CType(mysolidbrush, Brush), CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Single) - dimension, CType(Yposition(phase2), Single) - e.Graphics.MeasureString(textToDisplay, Fstring).Height / 2)
+                                    e.Graphics.DrawString(textToDisplay, Fstring, mysolidbrush, CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Single) - dimension, CType(Yposition(phase2), Single) - e.Graphics.MeasureString(textToDisplay, Fstring).Height / 2)
                                 End If
                             End If
                         End If
@@ -1805,12 +1805,12 @@ Public Class CustomChart
                     ' Same zero-anchored multiples of the step as the vertical grid.
                     If deltay * i > m_chart.ChartArea.Yaxis.minvalue And deltay * i < m_chart.ChartArea.Yaxis.maxvalue Then
                         tickvisible += 1
-                        e.Graphics.DrawLine(mypen1, CType(m_chart.ChartArea.Margins.left, Integer), Yposition(deltay * i), MyBase.Width - m_chart.ChartArea.Margins.right, Yposition(deltay * i))
-                        If m_chart.ChartArea.XAxis.majorticks.visible Then e.Graphics.DrawLine(mypen4, CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Integer), Yposition(deltay * i), CType(m_chart.ChartArea.Margins.left, Integer), Yposition(deltay * i))
+                        e.Graphics.DrawLine(mypen1, m_chart.ChartArea.Margins.left, Yposition(deltay * i), MyBase.Width - m_chart.ChartArea.Margins.right, Yposition(deltay * i))
+                        If m_chart.ChartArea.XAxis.majorticks.visible Then e.Graphics.DrawLine(mypen4, m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Yposition(deltay * i), m_chart.ChartArea.Margins.left, Yposition(deltay * i))
                         If m_chart.ChartArea.Yaxis.numbers.visible Then
                             textToDisplay = FormatValue(deltay * i, m_chart.ChartArea.Yaxis.numbers.format)
                             dimension = e.Graphics.MeasureString(textToDisplay, Fstring).Width
-                            e.Graphics.DrawString(textToDisplay, Fstring, CType(mysolidbrush, Brush), CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Single) - dimension, CType(Yposition(deltay * i), Single) - e.Graphics.MeasureString(textToDisplay, Fstring).Height / 2)
+                            e.Graphics.DrawString(textToDisplay, Fstring, mysolidbrush, CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Single) - dimension, CType(Yposition(deltay * i), Single) - e.Graphics.MeasureString(textToDisplay, Fstring).Height / 2)
                         End If
                     End If
                 Next i
@@ -1835,15 +1835,15 @@ Public Class CustomChart
                         If endy = Double.MaxValue Then endy = 0
                         If starty = Double.MinValue Then starty = 1
 
-                        e.Graphics.DrawLine(mypen4, CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Integer), Yposition(endy), CType(m_chart.ChartArea.Margins.left, Integer), Yposition(endy))
-                        textToDisplay = FormatValue(CType(endy, Double), m_chart.ChartArea.Yaxis.numbers.format)
+                        e.Graphics.DrawLine(mypen4, m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Yposition(endy), m_chart.ChartArea.Margins.left, Yposition(endy))
+                        textToDisplay = FormatValue(endy, m_chart.ChartArea.Yaxis.numbers.format)
                         dimension = e.Graphics.MeasureString(textToDisplay, Fstring).Width
-                        e.Graphics.DrawString(textToDisplay, Fstring, CType(mysolidbrush, Brush), CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Single) - dimension, CType(Yposition(endy), Single) - e.Graphics.MeasureString(textToDisplay, Fstring).Height / 2)
+                        e.Graphics.DrawString(textToDisplay, Fstring, mysolidbrush, CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Single) - dimension, CType(Yposition(endy), Single) - e.Graphics.MeasureString(textToDisplay, Fstring).Height / 2)
 
-                        e.Graphics.DrawLine(mypen4, CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Integer), Yposition(starty), CType(m_chart.ChartArea.Margins.left, Integer), Yposition(starty))
-                        textToDisplay = FormatValue(CType(starty, Double), m_chart.ChartArea.Yaxis.numbers.format)
+                        e.Graphics.DrawLine(mypen4, m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Yposition(starty), m_chart.ChartArea.Margins.left, Yposition(starty))
+                        textToDisplay = FormatValue(starty, m_chart.ChartArea.Yaxis.numbers.format)
                         dimension = e.Graphics.MeasureString(textToDisplay, Fstring).Width
-                        e.Graphics.DrawString(textToDisplay, Fstring, CType(mysolidbrush, Brush), CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Single) - dimension, CType(Yposition(starty), Single) - e.Graphics.MeasureString(textToDisplay, Fstring).Height / 2)
+                        e.Graphics.DrawString(textToDisplay, Fstring, mysolidbrush, CType(m_chart.ChartArea.Margins.left - m_chart.ChartArea.Yaxis.majorticks.lenght, Single) - dimension, CType(Yposition(starty), Single) - e.Graphics.MeasureString(textToDisplay, Fstring).Height / 2)
                     End If
                 End If
             End If
@@ -1976,23 +1976,23 @@ Public Class CustomChart
     ''' </summary>
     Public Sub DrawAxes(ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim mypen1 As System.Drawing.Pen
-        mypen1 = New Pen(CType(m_chart.ChartArea.XAxis.color, Color), CType(m_chart.ChartArea.XAxis.size, Single))
+        mypen1 = New Pen(m_chart.ChartArea.XAxis.color, CType(m_chart.ChartArea.XAxis.size, Single))
         mypen1.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid
         With Me
             ' disegno x
 
             If m_chart.ChartArea.XAxis.minvalue <= 0 And m_chart.ChartArea.XAxis.maxvalue > 0 And m_chart.ChartArea.XAxis.logarithmic = False Then
                 ' The x part draws the vertical line, placed at x = 0.
-                e.Graphics.DrawLine(mypen1, Xposition(0), CType(m_chart.ChartArea.Margins.top, Integer), Xposition(0), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom, Integer))
+                e.Graphics.DrawLine(mypen1, Xposition(0), m_chart.ChartArea.Margins.top, Xposition(0), MyBase.Height - m_chart.ChartArea.Margins.bottom)
             Else
-                e.Graphics.DrawLine(mypen1, CType(m_chart.ChartArea.Margins.left, Integer), CType(m_chart.ChartArea.Margins.top, Integer), CType(m_chart.ChartArea.Margins.left, Integer), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom, Integer))
+                e.Graphics.DrawLine(mypen1, m_chart.ChartArea.Margins.left, m_chart.ChartArea.Margins.top, m_chart.ChartArea.Margins.left, MyBase.Height - m_chart.ChartArea.Margins.bottom)
             End If
 
             ' disegno y
             If m_chart.ChartArea.Yaxis.minvalue <= 0 And m_chart.ChartArea.Yaxis.maxvalue > 0 And m_chart.ChartArea.Yaxis.logarithmic = False Then
-                e.Graphics.DrawLine(mypen1, CType(m_chart.ChartArea.Margins.left, Integer), Yposition(0), CType(MyBase.Width - m_chart.ChartArea.Margins.right, Integer), Yposition(0))
+                e.Graphics.DrawLine(mypen1, m_chart.ChartArea.Margins.left, Yposition(0), MyBase.Width - m_chart.ChartArea.Margins.right, Yposition(0))
             Else
-                e.Graphics.DrawLine(mypen1, CType(m_chart.ChartArea.Margins.left, Integer), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom, Integer), CType(MyBase.Width - m_chart.ChartArea.Margins.right, Integer), CType(MyBase.Height - m_chart.ChartArea.Margins.bottom, Integer))
+                e.Graphics.DrawLine(mypen1, m_chart.ChartArea.Margins.left, MyBase.Height - m_chart.ChartArea.Margins.bottom, MyBase.Width - m_chart.ChartArea.Margins.right, MyBase.Height - m_chart.ChartArea.Margins.bottom)
             End If
 
         End With 'Me
@@ -2026,7 +2026,7 @@ Public Class CustomChart
             'title
             Fstring = m_chart.GraphTitle.font
             stringsize = e.Graphics.MeasureString(m_chart.GraphTitle.text, Fstring)
-            myrectf = New RectangleF(CType(CInt(MyBase.Width / 2) - CInt(CType((stringsize.Width / 2), Single)) - marginbetween, Single), CType(m_chart.Borders.size + m_chart.SelectionMargins.top, Single), stringsize.Width + 2 * marginbetween, stringsize.Height + 2 * marginbetween)
+            myrectf = New RectangleF(CType(CInt(MyBase.Width / 2) - CInt(stringsize.Width / 2) - marginbetween, Single), CType(m_chart.Borders.size + m_chart.SelectionMargins.top, Single), stringsize.Width + 2 * marginbetween, stringsize.Height + 2 * marginbetween)
             e.Graphics.FillRectangle(BackgroundBrush, myrectf)
             e.Graphics.DrawString(m_chart.GraphTitle.text, Fstring, ForeGroundBrush, myrectf, myformatstring)
         End If
@@ -2038,7 +2038,7 @@ Public Class CustomChart
             stringsize = e.Graphics.MeasureString(m_chart.ChartArea.XAxis.title.text, Fstring)
             ' The box is placed so its bottom sits marginbetween above the border and the bottom
             ' selection margin.
-            myrectf = New RectangleF(CType(CInt(MyBase.Width / 2) - CInt(CType((stringsize.Width / 2), Single)) - marginbetween, Single), CType(MyBase.Height - m_chart.Borders.size - stringsize.Height - 2 * marginbetween - m_chart.SelectionMargins.bottom, Single), stringsize.Width + 2 * marginbetween, stringsize.Height + marginbetween)
+            myrectf = New RectangleF(CType(CInt(MyBase.Width / 2) - CInt(stringsize.Width / 2) - marginbetween, Single), CType(MyBase.Height - m_chart.Borders.size - stringsize.Height - 2 * marginbetween - m_chart.SelectionMargins.bottom, Single), stringsize.Width + 2 * marginbetween, stringsize.Height + marginbetween)
             e.Graphics.FillRectangle(BackgroundBrush, myrectf)
             e.Graphics.DrawString(m_chart.ChartArea.XAxis.title.text, Fstring, ForeGroundBrush, myrectf, myformatstring)
         End If
@@ -2100,12 +2100,12 @@ Public Class CustomChart
                         'Devo ciclare prima una volta per vedere quanto è alta la legenda, se è piu alta del chartarea non la stampo
                         legendBackBrush = New SolidBrush(m_chart.Legend.backcolor)
                         ' background
-                        e.Graphics.FillRectangle(legendBackBrush, CType(MyBase.Width - m_chart.SelectionMargins.right - bias - m_chart.Legend.size, Integer), _
+                        e.Graphics.FillRectangle(legendBackBrush, MyBase.Width - m_chart.SelectionMargins.right - bias - m_chart.Legend.size, _
                         CType((m_chart.ChartArea.Margins.top + (MyBase.Height - m_chart.ChartArea.Margins.top - m_chart.ChartArea.Margins.bottom) / 2 - (legendsize / 2)), Integer), m_chart.Legend.size, legendsize)
                         If m_chart.Legend.border.visible Then
                             Dim l_Pen As Pen
                             l_Pen = New Pen(m_chart.Legend.border.color, CType(m_chart.Legend.border.size, Single))
-                            e.Graphics.DrawRectangle(l_Pen, CType(MyBase.Width - m_chart.SelectionMargins.right - bias - m_chart.Legend.size, Integer), _
+                            e.Graphics.DrawRectangle(l_Pen, MyBase.Width - m_chart.SelectionMargins.right - bias - m_chart.Legend.size, _
                             CType((m_chart.ChartArea.Margins.top + (MyBase.Height - m_chart.ChartArea.Margins.top - m_chart.ChartArea.Margins.bottom) / 2 - (legendsize / 2)), Integer), m_chart.Legend.size, legendsize)
                         End If
 
@@ -2131,14 +2131,14 @@ Public Class CustomChart
                             yy1 = CInt(m_chart.ChartArea.Margins.top + (MyBase.Height - m_chart.ChartArea.Margins.top - m_chart.ChartArea.Margins.bottom) / 2 - (legendsize / 2) + 5 * bias + i * (heightstring + bias))
                             Select Case m_chart.ChartArea.Markers.shape
                                 Case enum_markershape.CIRCLE_
-                                    e.Graphics.FillEllipse(CType(MarkerbackgroundBrush, Brush), CType(xx1 - (markersize - 1) / 2, Integer), CType(yy1 - (markersize - 1) / 2, Integer), CType(markersize, Integer), CType(markersize, Integer))
-                                    e.Graphics.DrawEllipse(MarkerBorder, CType(xx1 - (markersize - 1) / 2, Integer), CType(yy1 - (markersize - 1) / 2, Integer), CType(markersize, Integer), CType(markersize, Integer))
+                                    e.Graphics.FillEllipse(MarkerbackgroundBrush, CType(xx1 - (markersize - 1) / 2, Integer), CType(yy1 - (markersize - 1) / 2, Integer), markersize, markersize)
+                                    e.Graphics.DrawEllipse(MarkerBorder, CType(xx1 - (markersize - 1) / 2, Integer), CType(yy1 - (markersize - 1) / 2, Integer), markersize, markersize)
                                 Case enum_markershape.SQUARE_
-                                    e.Graphics.FillRectangle(CType(MarkerbackgroundBrush, Brush), CType(xx1 - (markersize - 1) / 2, Integer), CType(yy1 - (markersize - 1) / 2, Integer), CType(markersize, Integer), CType(markersize, Integer))
-                                    e.Graphics.DrawRectangle(MarkerBorder, CType(xx1 - (markersize - 1) / 2, Integer), CType(yy1 - (markersize - 1) / 2, Integer), CType(markersize, Integer), CType(markersize, Integer))
+                                    e.Graphics.FillRectangle(MarkerbackgroundBrush, CType(xx1 - (markersize - 1) / 2, Integer), CType(yy1 - (markersize - 1) / 2, Integer), markersize, markersize)
+                                    e.Graphics.DrawRectangle(MarkerBorder, CType(xx1 - (markersize - 1) / 2, Integer), CType(yy1 - (markersize - 1) / 2, Integer), markersize, markersize)
                             End Select
                             ' ridisegnare la legenda di modo che le scritte non escano fuori
-                            e.Graphics.DrawString(m_chart.Series(i).name, m_chart.Legend.font, CType(FontBrush, Brush), CType(xx1 + legenditemheight, Single), CType(yy1 - heightstring / 2, Single), CType(New StringFormat(StringFormatFlags.NoClip Or StringFormatFlags.NoWrap), StringFormat))
+                            e.Graphics.DrawString(m_chart.Series(i).name, m_chart.Legend.font, FontBrush, CType(xx1 + legenditemheight, Single), CType(yy1 - heightstring / 2, Single), New StringFormat(StringFormatFlags.NoClip Or StringFormatFlags.NoWrap))
                         Next
                     End If
             End Select
