@@ -166,10 +166,10 @@ Public Class Ext_Vectors
 EH:
         nGestError = GestError(False)
         Select Case nGestError
-        ' Code 1 retries the failing statement, 2 continues after it, 0 leaves through EXIT_PROC.
-        Case 1 : Resume
-        Case 2 : Resume Next
-        Case 0
+        ' Retry repeats the failing statement, Ignore continues after it, Abort leaves through EXIT_PROC.
+        Case ERR_RETRY : Resume
+        Case ERR_IGNORE : Resume Next
+        Case ERR_ABORT
         End Select
 
 EXIT_PROC:
@@ -289,9 +289,9 @@ EXIT_PROC:
 EH:
         nGestError = GestError(False)
         Select Case nGestError
-        Case 1 : Resume
-        Case 2 : Resume Next
-        Case 0
+        Case ERR_RETRY : Resume
+        Case ERR_IGNORE : Resume Next
+        Case ERR_ABORT
         End Select
 
 EXIT_PROC:
@@ -634,9 +634,9 @@ EXIT_PROC:
 EH:
         nGestError = GestError(False)
         Select Case nGestError
-        Case 1 : Resume
-        Case 2 : Resume Next
-        Case 0
+        Case ERR_RETRY : Resume
+        Case ERR_IGNORE : Resume Next
+        Case ERR_ABORT
         End Select
 
 EXIT_PROC:
