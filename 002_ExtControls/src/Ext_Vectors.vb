@@ -68,7 +68,7 @@ Public Class Ext_Vectors
 
         Draw_Pen.DashStyle = Drawing.Drawing2D.DashStyle.Solid
 
-        Dim WidthX2 As Integer
+        Dim HalfWidth As Integer
         Dim V As Integer
         Dim w As Integer
         Dim EndX As Integer
@@ -89,15 +89,15 @@ Public Class Ext_Vectors
             Draw_gr.RotateTransform(360 - m_Vectors(V).Phase, MatrixOrder.Append)
             Draw_gr.TranslateTransform(Canvas.Width / 2, Canvas.Height / 2, MatrixOrder.Append)
 
-            WidthX2 = CInt(Canvas.Width / 2)
+            HalfWidth = CInt(Canvas.Width / 2)
             w = CInt(Canvas.Height / 2)
             ' The line is drawn along the positive X axis before rotation; Ampl_Ratio 1 reaches
             ' the edge. Width 300 and ratio 0.5 give EndX 225, 75 px from the center.
-            EndX = CInt(WidthX2 * (1 + m_Vectors(V).Ampl_Ratio))
-            Draw_gr.DrawLine(Draw_Pen, New Point(WidthX2, w), New Point(EndX, w))
+            EndX = CInt(HalfWidth * (1 + m_Vectors(V).Ampl_Ratio))
+            Draw_gr.DrawLine(Draw_Pen, New Point(HalfWidth, w), New Point(EndX, w))
 
             ' Vectors shorter than 15 px get no head and no label.
-            If (WidthX2 * m_Vectors(V).Ampl_Ratio) > 15 Then
+            If (HalfWidth * m_Vectors(V).Ampl_Ratio) > 15 Then
                 If m_Vectors(V)._Type = VECTOR_TYPE.VOLTAGE Then
                     Draw_CapPts(0).X = EndX
                     Draw_CapPts(0).Y = w
@@ -125,7 +125,7 @@ Public Class Ext_Vectors
             ' the previous one; the label below is placed in untransformed coordinates.
             Draw_gr.ResetTransform()
 
-            If (WidthX2 * m_Vectors(V).Ampl_Ratio) > 15 Then
+            If (HalfWidth * m_Vectors(V).Ampl_Ratio) > 15 Then
                 txt = m_Vectors(V)._Label
                 Draw_Brush.Color = m_Vectors(V)._Color
 
