@@ -70,7 +70,7 @@ Public Class Ext_Vectors
 
         Dim HalfWidth As Integer
         Dim V As Integer
-        Dim w As Integer
+        Dim HalfHeight As Integer
         Dim EndX As Integer
         Dim X, Y As Single
         Dim txt As String
@@ -90,25 +90,25 @@ Public Class Ext_Vectors
             Draw_gr.TranslateTransform(Canvas.Width / 2, Canvas.Height / 2, MatrixOrder.Append)
 
             HalfWidth = CInt(Canvas.Width / 2)
-            w = CInt(Canvas.Height / 2)
+            HalfHeight = CInt(Canvas.Height / 2)
             ' The line is drawn along the positive X axis before rotation; Ampl_Ratio 1 reaches
             ' the edge. Width 300 and ratio 0.5 give EndX 225, 75 px from the center.
             EndX = CInt(HalfWidth * (1 + m_Vectors(V).Ampl_Ratio))
-            Draw_gr.DrawLine(Draw_Pen, New Point(HalfWidth, w), New Point(EndX, w))
+            Draw_gr.DrawLine(Draw_Pen, New Point(HalfWidth, HalfHeight), New Point(EndX, HalfHeight))
 
             ' Vectors shorter than 15 px get no head and no label.
             If (HalfWidth * m_Vectors(V).Ampl_Ratio) > 15 Then
                 If m_Vectors(V)._Type = VECTOR_TYPE.VOLTAGE Then
                     Draw_CapPts(0).X = EndX
-                    Draw_CapPts(0).Y = w
+                    Draw_CapPts(0).Y = HalfHeight
                     Draw_CapPts(1).X = EndX - 10
-                    Draw_CapPts(1).Y = w - 3
+                    Draw_CapPts(1).Y = HalfHeight - 3
                     Draw_CapPts(2).X = EndX - 10
-                    Draw_CapPts(2).Y = w + 3
+                    Draw_CapPts(2).Y = HalfHeight + 3
                     Draw_gr.FillClosedCurve(Draw_Brush, Draw_CapPts)
                 Else
                     Draw_CapPts(0).X = EndX - 4
-                    Draw_CapPts(0).Y = w - 4
+                    Draw_CapPts(0).Y = HalfHeight - 4
                     ' Reused as the diameter of the 8 px dot centered on the tip of a current
                     ' vector.
                     Draw_CapPts(1).X = 8
