@@ -14,20 +14,20 @@ Public Class Ext_ColoredTxtCol
 
     Private Sub _Paint(ByVal g As System.Drawing.Graphics, ByVal bounds As System.Drawing.Rectangle, ByVal source As System.Windows.Forms.CurrencyManager, ByVal rowNum As Integer)
         Dim _Res As String
-        Dim _IdxVirg As Integer
+        Dim _IdxLineFeed As Integer
         Dim _Color As Drawing.Color
 
         _Res = CStr(GetColumnValueAtRow(source, rowNum)).ToString
 
-        _IdxVirg = _Res.IndexOf(vbLf)
+        _IdxLineFeed = _Res.IndexOf(vbLf)
         ' If there is no line feed, or it is the first character, the cell keeps the text box back
         ' colour.
-        If _IdxVirg > 0 Then
-            If Not StringToColor(_Res.Substring(_IdxVirg + 1, _Res.Length - _IdxVirg - 1), _Color) Then
+        If _IdxLineFeed > 0 Then
+            If Not StringToColor(_Res.Substring(_IdxLineFeed + 1, _Res.Length - _IdxLineFeed - 1), _Color) Then
                 _Color = TextBox.BackColor
             End If
 
-            _Res = _Res.Substring(0, _IdxVirg - 1)
+            _Res = _Res.Substring(0, _IdxLineFeed - 1)
         Else
             _Color = TextBox.BackColor
         End If
