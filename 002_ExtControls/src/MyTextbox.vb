@@ -265,9 +265,9 @@ Public Class MyTextbox
     End Function
 
     Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-        ' Key values 33, 34, 38 and 40 are PageUp, PageDown, Up and Down. These keys and Enter are
-        ' marked handled and reported only through EventKeyDown.
-        If ((e.KeyValue = 33) Or (e.KeyValue = 34) Or (e.KeyValue = 38) Or (e.KeyValue = 40)) Or
+        ' PageUp, PageDown, Up, Down and Enter are marked handled and reported only through
+        ' EventKeyDown.
+        If ((e.KeyValue = Keys.PageUp) Or (e.KeyValue = Keys.PageDown) Or (e.KeyValue = Keys.Up) Or (e.KeyValue = Keys.Down)) Or
             (e.KeyCode = Keys.Enter) Then
             e.Handled = True
             RaiseEvent EventKeyDown(Me, e)
@@ -316,7 +316,7 @@ Public Class MyTextbox
         Dim temp As String
 
         ' Backspace and Ctrl+C skip the checks below.
-        If e.KeyChar = ChrW(8) Or e.KeyChar = ChrW(3) Then 'backspace and CTRL+C
+        If e.KeyChar = ControlChars.Back Or e.KeyChar = ChrW(3) Then 'backspace and CTRL+C
             Exit Sub
         End If
 
