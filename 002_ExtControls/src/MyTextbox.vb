@@ -329,14 +329,12 @@ Public Class MyTextbox
                 Exit Sub
             End If
         End If
-        'March 01 Added to solve problem 3
         If Mid(Me.Text, 1, 1) = "-" And np = 0 And e.KeyChar <> "-" Then
             If np2 <> Me.Text.Length Then
                 np = 1
                 Me.SelectionStart = np
             End If
         End If
-        'March 01
 
         location = Me.Text.IndexOf(m_NumberDecimalSeparator)
 
@@ -364,8 +362,6 @@ Public Class MyTextbox
         If location = -1 And m_NumberDecimalSeparator = "." Then
             location = Me.Text.IndexOf(",")
         End If
-
-        ''''NEW LINES FEB 16 TO HANDLE PASTED CHARACTERS(problem 3)
 
         If Char.IsNumber(e.KeyChar) Then
             ' The result is the decimal place the new digit would take. For "3.1" with the caret
