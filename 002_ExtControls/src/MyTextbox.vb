@@ -34,15 +34,15 @@ Public Class MyTextbox
     End Sub
 
     Public Sub MT_WriteTextValue(ByVal NewValue As Double)
-        Dim isValidTesxBox As Boolean
+        Dim isValidValue As Boolean
         Dim _MulAbs As Double
         ' NaN or an infinity shows "-" instead of a number.
-        isValidTesxBox = Not Double.IsInfinity(NewValue) And
+        isValidValue = Not Double.IsInfinity(NewValue) And
                           Not Double.IsNaN(NewValue) And
                           Not Double.IsNegativeInfinity(NewValue) And
                           Not Double.IsPositiveInfinity(NewValue)
 
-        If isValidTesxBox = True Then
+        If isValidValue = True Then
             ' The multiplier is chosen only when a unit is set; otherwise the previous one is
             ' kept. Each threshold is ten times a prefix step. 15000 gives 1000 and shows "15.00
             ' k" plus the unit; 0.05 gives 0.001 and shows "50.00 m"; 0 gives 1.
