@@ -309,7 +309,7 @@ Public Class MyTextbox
 
         ' New line January 26 Added to handle CTRL+A
         Dim np As Integer = Me.SelectionStart
-        Dim np2 As Integer = Me.SelectionLength
+        Dim selLength As Integer = Me.SelectionLength
 
         ' End of New line
 
@@ -330,7 +330,7 @@ Public Class MyTextbox
             End If
         End If
         If Mid(Me.Text, 1, 1) = "-" And np = 0 And e.KeyChar <> "-" Then
-            If np2 <> Me.Text.Length Then
+            If selLength <> Me.Text.Length Then
                 np = 1
                 Me.SelectionStart = np
             End If
