@@ -308,7 +308,7 @@ Public Class MyTextbox
 
 
         ' New line January 26 Added to handle CTRL+A
-        Dim np As Integer = Me.SelectionStart
+        Dim selStart As Integer = Me.SelectionStart
         Dim selLength As Integer = Me.SelectionLength
 
         ' End of New line
@@ -324,15 +324,15 @@ Public Class MyTextbox
 
         location = Me.Text.IndexOf("-")
 
-        If e.KeyChar = "-" And np = 0 And location = -1 Then
+        If e.KeyChar = "-" And selStart = 0 And location = -1 Then
             If m_MinValue < 0 Then
                 Exit Sub
             End If
         End If
-        If Mid(Me.Text, 1, 1) = "-" And np = 0 And e.KeyChar <> "-" Then
+        If Mid(Me.Text, 1, 1) = "-" And selStart = 0 And e.KeyChar <> "-" Then
             If selLength <> Me.Text.Length Then
-                np = 1
-                Me.SelectionStart = np
+                selStart = 1
+                Me.SelectionStart = selStart
             End If
         End If
 
@@ -366,18 +366,18 @@ Public Class MyTextbox
         If Char.IsNumber(e.KeyChar) Then
             ' The result is the decimal place the new digit would take. For "3.1" with the caret
             ' at the end, 3 - 1 - 0 = 2.
-            If m_Precision > 0 And location > -1 And np > (location - Me.SelectionLength) Then
-                If (Me.Text.Substring(0, np).Length - location - Me.SelectionLength) <= m_Precision Then
+            If m_Precision > 0 And location > -1 And selStart > (location - Me.SelectionLength) Then
+                If (Me.Text.Substring(0, selStart).Length - location - Me.SelectionLength) <= m_Precision Then
                     Exit Sub
                 End If
             Else
                 If Me.SelectionLength = 0 Then
-                    If np = 0 Then
+                    If selStart = 0 Then
                         temp = e.KeyChar & Me.Text
                     Else
-                        temp = Me.Text.Substring(0, np) & e.KeyChar
+                        temp = Me.Text.Substring(0, selStart) & e.KeyChar
                     End If
-                    If Me.Text.Length > np Then temp = temp & Me.Text.Substring(np, Me.Text.Length - np)
+                    If Me.Text.Length > selStart Then temp = temp & Me.Text.Substring(selStart, Me.Text.Length - selStart)
                 Else
                     temp = e.KeyChar
                 End If
