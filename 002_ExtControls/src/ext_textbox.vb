@@ -477,7 +477,7 @@ Description("The font of the textbox inside the control.")> _
             ' limits again.
             If m_CtrlType = CTRL_TYPE.V_PHASE Or m_CtrlType = CTRL_TYPE.I_PHASE Then
                 ' CHECK IF IT IS NEEDED TO CAST VALUE TO 360 (PHASE)
-                m_TxtValue = CastTo360(CDbl(m_TxtValue))
+                m_TxtValue = CastTo360(m_TxtValue)
             End If
 
             .MT_WriteTextValue(m_TxtValue)
@@ -641,7 +641,7 @@ Description("The font of the textbox inside the control.")> _
 
         Dim Increment As Double
 
-        Increment = CDbl(wheelTicks)
+        Increment = wheelTicks
         ' Holding the left button uses the big step, otherwise the little step is used.
         If MouseButtons = Windows.Forms.MouseButtons.Left Then
             Increment = Increment * ourVal(CStr(m_TxtIncStepsBig))    'increment with step stored in property part 
