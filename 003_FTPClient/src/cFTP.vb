@@ -1004,7 +1004,7 @@ Public Class cFTP
                 ' ReDim gives ReceiveBufferSize + 1 elements, one more than is read. Reading stops
                 ' as soon as nothing more is buffered, and bytes arriving later are left for the
                 ' next GetResponse.
-                ReDim m_Bytes(CInt(m_TCPClient.ReceiveBufferSize))
+                ReDim m_Bytes(m_TCPClient.ReceiveBufferSize)
                 ' Read only up to the maximum size used to create the byte array.
                 m_BytesRec = m_NetStream.Read(m_Bytes, 0, m_TCPClient.ReceiveBufferSize)
                 strResponse &= Text.Encoding.ASCII.GetString(m_Bytes, 0, CInt(m_BytesRec))
@@ -1136,7 +1136,7 @@ Public Class cFTP
         'if BytesWillRec=0, data reception until the end of file
         Try
             ' Getting first bulk
-            ReDim m_Bytes(CInt(m_TCPData.ReceiveBufferSize))
+            ReDim m_Bytes(m_TCPData.ReceiveBufferSize)
             ' The first Read blocks until data arrives or the server closes the connection.
             m_BytesRec = m_DataStream.Read(m_Bytes, 0, m_TCPData.ReceiveBufferSize)
             ByteStream.Write(m_Bytes, 0, CInt(m_BytesRec))
@@ -1151,7 +1151,7 @@ Public Class cFTP
                 ' With no expected size, the loop ends the first time no bytes are buffered. The
                 ' 100 ms sleep between reads gives the server time to refill the buffer.
                 Do While m_DataStream.DataAvailable
-                    ReDim m_Bytes(CInt(m_TCPData.ReceiveBufferSize))
+                    ReDim m_Bytes(m_TCPData.ReceiveBufferSize)
                     ' The next line throws an exception if timeout
                     m_BytesRec = m_DataStream.Read(m_Bytes, 0, m_TCPData.ReceiveBufferSize)
                     ByteStream.Write(m_Bytes, 0, CInt(m_BytesRec))
@@ -1165,7 +1165,7 @@ Public Class cFTP
                 ' With a known size, reads go on until at least BytesWillRec bytes have arrived.
                 ' Read blocks while waiting.
                 Do While Counter < BytesWillRec
-                    ReDim m_Bytes(CInt(m_TCPData.ReceiveBufferSize))
+                    ReDim m_Bytes(m_TCPData.ReceiveBufferSize)
                     ' The next line throws an exception if timeout
                     m_BytesRec = m_DataStream.Read(m_Bytes, 0, m_TCPData.ReceiveBufferSize)
                     ByteStream.Write(m_Bytes, 0, CInt(m_BytesRec))
