@@ -516,7 +516,6 @@ Public Class cFTP
     ''' <remarks>This function should work indifferently with full string receiption with the
     ''' string "259 '^' is current directory." or with the string "259 ^"</remarks>
     Public Function GetCurrentDir() As String
-        Dim ByteStream As New MemoryStream
 
         ' Check the connection is open.
         If (m_Connected = False) Then
@@ -573,7 +572,6 @@ Public Class cFTP
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function DirList(Optional cDirectory As String = "..") As String
-        Dim Port As Int32
         Dim ByteStream As New MemoryStream
 
         ' Check the connection is open.
@@ -582,7 +580,7 @@ Public Class cFTP
         End If
         Try
             ' Request for data connection
-            Port = Pasv2Port()
+            Pasv2Port()
 
             Dim ReqMsg As String
             ' Request for directory listing
@@ -713,9 +711,7 @@ Public Class cFTP
     Public Function FTPGetFile(TypeMode As FTPTypeMode, strFN As String, intSize As Int64) As MemoryStream
         ' Change the type
         Dim Msg As String
-        Dim Port As Int32
         Dim MyStream As New MemoryStream
-        Dim ByteStream As MemoryStream
 
         ' Check the connection is open.
         If (m_Connected = False) Then
@@ -749,7 +745,7 @@ Public Class cFTP
             End If
 
             ' Request for data connection
-            Port = Pasv2Port()
+            Pasv2Port()
             Msg = "RETR " + strFN + vbCrLf
             RaiseEvent ServerCalled(Msg)
 
@@ -783,9 +779,7 @@ Public Class cFTP
 
             ' intSize is the expected byte count. 0 reads until the data connection has nothing
             ' buffered.
-            ByteStream = GetFileInfo(intSize)
-            MyStream = ByteStream
-            Return MyStream
+            Return GetFileInfo(intSize)
         Catch ex As Exception
             RaiseEvent ErrorOccured(ErrorList.FTPGetFileFailed, ex.ToString)
             Return Nothing
@@ -804,7 +798,6 @@ Public Class cFTP
     Public Function FTPPutFile(FilePath As String, FileName As String) As Boolean
         ' Change the type (ASCII/Binary)
         Dim Msg As String
-        Dim IpPort As Int32
         Dim ByteStream As New MemoryStream
         Dim strFile As FileStream
 
@@ -822,7 +815,7 @@ Public Class cFTP
             ' ValidateResponse and the last-comma parse still find the 227.
             m_NetStream.Write(m_Bytes, 0, m_Bytes.Length)
             ' Ok so a new port has been choosen
-            IpPort = Pasv2Port()
+            Pasv2Port()
             ' Request for source file
 
             ' Delay is added here because this is the second TCP connection
@@ -932,7 +925,6 @@ Public Class cFTP
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function FTPGetFileDetails(strFN As String) As String
-        Dim Port As Integer
         Dim ByteStream As New MemoryStream
         ' Used in response analysis
         FTPGetFileDetails = ""
@@ -947,7 +939,7 @@ Public Class cFTP
         Try
             ' Set command to request information before opening next channel
             ' Request for data connection
-            Port = Pasv2Port()
+            Pasv2Port()
 
             Dim ReqMsg As String = "LIST " + strFN + vbCrLf
             ' Raise an event to indicates what is asked
