@@ -685,7 +685,7 @@ StartingPoint:
             AndAlso (Me.griTestPoints.CurrentRow.Index < m_DummyData.TestPoints.Length) Then
 
             ' 1 is the green image index in imgEvaluated.
-            m_DummyData.TestPoints(Me.griTestPoints.CurrentRow.Index).Evaluate.evaluated = CType(1, structures.EVALUATED_)
+            m_DummyData.TestPoints(Me.griTestPoints.CurrentRow.Index).Evaluate.evaluated = structures.EVALUATED_.OK_
 
             Dim selectedRow As Integer
             If (Me.griTestPoints.CurrentRow IsNot Nothing) Then
@@ -708,7 +708,7 @@ StartingPoint:
             AndAlso (Me.griTestPoints.CurrentRow.Index < m_DummyData.TestPoints.Length) Then
 
             ' 3 is the red image index in imgEvaluated.
-            m_DummyData.TestPoints(Me.griTestPoints.CurrentRow.Index).Evaluate.evaluated = CType(3, structures.EVALUATED_)
+            m_DummyData.TestPoints(Me.griTestPoints.CurrentRow.Index).Evaluate.evaluated = structures.EVALUATED_.KO_
 
             Dim selectedRow As Integer
             If (Me.griTestPoints.CurrentRow IsNot Nothing) Then
