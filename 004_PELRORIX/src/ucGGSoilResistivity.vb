@@ -806,7 +806,7 @@ StartingPoint:
                     Exit Select
                 Case ProtocolEnums.DeviceState.RUNTEST '' Runninng the test
                     EnableProtocolControls(False)
-                    Select Case CType(g_fMain.TCPProtocol.Device.Level, ProtocolEnums.DeviceLevel)
+                    Select Case g_fMain.TCPProtocol.Device.Level
                         Case ProtocolEnums.DeviceLevel.START
                         Case ProtocolEnums.DeviceLevel.RUNNING
                             Me.txtTestVoltage.Enabled = True
