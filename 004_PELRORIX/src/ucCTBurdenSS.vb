@@ -438,7 +438,7 @@ ExitProc:
     End Sub
 
     Private Sub BtnAddTap_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAddTap.Click
-        Dim tap As Integer = CType(Me.cmbTaps.SelectedIndex + 1, Integer)
+        Dim tap As Integer = Me.cmbTaps.SelectedIndex + 1
 
         ' The tap buttons and the save are updated only when the plan actually changed.
         If Me.m_MyData.AddTestMultiTap(Me.m_MyData.CT_TestPlan(Me.PlanTestIndex), m_DummyData, m_TapsIdxs, tap, m_LastSelectedTap) Then
@@ -448,7 +448,7 @@ ExitProc:
     End Sub
 
     Private Sub BtnRemoveTap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRemoveTap.Click
-        Dim tap As Integer = CType(Me.cmbTaps.SelectedIndex + 1, Integer)
+        Dim tap As Integer = Me.cmbTaps.SelectedIndex + 1
 
         If Me.m_MyData.RemoveTestMultiTap(Me.m_MyData.CT_TestPlan(Me.PlanTestIndex), m_TapsIdxs, tap, m_LastSelectedTap) = True Then
             ResetDummyData()
