@@ -423,7 +423,7 @@ CatchException:
         ' While the device is running nothing is written to m_MyData. Results arrive through
         ' DeviceValuesCallback.
         If Not IsRunningLevel Then
-            m_MyData.SaveTest(CType(Me.PlanTest.testtype, Object), m_DummyData)
+            m_MyData.SaveTest(Me.PlanTest.testtype, m_DummyData)
         End If
         GoTo ExitProc
 CatchException:
