@@ -474,7 +474,7 @@ HandlerError:
             ' limits, nominal values, frequency and the start, stop, tap and keep buttons are
             ' locked whatever the caller asked. The tap combo and measures stay usable so other
             ' taps can still be viewed.
-            If CType(m_DummyData.Evaluation.execution, EXECUTION_) = EXECUTION_.EXECUTED_ Then
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then
                 ctxMenuTable.Enabled = enable
                 enable = False
                 cmbTaps.Enabled = True
