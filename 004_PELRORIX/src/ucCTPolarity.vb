@@ -235,8 +235,8 @@ LeaveSubTag:
 
                     ' Values outside the image list fall back to image 0. For example, with four
                     ' images, any execution value outside 0 to 3 shows image 0.
-                    If CType(.Evaluate.execution, STSPrint.structures.EXECUTION_) >= 0 And CType(.Evaluate.execution, STSPrint.structures.EXECUTION_) < imgExecuted.Images.Count Then
-                        idx = CType(.Evaluate.execution, STSPrint.structures.EXECUTION_)
+                    If .Evaluate.execution >= 0 And .Evaluate.execution < imgExecuted.Images.Count Then
+                        idx = .Evaluate.execution
                     Else
                         idx = 0
                     End If
@@ -257,8 +257,8 @@ LeaveSubTag:
                     tmpRow("colPhaseShift") = FormatValue(.PhaseShift, "", 3, True)
                     tmpRow("colNote") = .Evaluate.usernote
 
-                    If CType(.Evaluate.evaluated, STSPrint.structures.EVALUATED_) >= 0 And CType(.Evaluate.evaluated, STSPrint.structures.EVALUATED_) < imgEvaluated.Images.Count Then
-                        idx = CType(.Evaluate.evaluated, STSPrint.structures.EVALUATED_)
+                    If .Evaluate.evaluated >= 0 And .Evaluate.evaluated < imgEvaluated.Images.Count Then
+                        idx = .Evaluate.evaluated
                     Else
                         idx = 0
                     End If
