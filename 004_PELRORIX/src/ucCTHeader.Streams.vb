@@ -132,7 +132,7 @@ Fine:
                 StrAppo = fs.ReadLine
                 SampleIndex += 1
             Loop
-            If fs IsNot Nothing Then CType(fs, IDisposable).Dispose()
+            If fs IsNot Nothing Then fs.Dispose()
 
         LoadStreams(m_CT_Header.CapturedIEC61850_9)
 
