@@ -182,7 +182,7 @@ EXIT_HANDLER:
             Dim max As Double = 0
             ' The voltage ceiling depends on range and frequency. A range other than the three
             ' listed leaves max at 0, which also forces the test voltage to 0.
-            Dim t As STSPrint.CommonEnums.RANGE_OUTPUTS = CType(m_DummyData.TestRange, STSPrint.CommonEnums.RANGE_OUTPUTS)
+            Dim t As STSPrint.CommonEnums.RANGE_OUTPUTS = m_DummyData.TestRange
             Select Case t
 
                 Case CommonEnums.RANGE_OUTPUTS.AC_2kV_
@@ -422,7 +422,7 @@ EXIT_HANDLER:
     End Sub
 
     Private Sub btnAddTap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddTap.Click
-        Dim ptSelTap As Integer = CType(cmbTaps, System.Windows.Forms.ComboBox).SelectedIndex + 1
+        Dim ptSelTap As Integer = cmbTaps.SelectedIndex + 1
 
         ' Buttons are refreshed and the record saved only when the add succeeds.
         If m_MyData.AddTestMultiTap(m_MyData.CT_TestPlan(PlanTestIndex), m_DummyData, m_TapsIdxs, ptSelTap, m_LastSelectedTap) Then
@@ -433,7 +433,7 @@ EXIT_HANDLER:
     End Sub
 
     Private Sub btnRemoveTap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveTap.Click
-        Dim ptSelTap As Integer = CType(cmbTaps, System.Windows.Forms.ComboBox).SelectedIndex + 1
+        Dim ptSelTap As Integer = cmbTaps.SelectedIndex + 1
 
         If m_MyData.RemoveTestMultiTap(m_MyData.CT_TestPlan(PlanTestIndex), m_TapsIdxs, ptSelTap, m_LastSelectedTap) Then
             ' The record is reloaded after removal, so the controls show what is now stored for
