@@ -182,8 +182,7 @@ EXIT_HANDLER:
             Dim max As Double = 0
             ' The voltage ceiling depends on range and frequency. A range other than the three
             ' listed leaves max at 0, which also forces the test voltage to 0.
-            Dim t As STSPrint.CommonEnums.RANGE_OUTPUTS = m_DummyData.TestRange
-            Select Case t
+            Select Case m_DummyData.TestRange
 
                 Case CommonEnums.RANGE_OUTPUTS.AC_2kV_
                     max = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_2kV_, m_DummyData.TestFrequency, False)
