@@ -398,7 +398,7 @@ CatchException:
                     ' Test settings are copied to every burden entry whose execution is not 2, so
                     ' entries at 2 keep the settings they ran with. The same value is what
                     ' UpdateData saves on.
-                    If .Evaluation.execution <> 2 Then
+                    If .Evaluation.execution <> EXECUTION_.EXECUTED_ Then
                         .TestRange = Item.TestRange
                         .TestI = Item.TestI
                         .TestFrequency = Item.TestFrequency
@@ -774,7 +774,7 @@ ExitProc:
             m_DummyData = CType(Data.Clone, struct_CT_BURDEN)
             FillControlValues()
             ' Only a test with execution 2 is saved on update.
-            If m_DummyData.Evaluation.execution = 2 Then Save()
+            If m_DummyData.Evaluation.execution = EXECUTION_.EXECUTED_ Then Save()
 
         Catch ex As Exception
             g_fMain.ManageInternalError(ex)
