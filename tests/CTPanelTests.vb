@@ -104,7 +104,7 @@ Public Class CTPanelTests
         End Sub
     End Class
 
-    ' Job 22: winding resistance with the panel's defaults (0.1 ohm copper at 40 °C, 25 °C
+    ' Winding resistance with the panel's defaults (0.1 ohm copper at 40 °C, 25 °C
     ' ambient, 5 A): the reading at ambient, compensated back; stored through the panel's boxes.
     <Fact>
     Public Sub CTWindingRunsFromItsPanel()
@@ -129,7 +129,7 @@ Public Class CTPanelTests
         Return s.Run()
     End Function
 
-    ' Job 18: CT ratio by current on the new result's 800/1 A tap, the panel's 200 A; then tap 2,
+    ' CT ratio by current on the new result's 800/1 A tap, the panel's 200 A; then tap 2,
     ' measured as the header's tap 2, not as the typed nominal.
     <Fact>
     Public Sub CTRatioIRunsFromItsPanel()
@@ -144,7 +144,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 20: burden from the secondary side, the header's 20 VA at 1 A (20 ohm) at the panel's 5 A,
+    ' Burden from the secondary side, the header's 20 VA at 1 A (20 ohm) at the panel's 5 A,
     ' on the range its combo shows (AC 6A, the only one).
     <Fact>
     Public Sub CTBurdenRunsFromItsPanel()
@@ -158,7 +158,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 25: CT ratio by voltage on the 800/1 A tap, then on tap 2 as in job 18.
+    ' CT ratio by voltage on the 800/1 A tap, then on tap 2 as in the ratio-by-current test.
     <Fact>
     Public Sub CTRatioVRunsFromItsPanel()
         Using s As New Session(MODULE_ID.CT_RATIO_POLARITY_VOLTAGE_MODE, "UcCTRatioV")
@@ -172,7 +172,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 23: withstand across the header's insulation capacitance (Cn1), I = V·2πf·C.
+    ' Withstand across the header's insulation capacitance (Cn1), I = V·2πf·C.
     <Fact>
     Public Sub CTWithstandRunsFromItsPanel()
         Using s As New Session(MODULE_ID.CT_VOLTAGE_WITHSTAND, "UcCTWithstand")
@@ -185,7 +185,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 23, VT side: the same test from ucVTWithstand in a VT result.
+    ' VT side: the same test from ucVTWithstand in a VT result.
     <Fact>
     Public Sub VTWithstandRunsFromItsPanel()
         Using s As New Session(MODULE_ID.VT_VOLTAGE_WITHSTAND, "UcVTWithstand", MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER)
@@ -205,7 +205,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 21: excitation curve in chart mode up to the panel's 200 V, below the header's 400 V /
+    ' Excitation curve in chart mode up to the panel's 200 V, below the header's 400 V /
     ' 0.05 A knee: ten points on the linear part, no knee found.
     <Fact>
     Public Sub CTExcitationRunsFromItsPanel()
@@ -220,7 +220,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 21, after the run: the chart exported to a .bmp file is a bitmap.
+    ' After the run: the chart exported to a .bmp file is a bitmap.
     <Fact>
     Public Sub CTExcitationExportsItsChartAsABitmap()
         Using s As New Session(MODULE_ID.CT_EXCITATION_CURVE, "UcCTExcitation")
@@ -236,7 +236,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 24: polarity by impulses on a point added to the panel's table (the device sends no values).
+    ' Polarity by impulses on a point added to the panel's table (the device sends no values).
     ' A VT result shows the same panel, headed for VTs.
     <Fact>
     Public Sub CTPolarityRunsFromItsPanel()
@@ -254,7 +254,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 26: low-power CT at its nominal ratio: the measured ratio is the nominal one.
+    ' Low-power CT at its nominal ratio: the measured ratio is the nominal one.
     <Fact>
     Public Sub CTLowPowerRunsFromItsPanel()
         Using s As New Session(MODULE_ID.CT_LOW_POWER_RATIO, "UcCTLowPower")
@@ -267,7 +267,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 27: Rogowski coil, its voltage following current and frequency; corrected to nominal it
+    ' Rogowski coil, its voltage following current and frequency; corrected to nominal it
     ' is the nominal secondary voltage.
     <Fact>
     Public Sub CTRogowskiRunsFromItsPanel()
@@ -281,7 +281,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 19: the sampled-value capture library is Windows-only. The run goes through; the first
+    ' The sampled-value capture library is Windows-only. The run goes through; the first
     ' values start the capture, whose missing library the panel's handler swallows: no capture
     ' timers run and nothing is stored.
     <Fact>
@@ -306,7 +306,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 28: the ALF panel has no Start; it lists the ALF rows a result holds (as the instrument
+    ' The ALF panel has no Start; it lists the ALF rows a result holds (as the instrument
     ' writes them) when its plan row is shown, as CreateByCurrentPlan shows it.
     <Fact>
     Public Sub CTALFListsTheResultsRows()
@@ -327,7 +327,7 @@ Public Class CTPanelTests
         End Using
     End Sub
 
-    ' Job 46: the tap dialog opened from the CT header's tap grid (double-click) edits the tap;
+    ' The tap dialog opened from the CT header's tap grid (double-click) edits the tap;
     ' the knee current is typed in mA and kept in A.
     <Fact>
     Public Sub CTTapEditDialogEditsTheHeaderTap()

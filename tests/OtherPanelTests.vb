@@ -93,7 +93,7 @@ Public Class OtherPanelTests
         CType(panel.Controls.Find(name, True).Single(), Ext_Controls.Ext_Textbox).PT_TxtValue = value
     End Sub
 
-    ' Job 32: VT burden, the test voltage across a burden rated 25 VA at power factor 0.8.
+    ' VT burden, the test voltage across a burden rated 25 VA at power factor 0.8.
     <Fact>
     Public Sub VTBurdenRunsFromItsPanel()
         Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER, MODULE_ID.VT_BURDEN, "UcVTBurden",
@@ -107,7 +107,7 @@ Public Class OtherPanelTests
         Assert.Equal(0.8, t.ResPowerFactor, 6)
     End Sub
 
-    ' Job 41: micro-ohm resistance of a circuit breaker, the panel's test current through its nominal.
+    ' Micro-ohm resistance of a circuit breaker, the panel's test current through its nominal.
     <Fact>
     Public Sub ResistanceRunsFromItsPanel()
         Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.CIRCUIT_BREAKER, MODULE_ID.CB_RESISTANCE, "UcResistance",
@@ -118,7 +118,7 @@ Public Class OtherPanelTests
         Assert.Equal(t.TestI, t.MeasCurrentDC, 9)
     End Sub
 
-    ' Job 31: electronic VT ratio through the VT header's windings.
+    ' Electronic VT ratio through the VT header's windings.
     <Fact>
     Public Sub VTRatioElectronicRunsFromItsPanel()
         ' Then Line-Line typed on a new plain ratio test: the electronic one, shown again, keeps its own type.
@@ -136,7 +136,7 @@ Public Class OtherPanelTests
         Assert.Equal(t.MeasVPrimary / t.MeasVSecondary, t.ResRatio, 9)
     End Sub
 
-    ' Job 29: tan delta on the test added to the panel's table, at the nominal capacitance and
+    ' Tan delta on the test added to the panel's table, at the nominal capacitance and
     ' dissipation factor it carries; a stand-alone tan delta result keeps it as the panel saves it
     ' (SaveOnlyCurrentChange, as on leaving the panel).
     <Fact>
@@ -153,7 +153,7 @@ Public Class OtherPanelTests
         Assert.Equal(d.Voltage * 2 * Math.PI * d.Frequency * d.Cp * Math.Sqrt(1 + d.Td * d.Td), d.Iout, 9)
     End Sub
 
-    ' Job 30: a manual measure on the first output at the 2 typed as its value, read back on the
+    ' A manual measure on the first output at the 2 typed as its value, read back on the
     ' first input; kept as the panel saves it (SaveOnlyCurrentChange, as on leaving the panel).
     <Fact>
     Public Sub ManualMeasureRunsFromItsPanel()
@@ -171,7 +171,7 @@ Public Class OtherPanelTests
         Assert.Equal(2, t.Measures.Last().Meas1.value, 9)
     End Sub
 
-    ' Job 19b: the sampled-value capture library is Windows-only. The VT run goes through; the
+    ' The sampled-value capture library is Windows-only. The VT run goes through; the
     ' first values start the capture, whose missing library the panel's handler swallows: no
     ' capture timers run and nothing is stored.
     <Fact>
@@ -184,7 +184,7 @@ Public Class OtherPanelTests
         Assert.Null(db.VT_IEC9)
     End Sub
 
-    ' Job 43: Wenner spacings of 2, 4 and 8 m on the soil the 1.5 Ω typed into the ground-grid header
+    ' Wenner spacings of 2, 4 and 8 m on the soil the 1.5 Ω typed into the ground-grid header
     ' stands for, ρ = 2π·2·1.5 = 18.85 Ω·m (its box keeps one decimal). The spacings come with the
     ' panel's template for a new test (its point menu stays disabled); the panel shows the result and
     ' stores it under its plan row.
@@ -207,7 +207,7 @@ Public Class OtherPanelTests
         End Try
     End Sub
 
-    ' Job 42: a ground grid of 2.4 Ω typed into its header, probes at 10, 20, 30 and 40 m with the
+    ' A ground grid of 2.4 Ω typed into its header, probes at 10, 20, 30 and 40 m with the
     ' panel's template for a new test (its point menu stays disabled), the resistance read at 30.9 m
     ' (the electrode at 50 m): the panel shows the result and stores it under its plan row.
     <Fact>
