@@ -316,7 +316,7 @@ GestError:
         tempFileName = Application.StartupPath
         AddDirSep(tempFileName)
         tempFileName += readDb.FileHeader.FileName
-        If readDb.FileHeader.FileName.IndexOf(".sts") = -1 Then
+        If readDb.FileHeader.FileName.IndexOf(".sts", StringComparison.OrdinalIgnoreCase) = -1 Then
             tempFileName = tempFileName + ".sts"
         End If
 
