@@ -250,6 +250,12 @@ Public Class PTPanelTests
             Assert.Equal(1.0, test.ResMeasuredRes, 6)
             Assert.Equal(10, test.DemagnetizeSamples(0).Count)
             Assert.True(test.ResTestExecuted(CInt(test.TestWinding) * 3 + CInt(test.TestPhase)))
+
+            ' a demagnetizer test handed over as from an automatic process is shown and kept
+            Dim update = CType(test.Clone(), struct_PT_DEMAGNETIZER)
+            update.ResMeasuredRes = 2.0
+            [Call](bench.Panel("ucPTDemagnetizer"), "UpdateData", update)
+            Assert.Equal(2.0, bench.Result.PT_MyDatabase.PT_Demagnetizer(0).ResMeasuredRes, 6)
         End Using
     End Sub
 

@@ -434,7 +434,7 @@ Exit_Renamed:
             m_IsLoaded = True
         End If
     End Sub
-    Public Sub UpdateData(ByVal Data As structures.struct_PT_VECTORGROUP)
+    Public Sub UpdateData(ByVal Data As structures.struct_PT_DEMAGNETIZER)
         Try
             m_DummyData = Data.Clone()
             FillControlValues()
