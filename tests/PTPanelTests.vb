@@ -197,6 +197,12 @@ Public Class PTPanelTests
             Assert.Equal(EXECUTION_.EXECUTED_, test.Evaluation.execution)
             Assert.Equal(test.TestI, test.MeasCurrentDC, 6)
             Assert.Equal(1.0, test.ResMeasuredRes, 6)
+
+            ' a winding test handed over as from an automatic process is shown and kept
+            Dim update = CType(test.Clone(), struct_CT_WINDING)
+            update.ResMeasuredRes = 2.0
+            [Call](bench.Panel("UcPTWinding"), "UpdateData", update)
+            Assert.Equal(2.0, bench.Result.PT_MyDatabase.PT_Winding(0).ResMeasuredRes, 6)
         End Using
     End Sub
 

@@ -1039,7 +1039,7 @@ GestError:
     ''' </summary>
     ''' <param name="Data"></param>
     ''' <remarks></remarks>
-    Public Sub UpdateData(ByVal Data As struct_CT_BURDEN)
+    Public Sub UpdateData(ByVal Data As struct_CT_WINDING)
 
         ' The clone must be a struct_CT_WINDING. Otherwise CType throws and the error goes to
         ' ManageInternalError.
