@@ -280,6 +280,25 @@ Public Class PTPanelTests
         End Using
     End Sub
 
+    ' The PT header's tolerances, all ticked through the "all" box: unticking one box, the
+    ' dissipation factor's as well as the ratio's, unticks "all" and keeps it unticked.
+    <Fact>
+    Public Sub HeaderAllTolerancesBoxFollowsTheFourBoxes()
+        Using bench As New Bench(MODULE_ID.PT_DEMAGNETIZER)
+            [Call](bench.Result, "ShowHeader", True)
+            Application.DoEvents()
+            Dim header = bench.Result.UcPTHeader
+            Dim all = CType(bench.Panel("chkTolAllTolerances"), CheckBox)
+            For Each name In {"chkTolRatio", "chkTolDF"}
+                all.Checked = True
+                Assert.True(header.PT_PT_HEADER.Tolerances.ChkDF)
+                CType(bench.Panel(name), CheckBox).Checked = False
+                Assert.False(all.Checked)
+                Assert.False(header.PT_PT_HEADER.Tolerances.ChkAll)
+            Next
+        End Using
+    End Sub
+
     ' No-load current on the default PT (250 MVA, YN 400 kV / y 135 kV): the magnetizing
     ' current follows the winding's rated current and voltage; the losses as the panel works them,
     ' and the current at a reference voltage typed after the run.

@@ -257,7 +257,7 @@ ManageErr:
             Me.txtTolDF.Enabled = chkTol.Checked
         End If
 
-        Dim allChecked As Boolean = Me.chkTolRatio.Checked And Me.chkTolCapacitance.Checked And Me.chkTolResistance.Checked And Me.chkTolDF.Checked = chkTol.Checked
+        Dim allChecked As Boolean = Me.chkTolRatio.Checked And Me.chkTolCapacitance.Checked And Me.chkTolResistance.Checked And Me.chkTolDF.Checked
 
         If allChecked <> Me.chkTolAllTolerances.Checked Then
             ' Unhooked so that syncing the "all" box does not run
