@@ -213,6 +213,8 @@ Public Class EvaluateExportTests
         Dim f = MDGlobal.g_fMain.MdiChildren.OfType(Of FrmResult).Last()
         Find(Of Button)(f, "btnPTWindingAuto").PerformClick()
         Dim panel = f.Controls.Find("UcPTWindingAuto", True)(0)
+        ' temperatures in Fahrenheit
+        Find(Of RadioButton)(panel, "rdTempFahrenheit").Checked = True
         Find(Of Button)(panel, "btnAddTap").PerformClick()
         Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".xls")
 
@@ -225,6 +227,10 @@ Public Class EvaluateExportTests
             Dim book = New HSSFWorkbook(stream)
             Assert.Equal(1, book.NumberOfSheets)
             Assert.EndsWith(": HV", book.GetSheetAt(0).GetRow(0).GetCell(0).StringCellValue)
+            ' the ambient and reference temperatures carry the test's unit
+            Dim unit As String = "[" & MD_STSPRO.GetTemperatureUOM(TEMP_TYPE.FAHRENHEIT_) & "]="
+            Assert.EndsWith(unit, book.GetSheetAt(0).GetRow(6).GetCell(0).StringCellValue)
+            Assert.EndsWith(unit, book.GetSheetAt(0).GetRow(7).GetCell(0).StringCellValue)
         End Using
         IO.File.Delete(file)
         f.Close()

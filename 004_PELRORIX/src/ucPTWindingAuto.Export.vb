@@ -96,7 +96,7 @@ Partial Public Class ucPTWindingAuto
                 nRow.CreateCell(0).SetCellValue(String.Format("{0}:", MDMessages.ReportMessages(632).ToString))
                 nRow.CreateCell(1).SetCellValue(IIf(m_DummyData.Material = PT_MATERIAL_.ALU_, MDMessages.Combos(85), MDMessages.Combos(86)).ToString())
                 nRowIndex += 1
-                Dim sTempUnit As String = IIf(m_DummyData.TempType = TEMP_TYPE.FAHRENHEIT_, MDMessages.UnitOfMeasures(12), MDMessages.UnitOfMeasures(12))
+                Dim sTempUnit As String = IIf(m_DummyData.TempType = TEMP_TYPE.FAHRENHEIT_, MDMessages.UnitOfMeasures(13), MDMessages.UnitOfMeasures(12))
                 nRow = GetSheetRow(sheet, nRowIndex)
                 nRow.CreateCell(0).SetCellValue(String.Format("{0} [{1}]=", MDMessages.ReportMessages(861), sTempUnit))
                 nRow.CreateCell(1).SetCellValue(m_DummyData.TempAmbientTemp)
