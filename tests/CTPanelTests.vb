@@ -149,6 +149,12 @@ Public Class CTPanelTests
     <Fact>
     Public Sub CTBurdenRunsFromItsPanel()
         Using s As New Session(MODULE_ID.CT_BURDEN_SECONDARY_SIDE, "UcCTBurdenSS")
+            ' The test picked again in the plan: its 5 A is shown in the current box, whose focus is left alone.
+            Dim current = Member(Of Ext_Controls.Ext_Textbox)(s.Panel, "txtTestI")
+            current.PT_TxtValue = 3
+            Invoke(s.Result, "ManageButtonsClick", MODULE_ID.CT_BURDEN_SECONDARY_SIDE, MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
+            Assert.Equal(5, current.PT_TxtValue, 3)
+            Assert.False(current.ContainsFocus)
             Assert.True(s.Run())
             Dim t As struct_CT_BURDEN = s.Result.PT_MyDatabase.CT_BurdenSS(0)
             Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)

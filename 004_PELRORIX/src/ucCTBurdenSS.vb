@@ -340,7 +340,7 @@ CatchException:
 
             SetComboOutputsHIGHIAC(cmbTestRange, structures.MODULE_ID.CT_BURDEN_SECONDARY_SIDE, Item.TestRange, m_MyData)
 
-            If IsRunningLevel = False And txtTestI.Focus = False Then
+            If IsRunningLevel = False And txtTestI.Focused = False Then
                 SetTextBoxValue(txtTestI, Item.TestI, "A", True)
             End If
 
