@@ -155,6 +155,15 @@ Public Class CTPanelTests
             Invoke(s.Result, "ManageButtonsClick", MODULE_ID.CT_BURDEN_SECONDARY_SIDE, MD_STSPRO.RESULT_TYPE.CURRENT_TRANSFORMER)
             Assert.Equal(5, current.PT_TxtValue, 3)
             Assert.False(current.ContainsFocus)
+            ' The 3 V input picked, Help shows the 3 V wiring.
+            Member(Of ComboBox)(s.Panel, "cmbExternalV").SelectedIndex = 1
+            Dim help As String = Nothing
+            ProgramStart.WithDialogs(Sub() Invoke(s.Panel, "btnHelp_Click", s.Panel, EventArgs.Empty),
+                Sub(f)
+                    help = CType(f, FrmHelpImage).Filename
+                    f.Close()
+                End Sub)
+            Assert.EndsWith("CT - Burden Secondary Side 3V input.jpg", help)
             Assert.True(s.Run())
             Dim t As struct_CT_BURDEN = s.Result.PT_MyDatabase.CT_BurdenSS(0)
             Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)

@@ -218,7 +218,7 @@ ExitProc:
         Dim fHelpImage As FrmHelpImage
         Dim sNumber As String = String.Empty
 
-        Select Case Me.m_DummyData.ExternalV
+        Select Case CType(cmbExternalV.SelectedIndex, EXTERNAL_V)
             Case EXTERNAL_V.V_300V_
                 sNumber = "300"
             Case EXTERNAL_V.V_3V_
