@@ -287,6 +287,15 @@ Public Class CTPanelTests
     <Fact>
     Public Sub CTRogowskiRunsFromItsPanel()
         Using s As New Session(MODULE_ID.CT_ROGOWSKY_RATIO, "UcCTRogowski")
+            ' Automatic unticked on the single test, the stability tab shown and left: still unticked.
+            Dim auto = Member(Of CheckBox)(s.Panel, "chkAuto")
+            Dim tabs = Member(Of TabControl)(s.Panel, "tabMeasures")
+            auto.Checked = False
+            tabs.SelectedIndex = 1
+            Assert.True(auto.Checked)
+            tabs.SelectedIndex = 0
+            Assert.False(auto.Checked)
+            auto.Checked = True
             Assert.True(s.Run())
             Dim t As struct_CT_ROGOWSKI = s.Result.PT_MyDatabase.CT_Rogowski(0)
             Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)

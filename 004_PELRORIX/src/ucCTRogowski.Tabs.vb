@@ -12,7 +12,9 @@ Partial Public Class ucCTRogowski
         ' Tab 0 is manual measurement.
         If tabMeasures.SelectedIndex = 0 Then
             m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.SINGLE_
+            m_DummyData.AutomaticTest = m_SingleAutomaticTest
         Else
+            m_SingleAutomaticTest = chkAuto.Checked
             m_DummyData.AutomaticTest = True
             m_DummyData.MeasType = CTROGOWSKI_MEASTYPE.STABILITY_
         End If

@@ -125,6 +125,10 @@ Partial Public Class ucCTRogowski
 
     Private m_DummyData As struct_CT_ROGOWSKI
     ''' <summary>
+    ''' The single test's automatic flag, kept while the stability tab forces it on.
+    ''' </summary>
+    Private m_SingleAutomaticTest As Boolean
+    ''' <summary>
     ''' Starts at 0 until assigned, so an unset value cannot be told apart from index 0.
     ''' </summary>
     Private m_TestPlanIndex As Integer
