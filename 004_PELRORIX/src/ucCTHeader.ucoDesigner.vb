@@ -171,7 +171,11 @@ EXIT_Function:
             End If
 
         ElseIf sender Is cmbClass Then
-            m_CT_Header.Class_ = Combos.GetOutputMeasuringClasses(cmbClass.SelectedIndex, m_CT_Header.Standard)
+            If m_CT_Header.CTType = STSPrint.structures.CT_TYPE.MEASURING_ Then
+                m_CT_Header.Class_ = Combos.GetOutputMeasuringClasses(cmbClass.SelectedIndex, m_CT_Header.Standard)
+            Else
+                m_CT_Header.Class_ = Combos.GetOutputProtectionClasses(cmbClass.SelectedIndex, m_CT_Header.Standard)
+            End If
         End If
 
         GoTo EXIT_Function
