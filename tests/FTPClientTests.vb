@@ -15,13 +15,15 @@ Public Class FTPClientTests
         Public ReadOnly Files As New Dictionary(Of String, Byte())
         Private ReadOnly m_Greeting, m_PassReply As String
         Private ReadOnly m_Drop As Boolean
+        Private ReadOnly m_DataDelay As Integer
         Private ReadOnly m_Listener As New TcpListener(IPAddress.Loopback, 0)
         Private ReadOnly m_Thread As Thread
         Private m_Control As TcpClient
 
-        ' drop: reset the connection right after the greeting.
-        Sub New(Optional greeting As String = "220 Ready", Optional passReply As String = "230 Logged in", Optional drop As Boolean = False)
-            m_Greeting = greeting : m_PassReply = passReply : m_Drop = drop
+        ' drop: reset the connection right after the greeting. dataDelay: ms between the 150 reply
+        ' and the data of LIST and RETR.
+        Sub New(Optional greeting As String = "220 Ready", Optional passReply As String = "230 Logged in", Optional drop As Boolean = False, Optional dataDelay As Integer = 0)
+            m_Greeting = greeting : m_PassReply = passReply : m_Drop = drop : m_DataDelay = dataDelay
             m_Listener.Start()
             Port = CType(m_Listener.LocalEndpoint, IPEndPoint).Port
             m_Thread = New Thread(AddressOf Serve) With {.IsBackground = True}
@@ -67,6 +69,7 @@ Public Class FTPClientTests
                         Case "LIST", "RETR"
                             Dim body = If(verb = "LIST", Encoding.ASCII.GetBytes(String.Join(vbCrLf, Files.Keys) & vbCrLf), Files(arg))
                             Send(s, "150 Opening data connection")
+                            Thread.Sleep(m_DataDelay)
                             data.GetStream().Write(body, 0, body.Length)
                             data.Close()
                             Send(s, "226 Transfer complete")
@@ -127,6 +130,15 @@ Public Class FTPClientTests
             Assert.False(server.Files.ContainsKey("a.sts"))
         End Using
         File.Delete(upload)
+
+        ' A server that sends the data half a second after its 150 reply, the 226 after the data.
+        Using server As New LoopbackServer(dataDelay:=500)
+            server.Files("a.sts") = Encoding.ASCII.GetBytes("<result/>")
+            Dim ftp As New cFTP(IPAddress.Loopback, server.Port)
+            Assert.True(ftp.IdVerify("user", "pw"))
+            Assert.Equal("<result/>", Encoding.ASCII.GetString(ftp.FTPGetFile(cFTP.FTPTypeMode.Binary, "a.sts", 9).ToArray()))
+            ftp.CloseConnection()
+        End Using
     End Sub
 
     <Fact>

@@ -764,10 +764,11 @@ Public Class cFTP
             System.Threading.Thread.Sleep(DFT_SLEEP_TIME)
 
 
-            ' 150 is not in this list, so the reply read after the sleep must also carry one of
-            ' these codes for the download to go on.
+            ' 150 is accepted here because it is the preliminary reply before data is sent. A 226
+            ' that arrives after the data is not validated and is read with the next command's reply.
             If (Me.ValidateResponse(New List(Of ReturnCodes) From
                 {
+                    ReturnCodes.FileStatusOkay,
                     ReturnCodes.DataConnectionAlreadyOpen,
                     ReturnCodes.RequestedActionSuccessfullyCompleted,
                     ReturnCodes.RequestedFileActionOkay,
