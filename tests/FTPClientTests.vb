@@ -136,6 +136,7 @@ Public Class FTPClientTests
             server.Files("a.sts") = Encoding.ASCII.GetBytes("<result/>")
             Dim ftp As New cFTP(IPAddress.Loopback, server.Port)
             Assert.True(ftp.IdVerify("user", "pw"))
+            Assert.Contains("a.sts", ftp.DirList(".."))
             Assert.Equal("<result/>", Encoding.ASCII.GetString(ftp.FTPGetFile(cFTP.FTPTypeMode.Binary, "a.sts", 9).ToArray()))
             ftp.CloseConnection()
         End Using

@@ -604,8 +604,9 @@ Public Class cFTP
             ' connection open and simply closes the others.
             System.Threading.Thread.Sleep(DFT_SLEEP_TIME)
 
-            ' Detect return codes
-            If Me.ValidateResponse(New List(Of ReturnCodes) From {ReturnCodes.RequestedFileActionSuccessful}) = "" Then
+            ' Detect return codes. 150 and 125 are the preliminary replies before the listing is
+            ' sent; a 226 that arrives after the listing is read with the next command's reply.
+            If Me.ValidateResponse(New List(Of ReturnCodes) From {ReturnCodes.FileStatusOkay, ReturnCodes.DataConnectionAlreadyOpen, ReturnCodes.RequestedFileActionSuccessful}) = "" Then
                 RaiseEvent ErrorOccured(ErrorList.ServerDeniedDirList, "Server denied DirListCommand.")
                 Return ""
             End If
