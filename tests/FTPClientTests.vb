@@ -58,6 +58,7 @@ Public Class FTPClientTests
                         Case "PASS" : Send(s, m_PassReply)
                         Case "SYST" : Send(s, "215 UNIX Type: L8")
                         Case "PWD" : Send(s, "257 ""/data"" is current directory")
+                        Case "CDUP" : Send(s, "250 Directory changed")
                         Case "TYPE" : Send(s, "200 Type set")
                         Case "PASV"
                             Dim pasv As New TcpListener(IPAddress.Loopback, 0)
@@ -119,6 +120,7 @@ Public Class FTPClientTests
             Assert.True(ftp.IdVerify("user", "pw"))
             Assert.True(ftp.GetSystName())
             Assert.Equal("/data", ftp.GetCurrentDir())
+            Assert.True(ftp.SendCDUPCommand())
             Assert.Contains("a.sts", ftp.DirList(".."))
             Assert.Equal("<result/>", Encoding.ASCII.GetString(ftp.FTPGetFile(cFTP.FTPTypeMode.Binary, "a.sts", 9).ToArray()))
             Assert.True(ftp.FTPPutFile(upload, "h.sts"))

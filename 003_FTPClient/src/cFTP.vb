@@ -648,8 +648,8 @@ Public Class cFTP
             ' Send the ftpmessage to the connected ftp server.
             m_NetStream.Write(m_Bytes, 0, m_Bytes.Length)
 
-            ' CDUP counts 200 or 226 as success.
-            If (Me.ValidateResponse(New List(Of ReturnCodes) From {ReturnCodes.RequestedActionSuccessfullyCompleted, ReturnCodes.RequestedFileActionSuccessful}) = "") Then
+            ' CDUP counts 200, 250 or 226 as success.
+            If (Me.ValidateResponse(New List(Of ReturnCodes) From {ReturnCodes.RequestedActionSuccessfullyCompleted, ReturnCodes.RequestedFileActionOkay, ReturnCodes.RequestedFileActionSuccessful}) = "") Then
                 RaiseEvent ErrorOccured(ErrorList.FTPChangeWorkingDirFailed, "CWD command failed.")
                 Return False
             End If
