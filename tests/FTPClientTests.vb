@@ -137,10 +137,13 @@ Public Class FTPClientTests
         Using server As New LoopbackServer(dataDelay:=500)
             server.Files("a.sts") = Encoding.ASCII.GetBytes("<result/>")
             Dim ftp As New cFTP(IPAddress.Loopback, server.Port)
+            Dim codes As New List(Of Integer)
+            AddHandler ftp.ErrorOccured, Sub(code, msg) codes.Add(code)
             Assert.True(ftp.IdVerify("user", "pw"))
             Assert.Contains("a.sts", ftp.DirList(".."))
             Assert.Equal("<result/>", Encoding.ASCII.GetString(ftp.FTPGetFile(cFTP.FTPTypeMode.Binary, "a.sts", 9).ToArray()))
-            ftp.CloseConnection()
+            ftp.CloseConnection()                               ' no GetSystName before it
+            Assert.Empty(codes)
         End Using
     End Sub
 

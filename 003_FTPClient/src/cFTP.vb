@@ -80,10 +80,9 @@ Public Class cFTP
     End Enum
     Public ReadOnly Property FTPSystType As enumFTPSystType
         Get
-            ' Needs GetSystName to have stored a name of at least 10 characters, otherwise this
-            ' throws. CloseConnection reads this property inside its Try, so a throw there is
-            ' reported as ConnectionClosingFailed.
-            Dim SysType As String = m_FTPSystName.Substring(0, 10)
+            ' Compares the first 10 characters of the name GetSystName stored. With no name, or a
+            ' shorter one, the type is UNDEFINED.
+            Dim SysType As String = Left(m_FTPSystName, 10)
             Select Case SysType
                 Case "Windows_CE"
                     Return enumFTPSystType.WIN_CE_6
