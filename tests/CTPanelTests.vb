@@ -217,6 +217,11 @@ Public Class CTPanelTests
             Assert.Equal(1800, t.TestVoltage, 3)
             ' stored as its box shows it, in tenths of a mA
             Assert.Equal(Math.Round(t.TestVoltage * 2 * Math.PI * t.TestFrequency * db.VT_Header(0).Cn1, 4), t.MeasCurrentAC, 7)
+            ' Then the 500 V range chosen: its own limit caps the 1800 V.
+            Dim limit = ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_500V_, t.TestFrequency, False)
+            Member(Of ComboBox)(s.Panel, "cmbTestRange").SelectedIndex = 2
+            Assert.Equal(limit, voltage.PT_TxtMaxValue)
+            Assert.Equal(limit, voltage.PT_TxtValue, 3)
         End Using
     End Sub
 

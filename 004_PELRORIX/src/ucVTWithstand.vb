@@ -758,10 +758,11 @@ EndSub:
     End Sub
 
     ''' <summary>
-    ''' On a range change, the limit is checked against the stored record without saving the
-    ''' controls first.
+    ''' On a range change, the chosen range is taken into the working record and the limit is
+    ''' checked without saving the other controls first.
     ''' </summary>
     Private Sub rtxtTestNominals_Change(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTestRange.SelectedIndexChanged
+        m_DummyData.TestRange = Combos.GetOutputHIGHIAC(cmbTestRange.SelectedIndex, MODULE_ID.CT_VOLTAGE_WITHSTAND, m_MyData)
         Call CheckLimits(False)
     End Sub
 
