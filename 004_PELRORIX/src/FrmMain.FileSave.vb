@@ -398,9 +398,9 @@ ExitProc:
       On Error GoTo cError
 
       If g_fMain.isTDConnected <> 0 Then
-         ' A tdDiagnosticError of 0 selects the warning images, and any other value selects the
-         ' connected images. An isTDConnected of 0 selects the not-connected set.
-         If g_fMain.tdDiagnosticError = 0 Then
+         ' A tdDiagnosticError other than 0 selects the warning images, and 0 (no error) selects
+         ' the connected images. An isTDConnected of 0 selects the not-connected set.
+         If g_fMain.tdDiagnosticError <> 0 Then
             NavigationTD.LargeImage = My.Resources.TanDeltaWarning_Small
             NavigationTD.SmallImage = My.Resources.TanDeltaWarning_Small
             NavigationReactor.LargeImage = My.Resources.TanDeltaWarning_Small
