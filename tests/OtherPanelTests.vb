@@ -93,18 +93,26 @@ Public Class OtherPanelTests
         CType(panel.Controls.Find(name, True).Single(), Ext_Controls.Ext_Textbox).PT_TxtValue = value
     End Sub
 
-    ' VT burden, the test voltage across a burden rated 25 VA at power factor 0.8.
+    ' VT burden, the test voltage across a burden rated 25 VA at power factor 0.8. The executed
+    ' test handed back to the panel (UpdateData) with another secondary voltage is shown and kept.
     <Fact>
     Public Sub VTBurdenRunsFromItsPanel()
         Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER, MODULE_ID.VT_BURDEN, "UcVTBurden",
                           Sub(p)
                               Type(p, "txtVARating", 25)
                               Type(p, "txtPowerFactor", 0.8)
+                          End Sub,
+                          Sub(p)
+                              Dim again = CType(p.FindForm(), FrmResult).PT_MyDatabase.VT_Burden(0)
+                              again.MeasVSecondary = 57.7
+                              Call_(p, "UpdateData", again)
+                              Assert.Equal(57.7, CType(p.Controls.Find("txtMeasVSecondary", True).Single(), Ext_Controls.Ext_Textbox).PT_TxtValue, 3)
                           End Sub)
         Dim t = db.VT_Burden(0)
         Assert.Equal(EXECUTION_.EXECUTED_, t.Evaluation.execution)
         Assert.Equal(25, t.ResBurden, 6)
         Assert.Equal(0.8, t.ResPowerFactor, 6)
+        Assert.Equal(57.7, t.MeasVSecondary, 3)
     End Sub
 
     ' Micro-ohm resistance of a circuit breaker, the panel's test current through its nominal.

@@ -755,7 +755,7 @@ case_TYPE:
         Me.m_IsLoaded = True
     End Sub
 
-    Public Sub UpdateData(ByVal Data As STSPrint.structures.struct_CT_BURDEN)
+    Public Sub UpdateData(ByVal Data As STSPrint.structures.struct_VT_BURDEN)
         Try
             Me.m_DummyData = Data.Clone
 
