@@ -239,4 +239,29 @@ Public Class OtherPanelTests
         End Try
     End Sub
 
+    ' A soil resistivity test added to a new ground grid's plan from its panel, then removed
+    ' there: neither the test nor its plan row is kept.
+    <Fact>
+    Public Sub GroundGridTestsRemovedFromTheirPanelsLeaveThePlan()
+        ProgramStart.Start()
+        For Each item In {Tuple.Create(MODULE_ID.GG_SOILRESISTIVITY, "UcGGSoilResistivity")}
+            Dim before = g_fMain.MdiChildren.OfType(Of FrmResult).ToList()
+            Call_(g_fMain, "LoadForm", MD_STSPRO.RESULT_TYPE.GROUND_GRID)
+            Dim result = g_fMain.MdiChildren.OfType(Of FrmResult).Except(before).Single()
+            Try
+                Call_(result, "ManageButtonsClick", item.Item1, MD_STSPRO.RESULT_TYPE.GROUND_GRID)
+                Dim panel As Control = result.GetType().GetProperty(item.Item2, Flags).GetValue(result)
+                Call_(panel, "btnAddTap_Click", Nothing, EventArgs.Empty)
+                Assert.Single(result.PT_MyDatabase.GG_TestPlan.Single().OrdinalKey)
+                Call_(panel, "btnRemoveTap_Click", Nothing, EventArgs.Empty)
+                Assert.Empty(result.PT_MyDatabase.GG_TestPlan)
+                Assert.Null(result.PT_MyDatabase.GetFirstTest(item.Item1))
+            Finally
+                g_fMain.CloseMDIChildrenWithoutAsk = True
+                result.Close()
+                g_fMain.CloseMDIChildrenWithoutAsk = False
+            End Try
+        Next
+    End Sub
+
 End Class
