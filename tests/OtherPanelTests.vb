@@ -239,12 +239,12 @@ Public Class OtherPanelTests
         End Try
     End Sub
 
-    ' A soil resistivity test added to a new ground grid's plan from its panel, then removed
-    ' there: neither the test nor its plan row is kept.
+    ' A soil resistivity and an earth resistance test added to a new ground grid's plan from their
+    ' panels, then removed there: neither the test nor its plan row is kept.
     <Fact>
     Public Sub GroundGridTestsRemovedFromTheirPanelsLeaveThePlan()
         ProgramStart.Start()
-        For Each item In {Tuple.Create(MODULE_ID.GG_SOILRESISTIVITY, "UcGGSoilResistivity")}
+        For Each item In {Tuple.Create(MODULE_ID.GG_SOILRESISTIVITY, "UcGGSoilResistivity"), Tuple.Create(MODULE_ID.GG_EARTHRESISTANCE, "UcGGEarthResistance")}
             Dim before = g_fMain.MdiChildren.OfType(Of FrmResult).ToList()
             Call_(g_fMain, "LoadForm", MD_STSPRO.RESULT_TYPE.GROUND_GRID)
             Dim result = g_fMain.MdiChildren.OfType(Of FrmResult).Except(before).Single()

@@ -735,7 +735,7 @@ EXT_SaveControlValues:
         If m_ModuleID = MODULE_ID.CT_POLARITY_BY_IMPULSES Then
             m_MyData.RemoveTestNoTap(m_MyData.CT_TestPlan(PlanTestIndex))
         Else
-            m_MyData.RemoveTestNoTap(m_MyData.VT_TestPlan(PlanTestIndex))
+            m_MyData.RemoveTestNoTap(m_MyData.GG_TestPlan(PlanTestIndex))
         End If
 
         ResetDummyData()
