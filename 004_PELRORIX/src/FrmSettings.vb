@@ -113,7 +113,7 @@ ExitProc:
 
         g_EnvironmentPref.SW_PhaseNotation = Combos.GetOutputPhaseNotation(cmbPhaseNotation.SelectedIndex)
         g_EnvironmentPref.SW_PFNaming = Combos.GetOutputPFNaming(cmbPFNaming.SelectedIndex)
-        g_EnvironmentPref.SW_PFValue = Combos.GetOutputPFNaming(cmbPFValue.SelectedIndex)
+        g_EnvironmentPref.SW_PFValue = Combos.GetOutputPFValue(cmbPFValue.SelectedIndex)
         g_EnvironmentPref.SW_LineFrequency = Combos.GetOutputLineFrequency(cmbLineFrequency.SelectedIndex)
         g_EnvironmentPref.HW_ExtBUXType = Combos.GetOutputBUX(cmbBUX.SelectedIndex)
 
