@@ -430,7 +430,7 @@ Exit_Proc:
 
         Item.RatioType = m_DummyData.RatioType
         Item.Evaluation.execution = GetLblExecuted(lblExecuted)
-        Item.Evaluation.evaluated = GetLblExecuted(lblEvaluated)
+        Item.Evaluation.evaluated = GetLblEvaluated(lblEvaluated)
         Item.AutomaticTest = chkAuto.Checked
 
         Item.NomVPrimary = txtNomVPrimary.PT_TxtValue
