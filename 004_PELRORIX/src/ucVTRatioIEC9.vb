@@ -381,7 +381,7 @@ Gest_Error:
 
     Private Sub SaveValues(ByRef Item As struct_VT_IEC9)
         Item.Evaluation.execution = GetLblExecuted(lblExecuted)
-        Item.Evaluation.evaluated = GetLblExecuted(lblEvaluated)
+        Item.Evaluation.evaluated = GetLblEvaluated(lblEvaluated)
 
         Item.NomVPrimary = txtNomVPrimary.PT_TxtValue
         Item.NomVPrimType = cmbNomVPrimType.SelectedIndex
