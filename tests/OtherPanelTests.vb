@@ -181,13 +181,20 @@ Public Class OtherPanelTests
 
     ' The sampled-value capture library is Windows-only. The VT run goes through; the
     ' first values start the capture, whose missing library the panel's handler swallows: no
-    ' capture timers run and nothing is stored.
+    ' capture timers run and nothing is stored. A voltage typed then keeps to the chosen range.
     <Fact>
     Public Sub VTRatioIEC9CaptureEndsWithoutTheLibrary()
         Dim db = RunPanel(MD_STSPRO.RESULT_TYPE.VOLTAGE_TRANSFORMER, MODULE_ID.VT_RATIO_POLARITY_IEC9, "UcVTRatioIEC9", Nothing,
                           Sub(p)
                               Assert.True(CBool(p.GetType().GetField("IsCapturing", Flags).GetValue(p)))
                               Assert.False(CType(p.GetType().GetProperty("tmrPollingIEC9", Flags).GetValue(p), Windows.Forms.Timer).Enabled)
+                              ' Then the 500 V range chosen and 800 V typed: that range's limit caps it.
+                              CType(p.Controls.Find("cmbTestRange", True).Single(), ComboBox).SelectedIndex = 2
+                              Dim v = CType(p.Controls.Find("txtTestV", True).Single(), Ext_Controls.Ext_Textbox)
+                              Dim f = CType(p.Controls.Find("txtTestFrequency", True).Single(), Ext_Controls.Ext_Textbox).PT_TxtValue
+                              v.PT_TxtValue = 800
+                              Call_(v, "OnValidated", EventArgs.Empty)
+                              Assert.Equal(ranges.GetMaxOutput(CommonEnums.RANGE_OUTPUTS.AC_500V_, f, False), v.PT_TxtValue, 3)
                           End Sub)
         Assert.Null(db.VT_IEC9)
     End Sub

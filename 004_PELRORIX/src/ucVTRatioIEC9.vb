@@ -589,9 +589,9 @@ Gest_Error:
 
             Select Case m_DummyData.TestRange
                 Case RANGE_OUTPUTS.AC_500V_
-                    MaxOutput = ranges.GetMaxOutput(RANGE_OUTPUTS.AC_1kV_, m_DummyData.TestFrequency, False)
-                Case RANGE_OUTPUTS.AC_1kV_
                     MaxOutput = ranges.GetMaxOutput(RANGE_OUTPUTS.AC_500V_, m_DummyData.TestFrequency, False)
+                Case RANGE_OUTPUTS.AC_1kV_
+                    MaxOutput = ranges.GetMaxOutput(RANGE_OUTPUTS.AC_1kV_, m_DummyData.TestFrequency, False)
                 Case Else
                     MaxOutput = ranges.GetMaxOutput(RANGE_OUTPUTS.AC_2kV_, m_DummyData.TestFrequency, False)
             End Select
