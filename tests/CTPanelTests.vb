@@ -321,6 +321,15 @@ Public Class CTPanelTests
             Assert.False(Member(Of Windows.Forms.Timer)(s.Panel, "tmrPollingIEC9").Enabled)
             Assert.Null(s.Result.PT_MyDatabase.CT_IEC9)
         End Using
+        ' an executed test handed to the panel of an added tap is shown and stored
+        Using s As New Session(MODULE_ID.CT_RATIO_POLARITY_IEC9, "UcCTRatioIEC9")
+            Invoke(s.Panel, "btnAddTap_Click", s.Panel, EventArgs.Empty)
+            Dim update = CType(s.Result.PT_MyDatabase.CT_IEC9(0).Clone, struct_CT_IEC9)
+            update.Evaluation.execution = EXECUTION_.EXECUTED_
+            update.MeasIPrimary = 7
+            Invoke(s.Panel, "UpdateData", update)
+            Assert.Equal(7.0, s.Result.PT_MyDatabase.CT_IEC9(0).MeasIPrimary, 3)
+        End Using
     End Sub
 
     ' Stop mid-run: the device ends the test unfinished, and the panel stores nothing.

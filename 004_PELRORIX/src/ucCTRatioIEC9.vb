@@ -376,10 +376,9 @@ Endsub:
         ResetDummyData()
     End Sub
 
-    Public Sub UpdateData(ByVal Data As structures.struct_CT_RATIOI)
+    Public Sub UpdateData(ByVal Data As structures.struct_CT_IEC9)
         Try
-            ' The incoming clone must be a struct_CT_IEC9, otherwise the cast throws and is
-            ' reported through ManageInternalError. Only DONE data is saved.
+            ' Only DONE data is saved.
             m_DummyData = CType(Data.Clone, structures.struct_CT_IEC9)
             FillControlValues()
             If m_DummyData.Evaluation.execution = structures.EXECUTION_.EXECUTED_ Then
