@@ -371,7 +371,7 @@ CatchException:
 
         Dim i As Integer
         Item.Evaluation.execution = CType(GetLblExecuted(lblExecuted), EXECUTION_)
-        Item.Evaluation.evaluated = CType(GetLblExecuted(lblEvaluated), EVALUATED_)
+        Item.Evaluation.evaluated = CType(GetLblEvaluated(lblEvaluated), EVALUATED_)
         Item.AutomaticTest = chkAuto.Checked
         '
         Item.NomIPrimary = txtNomIPrimary.PT_TxtValue

@@ -463,7 +463,7 @@ GestError:
         ' Tests Results
         ' Stato ed esito
         Item.Evaluation.execution = CType(MD_STSPRO.GetLblExecuted(Me.lblExecuted), EXECUTION_)
-        Item.Evaluation.evaluated = CType(MD_STSPRO.GetLblExecuted(Me.lblEvaluated), EVALUATED_)
+        Item.Evaluation.evaluated = CType(MD_STSPRO.GetLblEvaluated(Me.lblEvaluated), EVALUATED_)
 
         Item.AutomaticTest = Me.chkAuto.Checked
         Item.NomIPrimary = Me.txtNomIPrimary.PT_TxtValue

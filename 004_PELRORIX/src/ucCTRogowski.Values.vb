@@ -413,7 +413,7 @@ EXIT_LABEL:
     Private Sub SaveValues(ByRef Item As structures.struct_CT_ROGOWSKI)
         With Item
             .Evaluation.execution = GetLblExecuted(lblExecuted)
-            .Evaluation.evaluated = GetLblExecuted(lblEvaluated)
+            .Evaluation.evaluated = GetLblEvaluated(lblEvaluated)
             .AutomaticTest = chkAuto.Checked
             .NomIPrimary = txtNomIPrimary.PT_TxtValue
             .NomVSecondary = txtNomVSecondary.PT_TxtValue

@@ -508,7 +508,7 @@ ExitProcedure:
 
         With Item.Evaluation
             .execution = CType(GetLblExecuted(lblExecuted), STSPrint.structures.EXECUTION_)
-            .evaluated = CType(GetLblExecuted(lblEvaluated), STSPrint.structures.EVALUATED_)
+            .evaluated = CType(GetLblEvaluated(lblEvaluated), STSPrint.structures.EVALUATED_)
         End With
 
         Item.NomResistance = txtNomResistance.PT_TxtValue

@@ -331,7 +331,7 @@ Ending:
 
 
         Item.Evaluation.execution = CType(GetLblExecuted(lblExecuted), EXECUTION_)
-        Item.Evaluation.evaluated = CType(GetLblExecuted(lblEvaluated), EVALUATED_)
+        Item.Evaluation.evaluated = CType(GetLblEvaluated(lblEvaluated), EVALUATED_)
 
         Item.AutomaticTest = chkAuto.Checked
 
