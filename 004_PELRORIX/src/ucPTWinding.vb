@@ -1041,8 +1041,6 @@ GestError:
     ''' <remarks></remarks>
     Public Sub UpdateData(ByVal Data As struct_CT_WINDING)
 
-        ' The clone must be a struct_CT_WINDING. Otherwise CType throws and the error goes to
-        ' ManageInternalError.
         Try
             'Clona los datos
             m_DummyData = CType(Data.Clone(), struct_CT_WINDING)
